@@ -1,0 +1,394 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCancelRoomCheckOkEdit
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.LabelT11 = New System.Windows.Forms.Label
+        Me.LabelT10 = New System.Windows.Forms.Label
+        Me.LabelT7 = New System.Windows.Forms.Label
+        Me.LabelT6 = New System.Windows.Forms.Label
+        Me.LabelT5 = New System.Windows.Forms.Label
+        Me.LabelT4 = New System.Windows.Forms.Label
+        Me.LabelT2 = New System.Windows.Forms.Label
+        Me.LabelT1 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Panel4 = New System.Windows.Forms.Panel
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX
+        Me.ItemPanel4 = New DevComponents.DotNetBar.ItemPanel
+        Me.ControlContainerItem4 = New DevComponents.DotNetBar.ControlContainerItem
+        Me.ControlContainerItem1 = New DevComponents.DotNetBar.ControlContainerItem
+        Me.ItemPanel1 = New DevComponents.DotNetBar.ItemPanel
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX
+        Me.Panel1.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.ItemPanel4.SuspendLayout()
+        Me.ItemPanel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.Controls.Add(Me.LabelT11)
+        Me.Panel1.Controls.Add(Me.LabelT10)
+        Me.Panel1.Controls.Add(Me.LabelT7)
+        Me.Panel1.Controls.Add(Me.LabelT6)
+        Me.Panel1.Controls.Add(Me.LabelT5)
+        Me.Panel1.Controls.Add(Me.LabelT4)
+        Me.Panel1.Controls.Add(Me.LabelT2)
+        Me.Panel1.Controls.Add(Me.LabelT1)
+        Me.Panel1.Controls.Add(Me.Label8)
+        Me.Panel1.Controls.Add(Me.Label9)
+        Me.Panel1.Controls.Add(Me.Label12)
+        Me.Panel1.Controls.Add(Me.Label6)
+        Me.Panel1.Controls.Add(Me.Label5)
+        Me.Panel1.Controls.Add(Me.Label4)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Location = New System.Drawing.Point(3, 2)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(512, 188)
+        Me.Panel1.TabIndex = 0
+        '
+        'LabelT11
+        '
+        Me.LabelT11.AutoSize = True
+        Me.LabelT11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.LabelT11.Location = New System.Drawing.Point(321, 134)
+        Me.LabelT11.Name = "LabelT11"
+        Me.LabelT11.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT11.TabIndex = 23
+        Me.LabelT11.Text = "查看时间:"
+        '
+        'LabelT10
+        '
+        Me.LabelT10.AutoSize = True
+        Me.LabelT10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.LabelT10.Location = New System.Drawing.Point(321, 106)
+        Me.LabelT10.Name = "LabelT10"
+        Me.LabelT10.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT10.TabIndex = 22
+        Me.LabelT10.Text = "查看人员:"
+        '
+        'LabelT7
+        '
+        Me.LabelT7.AutoSize = True
+        Me.LabelT7.ForeColor = System.Drawing.Color.Blue
+        Me.LabelT7.Location = New System.Drawing.Point(321, 23)
+        Me.LabelT7.Name = "LabelT7"
+        Me.LabelT7.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT7.TabIndex = 19
+        Me.LabelT7.Text = "提交时间:"
+        '
+        'LabelT6
+        '
+        Me.LabelT6.AutoSize = True
+        Me.LabelT6.Location = New System.Drawing.Point(88, 134)
+        Me.LabelT6.Name = "LabelT6"
+        Me.LabelT6.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT6.TabIndex = 18
+        Me.LabelT6.Text = "住房状态:"
+        '
+        'LabelT5
+        '
+        Me.LabelT5.AutoSize = True
+        Me.LabelT5.Location = New System.Drawing.Point(88, 106)
+        Me.LabelT5.Name = "LabelT5"
+        Me.LabelT5.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT5.TabIndex = 17
+        Me.LabelT5.Text = "退房时间:"
+        '
+        'LabelT4
+        '
+        Me.LabelT4.AutoSize = True
+        Me.LabelT4.Location = New System.Drawing.Point(88, 78)
+        Me.LabelT4.Name = "LabelT4"
+        Me.LabelT4.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT4.TabIndex = 16
+        Me.LabelT4.Text = "入住时间:"
+        '
+        'LabelT2
+        '
+        Me.LabelT2.AutoSize = True
+        Me.LabelT2.Location = New System.Drawing.Point(88, 51)
+        Me.LabelT2.Name = "LabelT2"
+        Me.LabelT2.Size = New System.Drawing.Size(59, 12)
+        Me.LabelT2.TabIndex = 14
+        Me.LabelT2.Text = "宾客名称:"
+        '
+        'LabelT1
+        '
+        Me.LabelT1.AutoSize = True
+        Me.LabelT1.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LabelT1.Location = New System.Drawing.Point(88, 23)
+        Me.LabelT1.Name = "LabelT1"
+        Me.LabelT1.Size = New System.Drawing.Size(64, 12)
+        Me.LabelT1.TabIndex = 13
+        Me.LabelT1.Text = "入住房号:"
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Label8.Location = New System.Drawing.Point(260, 134)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(59, 12)
+        Me.Label8.TabIndex = 12
+        Me.Label8.Text = "查看时间:"
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Label9.Location = New System.Drawing.Point(260, 106)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(59, 12)
+        Me.Label9.TabIndex = 11
+        Me.Label9.Text = "查看人员:"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.ForeColor = System.Drawing.Color.Blue
+        Me.Label12.Location = New System.Drawing.Point(260, 23)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(59, 12)
+        Me.Label12.TabIndex = 8
+        Me.Label12.Text = "查房时间:"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(27, 134)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(59, 12)
+        Me.Label6.TabIndex = 7
+        Me.Label6.Text = "住房状态:"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(27, 106)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(59, 12)
+        Me.Label5.TabIndex = 6
+        Me.Label5.Text = "退房时间:"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(27, 78)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(59, 12)
+        Me.Label4.TabIndex = 5
+        Me.Label4.Text = "入住时间:"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(27, 51)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(59, 12)
+        Me.Label2.TabIndex = 3
+        Me.Label2.Text = "宾客名称:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(27, 23)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(59, 12)
+        Me.Label1.TabIndex = 2
+        Me.Label1.Text = "入住房号:"
+        '
+        'Panel4
+        '
+        Me.Panel4.BackColor = System.Drawing.Color.Transparent
+        Me.Panel4.Controls.Add(Me.Button3)
+        Me.Panel4.Controls.Add(Me.Button2)
+        Me.Panel4.Controls.Add(Me.Button1)
+        Me.Panel4.Location = New System.Drawing.Point(3, 2)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(124, 188)
+        Me.Panel4.TabIndex = 3
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.Button2.Location = New System.Drawing.Point(23, 79)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(84, 28)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button2.TabIndex = 3
+        Me.Button2.Text = "查看完成"
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.Button1.Location = New System.Drawing.Point(23, 20)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(84, 28)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "取消 ESC"
+        '
+        'ItemPanel4
+        '
+        '
+        '
+        '
+        Me.ItemPanel4.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ItemPanel4.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanel4.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ItemPanel4.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel4.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanel4.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ItemPanel4.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel4.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanel4.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel4.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanel4.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel4.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanel4.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanel4.ContainerControlProcessDialogKey = True
+        Me.ItemPanel4.Controls.Add(Me.Panel4)
+        Me.ItemPanel4.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem4})
+        Me.ItemPanel4.ItemSpacing = 15
+        Me.ItemPanel4.Location = New System.Drawing.Point(539, 12)
+        Me.ItemPanel4.Name = "ItemPanel4"
+        Me.ItemPanel4.Size = New System.Drawing.Size(136, 203)
+        Me.ItemPanel4.TabIndex = 5
+        Me.ItemPanel4.Text = "ItemPanel4"
+        '
+        'ControlContainerItem4
+        '
+        Me.ControlContainerItem4.AllowItemResize = False
+        Me.ControlContainerItem4.Control = Me.Panel4
+        Me.ControlContainerItem4.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem4.Name = "ControlContainerItem4"
+        '
+        'ControlContainerItem1
+        '
+        Me.ControlContainerItem1.AllowItemResize = False
+        Me.ControlContainerItem1.Control = Me.Panel1
+        Me.ControlContainerItem1.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem1.Name = "ControlContainerItem1"
+        '
+        'ItemPanel1
+        '
+        '
+        '
+        '
+        Me.ItemPanel1.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ItemPanel1.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanel1.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ItemPanel1.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ItemPanel1.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanel1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanel1.ContainerControlProcessDialogKey = True
+        Me.ItemPanel1.Controls.Add(Me.Panel1)
+        Me.ItemPanel1.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem1})
+        Me.ItemPanel1.Location = New System.Drawing.Point(12, 12)
+        Me.ItemPanel1.Name = "ItemPanel1"
+        Me.ItemPanel1.Size = New System.Drawing.Size(519, 203)
+        Me.ItemPanel1.TabIndex = 4
+        Me.ItemPanel1.Text = "ItemPanel1"
+        '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.Button3.Enabled = False
+        Me.Button3.Location = New System.Drawing.Point(23, 134)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(84, 28)
+        Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button3.TabIndex = 4
+        Me.Button3.Text = "账务处理"
+        '
+        'frmCancelRoomCheckOkEdit
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(686, 226)
+        Me.Controls.Add(Me.ItemPanel4)
+        Me.Controls.Add(Me.ItemPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmCancelRoomCheckOkEdit"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "房务查房完成信息"
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.Panel4.ResumeLayout(False)
+        Me.ItemPanel4.ResumeLayout(False)
+        Me.ItemPanel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelT11 As System.Windows.Forms.Label
+    Friend WithEvents LabelT10 As System.Windows.Forms.Label
+    Friend WithEvents LabelT7 As System.Windows.Forms.Label
+    Friend WithEvents LabelT6 As System.Windows.Forms.Label
+    Friend WithEvents LabelT5 As System.Windows.Forms.Label
+    Friend WithEvents LabelT4 As System.Windows.Forms.Label
+    Friend WithEvents LabelT2 As System.Windows.Forms.Label
+    Friend WithEvents LabelT1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ItemPanel4 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ControlContainerItem4 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents ControlContainerItem1 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents ItemPanel1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+End Class

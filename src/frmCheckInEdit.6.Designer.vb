@@ -1,0 +1,49 @@
+Partial Class frmCheckInEdit
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents ItemPanel20 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents LabelT4 As System.Windows.Forms.Label
+    Friend WithEvents LabelT3 As System.Windows.Forms.Label
+    Friend WithEvents LabelT2 As System.Windows.Forms.Label
+    Friend WithEvents LabelT1 As System.Windows.Forms.Label
+    Friend WithEvents ControlContainerItem4 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents ItemRoom2 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents ItemPanel22 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents LabelR4 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ItemPanel21 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents LabelR3 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ItemPanel14 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents LabelR1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelR2 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents TextBox3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TextBox2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ItemRoom1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ButTime2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxM2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TextBoxM1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ItemPanel23 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents ComboBox3 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents ComboBox4 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents ComboBox5 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TextBoxA4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxA3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxA2 As DevComponents.DotNetBar.Controls.TextBoxX
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmCheckInEdit
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents TextBoxMB3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxMB2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents IntInputMB1 As DevComponents.Editors.IntegerInput
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents IntInputMB2 As DevComponents.Editors.IntegerInput
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ItemPanel13 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents LabelItem2 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents TextBoxMB6 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents DateTimeMB2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents DateTimeMB1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LabelR5 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents TextBoxM8 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 编辑排房信息ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除排房信息ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+End Class

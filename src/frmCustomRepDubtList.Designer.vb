@@ -1,0 +1,635 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCustomRepDubtList
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。  
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCustomRepDubtList))
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.ListView1 = New HotelRoomT6.ListViewDoubleBuffered()
+        Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader5 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader13 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader6 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader7 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader8 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader9 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader10 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader15 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader14 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader12 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader11 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.ButtonX8 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX7 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX6 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX5 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX4 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX3 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX2 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX()
+        Me.ComboBox2 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Button4 = New DevComponents.DotNetBar.ButtonX()
+        Me.TextBox1 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.DateTime1 = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.DateTime2 = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.UcWaiterFor1 = New HotelRoomT6.ucWaiterFor()
+        Me.ColumnHeader16 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
+        Me.ImageList1.ImageSize = New System.Drawing.Size(1, 22)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.ListView1)
+        Me.GroupBox2.Location = New System.Drawing.Point(0, 79)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(1347, 408)
+        Me.GroupBox2.TabIndex = 25
+        Me.GroupBox2.TabStop = False
+        '
+        'ListView1
+        '
+        Me.ListView1.AllowColumnReorder = True
+        Me.ListView1.BackColor = System.Drawing.Color.White
+        Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView1.CheckBoxes = True
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader5, Me.ColumnHeader13, Me.ColumnHeader6, Me.ColumnHeader7, Me.ColumnHeader8, Me.ColumnHeader9, Me.ColumnHeader10, Me.ColumnHeader15, Me.ColumnHeader16, Me.ColumnHeader14, Me.ColumnHeader12, Me.ColumnHeader11})
+        Me.ListView1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView1.HideSelection = False
+        Me.ListView1.Location = New System.Drawing.Point(2, 7)
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(1325, 207)
+        Me.ListView1.SmallImageList = Me.ImageList1
+        Me.ListView1.TabIndex = 12
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "入账时间"
+        Me.ColumnHeader1.Width = 130
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "操作员"
+        Me.ColumnHeader2.Width = 62
+        '
+        'ColumnHeader3
+        '
+        Me.ColumnHeader3.Text = "类型"
+        Me.ColumnHeader3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader3.Width = 40
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = "消费金额"
+        Me.ColumnHeader4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader4.Width = 70
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "回款金额"
+        Me.ColumnHeader5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader5.Width = 70
+        '
+        'ColumnHeader13
+        '
+        Me.ColumnHeader13.Text = "账户余额"
+        Me.ColumnHeader13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader13.Width = 70
+        '
+        'ColumnHeader6
+        '
+        Me.ColumnHeader6.Text = "付款方式"
+        Me.ColumnHeader6.Width = 62
+        '
+        'ColumnHeader7
+        '
+        Me.ColumnHeader7.Text = "票"
+        Me.ColumnHeader7.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader7.Width = 26
+        '
+        'ColumnHeader8
+        '
+        Me.ColumnHeader8.Text = "状态"
+        Me.ColumnHeader8.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader8.Width = 40
+        '
+        'ColumnHeader9
+        '
+        Me.ColumnHeader9.Text = "单号"
+        Me.ColumnHeader9.Width = 105
+        '
+        'ColumnHeader10
+        '
+        Me.ColumnHeader10.Text = "备注说明"
+        Me.ColumnHeader10.Width = 260
+        '
+        'ColumnHeader15
+        '
+        Me.ColumnHeader15.Text = "宾客名称"
+        Me.ColumnHeader15.Width = 80
+        '
+        'ColumnHeader14
+        '
+        Me.ColumnHeader14.Text = "部门名称"
+        Me.ColumnHeader14.Width = 90
+        '
+        'ColumnHeader12
+        '
+        Me.ColumnHeader12.Text = "开票时间"
+        Me.ColumnHeader12.Width = 113
+        '
+        'ColumnHeader11
+        '
+        Me.ColumnHeader11.Text = "清帐时间"
+        Me.ColumnHeader11.Width = 113
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackgroundImage = My.Resources.Resources.subtitle
+        Me.GroupBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.GroupBox1.Controls.Add(Me.ButtonX8)
+        Me.GroupBox1.Controls.Add(Me.ButtonX7)
+        Me.GroupBox1.Controls.Add(Me.ButtonX6)
+        Me.GroupBox1.Controls.Add(Me.ButtonX5)
+        Me.GroupBox1.Controls.Add(Me.ButtonX4)
+        Me.GroupBox1.Controls.Add(Me.ButtonX3)
+        Me.GroupBox1.Controls.Add(Me.ButtonX2)
+        Me.GroupBox1.Controls.Add(Me.ButtonX1)
+        Me.GroupBox1.Controls.Add(Me.ComboBox2)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.ComboBox1)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.Button4)
+        Me.GroupBox1.Controls.Add(Me.TextBox1)
+        Me.GroupBox1.Controls.Add(Me.Button2)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.DateTime1)
+        Me.GroupBox1.Controls.Add(Me.DateTime2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.Button3)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(1111, 91)
+        Me.GroupBox1.TabIndex = 24
+        Me.GroupBox1.TabStop = False
+        '
+        'ButtonX8
+        '
+        Me.ButtonX8.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX8.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX8.Location = New System.Drawing.Point(541, 53)
+        Me.ButtonX8.Name = "ButtonX8"
+        Me.ButtonX8.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX8.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX8.TabIndex = 54
+        Me.ButtonX8.Text = "转账(&Z)"
+        Me.ButtonX8.TextColor = System.Drawing.Color.Red
+        '
+        'ButtonX7
+        '
+        Me.ButtonX7.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX7.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX7.Location = New System.Drawing.Point(804, 53)
+        Me.ButtonX7.Name = "ButtonX7"
+        Me.ButtonX7.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX7.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX7.TabIndex = 53
+        Me.ButtonX7.Text = "打印凭证"
+        '
+        'ButtonX6
+        '
+        Me.ButtonX6.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX6.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX6.Location = New System.Drawing.Point(627, 53)
+        Me.ButtonX6.Name = "ButtonX6"
+        Me.ButtonX6.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX6.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX6.TabIndex = 52
+        Me.ButtonX6.Text = "查看明细"
+        '
+        'ButtonX5
+        '
+        Me.ButtonX5.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX5.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX5.Location = New System.Drawing.Point(455, 53)
+        Me.ButtonX5.Name = "ButtonX5"
+        Me.ButtonX5.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX5.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX5.TabIndex = 51
+        Me.ButtonX5.Text = "已开票"
+        '
+        'ButtonX4
+        '
+        Me.ButtonX4.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX4.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX4.Location = New System.Drawing.Point(369, 53)
+        Me.ButtonX4.Name = "ButtonX4"
+        Me.ButtonX4.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX4.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX4.TabIndex = 50
+        Me.ButtonX4.Text = "清帐"
+        Me.ButtonX4.TextColor = System.Drawing.Color.Red
+        '
+        'ButtonX3
+        '
+        Me.ButtonX3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX3.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX3.Location = New System.Drawing.Point(197, 53)
+        Me.ButtonX3.Name = "ButtonX3"
+        Me.ButtonX3.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX3.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX3.TabIndex = 49
+        Me.ButtonX3.Text = "补账"
+        Me.ButtonX3.TextColor = System.Drawing.Color.Red
+        '
+        'ButtonX2
+        '
+        Me.ButtonX2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX2.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX2.Location = New System.Drawing.Point(119, 53)
+        Me.ButtonX2.Name = "ButtonX2"
+        Me.ButtonX2.Size = New System.Drawing.Size(67, 26)
+        Me.ButtonX2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX2.TabIndex = 48
+        Me.ButtonX2.Text = "反选"
+        '
+        'ButtonX1
+        '
+        Me.ButtonX1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX1.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.ButtonX1.Location = New System.Drawing.Point(41, 53)
+        Me.ButtonX1.Name = "ButtonX1"
+        Me.ButtonX1.Size = New System.Drawing.Size(67, 26)
+        Me.ButtonX1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ButtonX1.TabIndex = 47
+        Me.ButtonX1.Text = "全选"
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DisplayMember = "Text"
+        Me.ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.FormattingEnabled = True
+        Me.ComboBox2.ItemHeight = 15
+        Me.ComboBox2.Location = New System.Drawing.Point(563, 20)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(74, 21)
+        Me.ComboBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ComboBox2.TabIndex = 46
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Location = New System.Drawing.Point(527, 24)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(35, 12)
+        Me.Label5.TabIndex = 45
+        Me.Label5.Text = "开票:"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DisplayMember = "Text"
+        Me.ComboBox1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.ItemHeight = 15
+        Me.ComboBox1.Location = New System.Drawing.Point(438, 20)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(77, 21)
+        Me.ComboBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.ComboBox1.TabIndex = 44
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(402, 24)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(35, 12)
+        Me.Label4.TabIndex = 43
+        Me.Label4.Text = "状态:"
+        '
+        'Button4
+        '
+        Me.Button4.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button4.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.Button4.Location = New System.Drawing.Point(283, 53)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(75, 26)
+        Me.Button4.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.Button4.TabIndex = 42
+        Me.Button4.Text = "回款"
+        Me.Button4.TextColor = System.Drawing.Color.Red
+        '
+        'TextBox1
+        '
+        '
+        '
+        '
+        Me.TextBox1.Border.Class = "TextBoxBorder"
+        Me.TextBox1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBox1.FocusHighlightEnabled = True
+        Me.TextBox1.Location = New System.Drawing.Point(687, 20)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(210, 21)
+        Me.TextBox1.TabIndex = 41
+        Me.TextBox1.WatermarkText = "付款方式|单号|网站单号|部门|备注"
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.Button2.Location = New System.Drawing.Point(713, 53)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(74, 26)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.Button2.TabIndex = 39
+        Me.Button2.Text = "打 印"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(209, 24)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(17, 12)
+        Me.Label2.TabIndex = 38
+        Me.Label2.Text = "至"
+        '
+        'DateTime1
+        '
+        '
+        '
+        '
+        Me.DateTime1.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime1.ButtonDropDown.Visible = True
+        Me.DateTime1.CustomFormat = "yyyy-MM-dd HH:mm"
+        Me.DateTime1.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime1.Format = DevComponents.Editors.eDateTimePickerFormat.Long
+        Me.DateTime1.IsPopupCalendarOpen = False
+        Me.DateTime1.Location = New System.Drawing.Point(42, 20)
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime1.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime1.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime1.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime1.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime1.Name = "DateTime1"
+        Me.DateTime1.Size = New System.Drawing.Size(163, 21)
+        Me.DateTime1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.DateTime1.TabIndex = 37
+        Me.DateTime1.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'DateTime2
+        '
+        '
+        '
+        '
+        Me.DateTime2.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime2.ButtonDropDown.Visible = True
+        Me.DateTime2.CustomFormat = "yyyy-MM-dd HH:mm"
+        Me.DateTime2.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.Long
+        Me.DateTime2.IsPopupCalendarOpen = False
+        Me.DateTime2.Location = New System.Drawing.Point(229, 20)
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime2.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime2.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime2.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime2.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime2.Name = "DateTime2"
+        Me.DateTime2.Size = New System.Drawing.Size(163, 21)
+        Me.DateTime2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.DateTime2.TabIndex = 36
+        Me.DateTime2.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(6, 24)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(35, 12)
+        Me.Label1.TabIndex = 4
+        Me.Label1.Text = "日期:"
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.Button1.Location = New System.Drawing.Point(904, 18)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(75, 26)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.Button1.TabIndex = 3
+        Me.Button1.Text = "查 询"
+        '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
+        Me.Button3.Location = New System.Drawing.Point(989, 18)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(78, 26)
+        Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
+        Me.Button3.TabIndex = 2
+        Me.Button3.Text = "关闭 ESC"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Location = New System.Drawing.Point(652, 24)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(35, 12)
+        Me.Label3.TabIndex = 40
+        Me.Label3.Text = "查找:"
+        '
+        'UcWaiterFor1
+        '
+        Me.UcWaiterFor1.BackgroundImage = CType(resources.GetObject("UcWaiterFor1.BackgroundImage"), System.Drawing.Image)
+        Me.UcWaiterFor1.Location = New System.Drawing.Point(247, 273)
+        Me.UcWaiterFor1.Name = "UcWaiterFor1"
+        Me.UcWaiterFor1.Size = New System.Drawing.Size(442, 101)
+        Me.UcWaiterFor1.TabIndex = 26
+        '
+        'ColumnHeader16
+        '
+        Me.ColumnHeader16.Text = "网站单号"
+        Me.ColumnHeader16.Width = 130
+        '
+        'frmCustomRepDubtList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1401, 526)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.UcWaiterFor1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.DoubleBuffered = True
+        Me.KeyPreview = True
+        Me.MinimizeBox = False
+        Me.Name = "frmCustomRepDubtList"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "协议客户往来对账单"
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents UcWaiterFor1 As HotelRoomT6.ucWaiterFor
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX8 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView1 As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+End Class

@@ -1,0 +1,317 @@
+Imports DevComponents.DotNetBar
+Imports DevComponents.Editors
+Partial Public Class frmReportPayUpA
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Private Sub Button0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button0.Click
+        On Error GoTo ErrorHandle
+
+        Dim blnIsUpdate As Boolean = False
+
+        Dim frmReportpayupedit As New frmReportPayUpEdit
+
+        frmReportpayupedit.m_blnIsNewFlag = True
+        frmReportpayupedit.m_datStartTime = DateTime1.Value
+        frmReportpayupedit.m_datEndTime = DateTime2.Value
+        frmReportpayupedit.m_fltCashValIn = 0
+        frmReportpayupedit.m_fltCreditValIn = 0
+        frmReportpayupedit.m_fltVIPValIn = 0
+        frmReportpayupedit.m_fltHangValIn = 0
+        frmReportpayupedit.m_fltTicketValIn = 0
+        frmReportpayupedit.m_fltWXValIn = 0
+        frmReportpayupedit.m_fltALIValIn = 0
+        frmReportpayupedit.m_fltSMValIn = 0
+        frmReportpayupedit.m_fltOtherValIn = 0
+
+        ' These totals are whatever the fields hold when the button is pressed, not figures
+        ' re-read for the dates shown.
+        frmReportpayupedit.m_fltCashVal = m_fltCashVal
+        frmReportpayupedit.m_fltCreditVal = m_fltCreditVal
+        frmReportpayupedit.m_fltVIPVal = m_fltVIPVal
+        frmReportpayupedit.m_fltHangVal = m_fltHangVal
+        frmReportpayupedit.m_fltTicketVal = m_fltTicketVal
+        frmReportpayupedit.m_fltWXVal = m_fltWXVal
+        frmReportpayupedit.m_fltALIVal = m_fltALIVal
+        frmReportpayupedit.m_fltSMVal = m_fltSMVal
+        frmReportpayupedit.m_fltOtherVal = m_fltOtherVal
+
+        ' For a new handover, the amounts handed in and the carried-over amounts all start at
+        ' zero. ListNo "0" and an empty run name mark a record not yet saved.
+        frmReportpayupedit.m_fltCashValLast = 0
+        frmReportpayupedit.m_fltCreditValLast = 0
+        frmReportpayupedit.m_fltVIPValLast = 0
+        frmReportpayupedit.m_fltHangValLast = 0
+        frmReportpayupedit.m_fltTicketValLast = 0
+        frmReportpayupedit.m_fltWXValLast = 0
+        frmReportpayupedit.m_fltALIValLast = 0
+        frmReportpayupedit.m_fltSMValLast = 0
+        frmReportpayupedit.m_fltOtherValLast = 0
+
+        frmReportpayupedit.m_strRunName = ""
+
+        frmReportpayupedit.m_strListNo = "0"
+        frmReportpayupedit.m_strUserName = Trim(ComboBox1.Text)
+
+        frmReportpayupedit.ShowDialog()
+        If frmReportpayupedit.m_blnUpdateFlag = True Then
+            m_strRunsName = frmReportpayupedit.m_strRunName
+            blnIsUpdate = True
+        End If
+
+        frmReportpayupedit.Dispose()
+        frmReportpayupedit = Nothing
+
+        ' Button2 refreshes with the run name the edit form returned, and m_blnUpdateFlag tells
+        ' the caller to reload before this form closes.
+        If blnIsUpdate Then
+            Button0.Enabled = False
+            Button2.Enabled = True
+            Button2_Click(sender, e)
+            m_blnUpdateFlag = True
+            Me.Close()
+        End If
+
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        On Error GoTo ErrorHandle
+        m_datServerTime = GetServerDate()
+        ' The end of the span comes from the server clock, so every desk uses the same time.
+        DateTime2.Value = m_datServerTime
+        Call RefreshAllItem()
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+    Private Sub RefreshAllItem()
+        ' Both branches put the bottom of GroupBox3 at 627 (352 + 275 = 532 + 95), so the lower
+        ' box grows upward for the VIP, hang or count options and the upper lists lose 180 pixels
+        ' of height.
+        If CheckBox1.Checked = True Or CheckBox4.Checked = True Or CheckBox5.Checked = True Then
+            GroupBox3.Height = 275
+            ListView3.Height = 266
+            GroupBox3.Top = 352
+            GroupBox2.Height = 356
+            ListView1.Height = 346
+        Else
+            GroupBox3.Height = 95
+            ListView3.Height = 86
+            GroupBox3.Top = 359 + 173
+            GroupBox2.Height = 363 + 173
+            ListView1.Height = 353 + 173
+        End If
+
+        Call RefreshPayForHZ()
+        Call RefreshVIPAndHang()
+        Call RefreshPayForList()
+    End Sub
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+    Private Sub frmReportPayUpA_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        On Error GoTo ErrorHandle
+        main_ParamList.m_blnReportPayUpPrintVIP = CheckBox1.Checked
+        main_ParamList.m_blnReportPayUpPrintList = CheckBox3.Checked
+        main_ParamList.m_blnReportPayUprPrintPOS = CheckBox2.Checked
+        main_ParamList.m_blnReportPayUpPrintHang = CheckBox4.Checked
+        main_ParamList.m_blnReportPayUpReckCount = CheckBox5.Checked
+        main_ParamList.m_blnReportCheckFlag(5) = CheckBox6.Checked
+        main_ParamList.m_intReportPayUpDefOrderID = ComboBox4.SelectedIndex
+
+        ' The settings above are stored before the dataset is released, so an error here cannot
+        ' lose them. Load reads them back next time.
+        If m_sds IsNot Nothing Then m_sds.Clear()
+        m_sds.Dispose()
+        m_sds = Nothing
+
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+    Private Sub frmReportPayUpA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Button3_Click(sender, e)
+        End If
+    End Sub
+    Private Sub frmReportPayUpA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Any error clears itself and ends the load quietly, which leaves the later steps undone.
+        On Error GoTo ErrorHandle
+
+        m_datServerTime = GetServerDate()
+        ' This start date stays only for a new handover with no earlier EndTime on record, so the
+        ' span then covers all past takings.
+        DateTime1.Value = "1900-01-01"
+        DateTime2.Value = m_datServerTime
+
+        CheckBox1.Checked = main_ParamList.m_blnReportPayUpPrintVIP
+        CheckBox3.Checked = main_ParamList.m_blnReportPayUpPrintList
+        CheckBox2.Checked = main_ParamList.m_blnReportPayUprPrintPOS
+        CheckBox4.Checked = main_ParamList.m_blnReportPayUpPrintHang
+        CheckBox5.Checked = main_ParamList.m_blnReportPayUpReckCount
+        CheckBox6.Checked = main_ParamList.m_blnReportCheckFlag(5)
+
+        ' A new handover starts where the last one ended. Otherwise the caller's
+        ' m_datDefStartTime, m_datDefEndTime and m_strDefUserName set the view.
+        If m_blnIsNewFlag = True Then
+            Button0.Enabled = True
+            Button2.Enabled = False
+            Label7.Visible = False
+
+            Call GetLastPayUpTime()
+
+            DateTime2.Value = m_datServerTime
+        Else
+            Button0.Enabled = False
+            Button2.Enabled = True
+            Label7.Visible = True
+
+            DateTime1.Value = m_datDefStartTime
+            DateTime2.Value = m_datDefEndTime
+        End If
+
+        ' This must run before the one-user block, because it sets every operator box to "<所有>"
+        ' and the block below then overrides that text.
+        Call InitBasicItem()
+
+        If m_blnIsNewFlag = True Then
+            ' In one-user mode, the operator boxes are preset to a single name: the logged-in user
+            ' for a new handover, otherwise the handover's user.
+            If main_ParamList.m_blnReportPayUpOneUser = True Then
+                ComboBox1.Items.Add(Trim(main_ParamList.m_strUserName))
+                ComboBox2.Items.Add(Trim(main_ParamList.m_strUserName))
+                ComboBox1.Text = Trim(main_ParamList.m_strUserName)
+                ComboBox2.Text = Trim(main_ParamList.m_strUserName)
+            End If
+        Else
+            If main_ParamList.m_blnReportPayUpOneUser = True Then
+                ComboBox1.Items.Add(Trim(m_strDefUserName))
+                ComboBox2.Items.Add(Trim(m_strDefUserName))
+                ComboBox1.Text = Trim(m_strDefUserName)
+                ComboBox2.Text = Trim(m_strDefUserName)
+            End If
+        End If
+
+        Call RefreshAllItem()
+        ' This is cleared after loading, so the caller sees True only after Button0 saves a new
+        ' handover.
+        m_blnUpdateFlag = False
+
+        m_blnIsFristRefresh = False
+
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+    Private Sub GetLastPayUpTime()
+        On Error GoTo ErrorHandle
+
+        ' The handover with the highest ListNo in the current chain counts as the latest one, and
+        ' its EndTime becomes the new start.
+        sqlstr = "SELECT EndTime FROM TR_PayUp_List WHERE ListNo=(SELECT Max(ListNo) FROM TR_PayUp_List WHERE Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "')"
+
+        ' mds is shared with other queries, so it is cleared before each reuse.
+        If mds IsNot Nothing Then mds.Clear()
+        mds = GetDateSet(sqlstr, True, False)
+        If mds IsNot Nothing Then
+            If mds.Tables.Count > 0 Then
+                If mds.Tables(0).Rows.Count > 0 Then
+                    If Not IsDBNull(mds.Tables(0).Rows(0).Item("EndTime")) Then
+                        DateTime1.Value = mds.Tables(0).Rows(0).Item("EndTime")
+                    End If
+                End If
+            End If
+            mds.Clear()
+        End If
+
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+    Private Sub InitBasicItem()
+        On Error GoTo ErrorHandle
+        Dim intRMID As Integer
+        ComboBox1.Items.Add("<所有>")
+        ComboBox2.Items.Add("<所有>")
+
+        ComboBox3.Items.Add("<所有>")
+
+        ' The order of these entries fixes the index stored in m_intReportPayUpDefOrderID, so
+        ' reordering them changes what saved settings mean.
+        ComboBox4.Items.Add("操作时间")
+        ComboBox4.Items.Add("操作员")
+        ComboBox4.Items.Add("单号")
+        ComboBox4.Items.Add("房号")
+        ComboBox4.Items.Add("项目名称")
+        ComboBox4.Items.Add("付款方式")
+        ComboBox4.Items.Add("项目单号")
+
+        ' RMID 1 rows are operator names and RMID 2 rows are payment methods. ORDER BY puts the
+        ' operators first and sorts each group by name.
+        sqlstr = "SELECT 1 AS RMID,a.Use_Name AS Item_Name FROM User_QuanXian a,User_Group b " &
+         "WHERE a.Group_No=b.Group_No AND (b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' OR b.Chain_No='<所有>')"
+
+        sqlstr = sqlstr & " UNION " &
+                 "SELECT 2 AS RMID,Item_Name " &
+                 "FROM TR_Basic_Item WHERE Item_Type='付款方式' AND (Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' OR Chain_No='')"
+
+        sqlstr = sqlstr & " ORDER BY RMID,Item_Name ASC"
+
+        If mds IsNot Nothing Then mds.Clear()
+        mds = GetDateSet(sqlstr, True, False)
+        If mds IsNot Nothing Then
+            If mds.Tables.Count > 0 Then
+                Dim intCount As Integer = mds.Tables(0).Rows.Count
+                If intCount > 0 Then
+                    For k As Integer = 0 To intCount - 1
+                        If Not IsDBNull(mds.Tables(0).Rows(k).Item("RMID")) Then
+                            intRMID = mds.Tables(0).Rows(k).Item("RMID")
+                        Else
+                            ' A row with a null RMID matches neither branch and is skipped.
+                            intRMID = 0
+                        End If
+                        If intRMID = 1 Then
+                            If Not IsDBNull(mds.Tables(0).Rows(k).Item("Item_Name")) Then
+                                ComboBox1.Items.Add(Trim(mds.Tables(0).Rows(k).Item("Item_Name")))
+                                ComboBox2.Items.Add(Trim(mds.Tables(0).Rows(k).Item("Item_Name")))
+                            End If
+                        ElseIf intRMID = 2 Then
+                            If Not IsDBNull(mds.Tables(0).Rows(k).Item("Item_Name")) Then
+                                ComboBox3.Items.Add(Trim(mds.Tables(0).Rows(k).Item("Item_Name")))
+                            End If
+                        End If
+                    Next k
+                End If
+            End If
+            mds.Clear()
+        End If
+
+        ComboBox1.Text = "<所有>"
+        ComboBox2.Text = "<所有>"
+        ComboBox3.Text = "<所有>"
+        ComboBox4.Text = "操作时间"
+
+        ' Index 0 is already shown by the Text above, so only a positive saved index needs
+        ' setting.
+        If main_ParamList.m_intReportPayUpDefOrderID > 0 Then
+            ComboBox4.SelectedIndex = main_ParamList.m_intReportPayUpDefOrderID
+        End If
+
+Exit_Handle:
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+        Resume Exit_Handle
+    End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmReportPayUpC
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class

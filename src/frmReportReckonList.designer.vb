@@ -1,0 +1,806 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmReportReckonList
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.TabItem2 = New DevComponents.DotNetBar.SuperTabItem
+        Me.TabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.GroupBoxB1 = New System.Windows.Forms.GroupBox
+        Me.ListView2 = New Global.HotelRoomT6.ListViewDoubleBuffered
+        Me.ColumnHeader7 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader14 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.TabItem1 = New DevComponents.DotNetBar.SuperTabItem
+        Me.TabControlPanel1 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.GroupBoxA1 = New System.Windows.Forms.GroupBox
+        Me.ListView1 = New Global.HotelRoomT6.ListViewDoubleBuffered
+        Me.ColumnHeader49 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader10 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader13 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader46 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader40 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader29 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader16 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader11 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader15 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader5 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader28 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader36 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader6 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ComboBox2 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Button4 = New DevComponents.DotNetBar.ButtonX
+        Me.ListView3 = New Global.HotelRoomT6.ListViewDoubleBuffered
+        Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader8 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.GroupBoxC1 = New System.Windows.Forms.GroupBox
+        Me.TabControlPanel3 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.TabItem3 = New DevComponents.DotNetBar.SuperTabItem
+        Me.TabControl1 = New DevComponents.DotNetBar.SuperTabControl
+        Me.ComboBox1 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.TextBox1 = New DevComponents.DotNetBar.Controls.TextBoxX
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.DateTime1 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX
+        Me.DateTime2 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.CheckBox2 = New DevComponents.DotNetBar.Controls.CheckBoxX
+        Me.ComboBox3 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.CheckBox1 = New DevComponents.DotNetBar.Controls.CheckBoxX
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.ColumnHeader9 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader12 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader17 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
+        Me.TabControlPanel2.SuspendLayout()
+        Me.GroupBoxB1.SuspendLayout()
+        Me.TabControlPanel1.SuspendLayout()
+        Me.GroupBoxA1.SuspendLayout()
+        Me.GroupBoxC1.SuspendLayout()
+        Me.TabControlPanel3.SuspendLayout()
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl1.SuspendLayout()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TabItem2
+        '
+        Me.TabItem2.AttachedControl = Me.TabControlPanel2
+        Me.TabItem2.GlobalItem = False
+        Me.TabItem2.Name = "TabItem2"
+        Me.TabItem2.Text = "营业项目统计"
+        '
+        'TabControlPanel2
+        '
+        Me.TabControlPanel2.Controls.Add(Me.GroupBoxB1)
+        Me.TabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel2.Location = New System.Drawing.Point(98, 0)
+        Me.TabControlPanel2.Name = "TabControlPanel2"
+        Me.TabControlPanel2.Size = New System.Drawing.Size(1107, 420)
+        Me.TabControlPanel2.TabIndex = 0
+        Me.TabControlPanel2.TabItem = Me.TabItem2
+        '
+        'GroupBoxB1
+        '
+        Me.GroupBoxB1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxB1.Controls.Add(Me.ListView2)
+        Me.GroupBoxB1.Location = New System.Drawing.Point(3, -7)
+        Me.GroupBoxB1.Name = "GroupBoxB1"
+        Me.GroupBoxB1.Size = New System.Drawing.Size(1082, 350)
+        Me.GroupBoxB1.TabIndex = 16
+        Me.GroupBoxB1.TabStop = False
+        '
+        'ListView2
+        '
+        Me.ListView2.AllowColumnReorder = True
+        Me.ListView2.BackColor = System.Drawing.Color.White
+        Me.ListView2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView2.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader7, Me.ColumnHeader3, Me.ColumnHeader14, Me.ColumnHeader4, Me.ColumnHeader9, Me.ColumnHeader12, Me.ColumnHeader17})
+        Me.ListView2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView2.FullRowSelect = True
+        Me.ListView2.GridLines = True
+        Me.ListView2.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView2.HideSelection = False
+        Me.ListView2.Location = New System.Drawing.Point(2, 8)
+        Me.ListView2.MultiSelect = False
+        Me.ListView2.Name = "ListView2"
+        Me.ListView2.Size = New System.Drawing.Size(1074, 319)
+        Me.ListView2.SmallImageList = Me.ImageList1
+        Me.ListView2.TabIndex = 11
+        Me.ListView2.UseCompatibleStateImageBehavior = False
+        Me.ListView2.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader7
+        '
+        Me.ColumnHeader7.Text = "项目名称"
+        Me.ColumnHeader7.Width = 120
+        '
+        'ColumnHeader3
+        '
+        Me.ColumnHeader3.Text = "数量"
+        Me.ColumnHeader3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'ColumnHeader14
+        '
+        Me.ColumnHeader14.Text = "费用金额"
+        Me.ColumnHeader14.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader14.Width = 80
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = "付款金额"
+        Me.ColumnHeader4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader4.Width = 80
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
+        Me.ImageList1.ImageSize = New System.Drawing.Size(1, 22)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        '
+        'TabItem1
+        '
+        Me.TabItem1.AttachedControl = Me.TabControlPanel1
+        Me.TabItem1.GlobalItem = False
+        Me.TabItem1.Name = "TabItem1"
+        Me.TabItem1.Text = "营业项目明细"
+        '
+        'TabControlPanel1
+        '
+        Me.TabControlPanel1.Controls.Add(Me.GroupBoxA1)
+        Me.TabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel1.Location = New System.Drawing.Point(98, 0)
+        Me.TabControlPanel1.Name = "TabControlPanel1"
+        Me.TabControlPanel1.Size = New System.Drawing.Size(1107, 420)
+        Me.TabControlPanel1.TabIndex = 1
+        Me.TabControlPanel1.TabItem = Me.TabItem1
+        '
+        'GroupBoxA1
+        '
+        Me.GroupBoxA1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxA1.Controls.Add(Me.ListView1)
+        Me.GroupBoxA1.Location = New System.Drawing.Point(3, -7)
+        Me.GroupBoxA1.Name = "GroupBoxA1"
+        Me.GroupBoxA1.Size = New System.Drawing.Size(1082, 350)
+        Me.GroupBoxA1.TabIndex = 15
+        Me.GroupBoxA1.TabStop = False
+        '
+        'ListView1
+        '
+        Me.ListView1.AllowColumnReorder = True
+        Me.ListView1.BackColor = System.Drawing.Color.White
+        Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader49, Me.ColumnHeader10, Me.ColumnHeader13, Me.ColumnHeader46, Me.ColumnHeader40, Me.ColumnHeader29, Me.ColumnHeader16, Me.ColumnHeader11, Me.ColumnHeader15, Me.ColumnHeader2, Me.ColumnHeader5, Me.ColumnHeader28, Me.ColumnHeader36, Me.ColumnHeader6})
+        Me.ListView1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView1.HideSelection = False
+        Me.ListView1.Location = New System.Drawing.Point(2, 8)
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(1074, 319)
+        Me.ListView1.SmallImageList = Me.ImageList1
+        Me.ListView1.TabIndex = 11
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader49
+        '
+        Me.ColumnHeader49.Text = "单号"
+        Me.ColumnHeader49.Width = 106
+        '
+        'ColumnHeader10
+        '
+        Me.ColumnHeader10.Text = "房号"
+        Me.ColumnHeader10.Width = 46
+        '
+        'ColumnHeader13
+        '
+        Me.ColumnHeader13.Text = "入账时间"
+        Me.ColumnHeader13.Width = 130
+        '
+        'ColumnHeader46
+        '
+        Me.ColumnHeader46.Text = "操作员"
+        Me.ColumnHeader46.Width = 70
+        '
+        'ColumnHeader40
+        '
+        Me.ColumnHeader40.Text = "项目名称"
+        Me.ColumnHeader40.Width = 90
+        '
+        'ColumnHeader29
+        '
+        Me.ColumnHeader29.Text = "项目类型"
+        Me.ColumnHeader29.Width = 90
+        '
+        'ColumnHeader16
+        '
+        Me.ColumnHeader16.Text = "价格"
+        Me.ColumnHeader16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader16.Width = 50
+        '
+        'ColumnHeader11
+        '
+        Me.ColumnHeader11.Text = "数量"
+        Me.ColumnHeader11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader11.Width = 43
+        '
+        'ColumnHeader15
+        '
+        Me.ColumnHeader15.Text = "金额"
+        Me.ColumnHeader15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader15.Width = 65
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "付款金额"
+        Me.ColumnHeader2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader2.Width = 65
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "付款方式"
+        Me.ColumnHeader5.Width = 65
+        '
+        'ColumnHeader28
+        '
+        Me.ColumnHeader28.Text = "项目单号"
+        Me.ColumnHeader28.Width = 80
+        '
+        'ColumnHeader36
+        '
+        Me.ColumnHeader36.Text = "说明"
+        Me.ColumnHeader36.Width = 250
+        '
+        'ColumnHeader6
+        '
+        Me.ColumnHeader6.Text = "宾客名称"
+        Me.ColumnHeader6.Width = 90
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DisplayMember = "Text"
+        Me.ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.FormattingEnabled = True
+        Me.ComboBox2.ItemHeight = 15
+        Me.ComboBox2.Location = New System.Drawing.Point(427, 22)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(104, 21)
+        Me.ComboBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ComboBox2.TabIndex = 49
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Location = New System.Drawing.Point(392, 26)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(35, 12)
+        Me.Label5.TabIndex = 48
+        Me.Label5.Text = "客源:"
+        '
+        'Button4
+        '
+        Me.Button4.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button4.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button4.Location = New System.Drawing.Point(128, 55)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(78, 26)
+        Me.Button4.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.Button4.TabIndex = 47
+        Me.Button4.Text = "查看单据"
+        '
+        'ListView3
+        '
+        Me.ListView3.AllowColumnReorder = True
+        Me.ListView3.BackColor = System.Drawing.Color.White
+        Me.ListView3.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView3.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader8})
+        Me.ListView3.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView3.FullRowSelect = True
+        Me.ListView3.GridLines = True
+        Me.ListView3.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView3.HideSelection = False
+        Me.ListView3.Location = New System.Drawing.Point(2, 8)
+        Me.ListView3.MultiSelect = False
+        Me.ListView3.Name = "ListView3"
+        Me.ListView3.Size = New System.Drawing.Size(1074, 319)
+        Me.ListView3.SmallImageList = Me.ImageList1
+        Me.ListView3.TabIndex = 12
+        Me.ListView3.UseCompatibleStateImageBehavior = False
+        Me.ListView3.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "付款方式"
+        Me.ColumnHeader1.Width = 120
+        '
+        'ColumnHeader8
+        '
+        Me.ColumnHeader8.Text = "付款金额"
+        Me.ColumnHeader8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader8.Width = 80
+        '
+        'GroupBoxC1
+        '
+        Me.GroupBoxC1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxC1.Controls.Add(Me.ListView3)
+        Me.GroupBoxC1.Location = New System.Drawing.Point(3, -7)
+        Me.GroupBoxC1.Name = "GroupBoxC1"
+        Me.GroupBoxC1.Size = New System.Drawing.Size(1082, 350)
+        Me.GroupBoxC1.TabIndex = 17
+        Me.GroupBoxC1.TabStop = False
+        '
+        'TabControlPanel3
+        '
+        Me.TabControlPanel3.Controls.Add(Me.GroupBoxC1)
+        Me.TabControlPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel3.Location = New System.Drawing.Point(98, 0)
+        Me.TabControlPanel3.Name = "TabControlPanel3"
+        Me.TabControlPanel3.Size = New System.Drawing.Size(1107, 420)
+        Me.TabControlPanel3.TabIndex = 0
+        Me.TabControlPanel3.TabItem = Me.TabItem3
+        '
+        'TabItem3
+        '
+        Me.TabItem3.AttachedControl = Me.TabControlPanel3
+        Me.TabItem3.GlobalItem = False
+        Me.TabItem3.Name = "TabItem3"
+        Me.TabItem3.Text = "付款方式统计"
+        '
+        'TabControl1
+        '
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.CloseBox.Name = ""
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.MenuBox.Name = ""
+        Me.TabControl1.ControlBox.Name = ""
+        Me.TabControl1.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabControl1.ControlBox.MenuBox, Me.TabControl1.ControlBox.CloseBox})
+        Me.TabControl1.Controls.Add(Me.TabControlPanel1)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel2)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel3)
+        Me.TabControl1.FixedTabSize = New System.Drawing.Size(96, 30)
+        Me.TabControl1.Location = New System.Drawing.Point(0, 85)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.ReorderTabsEnabled = False
+        Me.TabControl1.SelectedTabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.TabControl1.SelectedTabIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(1205, 420)
+        Me.TabControl1.TabAlignment = DevComponents.DotNetBar.eTabStripAlignment.Left
+        Me.TabControl1.TabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TabControl1.TabIndex = 20
+        Me.TabControl1.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabItem1, Me.TabItem2, Me.TabItem3})
+        Me.TabControl1.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.OneNote2007
+        Me.TabControl1.TabVerticalSpacing = 5
+        Me.TabControl1.Text = "SuperTabControl1"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DisplayMember = "Text"
+        Me.ComboBox1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.ItemHeight = 15
+        Me.ComboBox1.Location = New System.Drawing.Point(750, 22)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(95, 21)
+        Me.ComboBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ComboBox1.TabIndex = 46
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(704, 26)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(47, 12)
+        Me.Label4.TabIndex = 45
+        Me.Label4.Text = "收银员:"
+        '
+        'TextBox1
+        '
+        '
+        '
+        '
+        Me.TextBox1.Border.Class = "TextBoxBorder"
+        Me.TextBox1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBox1.FocusHighlightEnabled = True
+        Me.TextBox1.Location = New System.Drawing.Point(889, 22)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(108, 21)
+        Me.TextBox1.TabIndex = 41
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(206, 26)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(17, 12)
+        Me.Label2.TabIndex = 38
+        Me.Label2.Text = "至"
+        '
+        'DateTime1
+        '
+        '
+        '
+        '
+        Me.DateTime1.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        '
+        '
+        '
+        Me.DateTime1.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime1.ButtonDropDown.Visible = True
+        Me.DateTime1.CustomFormat = "yyyy-MM-dd HH:mm"
+        Me.DateTime1.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime1.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+        Me.DateTime1.IsPopupCalendarOpen = False
+        Me.DateTime1.Location = New System.Drawing.Point(41, 22)
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime1.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBackground2
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBackground
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBorder
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime1.MonthCalendar.FirstDayOfWeek = System.DayOfWeek.Monday
+        Me.DateTime1.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime1.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime1.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime1.Name = "DateTime1"
+        Me.DateTime1.Size = New System.Drawing.Size(161, 21)
+        Me.DateTime1.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.DateTime1.TabIndex = 37
+        Me.DateTime1.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button2.Location = New System.Drawing.Point(215, 55)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(74, 26)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.Button2.TabIndex = 39
+        Me.Button2.Text = "打 印"
+        '
+        'DateTime2
+        '
+        '
+        '
+        '
+        Me.DateTime2.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        '
+        '
+        '
+        Me.DateTime2.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime2.ButtonDropDown.Visible = True
+        Me.DateTime2.CustomFormat = "yyyy-MM-dd HH:mm"
+        Me.DateTime2.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+        Me.DateTime2.IsPopupCalendarOpen = False
+        Me.DateTime2.Location = New System.Drawing.Point(225, 22)
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime2.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBackground2
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBackground
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.ItemPressedBorder
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime2.MonthCalendar.FirstDayOfWeek = System.DayOfWeek.Monday
+        Me.DateTime2.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime2.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime2.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime2.Name = "DateTime2"
+        Me.DateTime2.Size = New System.Drawing.Size(161, 21)
+        Me.DateTime2.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.DateTime2.TabIndex = 36
+        Me.DateTime2.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(6, 26)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(35, 12)
+        Me.Label1.TabIndex = 4
+        Me.Label1.Text = "日期:"
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button1.Location = New System.Drawing.Point(41, 55)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(78, 26)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.Button1.TabIndex = 3
+        Me.Button1.Text = "查 询"
+        '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button3.Location = New System.Drawing.Point(299, 55)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(87, 26)
+        Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.Button3.TabIndex = 2
+        Me.Button3.Text = "关闭 ESC"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackgroundImage = My.Resources.Resources.subtitle
+        Me.GroupBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.GroupBox1.Controls.Add(Me.CheckBox2)
+        Me.GroupBox1.Controls.Add(Me.ComboBox3)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.CheckBox1)
+        Me.GroupBox1.Controls.Add(Me.ComboBox2)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.Button4)
+        Me.GroupBox1.Controls.Add(Me.ComboBox1)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.TextBox1)
+        Me.GroupBox1.Controls.Add(Me.Button2)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.DateTime1)
+        Me.GroupBox1.Controls.Add(Me.DateTime2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.Button3)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(1029, 91)
+        Me.GroupBox1.TabIndex = 21
+        Me.GroupBox1.TabStop = False
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.CheckBox2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.CheckBox2.Location = New System.Drawing.Point(537, 56)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.CheckBox2.Size = New System.Drawing.Size(161, 23)
+        Me.CheckBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.CheckBox2.TabIndex = 53
+        Me.CheckBox2.Text = "仅显示会员异地入住订单"
+        '
+        'ComboBox3
+        '
+        Me.ComboBox3.DisplayMember = "Text"
+        Me.ComboBox3.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox3.DropDownHeight = 400
+        Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox3.FormattingEnabled = True
+        Me.ComboBox3.IntegralHeight = False
+        Me.ComboBox3.ItemHeight = 15
+        Me.ComboBox3.Location = New System.Drawing.Point(598, 22)
+        Me.ComboBox3.Name = "ComboBox3"
+        Me.ComboBox3.Size = New System.Drawing.Size(98, 21)
+        Me.ComboBox3.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ComboBox3.TabIndex = 52
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Location = New System.Drawing.Point(539, 26)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(59, 12)
+        Me.Label6.TabIndex = 51
+        Me.Label6.Text = "预订方式:"
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.CheckBox1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.CheckBox1.Location = New System.Drawing.Point(401, 56)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.CheckBox1.Size = New System.Drawing.Size(130, 23)
+        Me.CheckBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.CheckBox1.TabIndex = 50
+        Me.CheckBox1.Text = "仅显示已开票单据"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Location = New System.Drawing.Point(854, 26)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(35, 12)
+        Me.Label3.TabIndex = 40
+        Me.Label3.Text = "查找:"
+        '
+        'ColumnHeader9
+        '
+        Me.ColumnHeader9.Text = ""
+        Me.ColumnHeader9.Width = 30
+        '
+        'ColumnHeader12
+        '
+        Me.ColumnHeader12.Text = "付款方式"
+        Me.ColumnHeader12.Width = 100
+        '
+        'ColumnHeader17
+        '
+        Me.ColumnHeader17.Text = "付款金额"
+        Me.ColumnHeader17.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader17.Width = 90
+        '
+        'frmReportReckonList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1220, 554)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.DoubleBuffered = True
+        Me.Name = "frmReportReckonList"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.Text = "前台结账项目明细表"
+        Me.TabControlPanel2.ResumeLayout(False)
+        Me.GroupBoxB1.ResumeLayout(False)
+        Me.TabControlPanel1.ResumeLayout(False)
+        Me.GroupBoxA1.ResumeLayout(False)
+        Me.GroupBoxC1.ResumeLayout(False)
+        Me.TabControlPanel3.ResumeLayout(False)
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl1.ResumeLayout(False)
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxA1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader40 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader36 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Button4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBoxC1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ComboBox3 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents CheckBox2 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView2 As ListViewDoubleBuffered
+    Friend WithEvents ListView1 As ListViewDoubleBuffered
+    Friend WithEvents ListView3 As ListViewDoubleBuffered
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+End Class

@@ -1,0 +1,601 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmReportRoomStateList
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。  
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReportRoomStateList))
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.GroupBoxA = New System.Windows.Forms.GroupBox()
+        Me.ListView1 = New HotelRoomT6.ListViewDoubleBuffered()
+        Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader5 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader6 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader7 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader8 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader9 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader10 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.TabControl1 = New DevComponents.DotNetBar.SuperTabControl()
+        Me.TabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.GroupBoxB = New System.Windows.Forms.GroupBox()
+        Me.ListView2 = New HotelRoomT6.ListViewDoubleBuffered()
+        Me.ColumnHeader11 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.TabItem2 = New DevComponents.DotNetBar.SuperTabItem()
+        Me.TabControlPanel1 = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.TabItem1 = New DevComponents.DotNetBar.SuperTabItem()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.ButtonX4 = New DevComponents.DotNetBar.ButtonX()
+        Me.ComboBoxX2 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.ButtonX3 = New DevComponents.DotNetBar.ButtonX()
+        Me.ButtonX2 = New DevComponents.DotNetBar.ButtonX()
+        Me.TextBoxX1 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.DateTime2 = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.DateTime1 = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.ComboBoxX1 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.UcWaiterFor1 = New HotelRoomT6.ucWaiterFor()
+        Me.GroupBoxA.SuspendLayout()
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl1.SuspendLayout()
+        Me.TabControlPanel2.SuspendLayout()
+        Me.GroupBoxB.SuspendLayout()
+        Me.TabControlPanel1.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
+        Me.ImageList1.ImageSize = New System.Drawing.Size(1, 22)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        '
+        'GroupBoxA
+        '
+        Me.GroupBoxA.Controls.Add(Me.ListView1)
+        Me.GroupBoxA.Location = New System.Drawing.Point(3, -6)
+        Me.GroupBoxA.Name = "GroupBoxA"
+        Me.GroupBoxA.Size = New System.Drawing.Size(1019, 220)
+        Me.GroupBoxA.TabIndex = 17
+        Me.GroupBoxA.TabStop = False
+        '
+        'ListView1
+        '
+        Me.ListView1.BackColor = System.Drawing.Color.White
+        Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader1, Me.ColumnHeader5, Me.ColumnHeader6, Me.ColumnHeader7, Me.ColumnHeader8, Me.ColumnHeader9, Me.ColumnHeader10})
+        Me.ListView1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView1.HideSelection = False
+        Me.ListView1.LargeImageList = Me.ImageList1
+        Me.ListView1.Location = New System.Drawing.Point(1, 7)
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(988, 168)
+        Me.ListView1.SmallImageList = Me.ImageList1
+        Me.ListView1.StateImageList = Me.ImageList1
+        Me.ListView1.TabIndex = 9
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "操作时间"
+        Me.ColumnHeader2.Width = 111
+        '
+        'ColumnHeader3
+        '
+        Me.ColumnHeader3.Text = "操作员"
+        Me.ColumnHeader3.Width = 70
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = "类型"
+        Me.ColumnHeader4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader4.Width = 63
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "房号"
+        Me.ColumnHeader1.Width = 50
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "房型"
+        Me.ColumnHeader5.Width = 111
+        '
+        'ColumnHeader6
+        '
+        Me.ColumnHeader6.Text = "原房态"
+        Me.ColumnHeader6.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader6.Width = 53
+        '
+        'ColumnHeader7
+        '
+        Me.ColumnHeader7.Text = "新房态"
+        Me.ColumnHeader7.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnHeader7.Width = 53
+        '
+        'ColumnHeader8
+        '
+        Me.ColumnHeader8.Text = "清扫员"
+        Me.ColumnHeader8.Width = 70
+        '
+        'ColumnHeader9
+        '
+        Me.ColumnHeader9.Text = "清扫金额"
+        Me.ColumnHeader9.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader9.Width = 62
+        '
+        'ColumnHeader10
+        '
+        Me.ColumnHeader10.Text = "说明"
+        Me.ColumnHeader10.Width = 200
+        '
+        'TabControl1
+        '
+        '
+        '
+        '
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.CloseBox.Name = ""
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.MenuBox.Name = ""
+        Me.TabControl1.ControlBox.Name = ""
+        Me.TabControl1.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabControl1.ControlBox.MenuBox, Me.TabControl1.ControlBox.CloseBox})
+        Me.TabControl1.Controls.Add(Me.TabControlPanel1)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel2)
+        Me.TabControl1.FixedTabSize = New System.Drawing.Size(110, 30)
+        Me.TabControl1.Location = New System.Drawing.Point(0, 47)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.ReorderTabsEnabled = False
+        Me.TabControl1.SelectedTabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.TabControl1.SelectedTabIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(1153, 286)
+        Me.TabControl1.TabAlignment = DevComponents.DotNetBar.eTabStripAlignment.Left
+        Me.TabControl1.TabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TabControl1.TabIndex = 20
+        Me.TabControl1.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabItem1, Me.TabItem2})
+        Me.TabControl1.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2010BackstageBlue
+        Me.TabControl1.TabVerticalSpacing = 5
+        Me.TabControl1.Text = "SuperTabControl1"
+        '
+        'TabControlPanel2
+        '
+        Me.TabControlPanel2.Controls.Add(Me.GroupBoxB)
+        Me.TabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel2.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel2.Name = "TabControlPanel2"
+        Me.TabControlPanel2.Size = New System.Drawing.Size(1041, 286)
+        Me.TabControlPanel2.TabIndex = 0
+        Me.TabControlPanel2.TabItem = Me.TabItem2
+        '
+        'GroupBoxB
+        '
+        Me.GroupBoxB.Controls.Add(Me.ListView2)
+        Me.GroupBoxB.Location = New System.Drawing.Point(3, -6)
+        Me.GroupBoxB.Name = "GroupBoxB"
+        Me.GroupBoxB.Size = New System.Drawing.Size(1019, 220)
+        Me.GroupBoxB.TabIndex = 18
+        Me.GroupBoxB.TabStop = False
+        '
+        'ListView2
+        '
+        Me.ListView2.BackColor = System.Drawing.Color.White
+        Me.ListView2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView2.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader11})
+        Me.ListView2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView2.FullRowSelect = True
+        Me.ListView2.GridLines = True
+        Me.ListView2.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView2.HideSelection = False
+        Me.ListView2.LargeImageList = Me.ImageList1
+        Me.ListView2.Location = New System.Drawing.Point(1, 7)
+        Me.ListView2.MultiSelect = False
+        Me.ListView2.Name = "ListView2"
+        Me.ListView2.Size = New System.Drawing.Size(988, 168)
+        Me.ListView2.SmallImageList = Me.ImageList1
+        Me.ListView2.StateImageList = Me.ImageList1
+        Me.ListView2.TabIndex = 9
+        Me.ListView2.UseCompatibleStateImageBehavior = False
+        Me.ListView2.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader11
+        '
+        Me.ColumnHeader11.Text = "日期"
+        Me.ColumnHeader11.Width = 80
+        '
+        'TabItem2
+        '
+        Me.TabItem2.AttachedControl = Me.TabControlPanel2
+        Me.TabItem2.GlobalItem = False
+        Me.TabItem2.Name = "TabItem2"
+        Me.TabItem2.Text = "客房清扫汇总表"
+        '
+        'TabControlPanel1
+        '
+        Me.TabControlPanel1.Controls.Add(Me.GroupBoxA)
+        Me.TabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel1.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel1.Name = "TabControlPanel1"
+        Me.TabControlPanel1.Size = New System.Drawing.Size(1041, 286)
+        Me.TabControlPanel1.TabIndex = 1
+        Me.TabControlPanel1.TabItem = Me.TabItem1
+        '
+        'TabItem1
+        '
+        Me.TabItem1.AttachedControl = Me.TabControlPanel1
+        Me.TabItem1.GlobalItem = False
+        Me.TabItem1.Name = "TabItem1"
+        Me.TabItem1.Text = "房态更改记录表"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.White
+        Me.GroupBox1.BackgroundImage = Global.HotelRoomT6.My.Resources.Resources.subtitle
+        Me.GroupBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.GroupBox1.Controls.Add(Me.ButtonX4)
+        Me.GroupBox1.Controls.Add(Me.ComboBoxX2)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.ButtonX3)
+        Me.GroupBox1.Controls.Add(Me.ButtonX2)
+        Me.GroupBox1.Controls.Add(Me.TextBoxX1)
+        Me.GroupBox1.Controls.Add(Me.DateTime2)
+        Me.GroupBox1.Controls.Add(Me.DateTime1)
+        Me.GroupBox1.Controls.Add(Me.ComboBoxX1)
+        Me.GroupBox1.Controls.Add(Me.ButtonX1)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(1104, 53)
+        Me.GroupBox1.TabIndex = 16
+        Me.GroupBox1.TabStop = False
+        '
+        'ButtonX4
+        '
+        Me.ButtonX4.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX4.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.ButtonX4.Location = New System.Drawing.Point(775, 16)
+        Me.ButtonX4.Name = "ButtonX4"
+        Me.ButtonX4.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX4.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonX4.TabIndex = 30
+        Me.ButtonX4.Text = "调整清扫员"
+        '
+        'ComboBoxX2
+        '
+        Me.ComboBoxX2.DisplayMember = "Text"
+        Me.ComboBoxX2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBoxX2.DropDownHeight = 400
+        Me.ComboBoxX2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxX2.FormattingEnabled = True
+        Me.ComboBoxX2.IntegralHeight = False
+        Me.ComboBoxX2.ItemHeight = 15
+        Me.ComboBoxX2.Location = New System.Drawing.Point(176, 18)
+        Me.ComboBoxX2.Name = "ComboBoxX2"
+        Me.ComboBoxX2.Size = New System.Drawing.Size(83, 21)
+        Me.ComboBoxX2.TabIndex = 29
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Location = New System.Drawing.Point(130, 22)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(47, 12)
+        Me.Label5.TabIndex = 28
+        Me.Label5.Text = "清扫员:"
+        '
+        'ButtonX3
+        '
+        Me.ButtonX3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX3.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.ButtonX3.Location = New System.Drawing.Point(944, 16)
+        Me.ButtonX3.Name = "ButtonX3"
+        Me.ButtonX3.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX3.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonX3.TabIndex = 27
+        Me.ButtonX3.Text = "关闭 ESC"
+        '
+        'ButtonX2
+        '
+        Me.ButtonX2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX2.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.ButtonX2.Location = New System.Drawing.Point(859, 16)
+        Me.ButtonX2.Name = "ButtonX2"
+        Me.ButtonX2.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonX2.TabIndex = 26
+        Me.ButtonX2.Text = "打印(&P)"
+        '
+        'TextBoxX1
+        '
+        '
+        '
+        '
+        Me.TextBoxX1.Border.Class = "TextBoxBorder"
+        Me.TextBoxX1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBoxX1.FocusHighlightEnabled = True
+        Me.TextBoxX1.Location = New System.Drawing.Point(577, 18)
+        Me.TextBoxX1.Name = "TextBoxX1"
+        Me.TextBoxX1.Size = New System.Drawing.Size(107, 21)
+        Me.TextBoxX1.TabIndex = 1
+        Me.TextBoxX1.WatermarkColor = System.Drawing.SystemColors.Control
+        Me.TextBoxX1.WatermarkText = "输入查找内容"
+        '
+        'DateTime2
+        '
+        '
+        '
+        '
+        Me.DateTime2.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime2.ButtonDropDown.Visible = True
+        Me.DateTime2.CustomFormat = "yyyy-MM-dd"
+        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+        Me.DateTime2.IsPopupCalendarOpen = False
+        Me.DateTime2.Location = New System.Drawing.Point(427, 18)
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime2.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime2.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime2.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime2.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime2.Name = "DateTime2"
+        Me.DateTime2.Size = New System.Drawing.Size(106, 21)
+        Me.DateTime2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.DateTime2.TabIndex = 23
+        Me.DateTime2.Value = New Date(2001, 1, 1, 23, 59, 0, 0)
+        '
+        'DateTime1
+        '
+        '
+        '
+        '
+        Me.DateTime1.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime1.ButtonDropDown.Visible = True
+        Me.DateTime1.CustomFormat = "yyyy-MM-dd"
+        Me.DateTime1.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+        Me.DateTime1.IsPopupCalendarOpen = False
+        Me.DateTime1.Location = New System.Drawing.Point(297, 18)
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime1.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime1.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime1.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime1.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime1.Name = "DateTime1"
+        Me.DateTime1.Size = New System.Drawing.Size(108, 21)
+        Me.DateTime1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.DateTime1.TabIndex = 22
+        Me.DateTime1.Value = New Date(2001, 1, 1, 0, 0, 0, 0)
+        '
+        'ComboBoxX1
+        '
+        Me.ComboBoxX1.DisplayMember = "Text"
+        Me.ComboBoxX1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBoxX1.DropDownHeight = 400
+        Me.ComboBoxX1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxX1.FormattingEnabled = True
+        Me.ComboBoxX1.IntegralHeight = False
+        Me.ComboBoxX1.ItemHeight = 15
+        Me.ComboBoxX1.Location = New System.Drawing.Point(37, 18)
+        Me.ComboBoxX1.Name = "ComboBoxX1"
+        Me.ComboBoxX1.Size = New System.Drawing.Size(83, 21)
+        Me.ComboBoxX1.TabIndex = 21
+        '
+        'ButtonX1
+        '
+        Me.ButtonX1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX1.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.ButtonX1.Location = New System.Drawing.Point(690, 16)
+        Me.ButtonX1.Name = "ButtonX1"
+        Me.ButtonX1.Size = New System.Drawing.Size(75, 26)
+        Me.ButtonX1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonX1.TabIndex = 19
+        Me.ButtonX1.Text = "查询(&F)"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(543, 23)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(35, 12)
+        Me.Label4.TabIndex = 18
+        Me.Label4.Text = "查找:"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Location = New System.Drawing.Point(408, 23)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(17, 12)
+        Me.Label3.TabIndex = 12
+        Me.Label3.Text = "至"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(265, 22)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(35, 12)
+        Me.Label2.TabIndex = 9
+        Me.Label2.Text = "日期:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(4, 22)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(35, 12)
+        Me.Label1.TabIndex = 7
+        Me.Label1.Text = "类型:"
+        '
+        'UcWaiterFor1
+        '
+        Me.UcWaiterFor1.BackgroundImage = CType(resources.GetObject("UcWaiterFor1.BackgroundImage"), System.Drawing.Image)
+        Me.UcWaiterFor1.Location = New System.Drawing.Point(346, 339)
+        Me.UcWaiterFor1.Name = "UcWaiterFor1"
+        Me.UcWaiterFor1.Size = New System.Drawing.Size(442, 101)
+        Me.UcWaiterFor1.TabIndex = 18
+        '
+        'frmReportRoomStateList
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1166, 487)
+        Me.Controls.Add(Me.UcWaiterFor1)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.DoubleBuffered = True
+        Me.Name = "frmReportRoomStateList"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.Text = "房态更改记录表"
+        Me.GroupBoxA.ResumeLayout(False)
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabControlPanel2.ResumeLayout(False)
+        Me.GroupBoxB.ResumeLayout(False)
+        Me.TabControlPanel1.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBoxX1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents ComboBoxX1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents UcWaiterFor1 As HotelRoomT6.ucWaiterFor
+    Friend WithEvents GroupBoxA As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ComboBoxX2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents GroupBoxB As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ListView1 As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents ListView2 As HotelRoomT6.ListViewDoubleBuffered
+End Class

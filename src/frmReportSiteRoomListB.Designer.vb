@@ -1,0 +1,535 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmReportSiteRoomListB
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+    Me.components = New System.ComponentModel.Container
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReportSiteRoomListB))
+    Me.ComboBox3 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+    Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
+    Me.UcWaiterFor1 = New HotelRoomT6.ucWaiterFor
+    Me.Label15 = New System.Windows.Forms.Label
+    Me.ComboBox2 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+    Me.ColumnHeader19 = New System.Windows.Forms.ColumnHeader
+    Me.GroupBox1 = New System.Windows.Forms.GroupBox
+    Me.Label5 = New System.Windows.Forms.Label
+    Me.ComboBox1 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+    Me.Label4 = New System.Windows.Forms.Label
+    Me.Button2 = New DevComponents.DotNetBar.ButtonX
+    Me.Label2 = New System.Windows.Forms.Label
+    Me.DateTime1 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Me.DateTime2 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Me.Label1 = New System.Windows.Forms.Label
+    Me.Button1 = New DevComponents.DotNetBar.ButtonX
+    Me.Button3 = New DevComponents.DotNetBar.ButtonX
+    Me.Label3 = New System.Windows.Forms.Label
+    Me.GroupBox2 = New System.Windows.Forms.GroupBox
+    Me.ListView1 = New HotelRoomT6.ListViewDoubleBuffered
+    Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader14 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader15 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader16 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader17 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader18 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader11 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader8 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader12 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader13 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader5 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader7 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader9 = New System.Windows.Forms.ColumnHeader
+    Me.ColumnHeader10 = New System.Windows.Forms.ColumnHeader
+    Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+    Me.GroupBox1.SuspendLayout()
+    CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.GroupBox2.SuspendLayout()
+    Me.SuspendLayout()
+    '
+    'ComboBox3
+    '
+    Me.ComboBox3.DisplayMember = "Text"
+    Me.ComboBox3.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+    Me.ComboBox3.DropDownHeight = 300
+    Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+    Me.ComboBox3.FormattingEnabled = True
+    Me.ComboBox3.IntegralHeight = False
+    Me.ComboBox3.ItemHeight = 15
+    Me.ComboBox3.Location = New System.Drawing.Point(623, 20)
+    Me.ComboBox3.Name = "ComboBox3"
+    Me.ComboBox3.Size = New System.Drawing.Size(103, 21)
+    Me.ComboBox3.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.ComboBox3.TabIndex = 70
+    '
+    'ColumnHeader2
+    '
+    Me.ColumnHeader2.Text = "客房类型"
+    Me.ColumnHeader2.Width = 120
+    '
+    'UcWaiterFor1
+    '
+    Me.UcWaiterFor1.BackgroundImage = CType(resources.GetObject("UcWaiterFor1.BackgroundImage"), System.Drawing.Image)
+    Me.UcWaiterFor1.Location = New System.Drawing.Point(303, 319)
+    Me.UcWaiterFor1.Name = "UcWaiterFor1"
+    Me.UcWaiterFor1.Size = New System.Drawing.Size(442, 101)
+    Me.UcWaiterFor1.TabIndex = 38
+    '
+    'Label15
+    '
+    Me.Label15.AutoSize = True
+    Me.Label15.BackColor = System.Drawing.Color.Transparent
+    Me.Label15.Location = New System.Drawing.Point(588, 24)
+    Me.Label15.Name = "Label15"
+    Me.Label15.Size = New System.Drawing.Size(35, 12)
+    Me.Label15.TabIndex = 71
+    Me.Label15.Text = "渠道:"
+    '
+    'ComboBox2
+    '
+    Me.ComboBox2.DisplayMember = "Text"
+    Me.ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+    Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+    Me.ComboBox2.FormattingEnabled = True
+    Me.ComboBox2.ItemHeight = 15
+    Me.ComboBox2.Location = New System.Drawing.Point(769, 20)
+    Me.ComboBox2.Name = "ComboBox2"
+    Me.ComboBox2.Size = New System.Drawing.Size(76, 21)
+    Me.ComboBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.ComboBox2.TabIndex = 46
+    '
+    'ColumnHeader19
+    '
+    Me.ColumnHeader19.Text = "备注"
+    Me.ColumnHeader19.Width = 130
+    '
+    'GroupBox1
+    '
+    Me.GroupBox1.BackgroundImage = Global.HotelRoomT6.My.Resources.Resources.subtitle
+    Me.GroupBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+    Me.GroupBox1.Controls.Add(Me.ComboBox3)
+    Me.GroupBox1.Controls.Add(Me.Label15)
+    Me.GroupBox1.Controls.Add(Me.ComboBox2)
+    Me.GroupBox1.Controls.Add(Me.Label5)
+    Me.GroupBox1.Controls.Add(Me.ComboBox1)
+    Me.GroupBox1.Controls.Add(Me.Label4)
+    Me.GroupBox1.Controls.Add(Me.Button2)
+    Me.GroupBox1.Controls.Add(Me.Label2)
+    Me.GroupBox1.Controls.Add(Me.DateTime1)
+    Me.GroupBox1.Controls.Add(Me.DateTime2)
+    Me.GroupBox1.Controls.Add(Me.Label1)
+    Me.GroupBox1.Controls.Add(Me.Button1)
+    Me.GroupBox1.Controls.Add(Me.Button3)
+    Me.GroupBox1.Controls.Add(Me.Label3)
+    Me.GroupBox1.Location = New System.Drawing.Point(-1, -7)
+    Me.GroupBox1.Name = "GroupBox1"
+    Me.GroupBox1.Size = New System.Drawing.Size(1158, 72)
+    Me.GroupBox1.TabIndex = 36
+    Me.GroupBox1.TabStop = False
+    '
+    'Label5
+    '
+    Me.Label5.AutoSize = True
+    Me.Label5.BackColor = System.Drawing.Color.Transparent
+    Me.Label5.Location = New System.Drawing.Point(735, 24)
+    Me.Label5.Name = "Label5"
+    Me.Label5.Size = New System.Drawing.Size(35, 12)
+    Me.Label5.TabIndex = 45
+    Me.Label5.Text = "方式:"
+    '
+    'ComboBox1
+    '
+    Me.ComboBox1.DisplayMember = "Text"
+    Me.ComboBox1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+    Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+    Me.ComboBox1.FormattingEnabled = True
+    Me.ComboBox1.ItemHeight = 15
+    Me.ComboBox1.Location = New System.Drawing.Point(484, 20)
+    Me.ComboBox1.Name = "ComboBox1"
+    Me.ComboBox1.Size = New System.Drawing.Size(96, 21)
+    Me.ComboBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.ComboBox1.TabIndex = 44
+    '
+    'Label4
+    '
+    Me.Label4.AutoSize = True
+    Me.Label4.BackColor = System.Drawing.Color.Transparent
+    Me.Label4.Location = New System.Drawing.Point(450, 24)
+    Me.Label4.Name = "Label4"
+    Me.Label4.Size = New System.Drawing.Size(35, 12)
+    Me.Label4.TabIndex = 43
+    Me.Label4.Text = "客源:"
+    '
+    'Button2
+    '
+    Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+    Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+    Me.Button2.Location = New System.Drawing.Point(939, 18)
+    Me.Button2.Name = "Button2"
+    Me.Button2.Size = New System.Drawing.Size(74, 26)
+    Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.Button2.TabIndex = 39
+    Me.Button2.Text = "打 印"
+    '
+    'Label2
+    '
+    Me.Label2.AutoSize = True
+    Me.Label2.BackColor = System.Drawing.Color.Transparent
+    Me.Label2.Location = New System.Drawing.Point(233, 24)
+    Me.Label2.Name = "Label2"
+    Me.Label2.Size = New System.Drawing.Size(17, 12)
+    Me.Label2.TabIndex = 38
+    Me.Label2.Text = "至"
+    '
+    'DateTime1
+    '
+    '
+    '
+    '
+    Me.DateTime1.BackgroundStyle.Class = "DateTimeInputBackground"
+    Me.DateTime1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime1.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+    Me.DateTime1.ButtonDropDown.Visible = True
+    Me.DateTime1.CustomFormat = "yyyy-MM-dd HH:mm:ss"
+    Me.DateTime1.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+    Me.DateTime1.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+    Me.DateTime1.IsPopupCalendarOpen = False
+    Me.DateTime1.Location = New System.Drawing.Point(41, 20)
+    '
+    '
+    '
+    Me.DateTime1.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+    '
+    '
+    '
+    Me.DateTime1.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime1.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+    Me.DateTime1.MonthCalendar.ClearButtonVisible = True
+    '
+    '
+    '
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+    Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime1.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+    Me.DateTime1.MonthCalendar.MarkedDates = New Date(-1) {}
+    Me.DateTime1.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+    '
+    '
+    '
+    Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground2
+    Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+    Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground
+    Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime1.MonthCalendar.TodayButtonVisible = True
+    Me.DateTime1.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+    Me.DateTime1.Name = "DateTime1"
+    Me.DateTime1.Size = New System.Drawing.Size(190, 21)
+    Me.DateTime1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.DateTime1.TabIndex = 37
+    Me.DateTime1.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+    '
+    'DateTime2
+    '
+    '
+    '
+    '
+    Me.DateTime2.BackgroundStyle.Class = "DateTimeInputBackground"
+    Me.DateTime2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime2.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+    Me.DateTime2.ButtonDropDown.Visible = True
+    Me.DateTime2.CustomFormat = "yyyy-MM-dd HH:mm:ss"
+    Me.DateTime2.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+    Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
+    Me.DateTime2.IsPopupCalendarOpen = False
+    Me.DateTime2.Location = New System.Drawing.Point(252, 20)
+    '
+    '
+    '
+    Me.DateTime2.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+    '
+    '
+    '
+    Me.DateTime2.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime2.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+    Me.DateTime2.MonthCalendar.ClearButtonVisible = True
+    '
+    '
+    '
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+    Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime2.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+    Me.DateTime2.MonthCalendar.MarkedDates = New Date(-1) {}
+    Me.DateTime2.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+    '
+    '
+    '
+    Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground2
+    Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+    Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground
+    Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.DateTime2.MonthCalendar.TodayButtonVisible = True
+    Me.DateTime2.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+    Me.DateTime2.Name = "DateTime2"
+    Me.DateTime2.Size = New System.Drawing.Size(190, 21)
+    Me.DateTime2.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.DateTime2.TabIndex = 36
+    Me.DateTime2.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+    '
+    'Label1
+    '
+    Me.Label1.AutoSize = True
+    Me.Label1.BackColor = System.Drawing.Color.Transparent
+    Me.Label1.Location = New System.Drawing.Point(6, 24)
+    Me.Label1.Name = "Label1"
+    Me.Label1.Size = New System.Drawing.Size(35, 12)
+    Me.Label1.TabIndex = 4
+    Me.Label1.Text = "日期:"
+    '
+    'Button1
+    '
+    Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+    Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+    Me.Button1.Location = New System.Drawing.Point(854, 18)
+    Me.Button1.Name = "Button1"
+    Me.Button1.Size = New System.Drawing.Size(75, 26)
+    Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.Button1.TabIndex = 3
+    Me.Button1.Text = "查 询"
+    '
+    'Button3
+    '
+    Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+    Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+    Me.Button3.Location = New System.Drawing.Point(1023, 18)
+    Me.Button3.Name = "Button3"
+    Me.Button3.Size = New System.Drawing.Size(78, 26)
+    Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+    Me.Button3.TabIndex = 2
+    Me.Button3.Text = "关闭 ESC"
+    '
+    'Label3
+    '
+    Me.Label3.AutoSize = True
+    Me.Label3.BackColor = System.Drawing.Color.Transparent
+    Me.Label3.Location = New System.Drawing.Point(39, 50)
+    Me.Label3.Name = "Label3"
+    Me.Label3.Size = New System.Drawing.Size(179, 12)
+    Me.Label3.TabIndex = 40
+    Me.Label3.Text = "注:以登记入住时间作为统计依据"
+    '
+    'GroupBox2
+    '
+    Me.GroupBox2.Controls.Add(Me.ListView1)
+    Me.GroupBox2.Location = New System.Drawing.Point(-1, 59)
+    Me.GroupBox2.Name = "GroupBox2"
+    Me.GroupBox2.Size = New System.Drawing.Size(1158, 220)
+    Me.GroupBox2.TabIndex = 37
+    Me.GroupBox2.TabStop = False
+    '
+    'ListView1
+    '
+    Me.ListView1.AllowColumnReorder = True
+    Me.ListView1.BackColor = System.Drawing.Color.White
+    Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+    Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader14, Me.ColumnHeader15, Me.ColumnHeader16, Me.ColumnHeader17, Me.ColumnHeader18, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader11, Me.ColumnHeader8, Me.ColumnHeader12, Me.ColumnHeader13, Me.ColumnHeader4, Me.ColumnHeader5, Me.ColumnHeader6, Me.ColumnHeader7, Me.ColumnHeader9, Me.ColumnHeader10, Me.ColumnHeader19})
+    Me.ListView1.Cursor = System.Windows.Forms.Cursors.Hand
+    Me.ListView1.FullRowSelect = True
+    Me.ListView1.GridLines = True
+    Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+    Me.ListView1.HideSelection = False
+    Me.ListView1.Location = New System.Drawing.Point(2, 7)
+    Me.ListView1.MultiSelect = False
+    Me.ListView1.Name = "ListView1"
+    Me.ListView1.Size = New System.Drawing.Size(1093, 207)
+    Me.ListView1.SmallImageList = Me.ImageList1
+    Me.ListView1.TabIndex = 12
+    Me.ListView1.UseCompatibleStateImageBehavior = False
+    Me.ListView1.View = System.Windows.Forms.View.Details
+    '
+    'ColumnHeader1
+    '
+    Me.ColumnHeader1.Text = "序号"
+    Me.ColumnHeader1.Width = 42
+    '
+    'ColumnHeader14
+    '
+    Me.ColumnHeader14.Text = "客源类型"
+    Me.ColumnHeader14.Width = 78
+    '
+    'ColumnHeader15
+    '
+    Me.ColumnHeader15.Text = "渠道"
+    Me.ColumnHeader15.Width = 78
+    '
+    'ColumnHeader16
+    '
+    Me.ColumnHeader16.Text = "姓名"
+    Me.ColumnHeader16.Width = 80
+    '
+    'ColumnHeader17
+    '
+    Me.ColumnHeader17.Text = "联系电话"
+    Me.ColumnHeader17.Width = 82
+    '
+    'ColumnHeader18
+    '
+    Me.ColumnHeader18.Text = "房号"
+    '
+    'ColumnHeader3
+    '
+    Me.ColumnHeader3.Text = "入住时间"
+    Me.ColumnHeader3.Width = 110
+    '
+    'ColumnHeader11
+    '
+    Me.ColumnHeader11.Text = "退房时间"
+    Me.ColumnHeader11.Width = 110
+    '
+    'ColumnHeader8
+    '
+    Me.ColumnHeader8.Text = "天数"
+    Me.ColumnHeader8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    Me.ColumnHeader8.Width = 45
+    '
+    'ColumnHeader12
+    '
+    Me.ColumnHeader12.Text = "方式"
+    Me.ColumnHeader12.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+    Me.ColumnHeader12.Width = 42
+    '
+    'ColumnHeader13
+    '
+    Me.ColumnHeader13.Text = "房价"
+    Me.ColumnHeader13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    '
+    'ColumnHeader4
+    '
+    Me.ColumnHeader4.Text = "房费收入"
+    Me.ColumnHeader4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    Me.ColumnHeader4.Width = 80
+    '
+    'ColumnHeader5
+    '
+    Me.ColumnHeader5.Text = "房吧收入"
+    Me.ColumnHeader5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    Me.ColumnHeader5.Width = 80
+    '
+    'ColumnHeader6
+    '
+    Me.ColumnHeader6.Text = "杂项收入"
+    Me.ColumnHeader6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    Me.ColumnHeader6.Width = 80
+    '
+    'ColumnHeader7
+    '
+    Me.ColumnHeader7.Text = "收入合计"
+    Me.ColumnHeader7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+    Me.ColumnHeader7.Width = 80
+    '
+    'ColumnHeader9
+    '
+    Me.ColumnHeader9.Text = "会员号"
+    Me.ColumnHeader9.Width = 80
+    '
+    'ColumnHeader10
+    '
+    Me.ColumnHeader10.Text = "协议号"
+    Me.ColumnHeader10.Width = 80
+    '
+    'ImageList1
+    '
+    Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
+    Me.ImageList1.ImageSize = New System.Drawing.Size(1, 22)
+    Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+    '
+    'frmReportSiteRoomListB
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(1161, 449)
+    Me.Controls.Add(Me.UcWaiterFor1)
+    Me.Controls.Add(Me.GroupBox1)
+    Me.Controls.Add(Me.GroupBox2)
+    Me.DoubleBuffered = True
+    Me.Name = "frmReportSiteRoomListB"
+    Me.ShowIcon = False
+    Me.ShowInTaskbar = False
+    Me.Text = "入住接待明细表"
+    Me.GroupBox1.ResumeLayout(False)
+    Me.GroupBox1.PerformLayout()
+    CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.GroupBox2.ResumeLayout(False)
+    Me.ResumeLayout(False)
+
+End Sub
+    Friend WithEvents ComboBox3 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents UcWaiterFor1 As ucWaiterFor
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ListView1 As ListViewDoubleBuffered
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+End Class

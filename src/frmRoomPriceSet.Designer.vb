@@ -1,0 +1,333 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRoomPriceSet
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ItemPanelD = New DevComponents.DotNetBar.ItemPanel()
+        Me.Panel8 = New System.Windows.Forms.Panel()
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX()
+        Me.ControlContainerItem2 = New DevComponents.DotNetBar.ControlContainerItem()
+        Me.ItemPanel1 = New DevComponents.DotNetBar.ItemPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.ComboBox3 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.ComboBox2 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.ControlContainerItem1 = New DevComponents.DotNetBar.ControlContainerItem()
+        Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX()
+        Me.ItemPanelD.SuspendLayout()
+        Me.Panel8.SuspendLayout()
+        Me.ItemPanel1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ItemPanelD
+        '
+        '
+        '
+        '
+        Me.ItemPanelD.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ItemPanelD.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanelD.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ItemPanelD.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanelD.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanelD.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ItemPanelD.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanelD.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanelD.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanelD.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanelD.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanelD.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanelD.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanelD.BackgroundStyle.PaddingLeft = 3
+        Me.ItemPanelD.BackgroundStyle.PaddingTop = 3
+        Me.ItemPanelD.ContainerControlProcessDialogKey = True
+        Me.ItemPanelD.Controls.Add(Me.Panel8)
+        Me.ItemPanelD.DragDropSupport = True
+        Me.ItemPanelD.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem2})
+        Me.ItemPanelD.ItemSpacing = 15
+        Me.ItemPanelD.Location = New System.Drawing.Point(323, 12)
+        Me.ItemPanelD.Name = "ItemPanelD"
+        Me.ItemPanelD.Size = New System.Drawing.Size(120, 178)
+        Me.ItemPanelD.TabIndex = 49
+        Me.ItemPanelD.Text = "ItemPanelD"
+        '
+        'Panel8
+        '
+        Me.Panel8.BackColor = System.Drawing.Color.Transparent
+        Me.Panel8.Controls.Add(Me.ButtonX1)
+        Me.Panel8.Controls.Add(Me.Button3)
+        Me.Panel8.Controls.Add(Me.Button1)
+        Me.Panel8.Controls.Add(Me.Button2)
+        Me.Panel8.Location = New System.Drawing.Point(6, 5)
+        Me.Panel8.Name = "Panel8"
+        Me.Panel8.Size = New System.Drawing.Size(109, 166)
+        Me.Panel8.TabIndex = 3
+        '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button3.Location = New System.Drawing.Point(14, 124)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(78, 26)
+        Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button3.TabIndex = 3
+        Me.Button3.Text = "员工卡"
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button1.Location = New System.Drawing.Point(14, 48)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(78, 26)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "确定 F1"
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button2.Location = New System.Drawing.Point(14, 10)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(78, 26)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button2.TabIndex = 1
+        Me.Button2.Text = "取消 ESC"
+        '
+        'ControlContainerItem2
+        '
+        Me.ControlContainerItem2.AllowItemResize = False
+        Me.ControlContainerItem2.Control = Me.Panel8
+        Me.ControlContainerItem2.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem2.Name = "ControlContainerItem2"
+        '
+        'ItemPanel1
+        '
+        '
+        '
+        '
+        Me.ItemPanel1.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ItemPanel1.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanel1.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ItemPanel1.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ItemPanel1.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanel1.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel1.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanel1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanel1.ContainerControlProcessDialogKey = True
+        Me.ItemPanel1.Controls.Add(Me.Panel1)
+        Me.ItemPanel1.DragDropSupport = True
+        Me.ItemPanel1.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem1})
+        Me.ItemPanel1.Location = New System.Drawing.Point(9, 12)
+        Me.ItemPanel1.Name = "ItemPanel1"
+        Me.ItemPanel1.Size = New System.Drawing.Size(305, 178)
+        Me.ItemPanel1.TabIndex = 48
+        Me.ItemPanel1.Text = "ItemPanel1"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.TextBox2)
+        Me.Panel1.Controls.Add(Me.ComboBox3)
+        Me.Panel1.Controls.Add(Me.ComboBox2)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.TextBox1)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Location = New System.Drawing.Point(3, 2)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(295, 139)
+        Me.Panel1.TabIndex = 27
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label1.Location = New System.Drawing.Point(20, 103)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(42, 14)
+        Me.Label1.TabIndex = 28
+        Me.Label1.Text = "房价:"
+        '
+        'TextBox2
+        '
+        '
+        '
+        '
+        Me.TextBox2.Border.Class = "TextBoxBorder"
+        Me.TextBox2.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBox2.FocusHighlightEnabled = True
+        Me.TextBox2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TextBox2.Location = New System.Drawing.Point(62, 99)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(207, 23)
+        Me.TextBox2.TabIndex = 27
+        Me.TextBox2.WatermarkColor = System.Drawing.Color.Silver
+        Me.TextBox2.WatermarkText = "输入新房价"
+        '
+        'ComboBox3
+        '
+        Me.ComboBox3.DisplayMember = "Text"
+        Me.ComboBox3.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox3.FocusHighlightEnabled = True
+        Me.ComboBox3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.ComboBox3.FormattingEnabled = True
+        Me.ComboBox3.ItemHeight = 17
+        Me.ComboBox3.Location = New System.Drawing.Point(177, 48)
+        Me.ComboBox3.Name = "ComboBox3"
+        Me.ComboBox3.Size = New System.Drawing.Size(91, 23)
+        Me.ComboBox3.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ComboBox3.TabIndex = 26
+        Me.ComboBox3.Visible = False
+        Me.ComboBox3.WatermarkColor = System.Drawing.Color.Silver
+        Me.ComboBox3.WatermarkText = "选择或输入工号或用户名"
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DisplayMember = "Text"
+        Me.ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox2.FocusHighlightEnabled = True
+        Me.ComboBox2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.ComboBox2.FormattingEnabled = True
+        Me.ComboBox2.ItemHeight = 17
+        Me.ComboBox2.Location = New System.Drawing.Point(62, 19)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(206, 23)
+        Me.ComboBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ComboBox2.TabIndex = 22
+        Me.ComboBox2.WatermarkColor = System.Drawing.Color.Silver
+        Me.ComboBox2.WatermarkText = "选择或输入工号或用户名"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label3.Location = New System.Drawing.Point(20, 63)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(42, 14)
+        Me.Label3.TabIndex = 25
+        Me.Label3.Text = "密码:"
+        '
+        'TextBox1
+        '
+        '
+        '
+        '
+        Me.TextBox1.Border.Class = "TextBoxBorder"
+        Me.TextBox1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBox1.FocusHighlightEnabled = True
+        Me.TextBox1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TextBox1.Location = New System.Drawing.Point(62, 59)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.TextBox1.Size = New System.Drawing.Size(207, 23)
+        Me.TextBox1.TabIndex = 23
+        Me.TextBox1.WatermarkColor = System.Drawing.Color.Silver
+        Me.TextBox1.WatermarkText = "输入登录密码"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label2.Location = New System.Drawing.Point(20, 23)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(42, 14)
+        Me.Label2.TabIndex = 24
+        Me.Label2.Text = "用户:"
+        '
+        'ControlContainerItem1
+        '
+        Me.ControlContainerItem1.AllowItemResize = False
+        Me.ControlContainerItem1.Control = Me.Panel1
+        Me.ControlContainerItem1.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem1.Name = "ControlContainerItem1"
+        '
+        'ButtonX1
+        '
+        Me.ButtonX1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonX1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.ButtonX1.Location = New System.Drawing.Point(14, 86)
+        Me.ButtonX1.Name = "ButtonX1"
+        Me.ButtonX1.Size = New System.Drawing.Size(78, 26)
+        Me.ButtonX1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonX1.TabIndex = 4
+        Me.ButtonX1.Text = "价格申请"
+        '
+        'frmRoomPriceSet
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(451, 199)
+        Me.Controls.Add(Me.ItemPanelD)
+        Me.Controls.Add(Me.ItemPanel1)
+        Me.DoubleBuffered = True
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmRoomPriceSet"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "权限更改房价"
+        Me.ItemPanelD.ResumeLayout(False)
+        Me.Panel8.ResumeLayout(False)
+        Me.ItemPanel1.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ItemPanelD As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ControlContainerItem2 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents ItemPanel1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ComboBox3 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ControlContainerItem1 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+End Class

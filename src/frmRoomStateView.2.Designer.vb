@@ -1,0 +1,54 @@
+Partial Class frmRoomStateView
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents RoomView1 As TRoomView.RoomView
+    Friend WithEvents MenuPopupA As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 入住登记MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 临时锁房MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置维修房MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 清扫完成MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 批量清扫MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents 单据资料MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置为脏房MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 客房留言MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 宾客续住MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 宾客换房MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 宾客联房MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 客史记录查询MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 操作日志查询MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 刷新房态MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 房吧入账MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 会员入住MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LineMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 账务处理MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LineMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LineMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LineMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LineMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LineMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemPanel5 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ButtonT1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonT2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonT3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonT4 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Progress1 As DevComponents.DotNetBar.CircularProgressItem
+    Friend WithEvents LabelRoomCount As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents PanelLeft As System.Windows.Forms.Panel
+    Friend WithEvents ExpandableSplitter1 As DevComponents.DotNetBar.ExpandableSplitter
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.TextBoxItem
+    Friend WithEvents LabelItem2 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents 预订登记MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LineMenuItem0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 制宾客卡MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolText1 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolText2 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmRoomStateView
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+
+    Friend WithEvents ItemTitle1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents LabelT1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT2 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT3 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT4 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT5 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT6 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelT8 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LineMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 发送退房请求MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 登记会员卡ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelN As System.Windows.Forms.Panel
+    Friend WithEvents LabelN As System.Windows.Forms.Label
+    Friend WithEvents 物品出租MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Protected WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ListViewT1 As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents ListViewT2 As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents LineMenuItemD As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PanelRP As System.Windows.Forms.Panel
+    Friend WithEvents ButtonRP2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonRP1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ListViewRP As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LabelItem3 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ButtonT0 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemPanel1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents ButtonT5 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents TextBox2 As DevComponents.DotNetBar.TextBoxItem
+    Friend WithEvents LabelT9 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ComboBox4 As DevComponents.DotNetBar.ComboBoxItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents UctLableC2 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableC4 As HotelRoomT6.uctLable
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents LabelS3 As System.Windows.Forms.Label
+    Friend WithEvents UctLableC1 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableC3 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB4 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB8 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB3 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB7 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB2 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB6 As HotelRoomT6.uctLable
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents LabelS2 As System.Windows.Forms.Label
+    Friend WithEvents UctLableB1 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableB5 As HotelRoomT6.uctLable
+    Friend WithEvents UctLableA9 As HotelRoomT6.uctLable
+    Friend WithEvents PanelLine1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelS1 As System.Windows.Forms.Label
+    Friend WithEvents UctLableA0 As HotelRoomT6.uctLable
+End Class

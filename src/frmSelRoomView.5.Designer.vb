@@ -1,0 +1,53 @@
+Partial Class frmSelRoomView
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents RoomSuit129 As RoomSuit
+    Friend WithEvents RoomSuit130 As RoomSuit
+    Friend WithEvents RoomSuit131 As RoomSuit
+    Friend WithEvents RoomSuit132 As RoomSuit
+    Friend WithEvents RoomSuit133 As RoomSuit
+    Friend WithEvents RoomSuit134 As RoomSuit
+    Friend WithEvents RoomSuit135 As RoomSuit
+    Friend WithEvents RoomSuit136 As RoomSuit
+    Friend WithEvents RoomSuit137 As RoomSuit
+    Friend WithEvents RoomSuit138 As RoomSuit
+    Friend WithEvents RoomSuit139 As RoomSuit
+    Friend WithEvents RoomSuit140 As RoomSuit
+    Friend WithEvents RoomSuit141 As RoomSuit
+    Friend WithEvents RoomSuit142 As RoomSuit
+    Friend WithEvents RoomSuit143 As RoomSuit
+    Friend WithEvents RoomSuit144 As RoomSuit
+    Friend WithEvents RoomSuit145 As RoomSuit
+    Friend WithEvents RoomSuit146 As RoomSuit
+    Friend WithEvents RoomSuit147 As RoomSuit
+    Friend WithEvents RoomSuit148 As RoomSuit
+    Friend WithEvents RoomSuit149 As RoomSuit
+    Friend WithEvents RoomSuit150 As RoomSuit
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ToolPanel1 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ToolPanel4 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ItemPanel4 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ToolPanel3 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ItemPanel3 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents ToolPanel2 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents ItemPanel2 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents RSItem1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RSItem2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RSItem3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem4 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem6 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemPanel1 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ControlContainerItem1 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents LabelT As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents RoomSuit151 As HotelRoomT6.RoomSuit
+    Friend WithEvents RoomSuit152 As HotelRoomT6.RoomSuit
+End Class

@@ -1,0 +1,70 @@
+Imports DevComponents.DotNetBar
+
+Partial Class frmSitedManage
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents UcWaiterFor1 As HotelRoomT6.ucWaiterFor
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label4 As Label
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem4 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem3 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents ColumnHeader1 As ColumnHeader
+    Friend WithEvents ColumnHeader3 As ColumnHeader
+    Friend WithEvents ColumnHeader4 As ColumnHeader
+    Friend WithEvents ColumnHeader5 As ColumnHeader
+    Friend WithEvents ColumnHeader6 As ColumnHeader
+    Friend WithEvents ColumnHeader7 As ColumnHeader
+    Friend WithEvents ColumnHeader8 As ColumnHeader
+    Friend WithEvents ColumnHeader2 As ColumnHeader
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents ColumnHeader10 As ColumnHeader
+    Friend WithEvents ColumnHeader11 As ColumnHeader
+    Friend WithEvents ColumnHeader12 As ColumnHeader
+    Friend WithEvents ColumnHeader13 As ColumnHeader
+    Friend WithEvents ColumnHeader14 As ColumnHeader
+    Friend WithEvents ColumnHeader15 As ColumnHeader
+    Friend WithEvents ColumnHeader16 As ColumnHeader
+    Friend WithEvents ButtonX5 As ButtonX
+    Friend WithEvents ButtonX4 As ButtonX
+    Friend WithEvents ColumnHeader33 As ColumnHeader
+    Friend WithEvents ColumnHeader34 As ColumnHeader
+    Friend WithEvents ColumnHeader35 As ColumnHeader
+    Friend WithEvents ColumnHeader38 As ColumnHeader
+    Friend WithEvents ColumnHeader39 As ColumnHeader
+    Friend WithEvents ColumnHeader36 As ColumnHeader
+    Friend WithEvents ColumnHeader37 As ColumnHeader
+    Friend WithEvents ColumnHeader40 As ColumnHeader
+    Friend WithEvents ColumnHeader41 As ColumnHeader
+    Friend WithEvents ColumnHeader42 As ColumnHeader
+    Friend WithEvents ColumnHeader43 As ColumnHeader
+    Friend WithEvents ColumnHeader44 As ColumnHeader
+    Friend WithEvents ColumnHeader45 As ColumnHeader
+    Friend WithEvents ColumnHeader46 As ColumnHeader
+    Friend WithEvents ColumnHeader48 As ColumnHeader
+    Friend WithEvents ColumnHeader49 As ColumnHeader
+    Friend WithEvents ColumnHeader9 As ColumnHeader
+    Friend WithEvents ColumnHeader50 As ColumnHeader
+    Friend WithEvents ColumnHeader17 As ColumnHeader
+    Friend WithEvents ColumnHeader18 As ColumnHeader
+    Friend WithEvents ColumnHeader19 As ColumnHeader
+    Friend WithEvents ColumnHeader20 As ColumnHeader
+    Friend WithEvents ColumnHeader21 As ColumnHeader
+End Class

@@ -1,0 +1,686 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmStockRepInOutTJ
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。  
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ComboBox2 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.ComboBox1 = New DevComponents.DotNetBar.Controls.ComboBoxEx
+        Me.TabControlPanel1 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.GroupBoxA1 = New System.Windows.Forms.GroupBox
+        Me.ListView1 = New HotelRoomT6.ListViewDoubleBuffered
+        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader5 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader7 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader15 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader16 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader17 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader22 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader23 = New System.Windows.Forms.ColumnHeader
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.TabItem1 = New DevComponents.DotNetBar.SuperTabItem
+        Me.TabControl1 = New DevComponents.DotNetBar.SuperTabControl
+        Me.TabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.GroupBoxB1 = New System.Windows.Forms.GroupBox
+        Me.ListView2 = New HotelRoomT6.ListViewDoubleBuffered
+        Me.ColumnHeader10 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader12 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader13 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader14 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader18 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader19 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader20 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader21 = New System.Windows.Forms.ColumnHeader
+        Me.ColumnHeader24 = New System.Windows.Forms.ColumnHeader
+        Me.TabItem2 = New DevComponents.DotNetBar.SuperTabItem
+        Me.TabControlPanel5 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.TabControlPanel4 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.TabControlPanel3 = New DevComponents.DotNetBar.SuperTabControlPanel
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.TextBox1 = New DevComponents.DotNetBar.Controls.TextBoxX
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.DateTime1 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.DateTime2 = New DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.TabControlPanel1.SuspendLayout()
+        Me.GroupBoxA1.SuspendLayout()
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl1.SuspendLayout()
+        Me.TabControlPanel2.SuspendLayout()
+        Me.GroupBoxB1.SuspendLayout()
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DisplayMember = "Text"
+        Me.ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.FormattingEnabled = True
+        Me.ComboBox2.ItemHeight = 15
+        Me.ComboBox2.Location = New System.Drawing.Point(508, 21)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(122, 21)
+        Me.ComboBox2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ComboBox2.TabIndex = 9
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Location = New System.Drawing.Point(473, 25)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(35, 12)
+        Me.Label5.TabIndex = 48
+        Me.Label5.Text = "类型:"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DisplayMember = "Text"
+        Me.ComboBox1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.ItemHeight = 15
+        Me.ComboBox1.Location = New System.Drawing.Point(323, 21)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(141, 21)
+        Me.ComboBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ComboBox1.TabIndex = 8
+        '
+        'TabControlPanel1
+        '
+        Me.TabControlPanel1.Controls.Add(Me.GroupBoxA1)
+        Me.TabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel1.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel1.Name = "TabControlPanel1"
+        Me.TabControlPanel1.Size = New System.Drawing.Size(1148, 487)
+        Me.TabControlPanel1.TabIndex = 1
+        Me.TabControlPanel1.TabItem = Me.TabItem1
+        '
+        'GroupBoxA1
+        '
+        Me.GroupBoxA1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxA1.Controls.Add(Me.ListView1)
+        Me.GroupBoxA1.Location = New System.Drawing.Point(3, -5)
+        Me.GroupBoxA1.Name = "GroupBoxA1"
+        Me.GroupBoxA1.Size = New System.Drawing.Size(1127, 350)
+        Me.GroupBoxA1.TabIndex = 15
+        Me.GroupBoxA1.TabStop = False
+        '
+        'ListView1
+        '
+        Me.ListView1.AllowColumnReorder = True
+        Me.ListView1.BackColor = System.Drawing.Color.White
+        Me.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader4, Me.ColumnHeader5, Me.ColumnHeader6, Me.ColumnHeader7, Me.ColumnHeader15, Me.ColumnHeader16, Me.ColumnHeader17, Me.ColumnHeader22, Me.ColumnHeader23})
+        Me.ListView1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView1.HideSelection = False
+        Me.ListView1.Location = New System.Drawing.Point(2, 8)
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(1104, 139)
+        Me.ListView1.SmallImageList = Me.ImageList1
+        Me.ListView1.StateImageList = Me.ImageList1
+        Me.ListView1.TabIndex = 3
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "项目编号"
+        Me.ColumnHeader1.Width = 65
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "项目名称"
+        Me.ColumnHeader2.Width = 120
+        '
+        'ColumnHeader3
+        '
+        Me.ColumnHeader3.Text = "项目类型"
+        Me.ColumnHeader3.Width = 100
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = "单位"
+        Me.ColumnHeader4.Width = 50
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "期初数量"
+        Me.ColumnHeader5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader5.Width = 75
+        '
+        'ColumnHeader6
+        '
+        Me.ColumnHeader6.Text = "期初金额"
+        Me.ColumnHeader6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader6.Width = 80
+        '
+        'ColumnHeader7
+        '
+        Me.ColumnHeader7.Text = "本期入库数"
+        Me.ColumnHeader7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader7.Width = 75
+        '
+        'ColumnHeader15
+        '
+        Me.ColumnHeader15.Text = "本期入库额"
+        Me.ColumnHeader15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader15.Width = 80
+        '
+        'ColumnHeader16
+        '
+        Me.ColumnHeader16.Text = "本期出库数"
+        Me.ColumnHeader16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader16.Width = 75
+        '
+        'ColumnHeader17
+        '
+        Me.ColumnHeader17.Text = "本期出库额"
+        Me.ColumnHeader17.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader17.Width = 80
+        '
+        'ColumnHeader22
+        '
+        Me.ColumnHeader22.Text = "本期结存数"
+        Me.ColumnHeader22.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader22.Width = 75
+        '
+        'ColumnHeader23
+        '
+        Me.ColumnHeader23.Text = "本期结存额"
+        Me.ColumnHeader23.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader23.Width = 80
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ColorDepth = System.Windows.Forms.ColorDepth.Depth8Bit
+        Me.ImageList1.ImageSize = New System.Drawing.Size(1, 22)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        '
+        'TabItem1
+        '
+        Me.TabItem1.AttachedControl = Me.TabControlPanel1
+        Me.TabItem1.GlobalItem = False
+        Me.TabItem1.Name = "TabItem1"
+        Me.TabItem1.Text = "进销存项目统计"
+        '
+        'TabControl1
+        '
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.CloseBox.Name = ""
+        '
+        '
+        '
+        Me.TabControl1.ControlBox.MenuBox.Name = ""
+        Me.TabControl1.ControlBox.Name = ""
+        Me.TabControl1.ControlBox.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabControl1.ControlBox.MenuBox, Me.TabControl1.ControlBox.CloseBox})
+        Me.TabControl1.Controls.Add(Me.TabControlPanel1)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel5)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel4)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel3)
+        Me.TabControl1.Controls.Add(Me.TabControlPanel2)
+        Me.TabControl1.FixedTabSize = New System.Drawing.Size(110, 30)
+        Me.TabControl1.Location = New System.Drawing.Point(0, 54)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.ReorderTabsEnabled = False
+        Me.TabControl1.SelectedTabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.TabControl1.SelectedTabIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(1260, 487)
+        Me.TabControl1.TabAlignment = DevComponents.DotNetBar.eTabStripAlignment.Left
+        Me.TabControl1.TabFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TabControl1.TabIndex = 6
+        Me.TabControl1.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.TabItem1, Me.TabItem2})
+        Me.TabControl1.TabStyle = DevComponents.DotNetBar.eSuperTabStyle.Office2007Document
+        Me.TabControl1.TabVerticalSpacing = 5
+        Me.TabControl1.Text = "SuperTabControl1"
+        '
+        'TabControlPanel2
+        '
+        Me.TabControlPanel2.Controls.Add(Me.GroupBoxB1)
+        Me.TabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel2.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel2.Name = "TabControlPanel2"
+        Me.TabControlPanel2.Size = New System.Drawing.Size(1148, 487)
+        Me.TabControlPanel2.TabIndex = 0
+        Me.TabControlPanel2.TabItem = Me.TabItem2
+        '
+        'GroupBoxB1
+        '
+        Me.GroupBoxB1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxB1.Controls.Add(Me.ListView2)
+        Me.GroupBoxB1.Location = New System.Drawing.Point(3, -5)
+        Me.GroupBoxB1.Name = "GroupBoxB1"
+        Me.GroupBoxB1.Size = New System.Drawing.Size(1082, 350)
+        Me.GroupBoxB1.TabIndex = 16
+        Me.GroupBoxB1.TabStop = False
+        '
+        'ListView2
+        '
+        Me.ListView2.AllowColumnReorder = True
+        Me.ListView2.BackColor = System.Drawing.Color.White
+        Me.ListView2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView2.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader10, Me.ColumnHeader12, Me.ColumnHeader13, Me.ColumnHeader14, Me.ColumnHeader18, Me.ColumnHeader19, Me.ColumnHeader20, Me.ColumnHeader21, Me.ColumnHeader24})
+        Me.ListView2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.ListView2.FullRowSelect = True
+        Me.ListView2.GridLines = True
+        Me.ListView2.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListView2.HideSelection = False
+        Me.ListView2.Location = New System.Drawing.Point(2, 8)
+        Me.ListView2.MultiSelect = False
+        Me.ListView2.Name = "ListView2"
+        Me.ListView2.Size = New System.Drawing.Size(1104, 139)
+        Me.ListView2.SmallImageList = Me.ImageList1
+        Me.ListView2.StateImageList = Me.ImageList1
+        Me.ListView2.TabIndex = 4
+        Me.ListView2.UseCompatibleStateImageBehavior = False
+        Me.ListView2.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader10
+        '
+        Me.ColumnHeader10.Text = "项目类型"
+        Me.ColumnHeader10.Width = 130
+        '
+        'ColumnHeader12
+        '
+        Me.ColumnHeader12.Text = "期初数量"
+        Me.ColumnHeader12.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader12.Width = 75
+        '
+        'ColumnHeader13
+        '
+        Me.ColumnHeader13.Text = "期初金额"
+        Me.ColumnHeader13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader13.Width = 80
+        '
+        'ColumnHeader14
+        '
+        Me.ColumnHeader14.Text = "本期入库数"
+        Me.ColumnHeader14.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader14.Width = 75
+        '
+        'ColumnHeader18
+        '
+        Me.ColumnHeader18.Text = "本期入库额"
+        Me.ColumnHeader18.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader18.Width = 80
+        '
+        'ColumnHeader19
+        '
+        Me.ColumnHeader19.Text = "本期出库数"
+        Me.ColumnHeader19.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader19.Width = 75
+        '
+        'ColumnHeader20
+        '
+        Me.ColumnHeader20.Text = "本期出库额"
+        Me.ColumnHeader20.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader20.Width = 80
+        '
+        'ColumnHeader21
+        '
+        Me.ColumnHeader21.Text = "本期结存数"
+        Me.ColumnHeader21.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader21.Width = 75
+        '
+        'ColumnHeader24
+        '
+        Me.ColumnHeader24.Text = "本期结存额"
+        Me.ColumnHeader24.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ColumnHeader24.Width = 80
+        '
+        'TabItem2
+        '
+        Me.TabItem2.AttachedControl = Me.TabControlPanel2
+        Me.TabItem2.GlobalItem = False
+        Me.TabItem2.Name = "TabItem2"
+        Me.TabItem2.Text = "进销存类型统计"
+        '
+        'TabControlPanel5
+        '
+        Me.TabControlPanel5.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel5.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel5.Name = "TabControlPanel5"
+        Me.TabControlPanel5.Size = New System.Drawing.Size(1148, 487)
+        Me.TabControlPanel5.TabIndex = 0
+        '
+        'TabControlPanel4
+        '
+        Me.TabControlPanel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel4.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel4.Name = "TabControlPanel4"
+        Me.TabControlPanel4.Size = New System.Drawing.Size(1148, 487)
+        Me.TabControlPanel4.TabIndex = 0
+        '
+        'TabControlPanel3
+        '
+        Me.TabControlPanel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlPanel3.Location = New System.Drawing.Point(112, 0)
+        Me.TabControlPanel3.Name = "TabControlPanel3"
+        Me.TabControlPanel3.Size = New System.Drawing.Size(1148, 487)
+        Me.TabControlPanel3.TabIndex = 0
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(287, 25)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(35, 12)
+        Me.Label4.TabIndex = 45
+        Me.Label4.Text = "仓库:"
+        '
+        'TextBox1
+        '
+        '
+        '
+        '
+        Me.TextBox1.Border.Class = "TextBoxBorder"
+        Me.TextBox1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBox1.FocusHighlightEnabled = True
+        Me.TextBox1.Location = New System.Drawing.Point(673, 21)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(101, 21)
+        Me.TextBox1.TabIndex = 0
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.Orange
+        Me.Button2.Location = New System.Drawing.Point(864, 19)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(74, 26)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button2.TabIndex = 3
+        Me.Button2.Text = "打 印"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(153, 25)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(17, 12)
+        Me.Label2.TabIndex = 38
+        Me.Label2.Text = "至"
+        '
+        'DateTime1
+        '
+        '
+        '
+        '
+        Me.DateTime1.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime1.ButtonDropDown.Visible = True
+        Me.DateTime1.CustomFormat = "yyyy-MM-dd"
+        Me.DateTime1.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime1.Format = DevComponents.Editors.eDateTimePickerFormat.[Custom]
+        Me.DateTime1.IsPopupCalendarOpen = False
+        Me.DateTime1.Location = New System.Drawing.Point(41, 21)
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime1.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground2
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime1.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime1.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime1.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime1.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime1.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime1.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime1.Name = "DateTime1"
+        Me.DateTime1.Size = New System.Drawing.Size(108, 21)
+        Me.DateTime1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.DateTime1.TabIndex = 6
+        Me.DateTime1.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackgroundImage = My.Resources.Resources.subtitle
+        Me.GroupBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.GroupBox1.Controls.Add(Me.ComboBox2)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.ComboBox1)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.TextBox1)
+        Me.GroupBox1.Controls.Add(Me.Button2)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.DateTime1)
+        Me.GroupBox1.Controls.Add(Me.DateTime2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.Button3)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, -6)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(1205, 61)
+        Me.GroupBox1.TabIndex = 5
+        Me.GroupBox1.TabStop = False
+        '
+        'DateTime2
+        '
+        '
+        '
+        '
+        Me.DateTime2.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.DateTime2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.DateTime2.ButtonDropDown.Visible = True
+        Me.DateTime2.CustomFormat = "yyyy-MM-dd"
+        Me.DateTime2.DisabledBackColor = System.Drawing.Color.WhiteSmoke
+        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.[Custom]
+        Me.DateTime2.IsPopupCalendarOpen = False
+        Me.DateTime2.Location = New System.Drawing.Point(172, 21)
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.AnnuallyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.DateTime2.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground2
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBackground
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.DateTime2.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.DisplayMonth = New Date(2013, 9, 1, 0, 0, 0, 0)
+        Me.DateTime2.MonthCalendar.MarkedDates = New Date(-1) {}
+        Me.DateTime2.MonthCalendar.MonthlyMarkedDates = New Date(-1) {}
+        '
+        '
+        '
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.DateTime2.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.DateTime2.MonthCalendar.TodayButtonVisible = True
+        Me.DateTime2.MonthCalendar.WeeklyMarkedDays = New System.DayOfWeek(-1) {}
+        Me.DateTime2.Name = "DateTime2"
+        Me.DateTime2.Size = New System.Drawing.Size(107, 21)
+        Me.DateTime2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.DateTime2.TabIndex = 7
+        Me.DateTime2.Value = New Date(2013, 9, 2, 12, 56, 0, 0)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(6, 25)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(35, 12)
+        Me.Label1.TabIndex = 4
+        Me.Label1.Text = "日期:"
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.Orange
+        Me.Button1.Location = New System.Drawing.Point(780, 19)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(75, 26)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "查 询"
+        '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.Orange
+        Me.Button3.Location = New System.Drawing.Point(948, 19)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(78, 26)
+        Me.Button3.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button3.TabIndex = 4
+        Me.Button3.Text = "关闭 ESC"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Location = New System.Drawing.Point(638, 25)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(35, 12)
+        Me.Label3.TabIndex = 40
+        Me.Label3.Text = "查找:"
+        '
+        'frmStockRepInOutTJ
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1277, 554)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.DoubleBuffered = True
+        Me.Name = "frmStockRepInOutTJ"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.Text = "进销存报表"
+        Me.TabControlPanel1.ResumeLayout(False)
+        Me.GroupBoxA1.ResumeLayout(False)
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabControlPanel2.ResumeLayout(False)
+        Me.GroupBoxB1.ResumeLayout(False)
+        CType(Me.DateTime1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.DateTime2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxA1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxB1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DateTime1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView1 As HotelRoomT6.ListViewDoubleBuffered
+    Friend WithEvents ListView2 As HotelRoomT6.ListViewDoubleBuffered
+End Class
