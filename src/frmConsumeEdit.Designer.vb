@@ -966,4 +966,5 @@ Partial Class frmConsumeEdit
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -1386,4 +1386,60 @@ Partial Class frmGPCommPosReport
     End Sub
 
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ColumnHeader65 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader66 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader67 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader68 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader69 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader70 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader82 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader83 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader84 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader85 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader86 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader87 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader88 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader89 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader90 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem10 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader59 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader61 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader62 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader75 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader63 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader64 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader73 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader74 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem9 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader71 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader72 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader57 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader58 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem8 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader32 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader33 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader34 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader35 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader37 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader43 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader44 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader45 As System.Windows.Forms.ColumnHeader
 End Class

@@ -1233,4 +1233,51 @@ Partial Class frmGPMealReport
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader65 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader66 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader67 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader68 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader69 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader70 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader82 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader83 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader84 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader85 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader86 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader87 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader88 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader89 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader90 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader59 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader61 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader62 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader75 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader63 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader64 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader73 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader74 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader71 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader72 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader57 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader58 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel6 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SuperTabItem6 As DevComponents.DotNetBar.SuperTabItem
 End Class

@@ -1105,4 +1105,5 @@ Partial Class frmReportAbnormalList
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

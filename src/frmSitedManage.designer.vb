@@ -1317,4 +1317,8 @@ Partial Class frmSitedManage
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents SuperTabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem5 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
 End Class

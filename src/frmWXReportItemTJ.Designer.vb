@@ -1112,4 +1112,17 @@ Partial Class frmWXReportItemTJ
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents TabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxG2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupBoxG1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SuperTabItem7 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxE1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SuperTabItem5 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents TabControlPanel6 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents GroupBoxF1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SuperTabItem6 As DevComponents.DotNetBar.SuperTabItem
 End Class
