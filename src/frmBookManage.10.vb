@@ -1,6 +1,5 @@
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
-Imports System.String
 Imports DevComponents.DotNetBar
 Imports DevComponents.Editors
 Imports Microsoft.VisualBasic.Compatibility

@@ -506,7 +506,7 @@ pErr:
             mds.Clear()
         End If
         If ListView1.Items.Count > lngD Then
-            ListView1.Items(lngD).Selected = True
+            ListView1.Items(CInt(lngD)).Selected = True
         End If
         Call RefreshChartDisplay()
         Call UcWaiterFor1.CloseWaitFor()
