@@ -21,6 +21,7 @@ Public Class frmMain
             Exit Sub
         End If
         objFrm.Dispose()
+        main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         Me.Text = Me.Text + " - " + main_ParamList.m_strSelChainName + " - " + main_ParamList.m_strUserName
         Call CreateMainMenu()
     End Sub
