@@ -319,6 +319,13 @@ Namespace GXIFServer
                     items.Insert(s, New SqlNode(SqlKind.Raw, "FROM "))
                 End If
             End If
+            ' INSERT Table(...) VALUES ... -> INSERT INTO Table(...) VALUES ...
+            If f < items.Count AndAlso items(f).IsWord("INSERT") Then
+                Dim s As Integer = NextIndex(items, f + 1)
+                If s < items.Count AndAlso items(s).Kind = SqlKind.Ident AndAlso Not items(s).IsWord("INTO") Then
+                    items.Insert(s, New SqlNode(SqlKind.Raw, "INTO "))
+                End If
+            End If
             If f < items.Count AndAlso items(f).IsWord("CREATE") Then items = RewriteCreateTable(items)
             Return RenderList(items).Trim()
         End Function
