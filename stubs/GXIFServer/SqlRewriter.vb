@@ -316,7 +316,32 @@ Namespace GXIFServer
             If f < items.Count AndAlso items(f).IsWord("DELETE") Then
                 Dim s As Integer = NextIndex(items, f + 1)
                 If s < items.Count AndAlso items(s).Kind = SqlKind.Ident AndAlso Not items(s).IsWord("FROM") Then
-                    items.Insert(s, New SqlNode(SqlKind.Raw, "FROM "))
+                    Dim fr As Integer = NextIndex(items, s + 1)
+                    If fr < items.Count AndAlso items(fr).IsWord("FROM") Then
+                        ' DELETE T FROM T a, U b WHERE ... -> DELETE FROM T WHERE rowid IN (SELECT a.rowid FROM T a, U b WHERE ...)
+                        Dim target As String = items(s).Text
+                        Dim table As String = target
+                        Dim aliasName As String = target
+                        For k As Integer = fr + 1 To items.Count - 1
+                            If items(k).Kind <> SqlKind.Ident OrElse s_keywords.Contains(items(k).Text) Then Continue For
+                            Dim nx As Integer = NextIndex(items, k + 1)
+                            If nx < items.Count AndAlso items(nx).IsWord("AS") Then nx = NextIndex(items, nx + 1)
+                            Dim nxIsAlias As Boolean = nx < items.Count AndAlso items(nx).Kind = SqlKind.Ident AndAlso Not s_keywords.Contains(items(nx).Text)
+                            If Not nxIsAlias Then Continue For
+                            If String.Equals(items(k).Text, target, StringComparison.OrdinalIgnoreCase) Then
+                                aliasName = items(nx).Text
+                                Exit For
+                            End If
+                            If String.Equals(items(nx).Text, target, StringComparison.OrdinalIgnoreCase) Then
+                                table = items(k).Text
+                                Exit For
+                            End If
+                        Next
+                        Dim rest As String = RenderList(items.GetRange(fr, items.Count - fr))
+                        items = New List(Of SqlNode) From {New SqlNode(SqlKind.Raw, "DELETE FROM " & table & " WHERE rowid IN (SELECT " & aliasName & ".rowid " & rest & ")")}
+                    Else
+                        items.Insert(s, New SqlNode(SqlKind.Raw, "FROM "))
+                    End If
                 End If
             End If
             ' INSERT Table(...) VALUES ... -> INSERT INTO Table(...) VALUES ...
