@@ -101,7 +101,7 @@ ErrorHandle:
         Err.Clear()
     End Sub
 
-    Private Sub RoomView1_MyMouseDown(sender As TRoomView.RoomSuit, p_X As Integer, p_Y As Integer) Handles RoomView1.MyMouseDown
+    Private Sub RoomView1_MyMouseDown(sender As RoomSuit, p_X As Integer, p_Y As Integer) Handles RoomView1.MyMouseDown
         ' The same context menu is reused on every click, so every item is first made visible
         ' again. Each state branch below then hides only what does not apply. Enabled is not reset
         ' here, so an item whose Enabled a branch leaves alone keeps its value from the previous
@@ -611,7 +611,7 @@ ErrorHandle:
     ''' This calls the click handlers directly, so the menu's Visible and Enabled settings do not
     ''' apply. The rights flags are tested again in each case instead.
     ''' </summary>
-    Private Sub RoomView1_MyDoubleClick(sender As TRoomView.RoomSuit, e As EventArgs) Handles RoomView1.MyDoubleClick
+    Private Sub RoomView1_MyDoubleClick(sender As RoomSuit, e As EventArgs) Handles RoomView1.MyDoubleClick
         ' Errors are cleared silently, so a failing handler called from here simply does nothing
         ' visible.
         On Error GoTo ErrorHandle

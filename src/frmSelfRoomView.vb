@@ -580,7 +580,7 @@ err_handle:
         Err.Clear()
     End Sub
 
-    Private Sub RoomView1_MyMouseDown(ByVal sender As TRoomView.RoomSuit, ByVal p_X As Integer, ByVal p_Y As Integer) Handles RoomView1.MyMouseDown
+    Private Sub RoomView1_MyMouseDown(ByVal sender As RoomSuit, ByVal p_X As Integer, ByVal p_Y As Integer) Handles RoomView1.MyMouseDown
         On Error GoTo err_handle
         RefreshSelRoomInform()
         Exit Sub

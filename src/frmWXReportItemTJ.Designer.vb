@@ -9,7 +9,7 @@ Partial Class frmWXReportItemTJ
         Me.components = New System.ComponentModel.Container
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.GroupBoxA1 = New System.Windows.Forms.GroupBox
-        Me.ListView1 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView1 = New ListViewDoubleBuffered
         Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
@@ -21,7 +21,7 @@ Partial Class frmWXReportItemTJ
         Me.ButtonX2 = New DevComponents.DotNetBar.ButtonX
         Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX
         Me.GroupBoxG1 = New System.Windows.Forms.GroupBox
-        Me.ListView7 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView7 = New ListViewDoubleBuffered
         Me.ColumnHeader43 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader44 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader45 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
@@ -30,7 +30,7 @@ Partial Class frmWXReportItemTJ
         Me.SuperTabItem7 = New DevComponents.DotNetBar.SuperTabItem
         Me.TabControlPanel5 = New DevComponents.DotNetBar.SuperTabControlPanel
         Me.GroupBoxE1 = New System.Windows.Forms.GroupBox
-        Me.ListView5 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView5 = New ListViewDoubleBuffered
         Me.ColumnHeader5 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader11 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader12 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
@@ -49,13 +49,13 @@ Partial Class frmWXReportItemTJ
         Me.SuperTabItem5 = New DevComponents.DotNetBar.SuperTabItem
         Me.TabControlPanel6 = New DevComponents.DotNetBar.SuperTabControlPanel
         Me.GroupBoxF1 = New System.Windows.Forms.GroupBox
-        Me.ListView6 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView6 = New ListViewDoubleBuffered
         Me.ColumnHeader42 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader48 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.SuperTabItem6 = New DevComponents.DotNetBar.SuperTabItem
         Me.TabControlPanel4 = New DevComponents.DotNetBar.SuperTabControlPanel
         Me.GroupBoxD1 = New System.Windows.Forms.GroupBox
-        Me.ListView4 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView4 = New ListViewDoubleBuffered
         Me.ColumnHeader29 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader30 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader31 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
@@ -66,7 +66,7 @@ Partial Class frmWXReportItemTJ
         Me.SuperTabItem4 = New DevComponents.DotNetBar.SuperTabItem
         Me.TabControlPanel3 = New DevComponents.DotNetBar.SuperTabControlPanel
         Me.GroupBoxC1 = New System.Windows.Forms.GroupBox
-        Me.ListView3 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView3 = New ListViewDoubleBuffered
         Me.ColumnHeader27 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader13 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader14 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
@@ -80,7 +80,7 @@ Partial Class frmWXReportItemTJ
         Me.SuperTabItem3 = New DevComponents.DotNetBar.SuperTabItem
         Me.TabControlPanel2 = New DevComponents.DotNetBar.SuperTabControlPanel
         Me.GroupBoxB1 = New System.Windows.Forms.GroupBox
-        Me.ListView2 = New TRoomView.ListViewDoubleBuffered
+        Me.ListView2 = New ListViewDoubleBuffered
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader7 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader21 = CType(New System.Windows.Forms.ColumnHeader, System.Windows.Forms.ColumnHeader)
