@@ -60,6 +60,8 @@ Namespace DevComponents.DotNetBar
         End Sub
         Public Sub New(ByVal cornerSize As Integer)
         End Sub
+        Public Sub New(ByVal topLeft As Integer, ByVal topRight As Integer, ByVal bottomLeft As Integer, ByVal bottomRight As Integer)
+        End Sub
     End Class
 
     Public Class StyleManager
