@@ -100,6 +100,35 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return value.ToString()
         End Function
 
+        ''' <summary>The report as blocks of rows of cells: the title, the parameters (name and value),
+        ''' then each table (its header, then its rows). Text, CSV and print lay them out.</summary>
+        Friend Function GetBlocks() As List(Of List(Of String()))
+            Dim blocks As New List(Of List(Of String()))
+            blocks.Add(New List(Of String()) From {New String() {Title}})
+            Dim lstParams As New List(Of String())
+            For Each p As ParameterFieldDefinition In m_objDataDefinition.ParameterFields.Items
+                lstParams.Add(New String() {p.Name, p.ValueText})
+            Next
+            blocks.Add(lstParams)
+            For Each dt As DataTable In m_lstTables
+                Dim lstRows As New List(Of String())
+                Dim cells(dt.Columns.Count - 1) As String
+                For c As Integer = 0 To dt.Columns.Count - 1
+                    cells(c) = dt.Columns(c).ColumnName
+                Next
+                lstRows.Add(cells)
+                For Each row As DataRow In dt.Rows
+                    cells = New String(dt.Columns.Count - 1) {}
+                    For c As Integer = 0 To dt.Columns.Count - 1
+                        cells(c) = ValueText(row(c))
+                    Next
+                    lstRows.Add(cells)
+                Next
+                blocks.Add(lstRows)
+            Next
+            Return blocks
+        End Function
+
         ' Width in monospace cells: East Asian characters take two.
         Private Shared Function TextWidth(ByVal s As String) As Integer
             Dim n As Integer = 0
@@ -109,40 +138,24 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return n
         End Function
 
-        Private Shared Function PadText(ByVal s As String, ByVal width As Integer) As String
-            Return s & New String(" "c, Math.Max(0, width - TextWidth(s)))
-        End Function
-
-        ''' <summary>The report as lines of text: title, parameters, then each table's rows in columns.</summary>
+        ''' <summary>The report as lines of text, each block's cells padded into columns.</summary>
         Friend Function GetTextLines() As List(Of String)
             Dim lines As New List(Of String)
-            lines.Add(Title)
-            lines.Add("")
-            Dim intNameWidth As Integer = 0
-            For Each p As ParameterFieldDefinition In m_objDataDefinition.ParameterFields.Items
-                intNameWidth = Math.Max(intNameWidth, TextWidth(p.Name))
-            Next
-            For Each p As ParameterFieldDefinition In m_objDataDefinition.ParameterFields.Items
-                lines.Add(PadText(p.Name, intNameWidth) & " : " & p.ValueText)
-            Next
-            For Each dt As DataTable In m_lstTables
-                lines.Add("")
-                Dim widths(dt.Columns.Count - 1) As Integer
-                For c As Integer = 0 To dt.Columns.Count - 1
-                    widths(c) = TextWidth(dt.Columns(c).ColumnName)
-                    For Each row As DataRow In dt.Rows
-                        widths(c) = Math.Max(widths(c), TextWidth(ValueText(row(c))))
+            For Each block As List(Of String()) In GetBlocks()
+                If block.Count = 0 Then Continue For
+                If lines.Count > 0 Then lines.Add("")
+                Dim widths As New List(Of Integer)
+                For Each cells As String() In block
+                    For c As Integer = 0 To cells.Length - 1
+                        If widths.Count <= c Then widths.Add(0)
+                        widths(c) = Math.Max(widths(c), TextWidth(cells(c)))
                     Next
                 Next
                 Dim sb As New StringBuilder
-                For c As Integer = 0 To dt.Columns.Count - 1
-                    sb.Append(PadText(dt.Columns(c).ColumnName, widths(c) + 2))
-                Next
-                lines.Add(sb.ToString().TrimEnd())
-                For Each row As DataRow In dt.Rows
+                For Each cells As String() In block
                     sb.Length = 0
-                    For c As Integer = 0 To dt.Columns.Count - 1
-                        sb.Append(PadText(ValueText(row(c)), widths(c) + 2))
+                    For c As Integer = 0 To cells.Length - 1
+                        sb.Append(cells(c)).Append(" "c, widths(c) + 2 - TextWidth(cells(c)))
                     Next
                     lines.Add(sb.ToString().TrimEnd())
                 Next
@@ -150,24 +163,18 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return lines
         End Function
 
-        ''' <summary>The report as CSV: parameters as name,value lines, then each table with its header.</summary>
+        ''' <summary>The report as CSV, a blank line between blocks.</summary>
         Friend Function GetCsvText() As String
             Dim sb As New StringBuilder
-            sb.AppendLine(CsvField(Title))
-            For Each p As ParameterFieldDefinition In m_objDataDefinition.ParameterFields.Items
-                sb.AppendLine(CsvField(p.Name) & "," & CsvField(p.ValueText))
-            Next
-            For Each dt As DataTable In m_lstTables
-                sb.AppendLine()
-                Dim fields As New List(Of String)
-                For Each col As DataColumn In dt.Columns
-                    fields.Add(CsvField(col.ColumnName))
-                Next
-                sb.AppendLine(String.Join(",", fields))
-                For Each row As DataRow In dt.Rows
-                    fields.Clear()
-                    For c As Integer = 0 To dt.Columns.Count - 1
-                        fields.Add(CsvField(ValueText(row(c))))
+            Dim blnFirst As Boolean = True
+            For Each block As List(Of String()) In GetBlocks()
+                If block.Count = 0 Then Continue For
+                If Not blnFirst Then sb.AppendLine()
+                blnFirst = False
+                For Each cells As String() In block
+                    Dim fields As New List(Of String)
+                    For Each cell As String In cells
+                        fields.Add(CsvField(cell))
                     Next
                     sb.AppendLine(String.Join(",", fields))
                 Next
@@ -182,31 +189,68 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return s
         End Function
 
-        ''' <summary>A PrintDocument that draws GetTextLines page by page in a monospace font.</summary>
+        ''' <summary>A PrintDocument that draws GetBlocks page by page, each block's cells in measured columns.</summary>
         Friend Function CreatePrintDocument(ByVal startPageN As Integer, ByVal endPageN As Integer) As PrintDocument
             Dim doc As New PrintDocument
             doc.DocumentName = Title
+            ' An unknown printer name leaves the default printer in place.
             Dim strPrinter As String = m_objPrintOptions.PrinterName
-            If Not String.IsNullOrEmpty(strPrinter) Then
-                doc.PrinterSettings.PrinterName = strPrinter
-                If Not doc.PrinterSettings.IsValid Then doc.PrinterSettings = New PrinterSettings
-            End If
-            Dim lines As List(Of String) = Nothing
+            For Each strInstalled As String In PrinterSettings.InstalledPrinters
+                If String.Equals(strInstalled, strPrinter, StringComparison.OrdinalIgnoreCase) Then
+                    doc.PrinterSettings.PrinterName = strInstalled
+                    Exit For
+                End If
+            Next
+            Dim blocks As List(Of List(Of String())) = Nothing
+            Dim lines As New List(Of KeyValuePair(Of Integer, String()))   ' block index (-1 a gap), cells
+            Dim colX As New List(Of Single())
             Dim intLine As Integer
             Dim intPage As Integer
             Dim fnt As Font = Nothing
+            Dim fntTitle As Font = Nothing
             AddHandler doc.BeginPrint, Sub(sender As Object, e As PrintEventArgs)
-                                           lines = GetTextLines()
+                                           blocks = GetBlocks()
+                                           lines.Clear()
+                                           colX.Clear()
+                                           For b As Integer = 0 To blocks.Count - 1
+                                               If blocks(b).Count = 0 Then Continue For
+                                               If lines.Count > 0 Then lines.Add(New KeyValuePair(Of Integer, String())(-1, New String() {}))
+                                               For Each cells As String() In blocks(b)
+                                                   lines.Add(New KeyValuePair(Of Integer, String())(b, cells))
+                                               Next
+                                           Next
                                            intLine = 0
                                            intPage = 1
-                                           fnt = New Font(FontFamily.GenericMonospace, 9.0F)
+                                           fnt = New Font(SystemFonts.DefaultFont.FontFamily, 9.0F)
+                                           fntTitle = New Font(SystemFonts.DefaultFont.FontFamily, 12.0F, FontStyle.Bold)
                                        End Sub
             AddHandler doc.EndPrint, Sub(sender As Object, e As PrintEventArgs)
                                          If fnt IsNot Nothing Then fnt.Dispose()
+                                         If fntTitle IsNot Nothing Then fntTitle.Dispose()
                                      End Sub
             AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                          Dim sngLineHeight As Single = fnt.GetHeight(e.Graphics)
-                                          Dim intPerPage As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / sngLineHeight)))
+                                          Dim g As Graphics = e.Graphics
+                                          If colX.Count = 0 Then
+                                              ' Each block's column offsets, from its widest cell in each column.
+                                              For Each block As List(Of String()) In blocks
+                                                  Dim widths As New List(Of Single)
+                                                  For Each cells As String() In block
+                                                      For c As Integer = 0 To cells.Length - 1
+                                                          If widths.Count <= c Then widths.Add(0)
+                                                          widths(c) = Math.Max(widths(c), g.MeasureString(cells(c), fnt).Width)
+                                                      Next
+                                                  Next
+                                                  Dim xs(widths.Count - 1) As Single
+                                                  Dim x As Single = e.MarginBounds.Left
+                                                  For c As Integer = 0 To widths.Count - 1
+                                                      xs(c) = x
+                                                      x += widths(c) + 12
+                                                  Next
+                                                  colX.Add(xs)
+                                              Next
+                                          End If
+                                          Dim sngLineHeight As Single = fnt.GetHeight(g) + 2
+                                          Dim intPerPage As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height / sngLineHeight)) - 1)
                                           ' Pages before startPageN are passed over undrawn.
                                           Do While startPageN > 1 AndAlso intPage < startPageN AndAlso intLine < lines.Count
                                               intLine += intPerPage
@@ -215,8 +259,17 @@ Namespace CrystalDecisions.CrystalReports.Engine
                                           Dim y As Single = e.MarginBounds.Top
                                           Dim n As Integer = 0
                                           Do While n < intPerPage AndAlso intLine < lines.Count
-                                              e.Graphics.DrawString(lines(intLine), fnt, Brushes.Black, e.MarginBounds.Left, y)
-                                              y += sngLineHeight
+                                              Dim intBlock As Integer = lines(intLine).Key
+                                              Dim cells As String() = lines(intLine).Value
+                                              If intBlock = 0 Then
+                                                  g.DrawString(cells(0), fntTitle, Brushes.Black, e.MarginBounds.Left, y)
+                                                  y += fntTitle.GetHeight(g) + 2
+                                              Else
+                                                  For c As Integer = 0 To cells.Length - 1
+                                                      g.DrawString(cells(c), fnt, Brushes.Black, colX(intBlock)(c), y)
+                                                  Next
+                                                  y += sngLineHeight
+                                              End If
                                               intLine += 1
                                               n += 1
                                           Loop

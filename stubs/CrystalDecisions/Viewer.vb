@@ -37,6 +37,12 @@ Namespace CrystalDecisions.Windows.Forms
             m_grdRows.Dock = DockStyle.Fill
             m_grdRows.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             AddHandler m_grdRows.DataError, Sub(sender As Object, e As DataGridViewDataErrorEventArgs) e.ThrowException = False
+            AddHandler m_grdRows.DataBindingComplete, Sub(sender As Object, e As DataGridViewBindingCompleteEventArgs)
+                                                          For Each col As DataGridViewColumn In m_grdRows.Columns
+                                                              If col.ValueType Is GetType(Date) Then col.DefaultCellStyle.Format = "yyyy-MM-dd HH:mm"
+                                                          Next
+                                                          m_grdRows.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
+                                                      End Sub
             Me.BackColor = SystemColors.Window
             Me.Controls.Add(m_grdRows)
             Me.Controls.Add(m_grdParams)
@@ -52,6 +58,9 @@ Namespace CrystalDecisions.Windows.Forms
             grd.BackgroundColor = SystemColors.Window
             grd.BorderStyle = BorderStyle.None
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            ' A report has nothing to select: selected cells look like the others.
+            grd.DefaultCellStyle.SelectionBackColor = SystemColors.Window
+            grd.DefaultCellStyle.SelectionForeColor = SystemColors.WindowText
         End Sub
 
         ''' <summary>The report shown (a ReportDocument); typed Object as the program uses it late-bound.</summary>
