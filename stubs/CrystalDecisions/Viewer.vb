@@ -93,7 +93,7 @@ Namespace CrystalDecisions.Windows.Forms
                 m_grdRows.DataSource = rpt.Tables(0)
                 m_grdRows.Visible = True
                 m_grdParams.Dock = DockStyle.Top
-                m_grdParams.Height = Math.Min(Me.Height \ 2, (m_grdParams.Rows.Count + 1) * m_grdParams.RowTemplate.Height)
+                m_grdParams.Height = Math.Min(Math.Max(Me.Height \ 2, 100), (m_grdParams.Rows.Count + 1) * m_grdParams.RowTemplate.Height)
             Else
                 m_grdRows.Visible = False
                 m_grdParams.Dock = DockStyle.Fill
