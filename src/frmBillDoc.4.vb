@@ -267,7 +267,7 @@ PROC_ERR:
     End Sub
 
     '查询
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         On Error GoTo PROC_ERR
         ' All four tabs are marked stale, but only the current one reloads now. The others reload
         ' the next time they are selected.
@@ -296,11 +296,11 @@ PROC_ERR:
     End Sub
 
     '关闭
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
         Me.Close()
     End Sub
 
-    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
 
         On Error GoTo PROC_ERR
         If m_blnIsFristRef Then Exit Sub
@@ -352,7 +352,7 @@ PROC_ERR:
     End Sub
 
 
-    Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         On Error Goto PROC_ERR
         ' Prints the list of the current tab. The subtitle records the guest type, search field,
         ' search text, operator and print time.
@@ -396,7 +396,7 @@ PROC_ERR:
 
 
     '打开帐目
-    Private Sub ButtonX4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
         On Error GoTo PROC_ERR
         Dim blnOrderFlag, blnTempFlag As Boolean
         Dim strOrderNo As String
@@ -519,7 +519,7 @@ PROC_ERR:
     End Sub
 
     '账务处理
-    Private Sub ButtonX5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
         On Error GoTo PROC_ERR
         Dim strOrderNo As String
         strOrderNo = ""

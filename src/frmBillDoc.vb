@@ -83,7 +83,7 @@ Partial Public Class frmBillDoc
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmBillDoc_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmBillDoc_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Any error while releasing the dataset is discarded, so it never escapes the closing
         ' event.
         On Error GoTo UpdateErr
@@ -98,7 +98,7 @@ Partial Public Class frmBillDoc
 UpdateErr:
         VB.Err.Clear()
     End Sub
-    Private Sub frmBillDoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmBillDoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo UpdateErr
         Exit Sub
 UpdateErr:
@@ -110,7 +110,7 @@ UpdateErr:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmBillDoc_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmBillDoc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetFormIcon(Me)
         '初始时所有标签页的数据都没有刷新
         m_blnHaveRef(0) = False
@@ -198,7 +198,7 @@ UpdateErr:
         End If
     End Sub
 #End Region
-    Private Sub frmBillDoc_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmBillDoc_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
     End Sub
 #Region "Listview排序过程"
@@ -277,7 +277,7 @@ UpdateErr:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SuperTabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel1.Resize
         On Error GoTo UpdateErr
         ' The group box fills the panel from its current Left and Top offsets.
         GroupBox2.Width = SuperTabControlPanel1.Width - GroupBox2.Left
@@ -295,7 +295,7 @@ UpdateErr:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SuperTabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel2.Resize
         On Error GoTo UpdateErr
         GroupBox3.Width = SuperTabControlPanel1.Width - GroupBox2.Left
         GroupBox3.Height = SuperTabControlPanel1.Height - GroupBox2.Top
@@ -312,7 +312,7 @@ UpdateErr:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SuperTabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel3.Resize
         On Error GoTo UpdateErr
         GroupBox4.Width = SuperTabControlPanel1.Width - GroupBox2.Left
         GroupBox4.Height = SuperTabControlPanel1.Height - GroupBox2.Top
@@ -329,7 +329,7 @@ UpdateErr:
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel4.Resize
         On Error GoTo UpdateErr
         GroupBox5.Width = SuperTabControlPanel1.Width - GroupBox2.Left
         GroupBox5.Height = SuperTabControlPanel1.Height - GroupBox2.Top

@@ -19,6 +19,8 @@ Partial Public Class frmConsumeEdit
     Public m_blnShowPayFor As Boolean '------显示付款的信息
     Public m_strItemName As String
     Public m_blnReckonAddItem As Boolean '------是否允许在对账后进行消费
+    Public m_blnIsCreditUpdate As Boolean
+    Private m_blnIsFristRefresh As Boolean = True
 
     Private m_datServerTime As DateTime
     Private m_fltPayForVal As Double
@@ -88,7 +90,7 @@ ErrorHandle:
         Me.Close()
     End Sub
 
-    Private Sub frmConsumeEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmConsumeEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Esc, F1 and F4 go through the same Enabled checks as the buttons.
         If e.KeyCode = Keys.Escape Then
             If Button2.Enabled = True Then
@@ -156,7 +158,7 @@ ErrorHandle:
         Exit Sub
     End Sub
 
-    Private Sub frmConsumeEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmConsumeEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo ErrorHandle
 
         Call SetFormIcon(Me)

@@ -386,7 +386,7 @@ JSA0:
     ''' 1, the clicked summary row opens its partial-checkout items instead. Tab 0 has no such
     ''' fallback.
     ''' </summary>
-    Private Sub ButtonB9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB9.Click
         On Error GoTo JSA0
         If SuperTabControl1.SelectedTabIndex = 1 Then  '明细,打印清单账
             If ListViewT2.Items.Count > 0 Then

@@ -269,7 +269,7 @@ errProc:
         Err.Clear()
     End Sub
 
-    Private Sub frmOrderConsume_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmOrderConsume_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo errProc
         '窗体关闭时退房确认
         Dim frmTemp As frmOrderConsumeClose
@@ -314,7 +314,7 @@ errProc:
         Err.Clear()
     End Sub
 
-    Private Sub frmOrderConsume_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmOrderConsume_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             '表示按的是ESC按键，
             Button1_Click(sender, e)
@@ -323,7 +323,7 @@ errProc:
         End If
     End Sub
 
-    Private Sub frmOrderConsume_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOrderConsume_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Label1.Text = "单号: " & m_strOrderNo
 
         ' In VB, comparing Nothing with "" is True, so both empty and unset values become "0".
@@ -339,7 +339,7 @@ errProc:
         Me.Timer1.Enabled = True
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error GoTo errProc
 
         Me.Timer1.Enabled = False

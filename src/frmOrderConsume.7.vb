@@ -7,7 +7,7 @@ Partial Public Class frmOrderConsume
     ''' Moves checked charges to another bill. This works only when the single-room filter is
     ''' ticked, and only from tab 0 (charges) or tab 3 (phone charges).
     ''' </summary>
-    Private Sub ButtonB7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB7.Click
         On Error GoTo err_
         If Me.CheckBox1.Checked = False Then
             ShowTostMessage(Me, "转账只能对单个房间的账目操作,请选择 '仅显示当前选择的客房的账目列表' 勾选！", 3000, True)
@@ -163,7 +163,7 @@ err_:
     ''' Opens the selected charge for editing. Tab 2 is not handled, and the "合计:" row cannot be
     ''' edited.
     ''' </summary>
-    Private Sub ButtonB8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB8.Click
         On Error GoTo err_
         Dim intCount As Integer, objListView As ListView
         Select Case Me.SuperTabControl1.SelectedTabIndex

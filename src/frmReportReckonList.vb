@@ -82,7 +82,7 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
         On Error GoTo ErrorHandler
         ListViewSetOrder(Me.ListView3, e.Column)
         Exit Sub
