@@ -13,8 +13,7 @@ Namespace ZennoLio
         '<---继承可重写--->
         Inherits System.ServiceModel.ClientBase(Of ZennoLioSoap)
 
-        Protected Overrides Sub OnOpening()
-            MyBase.OnOpening()
+        Protected Sub OnOpening()
             Dim intTimeOut As Integer = 30 * 1000
             Me.Endpoint.Binding.CloseTimeout = TimeSpan.FromMilliseconds(intTimeOut)
             Me.Endpoint.Binding.OpenTimeout = TimeSpan.FromMilliseconds(intTimeOut)

@@ -25,6 +25,7 @@ Public Class GXIFUpdateSqlToWebPhotoRequest
     
     Public Sub New()
         MyBase.New
+        Me.OnOpening()
     End Sub
     
     Public Sub New(ByVal p_strAuthID As String, ByVal p_strSql As String, ByVal p_bytBuf() As Byte)
