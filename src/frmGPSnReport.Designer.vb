@@ -1296,4 +1296,33 @@ Partial Class frmGPSnReport
     Friend WithEvents SuperTabItem5 As DevComponents.DotNetBar.SuperTabItem
     Friend WithEvents SuperTabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
     Friend WithEvents SuperTabItem4 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader36 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader40 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader41 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader66 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader67 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader68 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader69 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader70 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader82 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader83 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader84 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader85 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader86 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader87 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader88 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader89 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader90 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
 End Class

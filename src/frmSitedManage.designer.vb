@@ -1321,4 +1321,55 @@ Partial Class frmSitedManage
     Friend WithEvents SuperTabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
     Friend WithEvents SuperTabItem5 As DevComponents.DotNetBar.SuperTabItem
     Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader27 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader32 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader57 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader58 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader59 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader61 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader62 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader63 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader64 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader65 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader69 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader66 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader68 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader87 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader88 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader89 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader86 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader67 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader70 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader71 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader72 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader73 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader74 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader75 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader76 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader83 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader84 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader85 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader77 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader78 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader79 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader80 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader81 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader82 As System.Windows.Forms.ColumnHeader
 End Class
