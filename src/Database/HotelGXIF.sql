@@ -12,24 +12,24 @@
 
 CREATE TABLE CGS_Bill_Inform (
     Bill_No varchar(50),
-    Send_Remarks nvarchar(1000),
-    Send_OPUser nvarchar(100),
-    Send_Time datetime,
-    Remarks nvarchar(1000),
-    StockFlag int,
-    CheckTime datetime,
-    CGS_UseDate datetime,
-    Send_Man nvarchar(100),
-    Send_OPTime datetime,
-    Chain_No varchar(50),
     CGS_Count int,
-    CheckUser nvarchar(100),
-    BillState int,
     TradeUser nvarchar(100),
+    BillState int,
+    Send_Time datetime,
+    Send_Man nvarchar(100),
+    CheckUser nvarchar(100),
     CGS_Runs nvarchar(100),
     TradeTime datetime,
+    Chain_No varchar(50),
+    Send_OPUser nvarchar(100),
+    StockFlag int,
     Send_Count int,
+    Remarks nvarchar(1000),
     Chain_Name nvarchar(100),
+    CheckTime datetime,
+    CGS_UseDate datetime,
+    Send_OPTime datetime,
+    Send_Remarks nvarchar(1000),
     Item_Type nvarchar(100)
 );
 
@@ -53,21 +53,21 @@ CREATE TABLE CGS_Item_List (
     ListNo INTEGER PRIMARY KEY,
     ItemNo varchar(50),
     TypeListNo int,
-    ItemPrice float,
     wximage2 nvarchar(100),
-    wxitemtype nvarchar(100),
     Enabled int,
-    ItemUnite nvarchar(100),
-    ItemSpec nvarchar(100),
     wxRemarks nvarchar(1000),
-    Remarks nvarchar(1000),
-    wxmall int,
     ItemSpell varchar(50),
-    wximage1 nvarchar(100),
+    ItemPrice float,
     BarCode varchar(50),
+    wximage1 nvarchar(100),
     wximage nvarchar(100),
+    wxmall int,
+    Remarks nvarchar(1000),
+    wxitemtype nvarchar(100),
+    ItemSpec nvarchar(100),
+    wximage3 nvarchar(100),
     ItemName nvarchar(100),
-    wximage3 nvarchar(100)
+    ItemUnite nvarchar(100)
 );
 
 CREATE TABLE CGS_Item_Type (
@@ -142,18 +142,18 @@ CREATE TABLE GXIFM_CommPos_ReckonBack (
     TradeTime datetime,
     Chain_No varchar(50),
     DepartName nvarchar(100),
-    PayForA nvarchar(100),
-    PayForTypeB nvarchar(100),
-    SumValB float,
-    Table_No varchar(50),
+    SumValA float,
     ReckonTimeA nvarchar(100),
     ReckonManA nvarchar(100),
-    Remarks nvarchar(1000),
-    Bill_No varchar(50),
-    SumValA float,
-    PayForTypeA nvarchar(100),
     TradeMan nvarchar(100),
-    PayForB nvarchar(100)
+    PayForTypeA nvarchar(100),
+    Bill_No varchar(50),
+    PayForTypeB nvarchar(100),
+    Remarks nvarchar(1000),
+    PayForA nvarchar(100),
+    SumValB float,
+    PayForB nvarchar(100),
+    Table_No varchar(50)
 );
 
 CREATE TABLE GXIFM_DepartName (
@@ -218,15 +218,15 @@ CREATE TABLE GXIFM_Sn_Reckon (
 CREATE TABLE GXIFM_Sn_ReckonBack (
     TradeTime datetime,
     Chain_No varchar(50),
-    PayForA nvarchar(100),
-    Table_No varchar(50),
+    SumValA float,
     ReckonTimeA nvarchar(100),
     ReckonManA nvarchar(100),
-    Remarks nvarchar(1000),
-    Bill_No varchar(50),
-    PayForTypeA nvarchar(100),
     TradeMan nvarchar(100),
-    SumValA float
+    PayForTypeA nvarchar(100),
+    Bill_No varchar(50),
+    Remarks nvarchar(1000),
+    PayForA nvarchar(100),
+    Table_No varchar(50)
 );
 
 CREATE TABLE ModulePerties (
@@ -412,20 +412,20 @@ CREATE TABLE TCP_Item_Delete_List (
     DelTime datetime,
     DListNo int,
     DelMan nvarchar(100),
-    ItemPrice float,
-    ItemCount int,
-    DelRemarks nvarchar(1000),
-    ItemUnite nvarchar(100),
-    RunName nvarchar(100),
-    Bill_No varchar(50),
-    ItemType nvarchar(100),
-    TradeTime datetime,
-    TableNo varchar(50),
     TradeMan nvarchar(100),
-    ItemName nvarchar(100),
-    ItemNo varchar(50),
+    ItemPrice float,
+    TableNo varchar(50),
+    DelCount int,
+    TradeTime datetime,
+    Bill_No varchar(50),
+    DelRemarks nvarchar(1000),
     DelTyp nvarchar(100),
-    DelCount int
+    ItemType nvarchar(100),
+    ItemCount int,
+    ItemNo varchar(50),
+    RunName nvarchar(100),
+    ItemName nvarchar(100),
+    ItemUnite nvarchar(100)
 );
 
 CREATE TABLE TCP_Item_Free_List (
@@ -433,17 +433,17 @@ CREATE TABLE TCP_Item_Free_List (
     FreeTime datetime,
     DListNo int,
     FreeMan nvarchar(100),
+    TradeMan nvarchar(100),
     ItemPrice float,
-    ItemCount int,
-    ItemUnite nvarchar(100),
-    RunName nvarchar(100),
+    TableNo varchar(50),
+    TradeTime datetime,
     Bill_No varchar(50),
     ItemType nvarchar(100),
-    TradeTime datetime,
-    TableNo varchar(50),
-    TradeMan nvarchar(100),
+    ItemCount int,
+    ItemNo varchar(50),
+    RunName nvarchar(100),
     ItemName nvarchar(100),
-    ItemNo varchar(50)
+    ItemUnite nvarchar(100)
 );
 
 CREATE TABLE TCP_ManTel_List (
@@ -460,29 +460,29 @@ CREATE TABLE TCP_ReckonBack_List (
     DListNo int,
     TradeMan nvarchar(100),
     ReckonValue float,
-    ReckonManR nvarchar(100),
-    ReckonTimeR nvarchar(100),
-    TradeFlag int,
     TradeText nvarchar(1000),
-    Bill_No varchar(50),
-    ReckonTime datetime,
-    ReckonMan nvarchar(100),
-    ReckonValueR float,
-    ReckonPayFor nvarchar(100),
-    ReckonTemp nvarchar(1000),
     ReckonTempR nvarchar(100),
-    ReckonPayForR nvarchar(100)
+    ReckonTime datetime,
+    ReckonPayFor nvarchar(100),
+    Bill_No varchar(50),
+    ReckonTemp nvarchar(1000),
+    ReckonMan nvarchar(100),
+    ReckonTimeR nvarchar(100),
+    ReckonManR nvarchar(100),
+    ReckonValueR float,
+    ReckonPayForR nvarchar(100),
+    TradeFlag int
 );
 
 CREATE TABLE TR_Agency_Inform (
     ListNo INTEGER PRIMARY KEY,
     Comp_TelNo varchar(50),
+    Remarks nvarchar(1000),
     Comp_Address nvarchar(1000),
     Comp_No varchar(50),
-    Comp_Name nvarchar(100),
-    Comp_Spell varchar(50),
-    Remarks nvarchar(1000),
     Comp_LinkMan nvarchar(100),
+    Comp_Spell varchar(50),
+    Comp_Name nvarchar(100),
     Chain_No varchar(50)
 );
 
@@ -511,9 +511,9 @@ CREATE TABLE TR_Agency_RoomList (
     RoomType nvarchar(100),
     ManName nvarchar(100),
     BListNo int,
+    TradeMan nvarchar(100),
     TradeTime datetime,
-    PayForTime datetime,
-    TradeMan nvarchar(100)
+    PayForTime datetime
 );
 
 CREATE TABLE TR_Agency_RoomType (
@@ -528,15 +528,15 @@ CREATE TABLE TR_AppNews_List (
     ListNo INTEGER PRIMARY KEY,
     Chain_No varchar(50),
     OrderID int,
-    News_Type int,
-    IndexFlg int,
-    News_Title nvarchar(100),
     Enabled int,
-    News_Img image,
-    EndTime datetime,
-    TradeTime datetime,
     TradeMan nvarchar(100),
-    News_Text nvarchar(1000)
+    News_Text nvarchar(1000),
+    TradeTime datetime,
+    News_Img image,
+    News_Type int,
+    EndTime datetime,
+    News_Title nvarchar(100),
+    IndexFlg int
 );
 
 CREATE TABLE TR_AppNews_RoomType (
@@ -544,8 +544,8 @@ CREATE TABLE TR_AppNews_RoomType (
     AListNo int,
     Room_Type nvarchar(100),
     RoomPrice float,
-    RoomCount int,
-    ItemState int
+    ItemState int,
+    RoomCount int
 );
 
 CREATE TABLE TR_Area_List (
@@ -594,8 +594,8 @@ CREATE TABLE TR_Book_RoomType (
 
 CREATE TABLE TR_Build (
     ListNo INTEGER PRIMARY KEY,
-    Remarks nvarchar(1000),
     BuildName nvarchar(100),
+    Remarks nvarchar(1000),
     Chain_No varchar(50)
 );
 
@@ -612,11 +612,11 @@ CREATE TABLE TR_Car_Order_List (
     Chain_No varchar(50),
     ReckonTime datetime,
     CardNo varchar(50),
-    CardType nvarchar(100),
-    StartTime datetime,
-    EndTime datetime,
-    CarNo varchar(50),
     Sub_Hours int,
+    CarNo varchar(50),
+    EndTime datetime,
+    StartTime datetime,
+    CardType nvarchar(100),
     Sub_BListNo int,
     Sub_RoomNo varchar(50),
     Sub_Man nvarchar(100),
@@ -627,16 +627,16 @@ CREATE TABLE TR_Car_Order_List (
 
 CREATE TABLE TR_CashOut_List (
     ListNo INTEGER PRIMARY KEY,
-    ItemValue float,
     CheckMan nvarchar(100),
+    TradeMan nvarchar(100),
     RoomNo varchar(50),
-    ItemType nvarchar(100),
-    CheckTime datetime,
     ItemState int,
     TradeTime datetime,
-    ItemText nvarchar(1000),
-    TradeMan nvarchar(100),
     BillDate datetime,
+    ItemText nvarchar(1000),
+    ItemType nvarchar(100),
+    ItemValue float,
+    CheckTime datetime,
     Chain_No varchar(50),
     Chain_Name nvarchar(100)
 );
@@ -644,12 +644,12 @@ CREATE TABLE TR_CashOut_List (
 CREATE TABLE TR_CheckItem_List (
     ListNo INTEGER PRIMARY KEY,
     CheckMan nvarchar(100),
-    ItemID int,
-    CheckTime datetime,
-    TradeTime datetime,
-    ItemState int,
-    ItemText nvarchar(1000),
     TradeMan nvarchar(100),
+    ItemID int,
+    ItemState int,
+    TradeTime datetime,
+    CheckTime datetime,
+    ItemText nvarchar(1000),
     CheckText nvarchar(1000),
     Chain_No varchar(50),
     Chain_Name nvarchar(100)
@@ -693,8 +693,7 @@ CREATE TABLE TR_Consume_List (
     VBListNo int,
     MBillNo varchar(50),
     RoomBar int,
-    SBillNo varchar(50),
-    ASCORDER nvarchar(100)
+    SBillNo varchar(50)
 );
 
 CREATE TABLE TR_Consume_TransList (
@@ -730,10 +729,10 @@ CREATE TABLE TR_Custom_Dubt_List (
     Remarks nvarchar(1000),
     DepartName nvarchar(100),
     OTAOrderNo varchar(50),
+    AppTypeID int,
     ManName nvarchar(100),
     DoType nvarchar(100),
     InvoiceTime datetime,
-    AppTypeID int,
     PayOtherListNo int,
     Sub_No varchar(50),
     PayUpListNo float
@@ -766,15 +765,15 @@ CREATE TABLE TR_Custom_Inform (
     LinkManAddress nvarchar(1000),
     LinkManLike nvarchar(100),
     LinkManJH nvarchar(100),
-    HangPswd varchar(50),
     TradeMan nvarchar(100),
-    LinkManDuty nvarchar(100),
     AgreeDate datetime,
-    LinkManDepart nvarchar(100),
     LinkManIDType nvarchar(100),
+    TradeTime datetime,
+    LinkManDepart nvarchar(100),
     LinkManSex varchar(50),
     LinkManBorth datetime,
-    TradeTime datetime
+    HangPswd varchar(50),
+    LinkManDuty nvarchar(100)
 );
 
 CREATE TABLE TR_Custom_RoomType_List (
@@ -786,15 +785,15 @@ CREATE TABLE TR_Custom_RoomType_List (
 
 CREATE TABLE TR_Goods_Check (
     ListNo INTEGER PRIMARY KEY,
-    GetOutMan nvarchar(100),
-    GoodsNo varchar(50),
+    GetOutTime datetime,
     TradeMan nvarchar(100),
     RoomNo varchar(50),
-    GetOutTime datetime,
-    TradeTime datetime,
     GuestName nvarchar(100),
-    Remarks nvarchar(1000),
     GetOutFlag int,
+    TradeTime datetime,
+    GetOutMan nvarchar(100),
+    Remarks nvarchar(1000),
+    GoodsNo varchar(50),
     Chain_No varchar(50)
 );
 
@@ -809,39 +808,39 @@ CREATE TABLE TR_His_Custom_Inform (
     His_Address nvarchar(1000),
     His_TelNo varchar(50),
     Remarks nvarchar(1000),
-    His_SumCount int,
-    His_SumRooms float,
-    His_Nation nvarchar(100),
+    His_Borth datetime,
     His_National nvarchar(100),
     His_SumValue float,
     TradeTime datetime,
+    His_Nation nvarchar(100),
+    His_SumRooms float,
+    His_SumCount int,
     His_IDType nvarchar(100),
-    His_Borth datetime,
-    His_Habit nvarchar(100),
+    His_Job nvarchar(100),
     His_Custom nvarchar(100),
     KP_BankNo varchar(50),
-    KP_Company nvarchar(100),
-    KP_BankName nvarchar(100),
-    His_Religion nvarchar(100),
-    Car_Color nvarchar(100),
-    His_Like nvarchar(100),
-    Car_No varchar(50),
     KP_TaxNo varchar(50),
-    His_Job nvarchar(100),
+    Car_Color nvarchar(100),
+    KP_BankName nvarchar(100),
+    Car_No varchar(50),
+    His_PostAdr nvarchar(100),
+    KP_Company nvarchar(100),
+    His_Religion nvarchar(100),
     KP_Remarks nvarchar(1000),
+    His_Habit nvarchar(100),
     Car_Type nvarchar(100),
-    His_PostAdr nvarchar(100)
+    His_Like nvarchar(100)
 );
 
 CREATE TABLE TR_His_Custom_Temp (
     ListNo INTEGER PRIMARY KEY,
     HListNo float,
     TypeID int,
-    ItemDay datetime,
-    Text2 nvarchar(1000),
     RoomNo varchar(50),
     Text1 nvarchar(1000),
+    Text2 nvarchar(1000),
     TradeTime datetime,
+    ItemDay datetime,
     TradeMan nvarchar(100)
 );
 
@@ -881,57 +880,57 @@ CREATE TABLE TR_LendOut_Item (
     LendCount float,
     ItemName nvarchar(100),
     Chain_No varchar(50),
+    ItemSpell varchar(50),
     ItemPrice float,
-    ItemValue float,
     FreeFlag int,
-    ItemSpell varchar(50)
+    ItemValue float
 );
 
 CREATE TABLE TR_LendOut_List (
     ListNo INTEGER PRIMARY KEY,
-    ItemPrice float,
-    ItemValue float,
-    ReturnTime datetime,
-    Custom_Name nvarchar(100),
     BListNo int,
-    FreeFlag int,
+    Custom_Name nvarchar(100),
+    ItemPrice float,
     ReturnMan nvarchar(100),
-    Room_No varchar(50),
-    LendOutState int,
-    LendOutCount int,
     Order_No varchar(50),
-    LendOutMan nvarchar(100),
-    Remarks nvarchar(1000),
-    ItemName nvarchar(100),
     LendOutTime datetime,
+    ReturnTime datetime,
+    Remarks nvarchar(1000),
+    FreeFlag int,
+    Room_No varchar(50),
+    LendOutMan nvarchar(100),
+    ItemValue float,
+    LendOutState int,
+    ItemName nvarchar(100),
+    LendOutCount int,
     Chain_No varchar(50),
     CBListNo int
 );
 
 CREATE TABLE TR_Lost_List (
     ListNo INTEGER PRIMARY KEY,
-    LostState int,
-    PickUpTime datetime,
-    LostName nvarchar(100),
-    PickUpMan nvarchar(100),
-    GetMan nvarchar(100),
-    PickUpComm nvarchar(1000),
-    TradeTime datetime,
     GetComm nvarchar(1000),
+    PickUpMan nvarchar(100),
     TradeMan nvarchar(100),
+    LostState int,
+    TradeTime datetime,
     GetTime datetime,
+    PickUpComm nvarchar(1000),
+    PickUpTime datetime,
+    GetMan nvarchar(100),
+    LostName nvarchar(100),
     Chain_No varchar(50)
 );
 
 CREATE TABLE TR_Maintain_List (
     ListNo INTEGER PRIMARY KEY,
+    TradeMan nvarchar(100),
+    RoomNo varchar(50),
+    TradeTime datetime,
+    Remarks nvarchar(1000),
+    DoType nvarchar(100),
     EndTime datetime,
     StartTime datetime,
-    RoomNo varchar(50),
-    Remarks nvarchar(1000),
-    TradeTime datetime,
-    DoType nvarchar(100),
-    TradeMan nvarchar(100),
     Chain_No varchar(50)
 );
 
@@ -947,14 +946,14 @@ CREATE TABLE TR_Message_List (
     MsgText nvarchar(1000),
     MsgState int,
     Chain_No varchar(50),
-    MsgEveryDay int,
-    MsgOkMan nvarchar(1000),
-    MsgType nvarchar(1000),
-    Room_No varchar(50),
-    MsgAutoTime datetime,
+    TradeMan nvarchar(100),
     TradeTime datetime,
+    MsgAutoTime datetime,
+    MsgOkMan nvarchar(1000),
     MsgAutoFlag int,
-    TradeMan nvarchar(100)
+    Room_No varchar(50),
+    MsgType nvarchar(1000),
+    MsgEveryDay int
 );
 
 CREATE TABLE TR_MobileParam (
@@ -987,8 +986,8 @@ CREATE TABLE TR_MoveTo_Bill (
     Check_Flag int,
     Trade_Man nvarchar(100),
     Item_Count float,
-    Item_Value float,
     Remarks nvarchar(1000),
+    Item_Value float,
     MadeTime datetime,
     Check_Man nvarchar(100),
     Check_Date datetime,
@@ -999,15 +998,15 @@ CREATE TABLE TR_MoveTo_Bill (
 CREATE TABLE TR_MoveTo_Bill_Item (
     List_No INTEGER PRIMARY KEY,
     Bill_No varchar(50),
-    Item_Unite nvarchar(100),
-    Item_No varchar(50),
-    Item_Name nvarchar(100),
     Item_Price float,
+    Item_Speci nvarchar(100),
+    Item_Value float,
+    Item_No varchar(50),
     Item_Count float,
+    Item_Unite nvarchar(100),
     Item_Type nvarchar(100),
     Item_Spell varchar(50),
-    Item_Value float,
-    Item_Speci nvarchar(100),
+    Item_Name nvarchar(100),
     Trade_Time datetime,
     Remarks nvarchar(1000)
 );
@@ -1030,8 +1029,8 @@ CREATE TABLE TR_Night_Rent_List (
     Chain_No varchar(50),
     TradeTime datetime,
     DoTypeID int,
-    UserName nvarchar(100),
-    CheckDate datetime
+    CheckDate datetime,
+    UserName nvarchar(100)
 );
 
 CREATE TABLE TR_OPC_LogList (
@@ -1080,7 +1079,7 @@ CREATE TABLE TR_Order_Inform (
     OTAOrderNo varchar(50),
     OTANoShow int,
     MadeMan nvarchar(100),
-    Lady_Count float,
+    Lady_Count int,
     Man_Count float,
     SalerName nvarchar(100),
     intGuaran int,
@@ -1126,45 +1125,45 @@ CREATE TABLE TR_Order_Room_List (
     room_type nvarchar(100),
     Sited_Days float,
     Man_TelNo varchar(50),
-    Man_AddressA nvarchar(1000),
+    Man_NationA nvarchar(100),
     Man_IDNoB nvarchar(100),
-    Remarks nvarchar(1000),
-    Man_To nvarchar(100),
-    Man_Reason nvarchar(100),
-    Man_BorthA datetime,
-    Man_IDTypeB nvarchar(100),
-    Man_NameB nvarchar(100),
-    Man_From varchar(50),
-    Man_Borth datetime,
-    Breakfast nvarchar(100),
-    Man_Nation nvarchar(100),
     Man_IDType nvarchar(100),
+    Man_IDTypeB nvarchar(100),
     Man_SexA varchar(50),
-    Man_BorthB datetime,
-    Man_TelNoB varchar(50),
-    Man_Address nvarchar(1000),
     Man_IDTypeA nvarchar(100),
     Man_Nationality nvarchar(100),
-    Man_IDNoA nvarchar(100),
-    Man_SexB varchar(50),
-    Man_Area nvarchar(100),
-    Man_NationA nvarchar(100),
     Man_TelNoA varchar(50),
-    Man_AddressB nvarchar(1000),
+    Man_NameA nvarchar(100),
     Man_Company nvarchar(100),
     Man_NationB nvarchar(100),
-    Man_NameA nvarchar(100),
+    Man_SexB varchar(50),
+    Man_From varchar(50),
+    Man_BorthB datetime,
+    Man_TelNoB varchar(50),
+    Man_IDNoA nvarchar(100),
+    Man_To nvarchar(100),
+    Man_BorthA datetime,
+    Remarks nvarchar(1000),
+    Man_Address nvarchar(1000),
+    Man_NameB nvarchar(100),
+    Breakfast nvarchar(100),
+    Man_AddressA nvarchar(1000),
+    Man_Reason nvarchar(100),
+    Man_Area nvarchar(100),
+    Man_Nation nvarchar(100),
+    Man_Borth datetime,
+    Man_AddressB nvarchar(1000),
     RateName nvarchar(100),
     Comp_No varchar(50),
     RZDelayHour nvarchar(100),
     ZDDelayHour nvarchar(100),
     TimeID datetime,
     TradeMan nvarchar(100),
-    Room_Service float,
-    Room_Price float,
-    Room_PriceS float,
     Room_BedCount int,
     Room_PriceT float,
+    Room_Service float,
+    Room_PriceS float,
+    Room_Price float,
     Room_OldState float,
     DefCancel_Time datetime,
     HadNightCheck int,
@@ -1213,9 +1212,9 @@ CREATE TABLE TR_PayOther_List (
     CheckTime datetime,
     CheckMan nvarchar(100),
     TradeTime datetime,
-    StartTime datetime,
     TradeMan nvarchar(100),
-    Remarks nvarchar(1000)
+    Remarks nvarchar(1000),
+    StartTime datetime
 );
 
 CREATE TABLE TR_PayUp_List (
@@ -1246,18 +1245,18 @@ CREATE TABLE TR_PayUp_List (
     CheckFlag int,
     CheckTime datetime,
     CheckMan nvarchar(100),
-    StartTime datetime,
+    PayUp_WX float,
+    PayUp_VIP float,
+    PayUp_Credit float,
+    PayUp_Other float,
     PayUp_ALI float,
     FreqName nvarchar(100),
-    Remarks nvarchar(1000),
-    PayUp_Credit float,
-    PayUp_Cash float,
-    PayUp_WX float,
     PayUp_Ticket float,
-    PayUp_SM float,
+    Remarks nvarchar(1000),
     PayUp_Hang float,
-    PayUp_VIP float,
-    PayUp_Other float
+    PayUp_SM float,
+    PayUp_Cash float,
+    StartTime datetime
 );
 
 CREATE TABLE TR_ReckonBack_List (
@@ -1273,21 +1272,21 @@ CREATE TABLE TR_RepHotelCustomSource (
     HotelDate datetime,
     Chain_No varchar(50),
     TypeID int,
-    CZRateVal float,
-    CZCountY int,
-    AVPriceM float,
+    AVPriceY float,
     RoomPrice float,
-    RevPer nvarchar(100),
-    CZRateValM float,
-    CZCount int,
+    CZCountM int,
+    RevPerM nvarchar(100),
     RoomCount int,
+    CZCountY int,
     RevPerY nvarchar(100),
     CZRateValY float,
-    AVPrice float,
-    CZCountM int,
-    AVPriceY float,
-    RevPerM nvarchar(100),
-    ItemName nvarchar(100)
+    CZCount int,
+    CZRateVal float,
+    RevPer nvarchar(100),
+    CZRateValM float,
+    AVPriceM float,
+    ItemName nvarchar(100),
+    AVPrice float
 );
 
 CREATE TABLE TR_Rephoteldaylist (
@@ -1319,11 +1318,11 @@ CREATE TABLE TR_Rephoteldaylist (
     MainName nvarchar(100),
     ManNameA nvarchar(100),
     ManNameB nvarchar(100),
-    CustomSex varchar(50),
-    SelectRoomTime datetime,
-    Man_Count int,
     BListNo int,
+    SelectRoomTime datetime,
     Cancel_Date datetime,
+    CustomSex varchar(50),
+    Man_Count int,
     MadeMan nvarchar(100)
 );
 
@@ -1337,8 +1336,8 @@ CREATE TABLE TR_RepHotelDayReport (
     Chain_No varchar(50),
     MonthValB nvarchar(100),
     LMonthVal float,
-    MonthVal float,
     LYearVal float,
+    MonthVal float,
     ItemName nvarchar(100)
 );
 
@@ -1366,10 +1365,10 @@ CREATE TABLE TR_RepNightSitedList (
     Room_Type nvarchar(100),
     CustomName nvarchar(100),
     CustomIDNo varchar(50),
-    RoomPrice float,
     BListNo int,
-    Cancel_Date datetime,
-    SelectRoomTime datetime
+    RoomPrice float,
+    SelectRoomTime datetime,
+    Cancel_Date datetime
 );
 
 CREATE TABLE TR_Room_BreakFast_List (
@@ -1394,12 +1393,12 @@ CREATE TABLE TR_Room_Fault_List (
     Room_No varchar(50),
     BillState int,
     Chain_No varchar(50),
-    StartTime datetime,
-    EndTime datetime,
+    TradeMan nvarchar(100),
+    TradeTime datetime,
     OldRoomState int,
     Remarks nvarchar(1000),
-    TradeTime datetime,
-    TradeMan nvarchar(100),
+    EndTime datetime,
+    StartTime datetime,
     Room_Type nvarchar(100)
 );
 
@@ -1513,8 +1512,8 @@ CREATE TABLE TR_Room_State_List (
     Room_Type nvarchar(100),
     Remarks nvarchar(1000),
     StateOld int,
-    StateNew int,
     TradeMan nvarchar(100),
+    StateNew int,
     ClearValue float
 );
 
@@ -1628,17 +1627,17 @@ CREATE TABLE TR_RoomInvoice_List (
     Chain_No varchar(50),
     Inv_SumVal float,
     BListNo int,
-    Inv_No varchar(50),
-    Inv_AddVal float,
-    RoomNo varchar(50),
-    ManName nvarchar(100),
-    Inv_Rate float,
-    TradeTime datetime,
-    Inv_FactVal float,
-    Inv_RateVal float,
-    TradeMan nvarchar(100),
-    Inv_Type int,
     Inv_Name nvarchar(100),
+    TradeMan nvarchar(100),
+    RoomNo varchar(50),
+    Inv_FactVal float,
+    TradeTime datetime,
+    Inv_RateVal float,
+    ManName nvarchar(100),
+    Inv_AddVal float,
+    Inv_Type int,
+    Inv_Rate float,
+    Inv_No varchar(50),
     CheckInTime datetime,
     Remarks nvarchar(1000),
     CheckOutTime datetime
@@ -1762,9 +1761,9 @@ CREATE TABLE TR_Vouchers_Type (
     Item_Days int,
     Chain_No varchar(50),
     Item_Type nvarchar(100),
-    Time2 datetime,
     Time1 datetime,
     Remarks nvarchar(1000),
+    Time2 datetime,
     IsWeb int
 );
 
@@ -1798,9 +1797,9 @@ CREATE TABLE User_Group (
     Chain_No varchar(50),
     RoomRate1 float,
     RoomRate2 float,
-    ReportDays float,
+    ReportDays int,
     CashCheckMax float,
-    ReSitedDays float,
+    ReSitedDays int,
     Group_Name nvarchar(100),
     Chain_Name nvarchar(100),
     App_ID int
@@ -1981,19 +1980,19 @@ CREATE TABLE Web_SMS_Modul (
 
 CREATE TABLE WX_Bill_Inform (
     Bill_No varchar(50),
-    Sub_No varchar(50),
-    ItemCount int,
-    ItemValue float,
-    BillState int,
     SendOutMan nvarchar(100),
     FinishTime datetime,
-    FinishMan nvarchar(100),
-    ReceiveTel varchar(50),
-    ReceiveAddr nvarchar(100),
-    SendOutTime datetime,
-    PayForTime datetime,
     PayForType nvarchar(100),
+    Sub_No varchar(50),
     ReceiveMan nvarchar(100),
+    BillState int,
+    FinishMan nvarchar(100),
+    PayForTime datetime,
+    ItemCount int,
+    SendOutTime datetime,
+    ReceiveAddr nvarchar(100),
+    ReceiveTel varchar(50),
+    ItemValue float,
     DListNo int,
     TradeTime datetime
 );
@@ -2034,8 +2033,8 @@ CREATE TABLE WX_Seckill_Main (
     ListNo INTEGER PRIMARY KEY,
     TradeTime datetime,
     TitleText nvarchar(1000),
-    StartTime datetime,
     EndTime datetime,
+    StartTime datetime,
     StateID int
 );
 
