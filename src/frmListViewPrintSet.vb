@@ -171,16 +171,27 @@ err_:
         Dim strText As String
 
         m_intPage = m_intPage + 1
+        ' Work in 1/100 inch through points: the same on .NET, and Mono's printer graphics (one
+        ' object for all pages) place text right only so. Heights are taken at 100 dpi.
+        g.PageUnit = GraphicsUnit.Point
+        g.ResetTransform()
+        g.ScaleTransform(0.72!, 0.72!)
         Using fntTitle As New Font(strFamily, 16, FontStyle.Bold), fntText As New Font(strFamily, 9)
-            sngBottom = rcPage.Bottom - fntText.GetHeight(g) - 4
+            sngBottom = rcPage.Bottom - fntText.GetHeight(100) - 4
             Using sf As New StringFormat
                 sf.Alignment = StringAlignment.Center
-                g.DrawString("第 " & m_intPage & " 页", fntText, Brushes.Black, New RectangleF(rcPage.Left, sngBottom + 4, rcPage.Width, fntText.GetHeight(g) + 2), sf)
+                g.DrawString("第 " & m_intPage & " 页", fntText, Brushes.Black, New RectangleF(rcPage.Left, sngBottom + 4, rcPage.Width, fntText.GetHeight(100) + 2), sf)
                 If m_intPage = 1 Then
-                    g.DrawString(m_strReportTitle, fntTitle, Brushes.Black, New RectangleF(rcPage.Left, sngY, rcPage.Width, fntTitle.GetHeight(g) + 2), sf)
-                    sngY = sngY + fntTitle.GetHeight(g) + 6
+                    g.DrawString(m_strReportTitle, fntTitle, Brushes.Black, New RectangleF(rcPage.Left, sngY, rcPage.Width, fntTitle.GetHeight(100) + 2), sf)
+                    sngY = sngY + fntTitle.GetHeight(100) + 6
                     If Len(m_strReportSubTitle) > 0 Then
-                        Dim szSub As SizeF = g.MeasureString(m_strReportSubTitle, fntText, rcPage.Width)
+                        Dim szSub As SizeF
+                        Using bmp As New Bitmap(1, 1)
+                            bmp.SetResolution(100, 100)
+                            Using gMeasure As Graphics = Graphics.FromImage(bmp)
+                                szSub = gMeasure.MeasureString(m_strReportSubTitle, fntText, rcPage.Width)
+                            End Using
+                        End Using
                         g.DrawString(m_strReportSubTitle, fntText, Brushes.Black, New RectangleF(rcPage.Left, sngY, rcPage.Width, szSub.Height + 2))
                         sngY = sngY + szSub.Height + 6
                     End If
@@ -204,7 +215,7 @@ err_:
                 If m_objFits(m_intList) And sngTotal > 0 Then sngScale = rcPage.Width / sngTotal
                 Using fntCell As New Font(strFamily, Math.Max(5.0!, 9.0! * Math.Min(1.0!, sngScale))), _
                       fntHead As New Font(strFamily, Math.Max(5.0!, 9.0! * Math.Min(1.0!, sngScale)), FontStyle.Bold)
-                    sngRowH = fntCell.GetHeight(g) + 6
+                    sngRowH = fntCell.GetHeight(100) + 6
                     If m_intRow = 0 And m_intList > 0 Then sngY = sngY + sngRowH / 2
                     If sngY + sngRowH * 2 > sngBottom And sngY > rcPage.Top Then
                         e.HasMorePages = True
