@@ -25,7 +25,6 @@ Public Class GXIFUpdateSqlToWebPhotoRequest
     
     Public Sub New()
         MyBase.New
-        Me.OnOpening()
     End Sub
     
     Public Sub New(ByVal p_strAuthID As String, ByVal p_strSql As String, ByVal p_bytBuf() As Byte)
@@ -74,6 +73,7 @@ Public Class ZennoLioSoapClient
     ''' </summary>
     Public Sub New()
         MyBase.New
+        Me.OnOpening()
     End Sub
     
     Public Sub New(ByVal endpointConfigurationName As String)
