@@ -73,6 +73,7 @@ Public Class ZennoLioSoapClient
     ''' </summary>
     Public Sub New()
         MyBase.New
+        Me.OnOpening()
     End Sub
     
     Public Sub New(ByVal endpointConfigurationName As String)
