@@ -2,6 +2,8 @@
 ' returned, pre-authorisation against the payment stand-in (answers unpaid), paying with a member
 ' card, and the cashier hand-in and shift hand-over figures. Each dialog is opened with the fields
 ' its caller in the program sets, driven through its buttons, and checked in the data it wrote.
+Imports System.Linq
+
 Public Class PartBTests
 
     Private Shared m_intSeq As Integer = 0
