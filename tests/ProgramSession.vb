@@ -57,10 +57,8 @@ Public Module ProgramSession
     Private Sub m_tmrAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_tmrAnswer.Tick
         For Each frm As Form In Application.OpenForms
             If frm.Modal AndAlso frm.GetType().Name.Contains("MessageBox") Then
-                Dim strText As String = ""
-                For Each ctl As Control In frm.Controls
-                    strText &= ctl.Text & " "
-                Next
+                Dim objField = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim strText As String = If(objField Is Nothing, "", CStr(objField.GetValue(frm)))
                 Messages.Add(frm.Text & ": " & strText.Trim())
                 frm.DialogResult = MessageAnswer
                 frm.Close()
