@@ -21,14 +21,14 @@ Public Module ProgramSession
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         m_frmMain = New frmMain
         main_Form = m_frmMain
-        m_frmMain.IsMdiContainer = True
-        m_frmMain.Show()
+        m_frmMain.CreateControl()
     End Sub
 
     ''' <summary>Fills frmLogin as a person does and presses its OK button.</summary>
     Public Function Login(ByVal strUser As String, ByVal strPassword As String) As Boolean
         Dim frm As New frmLogin
         frm.Show()
+        Messages.Clear()
         Pump(Function() frm.ComboBox2.Enabled OrElse Messages.Count > 0)
         frm.ComboBox2.Text = strUser
         frm.TextBox1.Text = strPassword
