@@ -57,7 +57,7 @@ Namespace GXIFServer
             "DISTINCT", "TOP", "ASC", "DESC", "EXISTS", "IF", "BEGIN", "LIMIT", "EXCEPT", "INTERSECT", "ESCAPE"}
 
         Private Shared ReadOnly s_statementStarts As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-            "SELECT", "INSERT", "UPDATE", "DELETE", "IF", "ELSE", "BEGIN", "END", "CREATE", "DROP", "ALTER"}
+            "SELECT", "INSERT", "UPDATE", "DELETE", "IF", "ELSE", "BEGIN", "END", "CREATE", "DROP", "ALTER", "EXEC", "EXECUTE"}
 
 #Region "Tokens"
         Public Shared Function RenderList(ByVal p_items As List(Of SqlNode)) As String

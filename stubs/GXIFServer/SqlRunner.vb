@@ -13,14 +13,17 @@ Namespace GXIFServer
 
         Private ReadOnly m_conn As SqliteConnection
         Private ReadOnly m_rewriter As New SqlRewriter
+        Private ReadOnly m_procs As SqlProcedures
 
         Public Sub New(ByVal p_dbFile As String, ByVal p_schemaFile As String)
             Dim isNew As Boolean = Not File.Exists(p_dbFile)
             If isNew AndAlso Not File.Exists(p_schemaFile) Then
                 Throw New FileNotFoundException("schema not found: " & p_schemaFile)
             End If
+            SqlProcedures.RegisterFunctions()
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
             m_conn.Open()
+            m_procs = New SqlProcedures(m_conn, m_rewriter)
             If isNew Then
                 Try
                     Console.WriteLine("creating " & p_dbFile & " from " & p_schemaFile)
@@ -138,6 +141,13 @@ Namespace GXIFServer
                 Case Else
                     r_k += 1
                     If Not p_run Then Return
+                    ' stored procedures; table-valued functions in FROM
+                    If FirstWord(stmt) = "EXEC" OrElse FirstWord(stmt) = "EXECUTE" Then
+                        m_procs.Execute(stmt, p_tr, p_result)
+                        Return
+                    End If
+                    m_procs.CurrentTr = p_tr
+                    m_procs.ExpandTableFunctions(stmt, p_tr)
                     Dim sql As String = m_rewriter.RewriteStatement(stmt)
                     If sql = "" Then Return
                     Using cmd As New SqliteCommand(sql, m_conn, p_tr)
