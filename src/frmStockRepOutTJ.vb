@@ -12,6 +12,7 @@ Public Class frmStockRepOutTJ
     ''' Server time read at load. The default date range is built from it, not from the local clock.
     ''' </summary>
     Dim m_datServerTime As Date
+    Dim ErrInfo As String
 
     Private Function SqlText(ByVal strText As String) As String
         ' Doubles each single quote so the value can sit inside a quoted SQL string literal: ab'c
