@@ -1,0 +1,136 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmStockCompanySel
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.LabelX1 = New DevComponents.DotNetBar.LabelX()
+        Me.TextBox1 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.ListView1 = New System.Windows.Forms.ListView()
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX()
+        Me.ListView1Col0 = New System.Windows.Forms.ColumnHeader()
+        Me.ListView1Col1 = New System.Windows.Forms.ColumnHeader()
+        Me.ListView1Col2 = New System.Windows.Forms.ColumnHeader()
+        Me.SuspendLayout()
+        '
+        'LabelX1
+        '
+        Me.LabelX1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LabelX1.Location = New System.Drawing.Point(12, 12)
+        Me.LabelX1.Name = "LabelX1"
+        Me.LabelX1.Size = New System.Drawing.Size(60, 20)
+        Me.LabelX1.TabIndex = 0
+        Me.LabelX1.Text = "查找:"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TextBox1.Location = New System.Drawing.Point(70, 10)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(260, 23)
+        Me.TextBox1.TabIndex = 1
+        '
+        'ListView1
+        '
+        Me.ListView1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.ListView1.Location = New System.Drawing.Point(12, 42)
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(436, 320)
+        Me.ListView1.TabIndex = 2
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.HideSelection = False
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ListView1Col0, Me.ListView1Col1, Me.ListView1Col2})
+        Me.ListView1Col0.Text = "编号"
+        Me.ListView1Col0.Width = 100
+        Me.ListView1Col1.Text = "供应商名称"
+        Me.ListView1Col1.Width = 200
+        Me.ListView1Col2.Text = "联系人"
+        Me.ListView1Col2.Width = 110
+        '
+        'Button1
+        '
+        Me.Button1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Button1.Location = New System.Drawing.Point(150, 375)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(80, 30)
+        Me.Button1.TabIndex = 3
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button1.Text = "确定"
+        '
+        'Button3
+        '
+        Me.Button3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Button3.Location = New System.Drawing.Point(240, 375)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(80, 30)
+        Me.Button3.TabIndex = 4
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button3.Text = "清除"
+        '
+        'Button2
+        '
+        Me.Button2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Button2.Location = New System.Drawing.Point(330, 375)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(80, 30)
+        Me.Button2.TabIndex = 5
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button2.Text = "取消"
+        '
+        'frmStockCompanySel
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(460, 420)
+        Me.Controls.Add(Me.LabelX1)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button2)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmStockCompanySel"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "选择供应商"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ListView1Col0 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView1Col1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView1Col2 As System.Windows.Forms.ColumnHeader
+End Class
