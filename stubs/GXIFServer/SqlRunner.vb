@@ -20,7 +20,9 @@ Namespace GXIFServer
                 Throw New FileNotFoundException("schema not found: " & p_schemaFile)
             End If
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
+            SqliteFunction.RegisterFunction(GetType(TR_GetNewSTOrderNo))
             m_conn.Open()
+            TR_GetNewSTOrderNo.Connection = m_conn
             If isNew Then
                 Try
                     Console.WriteLine("creating " & p_dbFile & " from " & p_schemaFile)
