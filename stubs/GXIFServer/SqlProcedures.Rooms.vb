@@ -66,7 +66,7 @@ Namespace GXIFServer
         ''' <summary>Registers the scalar functions; the connections opened after this call have them.</summary>
         Public Shared Sub RegisterFunctions()
             For Each t As Type In GetType(SqlProcedures).Assembly.GetTypes()
-                If t.IsSubclassOf(GetType(SqliteFunction)) AndAlso t.GetCustomAttributes(GetType(SqliteFunctionAttribute), False).Length > 0 Then
+                If t.Name.StartsWith("Fn") AndAlso t.IsSubclassOf(GetType(SqliteFunction)) AndAlso t.GetCustomAttributes(GetType(SqliteFunctionAttribute), False).Length > 0 Then
                     SqliteFunction.RegisterFunction(t)
                 End If
             Next

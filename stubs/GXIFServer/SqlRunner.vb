@@ -22,8 +22,10 @@ Namespace GXIFServer
             End If
             SqlProcedures.RegisterFunctions()
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
+            SqliteFunction.RegisterFunction(GetType(TR_GetNewSTOrderNo))
             m_conn.Open()
             m_procs = New SqlProcedures(m_conn, m_rewriter)
+            TR_GetNewSTOrderNo.Connection = m_conn
             If isNew Then
                 Try
                     Console.WriteLine("creating " & p_dbFile & " from " & p_schemaFile)
