@@ -293,6 +293,7 @@ Namespace GXIFServer
         ''' <summary>The procedures and functions written so far (SqlProcedures.*.vb).</summary>
         Private Sub RegisterAll()
             RegisterRoomState()
+            RegisterOrders()
         End Sub
 
     End Class
