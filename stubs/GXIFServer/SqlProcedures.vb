@@ -294,6 +294,7 @@ Namespace GXIFServer
         Private Sub RegisterAll()
             RegisterRoomState()
             RegisterOrders()
+            RegisterHandOver()
         End Sub
 
     End Class
