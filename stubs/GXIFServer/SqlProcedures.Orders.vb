@@ -26,6 +26,8 @@ Namespace GXIFServer
             Proc("TR_ChangeRoomSave", "ChainNo,BListNo,TradeMan,NewRoomNo,NewPrice,Remarks", AddressOf ChangeRoomSave)
             Proc("TR_ConsumeDelete", "CBListNo,TradeMan,DelFlag,Remarks", AddressOf ConsumeDelete)
             Proc("TR_ConsumeStrike", "CBListNo,TradeMan,Remarks", AddressOf ConsumeStrike)
+            Proc("TR_OrderItemReckon", "NewOrderNo,CBListNos", AddressOf OrderItemReckon)
+            Proc("TR_SaveHangPayFor", "ChainNo,OrderNo,ConsumeListNo,PayFor,TradeMan,CListNo,Remarks,ManName", AddressOf SaveHangPayFor)
             Proc("TR_CustomSavePayFor", "ChainNo,CListNo,PayFor,FreeValue,PayForType,TradeMan,ClearFlag,Remarks,OrderNo,DepartName", AddressOf CustomSavePayFor)
         End Sub
 
@@ -208,6 +210,27 @@ Namespace GXIFServer
             c.Run("UPDATE TR_Consume_List SET StrikeListNo=@NewListNo WHERE ListNo=@CBListNo")
             c.SetArg("LogText", "冲账:" & Convert.ToString(t.Rows(0)("Room_No")).Trim() & "," & Convert.ToString(t.Rows(0)("Item_Name")).Trim() & "," & c.Str("Remarks"))
             c.Run("INSERT INTO TR_Strike_List(TradeTime,TradeMan,Remarks,Order_No,DelFlag) VALUES(" & c_strNow & ",@TradeMan,@LogText,@OrderNo,0)")
+        End Sub
+
+        ' TR_OrderItemReckon neworder,'1,2,3': the charges listed move to the (temporary) order
+        ' that settles them apart.
+        Private Shared Sub OrderItemReckon(ByVal c As ProcCall)
+            For Each part As String In c.Str("CBListNos").Split(","c)
+                Dim n As Long
+                If Not Long.TryParse(part.Trim(), n) Then Continue For
+                c.SetArg("CBListNo", n)
+                c.Run("UPDATE TR_Consume_List SET Order_No=@NewOrderNo WHERE ListNo=@CBListNo AND ifnull(CheckOk,0)=0")
+            Next
+        End Sub
+
+        ' TR_SaveHangPayFor chain,order,consumelistno,value,trademan,clistno,remarks,manname: the
+        ' amount paid by charging it to an agreement customer (DoType 0, 挂账) in
+        ' TR_Custom_Dubt_List; a second call for the same payment line changes its row.
+        Private Shared Sub SaveHangPayFor(ByVal c As ProcCall)
+            If c.Run("UPDATE TR_Custom_Dubt_List SET PayForValue=@PayFor,CustomListNo=@CListNo,TradeMan=@TradeMan,Remarks=@Remarks,ManName=@ManName" &
+                     " WHERE OrderNo=@OrderNo AND ConsumeListNo=@ConsumeListNo AND DoType=0 AND ifnull(HangState,0)=0") > 0 Then Return
+            c.Run("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,ConsumeListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks,OrderNo,ManName,DepartName,InvoiceFlag,PayOtherListNo,PayUpListNo,AppTypeID)" &
+                  " VALUES(" & c_strNow & ",@ChainNo,@CListNo,@ConsumeListNo,@PayFor,0,'挂账',@TradeMan,0,0,0,@Remarks,@OrderNo,@ManName,'客房',0,0,0,0)")
         End Sub
 
         ' TR_CustomSavePayFor chain,clistno,payfor,free,paytype,trademan,clearflag,remarks,order,
