@@ -295,6 +295,7 @@ Namespace GXIFServer
             RegisterRoomState()
             RegisterOrders()
             RegisterHandOver()
+            RegisterBook()
         End Sub
 
     End Class
