@@ -296,6 +296,7 @@ Namespace GXIFServer
             RegisterOrders()
             RegisterHandOver()
             RegisterBook()
+            RegisterReports()
         End Sub
 
     End Class
