@@ -297,6 +297,7 @@ Namespace GXIFServer
             RegisterHandOver()
             RegisterBook()
             RegisterReports()
+            RegisterNight()
         End Sub
 
     End Class
