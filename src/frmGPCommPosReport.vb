@@ -39,7 +39,7 @@ Partial Public Class frmGPCommPosReport
     ''' </summary>
     Private m_datServerTime As Date
 
-    Private Sub frmGPCommPosReport_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmGPCommPosReport_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Errors are swallowed so that disposing the data set can never stop the form from
         ' closing.
         On Error GoTo Error_lngProc
@@ -53,8 +53,10 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub frmGPCommPosReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmGPCommPosReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormIcon(Me)
+        ReDim m_blnHaveRef(9)
+        m_strSelChainNo = Trim(main_ParamList.m_strCurrentChainNo)
         ' Indexes 0 through 9 are written, so the array must already hold at least ten elements
         ' when the form loads.
         m_blnHaveRef(0) = False
@@ -84,7 +86,7 @@ Error_lngProc:
         m_blnIsFristRef = False
     End Sub
 
-    Private Sub frmGPCommPosReport_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGPCommPosReport_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ReSizeForm()
     End Sub
 
@@ -143,7 +145,7 @@ Error_lngProc:
 
     End Sub
 
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo Error_lngProc
         ' Sort errors are discarded and never shown to the user.
         ListViewSetOrder(ListView1, e.Column)
@@ -159,7 +161,7 @@ Error_lngProc:
 Error_lngProc:
         Err.Clear()
     End Sub
-    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
         On Error GoTo Error_lngProc
         ListViewSetOrder(ListView3, e.Column)
         Exit Sub
@@ -198,7 +200,7 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub ListView10_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView10_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView10.ColumnClick
         On Error GoTo Error_lngProc
         ListViewSetOrder(ListView10, e.Column)
         Exit Sub
@@ -287,7 +289,7 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel7_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel7_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel7.Resize
         On Error GoTo Error_lngProc
         GroupBox8.Width = SuperTabControlPanel7.Width - GroupBox8.Left
         GroupBox8.Height = SuperTabControlPanel7.Height - GroupBox8.Top
@@ -298,7 +300,7 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel8_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel8_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel8.Resize
         On Error GoTo Error_lngProc
         GroupBox9.Width = SuperTabControlPanel8.Width - GroupBox9.Left
         GroupBox9.Height = SuperTabControlPanel8.Height - GroupBox9.Top
@@ -309,7 +311,7 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel9_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel9_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel9.Resize
         On Error GoTo Error_lngProc
         GroupBox10.Width = SuperTabControlPanel9.Width - GroupBox10.Left
         GroupBox10.Height = SuperTabControlPanel9.Height - GroupBox10.Top
@@ -320,7 +322,7 @@ Error_lngProc:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel10_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel10_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel10.Resize
         On Error GoTo Error_lngProc
         GroupBox11.Width = SuperTabControlPanel10.Width - GroupBox11.Left
         GroupBox11.Height = SuperTabControlPanel10.Height - GroupBox11.Top

@@ -429,7 +429,7 @@ Err_:
 #End Region
 
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         On Error GoTo Err_
 
         ' Every flag is cleared so the other tabs reload with the new dates when next shown. Only
@@ -476,7 +476,7 @@ Err_:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX3_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX3_Click(sender As Object, e As EventArgs) Handles ButtonX3.Click
         Me.Close()
     End Sub
 
@@ -484,7 +484,7 @@ Err_:
     ''' Tabs load on first view: a tab is queried only the first time it is shown after the flags
     ''' were cleared.
     ''' </summary>
-    Private Sub SuperTabControl1_SelectedTabChanged(sender As Object, e As SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub SuperTabControl1_SelectedTabChanged(sender As Object, e As SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
         On Error GoTo Err_
 
         If m_blnIsFristRef Then
@@ -548,7 +548,7 @@ Err_:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX2_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX2_Click(sender As Object, e As EventArgs) Handles ButtonX2.Click
         On Error GoTo Err_
 
         Dim objFrmListViewPrintSet As New frmListViewPrintSet

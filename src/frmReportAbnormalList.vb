@@ -54,6 +54,8 @@ Partial Public Class frmReportAbnormalList
     Friend WithEvents ListView3 As HotelRoomT6.ListViewDoubleBuffered
     Friend WithEvents ListView6 As HotelRoomT6.ListViewDoubleBuffered
 
+    Private m_datServerTime As Date
+
     Private Sub frmReportAbnormalList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Any error during load is cleared silently, and every step after the failing line is
