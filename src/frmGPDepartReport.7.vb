@@ -471,7 +471,7 @@ ErrorHandler:
     ''' All ten tabs are marked stale so each one reloads with the current filters when it is next
     ''' selected. Only the visible tab is loaded now.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         On Error GoTo ErrorHandler
 
         m_blnHaveRef(0) = False : m_blnHaveRef(1) = False
@@ -518,7 +518,7 @@ ErrorHandler:
     ''
     ''  在第一次初始化的时候不执行
     ''
-    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
         On Error GoTo ErrorHandler
         ' While m_blnIsFristRef is True, tab changes load nothing.
         If m_blnIsFristRef Then Exit Sub

@@ -27,7 +27,7 @@ Partial Public Class frmGPDepartReport
     ''' A sort failure is cleared here, so the click is ignored and the list keeps its previous
     ''' order.
     ''' </summary>
-    Private Sub ListView8_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView8_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView8.ColumnClick
         On Error GoTo err_
         Call ListViewSetOrder(ListView8, e.Column)
         Exit Sub
@@ -35,7 +35,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub ListView9_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView9_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView9.ColumnClick
         On Error GoTo err_
         Call ListViewSetOrder(ListView9, e.Column)
         Exit Sub
@@ -43,7 +43,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub ListView10_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView10_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView10.ColumnClick
 
         On Error GoTo err_
         Call ListViewSetOrder(ListView10, e.Column)
@@ -117,7 +117,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel4.Resize
 
         On Error GoTo err_
         GroupBox5.Width = SuperTabControlPanel4.Width - GroupBox5.Left
@@ -156,7 +156,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel7_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel7_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel7.Resize
         On Error GoTo err_
         GroupBox8.Width = SuperTabControlPanel7.Width - GroupBox8.Left
         GroupBox8.Height = SuperTabControlPanel7.Height - GroupBox8.Top
@@ -182,7 +182,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel9_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel9_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel9.Resize
 
         On Error GoTo err_
         GroupBox10.Width = SuperTabControlPanel9.Width - GroupBox10.Left
@@ -195,7 +195,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel10_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel10_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel10.Resize
 
         On Error GoTo err_
         GroupBox11.Width = SuperTabControlPanel10.Width - GroupBox11.Left
