@@ -66,7 +66,7 @@ Error_lngProc:
         On Error GoTo Error_lngProc
         SetDepartFilter()
         FillBillReckonList(ListView2, "GXIFM_Meal_Bill", "GXIFM_Reckon_List", "Reckoning_Date", DateTime1.Value, DateTime2.Value, m_strSelChainNo, "Depart_Name", m_strDepartName, _
-            New String() {"Bill_No", "Table_No", "Meal_Type", "Open_Date", "Reckoning_Date", "Custom_Count", "Consum_Sum", "Consum_Server", "Consum_Total", "Consum_Rate", "Consum_Due", "AllBillRate", "Consum_Fact", "ReckonMan", "#PAY", "Depart_Name", "Chain_No"})
+            New String() {"Bill_No", "Table_No", "Meal_Type", "Open_Date", "Reckoning_Date", "Custom_Count", "Consum_Sum", "Consum_Server", "Consum_Total", "Consum_Rate", "Consum_Due", "AllBillRate", "Consum_Fact", "Reckoning_Man", "#PAY", "Depart_Name", "Chain_No"})
         m_blnHaveRef(1) = True
         Exit Sub
 Error_lngProc:

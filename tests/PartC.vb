@@ -1,0 +1,148 @@
+' Part C: management reports. The outlets' bill tables are written here with SQL, as the outlets'
+' own systems write them; the reports are opened from frmMain's menu.
+Public Class PartCTests
+
+    Private Shared Function Sql(ByVal p_strSql As String) As DataTable
+        Dim ds As DataSet = GetDateSet(p_strSql, False, False)
+        Assert.NotNull(ds)
+        Return ds.Tables(0)
+    End Function
+
+    Private Shared Function Cells(ByVal p_lv As ListView, ByVal p_strFirst As String) As String()
+        For Each lvi As ListViewItem In p_lv.Items
+            If lvi.Text = p_strFirst Then
+                Return lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function Headers(ByVal p_lv As ListView) As String()
+        Return p_lv.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text).ToArray()
+    End Function
+
+    ' Two restaurant bills of yesterday (server date), one paid in two ways, in two departments.
+    Private Shared Sub WriteMealBills(ByVal p_strPrefix As String)
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+        Assert.True(RunCommSql("INSERT INTO GXIFM_Meal_Bill (Bill_No,Reckoning_Date,AllBillRate,Consum_Server,Meal_Type,Consum_Fact,Custom_Count,Depart_Name,Chain_No,Table_No,Consum_Sum) VALUES ('" &
+            p_strPrefix & "1','" & strDay & "',0,0,'午餐',120,4,'中餐厅','" & strChain & "','A01',120)", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_Meal_Bill (Bill_No,Reckoning_Date,AllBillRate,Consum_Server,Meal_Type,Consum_Fact,Custom_Count,Depart_Name,Chain_No,Table_No,Consum_Sum) VALUES ('" &
+            p_strPrefix & "2','" & strDay & "',5,0,'晚餐',50,2,'西餐厅','" & strChain & "','B02',55)", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('现金',100,'" & p_strPrefix & "1')", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('挂账',20,'" & p_strPrefix & "1')", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('现金',50,'" & p_strPrefix & "2')", False))
+    End Sub
+
+    <Fact>
+    Public Sub MealReport_ShowsBillsByPayTypeFromMenu()
+        ProgramSession.Start()
+        Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
+        WriteMealBills("M")
+        Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
+        Try
+            ' The window opens on yesterday's takings by bill and pay type.
+            Assert.Equal(New String() {"单号", "挂账", "现金", "合计"}, Headers(frm.ListView1))
+            Assert.Equal(New String() {"M1", "20", "100", "120"}, Cells(frm.ListView1, "M1"))
+            Assert.Equal(New String() {"M2", "", "50", "50"}, Cells(frm.ListView1, "M2"))
+            Assert.Equal(New String() {"合计", "20", "150", "170"}, Cells(frm.ListView1, "合计"))
+            ' The pay-type page sums each way of payment.
+            frm.SuperTabControl1.SelectedTabIndex = 2
+            ProgramSession.Pump()
+            Assert.Equal("150", Cells(frm.ListView3, "现金")(1))
+            ' The bill list shows each bill with its payments.
+            frm.SuperTabControl1.SelectedTabIndex = 1
+            ProgramSession.Pump()
+            Dim row As String() = Cells(frm.ListView2, "M1")
+            Assert.Equal("A01", row(1))
+            Assert.Equal("挂账:20,现金:100", row(14))
+            Assert.Equal("中餐厅", row(15))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MealReport_DepartmentAndDatesFilterTheBills()
+        ProgramSession.Start()
+        Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
+        WriteMealBills("D")
+        Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
+        Try
+            ' The departments come from the bills.
+            Assert.Contains("西餐厅", frm.ComboBoxD1.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            frm.ComboBoxD1.Text = "西餐厅"
+            frm.ButtonX1.PerformClick()
+            ProgramSession.Pump()
+            Assert.Null(Cells(frm.ListView1, "D1"))
+            Assert.Equal(New String() {"单号", "现金", "合计"}, Headers(frm.ListView1))
+            Assert.Equal(New String() {"合计", "50", "50"}, Cells(frm.ListView1, "合计"))
+            ' A range that ends before the bills' day shows none of them.
+            frm.ComboBoxD1.Text = "<所有>"
+            frm.DateTime2.Value = frm.DateTime1.Value.AddDays(-1)
+            frm.ButtonX1.PerformClick()
+            ProgramSession.Pump()
+            Assert.Equal(1, frm.ListView1.Items.Count)
+            Assert.Equal(New String() {"合计", "0"}, Cells(frm.ListView1, "合计"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' The plan rows for a month and for January of its year (what the plan list creates for a chain).
+    Private Shared Sub WritePlanRows(ByVal p_strItem As String)
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+        Assert.True(RunCommSql("DELETE FROM TR_RepHotelPlan", False))
+        Assert.True(RunCommSql("INSERT INTO TR_RepHotelPlan (ItemName,MonthVal,YearVal,Chain_No,HotelMonth,OrderID) VALUES ('" & p_strItem & "',1000,0,'" & strChain & "','2024-06-01',1)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_RepHotelPlan (ItemName,MonthVal,YearVal,Chain_No,HotelMonth,OrderID) VALUES ('" & p_strItem & "',900,12000,'" & strChain & "','2024-01-01',1)", False))
+    End Sub
+
+    Private Shared Function OpenPlanEdit(ByVal p_strItem As String) As frmReportPlanSetEdit
+        ' As frmReportPlanSet opens it for a selected row of June 2024.
+        Dim frm As New frmReportPlanSetEdit
+        frm.m_strMontyDay = "2024-06"
+        frm.m_strItemName = p_strItem
+        frm.m_fltMonthVal = 1000
+        frm.m_fltYearVal = 12000
+        frm.Show()
+        ProgramSession.Pump()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub PlanSetEdit_SavesMonthAndYearPlan()
+        ProgramSession.Start()
+        WritePlanRows("客房收入")
+        Dim frm As frmReportPlanSetEdit = OpenPlanEdit("客房收入")
+        Assert.Equal("1000", frm.TextBoxX1.Text)
+        Assert.Equal("12000", frm.TextBoxX2.Text)
+        frm.TextBoxX1.Text = "5000.5"
+        frm.TextBoxX2.Text = "60000"
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(frm.m_blnUpdateFlag)
+        Dim t As DataTable = Sql("SELECT HotelMonth,MonthVal,YearVal FROM TR_RepHotelPlan ORDER BY HotelMonth")
+        Assert.Equal(900.0, CDbl(t.Rows(0)("MonthVal")))
+        Assert.Equal(60000.0, CDbl(t.Rows(0)("YearVal")))
+        Assert.Equal(5000.5, CDbl(t.Rows(1)("MonthVal")))
+        Assert.Equal(0.0, CDbl(t.Rows(1)("YearVal")))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PlanSetEdit_RefusesAValueThatIsNoNumber()
+        ProgramSession.Start()
+        WritePlanRows("餐饮收入")
+        Dim frm As frmReportPlanSetEdit = OpenPlanEdit("餐饮收入")
+        ProgramSession.Messages.Clear()
+        frm.TextBoxX1.Text = "5千"
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Assert.False(frm.m_blnUpdateFlag)
+        Assert.True(frm.Visible)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("数字"))
+        Assert.Equal(1000.0, CDbl(Sql("SELECT MonthVal FROM TR_RepHotelPlan WHERE HotelMonth='2024-06-01'").Rows(0)(0)))
+        frm.Close()
+        frm.Dispose()
+    End Sub
+End Class
