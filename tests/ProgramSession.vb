@@ -21,14 +21,14 @@ Public Module ProgramSession
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         m_frmMain = New frmMain
         main_Form = m_frmMain
-        m_frmMain.IsMdiContainer = True
-        m_frmMain.Show()
+        m_frmMain.CreateControl()
     End Sub
 
     ''' <summary>Fills frmLogin as a person does and presses its OK button.</summary>
     Public Function Login(ByVal strUser As String, ByVal strPassword As String) As Boolean
         Dim frm As New frmLogin
         frm.Show()
+        Messages.Clear()
         Pump(Function() frm.ComboBox2.Enabled OrElse Messages.Count > 0)
         frm.ComboBox2.Text = strUser
         frm.TextBox1.Text = strPassword
@@ -57,10 +57,8 @@ Public Module ProgramSession
     Private Sub m_tmrAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_tmrAnswer.Tick
         For Each frm As Form In Application.OpenForms
             If frm.Modal AndAlso frm.GetType().Name.Contains("MessageBox") Then
-                Dim strText As String = ""
-                For Each ctl As Control In frm.Controls
-                    strText &= ctl.Text & " "
-                Next
+                Dim objField = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim strText As String = If(objField Is Nothing, "", CStr(objField.GetValue(frm)))
                 Messages.Add(frm.Text & ": " & strText.Trim())
                 frm.DialogResult = MessageAnswer
                 frm.Close()
