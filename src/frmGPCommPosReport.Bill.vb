@@ -1,6 +1,10 @@
 '部门营业报表: 营业收银/结账记录/付款方式三页
 Partial Public Class frmGPCommPosReport
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Private Sub SetDepartFilter()
         m_strSelChainNo = Trim(main_ParamList.m_strCurrentChainNo)
         m_strDepartName = Trim(ComboBoxD1.Text)

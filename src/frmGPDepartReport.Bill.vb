@@ -1,6 +1,10 @@
 '部门营业报表T6: 窗体载入与前七个列表的列排序
 Partial Public Class frmGPDepartReport
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Private Sub frmGPDepartReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim l_datServerTime As Date
         SetFormIcon(Me)

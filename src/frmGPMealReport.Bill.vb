@@ -1,6 +1,10 @@
 '餐饮营业报表: 窗体载入, 营业收银/结账记录/付款方式三页, 列排序与大小调整
 Partial Public Class frmGPMealReport
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Private Sub frmGPMealReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim l_datServerTime As Date
         SetFormIcon(Me)

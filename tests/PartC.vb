@@ -40,6 +40,7 @@ Public Class PartCTests
         Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
         WriteMealBills("M")
         Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
         Try
             ' The window opens on yesterday's takings by bill and pay type.
             Assert.Equal(New String() {"单号", "挂账", "现金", "合计"}, Headers(frm.ListView1))
@@ -68,6 +69,7 @@ Public Class PartCTests
         Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
         WriteMealBills("D")
         Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
         Try
             ' The departments come from the bills.
             Assert.Contains("西餐厅", frm.ComboBoxD1.Items.Cast(Of Object).Select(Function(o) o.ToString()))
