@@ -389,7 +389,7 @@ ListView3_ColumnClickErr:
 ListView4_ColumnClickErr:
         Err.Clear()
     End Sub
-    Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView5.ColumnClick
         On Error GoTo ListView5_ColumnClickErr
 
         Call ListViewSetOrder(ListView5, e.Column)
@@ -398,7 +398,7 @@ ListView4_ColumnClickErr:
 ListView5_ColumnClickErr:
         Err.Clear()
     End Sub
-    Private Sub ListView6_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView6_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView6.ColumnClick
         On Error GoTo ListView6_ColumnClickErr
 
         Call ListViewSetOrder(ListView6, e.Column)
@@ -407,7 +407,7 @@ ListView5_ColumnClickErr:
 ListView6_ColumnClickErr:
         Err.Clear()
     End Sub
-    Private Sub ListView7_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView7_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView7.ColumnClick
         On Error GoTo ListView7_ColumnClickErr
 
         Call ListViewSetOrder(ListView7, e.Column)
@@ -573,7 +573,7 @@ DateTime1_ValueChangedErr:
     ''' Opens the selected bill for editing. On tab 0 the bill number is the first column of
     ''' ListView5, and on tab 3 it is sub-item 7 of ListView3. Other tabs do nothing.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         '单据信息:报表C,E
         On Error GoTo Button2_ClickErr
         Dim blnBillUpdateFlag As Boolean
@@ -639,7 +639,7 @@ Button2_ClickErr:
         Call Button2_Click(sender, e)
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         '新加秒杀活动
         On Error GoTo ButtonX1_ClickErr
 
@@ -668,7 +668,7 @@ ButtonX1_ClickErr:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         '修改秒杀活动
         On Error GoTo ButtonX2_ClickErr
 
@@ -704,7 +704,7 @@ ButtonX2_ClickErr:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
         '删除秒杀活动
         On Error GoTo ButtonX3_ClickErr
 
@@ -737,12 +737,49 @@ ButtonX3_ClickErr:
         Err.Clear()
     End Sub
 
-    Private Sub ListView7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView7.DoubleClick
         ' A double-click edits only while the edit button is enabled, so it follows the same
         ' availability as ButtonX2.
         If ButtonX2.Enabled = True Then
             Call ButtonX2_Click(sender, e)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Tab switches stay quiet until the form is up; TimerRF then fills the selected tab once.
+    ''' </summary>
+    Private Sub frmWXReportItemTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_blnIsFristRefresh = True
+        TimerRF.Enabled = True
+    End Sub
+
+    Private Sub TimerRF_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRF.Tick
+        TimerRF.Enabled = False
+        m_blnIsFristRefresh = False
+        Call Button1_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Each report tab's group box and list follow the tab panel's size.
+    ''' </summary>
+    Private Sub TabControlPanel_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel1.Resize, TabControlPanel2.Resize, TabControlPanel3.Resize, TabControlPanel4.Resize
+        On Error GoTo errProc
+        Dim objPanel As Control = CType(sender, Control)
+        For Each objGroup As Control In objPanel.Controls
+            If TypeOf objGroup Is GroupBox Then
+                objGroup.Width = objPanel.ClientSize.Width - objGroup.Left * 2
+                objGroup.Height = objPanel.ClientSize.Height - objGroup.Top - 3
+                For Each objList As Control In objGroup.Controls
+                    If TypeOf objList Is ListView Then
+                        objList.Width = objGroup.Width - objList.Left - 3
+                        objList.Height = objGroup.Height - objList.Top - 3
+                    End If
+                Next
+            End If
+        Next
+        Exit Sub
+errProc:
+        Err.Clear()
     End Sub
 
 End Class
