@@ -1,0 +1,263 @@
+' Part E — customers and marketing: meeting rooms and bookings, SMS, a customer's bills, agency
+' prices, flash-sale items. Each test starts behind the licence check (ProgramSession) and opens
+' the job's form as frmMain's menu does.
+Imports System.Reflection
+
+Public Class PartETests
+
+    ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
+    Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T))
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                For Each frm As Form In Application.OpenForms
+                    If TypeOf frm Is T AndAlso frm.Visible Then
+                        tmr.Stop()
+                        tmr.Dispose()
+                        Try
+                            p_act(CType(frm, T))
+                        Catch ex As Exception
+                            Messages.Add("test: " & ex.Message)
+                            frm.Close()
+                        End Try
+                        Exit For
+                    End If
+                Next
+            End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>Calls a handler of the program that the Designer joins to a control event.</summary>
+    Private Shared Function CallMember(ByVal p_obj As Object, ByVal p_name As String, ByVal ParamArray p_args() As Object) As Object
+        Dim mi As MethodInfo = p_obj.GetType().GetMethod(p_name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return mi.Invoke(p_obj, p_args)
+    End Function
+
+    Private Shared Function Rows(ByVal p_sql As String) As DataRowCollection
+        Dim ds As DataSet = GetDateSet(p_sql, True, False)
+        Assert.NotNull(ds)
+        Return ds.Tables(0).Rows
+    End Function
+
+    Private Shared Function Chain() As String
+        Return Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+    End Function
+
+    ''' <summary>A building through frmBuildEdit (the setup dialog), then meeting room p_no through frmMeetingRoom's "new" button.</summary>
+    Private Shared Sub EnsureMeetingRoom(ByVal p_no As String, ByVal p_name As String)
+        ProgramSession.Start()
+        If Rows("SELECT ListNo FROM TR_Build WHERE Chain_No='" & Chain() & "'").Count = 0 Then
+            Dim frmB As New frmBuildEdit
+            frmB.m_blnNewFlag = True
+            frmB.Show()
+            Pump()
+            frmB.TextBoxItem1.Text = "一号楼"
+            CallMember(frmB, "ButtonItem1_Click", frmB, EventArgs.Empty)
+            frmB.Dispose()
+        End If
+        If Rows("SELECT ListNo FROM MT_Room_Inform WHERE MT_RoomNo='" & p_no & "'").Count > 0 Then Exit Sub
+        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        WhenShown(Of frmMTRoomInformEdit)(
+            Sub(f)
+                f.TextBoxX1.Text = p_no
+                f.TextBoxX2.Text = p_name
+                f.ComboBox2.SelectedIndex = 0
+                f.TextBoxX3.Text = "3"
+                f.TextBoxX5.Text = "40"
+                f.Button1.PerformClick()
+            End Sub)
+        frmRoom.ButtonX1.PerformClick()
+        Pump()
+    End Sub
+
+    <Fact>
+    Public Sub MeetingRoom_NewRoomIsSavedAndListed()
+        EnsureMeetingRoom("M01", "东厅")
+        Dim r As DataRowCollection = Rows("SELECT MT_Name,MT_Floor,MT_ManCount FROM MT_Room_Inform WHERE MT_RoomNo='M01'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("东厅", r(0)("MT_Name").ToString)
+        Assert.Equal(40, CInt(r(0)("MT_ManCount")))
+        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        Assert.Contains(frmRoom.ListView1.Items.Cast(Of ListViewItem)(), Function(x) x.Text.Trim = "M01")
+    End Sub
+
+    <Fact>
+    Public Sub MeetingRoom_DuplicateNumberIsRefused()
+        EnsureMeetingRoom("M02", "西厅")
+        Messages.Clear()
+        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        WhenShown(Of frmMTRoomInformEdit)(
+            Sub(f)
+                f.TextBoxX1.Text = "M02"
+                f.TextBoxX2.Text = "另一个"
+                f.ComboBox2.SelectedIndex = 0
+                f.Button1.PerformClick()
+                Assert.False(f.m_blnUpdateFlag)
+                f.Button2.PerformClick()
+            End Sub)
+        frmRoom.ButtonX1.PerformClick()
+        Assert.Contains(Messages, Function(m) m.Contains("会议室编号已存在"))
+        Assert.Equal(1, Rows("SELECT ListNo FROM MT_Room_Inform WHERE MT_RoomNo='M02'").Count)
+    End Sub
+
+    ''' <summary>Double-clicks the morning slot of p_day's tile for room p_no in frmMeetintBill's calendar.</summary>
+    Private Shared Sub BookFromCalendar(ByVal p_no As String, ByVal p_day As Date, ByVal p_guest As String)
+        Dim frmBill As frmMeetintBill = CType(OpenFromMenu(GetType(frmMeetintBill)), frmMeetintBill)
+        Pump()
+        Dim li As ListViewItem = frmBill.ListView0.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = p_no)
+        li.Selected = True
+        Pump()
+        Dim tile As MeetItem = frmBill.MeetPanle.Controls.Cast(Of MeetItem)().First(Function(x) x.m_datDate.Date = p_day.Date)
+        WhenShown(Of frmMeetingOrderEdit)(
+            Sub(f)
+                f.TextBoxX1.Text = p_guest
+                f.TextBoxX2.Text = "年会"
+                f.Button1.PerformClick()
+                If f.Visible Then f.Button2.PerformClick()
+            End Sub)
+        CallMember(frmBill, "MeetItem1_MyDoubleClick1", tile, EventArgs.Empty)
+        Pump()
+    End Sub
+
+    <Fact>
+    Public Sub MeetingBooking_FromCalendarWritesOrderAndDay()
+        EnsureMeetingRoom("M03", "南厅")
+        Dim datDay As Date = GetServerDate().Date.AddDays(2)
+        BookFromCalendar("M03", datDay, "甲公司")
+        Dim r As DataRowCollection = Rows("SELECT a.OrderNo,a.Order_State,b.MT_Runs,b.MT_Day FROM MT_Order_Inform a,MT_Order_Room_List b WHERE a.OrderNo=b.OrderNo AND b.Room_No='M03' AND a.GuestName='甲公司'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal(0, CInt(r(0)("Order_State")))
+        Assert.Equal(0, CInt(r(0)("MT_Runs")))
+        Assert.Equal(datDay, CDate(r(0)("MT_Day")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub MeetingBooking_SameRoomDaySessionIsRefused()
+        EnsureMeetingRoom("M04", "北厅")
+        Dim datDay As Date = GetServerDate().Date.AddDays(3)
+        BookFromCalendar("M04", datDay, "乙公司")
+        Messages.Clear()
+        ' The calendar tile now holds 乙公司's order, so a second booking goes through the dialog directly.
+        Dim f As New frmMeetingOrderEdit
+        f.m_blnIsNewFlag = True
+        f.m_strDefRoomNo = "M04"
+        f.m_datDefDate = datDay
+        f.m_intDefRuns = 0
+        WhenShown(Of frmMeetingOrderEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = "丙公司"
+                d.Button1.PerformClick()
+                If d.Visible Then d.Button2.PerformClick()
+            End Sub)
+        f.ShowDialog()
+        Assert.False(f.m_blnUpdateFlag)
+        f.Dispose()
+        Assert.Contains(Messages, Function(m) m.Contains("已被预订"))
+        Assert.Equal(0, Rows("SELECT OrderNo FROM MT_Order_Inform WHERE GuestName='丙公司'").Count)
+    End Sub
+
+    <Fact>
+    Public Sub SMS_RecipientAddedAndMessageQueued()
+        ProgramSession.Start()
+        Dim intCount As Integer = -1
+        WhenShown(Of frmSMSSendEdit)(
+            Sub(f)
+                WhenShown(Of frmSMSSendEditItem)(
+                    Sub(d)
+                        d.TextBoxX1.Text = "张三"
+                        d.TextBoxX2.Text = "V001"
+                        d.TextBoxX3.Text = "13800000001"
+                        d.Button1.PerformClick()
+                    End Sub)
+                f.Button4.PerformClick()
+                intCount = f.ListView1.Items.Count
+                f.TextBox1.Text = "##您好,会员号**"
+                f.Button1.PerformClick()
+                f.Button3.PerformClick()
+            End Sub)
+        OpenFromMenu(GetType(frmSMSSendEdit), True)
+        Assert.Equal(1, intCount)
+        Dim r As DataRowCollection = Rows("SELECT SMS_Text,SMS_State FROM Web_SMS_Item WHERE SMS_TelNo='13800000001'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("张三您好,会员号V001", r(0)("SMS_Text").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub SMS_ShortNumberIsRefused()
+        ProgramSession.Start()
+        Messages.Clear()
+        Dim intCount As Integer = -1
+        WhenShown(Of frmSMSSendEdit)(
+            Sub(f)
+                WhenShown(Of frmSMSSendEditItem)(
+                    Sub(d)
+                        d.TextBoxX3.Text = "8123456"
+                        d.Button1.PerformClick()
+                        d.Button2.PerformClick()
+                    End Sub)
+                f.Button4.PerformClick()
+                intCount = f.ListView1.Items.Count
+                f.Button3.PerformClick()
+            End Sub)
+        OpenFromMenu(GetType(frmSMSSendEdit), True)
+        Assert.Equal(0, intCount)
+        Assert.Contains(Messages, Function(m) m.Contains("正确的手机号"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomBills_ListsChargesOfTheCustomerWithTotal()
+        ProgramSession.Start()
+        ' The charges come from checkouts (another part); here they go in through the program's own RunCommSql.
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Inform(CustomNo,CustomName,CustomType,CustomState,HangFlag,HangLimit,HangSumAll,ScoreSumAll,Chain_No) VALUES('C9001','测试客户','协议单位','正常',1,5000,0,0,'" & Chain() & "')", True, False, False))
+        Dim lngC As Long = CLng(Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='C9001'")(0)(0))
+        Dim strDay As String = GetServerDate().ToString("yyyy-MM-dd")
+        For Each v As String In {"120", "80.5"}
+            Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,ScoreValue,PayForValue,CustomListNo,HangState,InvoiceFlag,OrderNo,TradeMan,FreeFlag) VALUES('" & strDay & " 10:00:00','" & Chain() & "'," & v & ",0," & lngC & ",0,0,'B" & v & "','admin',0)", True, False, False))
+        Next
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,ScoreValue,PayForValue,CustomListNo,HangState,InvoiceFlag,TradeMan,FreeFlag,DoType) VALUES('" & strDay & " 11:00:00','" & Chain() & "',0,100," & lngC & ",0,0,'admin',0,1)", True, False, False))
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        frmC.ButtonX1.PerformClick()
+        Pump()
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = lngC.ToString).Selected = True
+        Dim lstRows As New List(Of String)
+        WhenShown(Of frmCustomRepDubtBillList)(
+            Sub(d)
+                For Each li As ListViewItem In d.ListView1.Items
+                    lstRows.Add(li.Text & "|" & li.SubItems(1).Text & "|" & li.SubItems(2).Text)
+                Next
+                d.ButtonX3.PerformClick()
+            End Sub)
+        frmC.ButReport5.PerformClick()
+        Assert.Equal(3, lstRows.Count)
+        Assert.EndsWith("|B120|120", lstRows(0))
+        Assert.Equal("合计:|2笔|200.5", lstRows(2))
+    End Sub
+
+    <Fact>
+    Public Sub AgencyPrice_CommissionAboveAgreedPriceIsRefused()
+        ProgramSession.Start()
+        Messages.Clear()
+        ' As frmAgencyEdit's edit button opens it for a selected room type.
+        Dim f As New frmAgencyItemEdit
+        f.m_strRoomType = "标准间"
+        f.m_fltRoomPrice = 300
+        f.m_fltXYPrice = 220
+        f.m_fltAgencyVal = 20
+        WhenShown(Of frmAgencyItemEdit)(
+            Sub(d)
+                d.TextBoxX3.Text = "200"
+                d.TextBoxX4.Text = "250"
+                d.Button1.PerformClick()
+                Assert.True(d.Visible)
+                d.TextBoxX4.Text = "30"
+                d.Button1.PerformClick()
+            End Sub)
+        f.ShowDialog()
+        Assert.Contains(Messages, Function(m) m.Contains("佣金不能大于协议价"))
+        Assert.True(f.m_blnUpdateFlag)
+        Assert.Equal(200.0, f.m_fltXYPrice)
+        Assert.Equal(30.0, f.m_fltAgencyVal)
+        f.Dispose()
+    End Sub
+
+End Class
