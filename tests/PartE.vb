@@ -216,6 +216,8 @@ Public Class PartETests
         Next
         Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,ScoreValue,PayForValue,CustomListNo,HangState,InvoiceFlag,TradeMan,FreeFlag,DoType) VALUES('" & strDay & " 11:00:00','" & Chain() & "',0,100," & lngC & ",0,0,'admin',0,1)", True, False, False))
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        frmC.IntegerInput1.Value = 100
+        frmC.TextBoxX1.Text = "C9001"
         frmC.ButtonX1.PerformClick()
         Pump()
         frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = lngC.ToString).Selected = True
