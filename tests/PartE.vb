@@ -66,7 +66,7 @@ Public Class PartETests
                 f.TextBoxX5.Text = "40"
                 f.Button1.PerformClick()
             End Sub)
-        frmRoom.ButtonX1.PerformClick()
+        CallMember(frmRoom, "ButtonX1_Click", frmRoom.ButtonX1, EventArgs.Empty)
         Pump()
     End Sub
 
@@ -95,7 +95,7 @@ Public Class PartETests
                 Assert.False(f.m_blnUpdateFlag)
                 f.Button2.PerformClick()
             End Sub)
-        frmRoom.ButtonX1.PerformClick()
+        CallMember(frmRoom, "ButtonX1_Click", frmRoom.ButtonX1, EventArgs.Empty)
         Assert.Contains(Messages, Function(m) m.Contains("会议室编号已存在"))
         Assert.Equal(1, Rows("SELECT ListNo FROM MT_Room_Inform WHERE MT_RoomNo='M02'").Count)
     End Sub
@@ -218,7 +218,7 @@ Public Class PartETests
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
         frmC.IntegerInput1.Value = 100
         frmC.TextBoxX1.Text = "C9001"
-        frmC.ButtonX1.PerformClick()
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
         Pump()
         frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = lngC.ToString).Selected = True
         Dim lstRows As New List(Of String)
@@ -229,7 +229,7 @@ Public Class PartETests
                 Next
                 d.ButtonX3.PerformClick()
             End Sub)
-        frmC.ButReport5.PerformClick()
+        CallMember(frmC, "ButReport5_Click", frmC.ButReport5, EventArgs.Empty)
         Assert.Equal(3, lstRows.Count)
         Assert.EndsWith("|B120|120", lstRows(0))
         Assert.Equal("合计:|2笔|200.5", lstRows(2))
