@@ -468,4 +468,10 @@ ErrorHandler:
 ErrorHandler:
         Err.Clear()
     End Sub
+    '重新读取当前用户的权限,刷新时使权限修改生效
+    Private Sub RefreshUserQuanXian()
+        Dim objDS As DataSet = GetDateSet("SELECT Modul_Name,Modul_Caption,Use_Flag FROM Sys_Group_Quanxian WHERE Group_No=" & Val(main_ParamList.m_strUsrGroupNo), True, False)
+        If objDS IsNot Nothing Then main_user = objDS
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 Partial Class frmCheckInEdit
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents DateTime4 As DevComponents.Editors.DateTimeAdv.DateTimeInput
     Friend WithEvents DateTime3 As DevComponents.Editors.DateTimeAdv.DateTimeInput
     Friend WithEvents DateTime2 As DevComponents.Editors.DateTimeAdv.DateTimeInput

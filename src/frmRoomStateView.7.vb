@@ -535,4 +535,12 @@ err_:
     End Sub
 
 
+    Private Sub ShowErrorMessage(ByVal strMessage As String)
+        MsgBox(strMessage, MsgBoxStyle.Exclamation, "错误")
+    End Sub
+
+    Private Function ErrorDescription(ByVal lngErrNumber As Long) As String
+        ErrorDescription = ErrorToString(CInt(lngErrNumber))
+    End Function
+
 End Class

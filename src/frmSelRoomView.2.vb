@@ -733,4 +733,9 @@ FuncErr:
     End Sub
 
 
+    '点击房间后,房态图取得焦点,以便鼠标滚轮滚动
+    Private Sub OnMoveMouseWheel(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.RoomView.Focus()
+    End Sub
+
 End Class
