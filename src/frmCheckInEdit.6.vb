@@ -645,21 +645,4 @@ TryToError:
         Err.Clear()
     End Sub
 
-    '显示中介公司名称
-    Private Sub GetAgencyInform()
-        LabelAG2.Text = ""
-        If Trim(LabelAG1.Text) = "" Then Exit Sub
-        sqlstr = "SELECT Comp_Name FROM TR_Agency_Inform WHERE Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND Comp_No='" & Replace(Trim(LabelAG1.Text), "'", "''") & "'"
-        Dim objDS As DataSet = GetDateSet(sqlstr, True, False)
-        If objDS IsNot Nothing AndAlso objDS.Tables.Count > 0 AndAlso objDS.Tables(0).Rows.Count > 0 Then
-            LabelAG2.Text = Trim(objDS.Tables(0).Rows(0)("Comp_Name").ToString)
-        End If
-    End Sub
-
-    '记住载入或保存后的宾客资料,保存时据此判断修改
-    Private Sub SaveManInformToBack()
-        m_strOldName = Trim(TextBoxM1.Text)
-        m_strOldCustomType = Trim(ComboBox2.Text)
-    End Sub
-
 End Class
