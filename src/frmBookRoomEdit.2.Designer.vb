@@ -70,4 +70,5 @@ Partial Class frmBookRoomEdit
     Friend WithEvents TextBoxM4 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ListView2 As System.Windows.Forms.ListView
 End Class
