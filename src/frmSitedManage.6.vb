@@ -331,7 +331,7 @@ L2:
     End Sub
 
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         On Error GoTo L0
         '刷新数据
         m_blnHaveRef(0) = False
@@ -368,11 +368,11 @@ L0:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
         Me.Close()
     End Sub
 
-    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub SuperTabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles SuperTabControl1.SelectedTabChanged
         On Error GoTo L0
         ' Tab changes made during the initial load are ignored.
         If m_blnIsFristRef Then
@@ -411,7 +411,7 @@ L0:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         On Error GoTo L0
         Dim v As New frmListViewPrintSet
         Select Case SuperTabControl1.SelectedTabIndex

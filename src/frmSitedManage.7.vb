@@ -6,7 +6,7 @@ Partial Public Class frmSitedManage
     ''' editor, others to the check-in editor. The current tab's list reloads only if an editor
     ''' reports a change.
     ''' </summary>
-    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
 
         On Error GoTo ErrHandle
 
@@ -168,7 +168,7 @@ ErrHandle:
     ''' A double-click opens charges when that button is enabled, and otherwise falls back to
     ''' check-in. A disabled button blocks its action here too.
     ''' </summary>
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         If Me.ButtonX5.Enabled = True Then
             Me.ButtonX5_Click(sender, e)
         Else
@@ -183,7 +183,7 @@ ErrHandle:
     ''' Opens the charges for the selected order. Selection, the order number check and the room
     ''' lookup follow the same rules as the check-in button.
     ''' </summary>
-    Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
 
         On Error GoTo ErrHandle
 

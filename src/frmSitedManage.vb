@@ -25,7 +25,7 @@ Partial Public Class frmSitedManage
 
     Private m_blnIsFristRef As Boolean   ' 是否第一次刷新
 
-    Private Sub frmSitedManage_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSitedManage_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         On Error GoTo errHand
         ' A Tag of "1" is a one-shot request. It is cleared before ButtonX1_Click runs, so later
         ' activations do not repeat the call, even if that call raises.
@@ -40,7 +40,7 @@ errHand:
 
     Private m_mds As DataSet
 
-    Private Sub frmSitedManage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmSitedManage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo errHand
         ' Releases the form's dataset on close; any error here is discarded so closing is never
         ' blocked.
@@ -58,14 +58,14 @@ errHand:
     Private m_blnHaveRef() As Boolean
 
     Private Sub frmSitedManage_KeyDown(ByVal sender As Object, _
-        ByVal e As System.Windows.Forms.KeyEventArgs)
+        ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo errHand
         Exit Sub
 errHand:
         Err.Clear()
     End Sub
 
-    Private Sub frmSitedManage_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSitedManage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetFormIcon(Me)
         '低刷新数组变量
         m_blnHaveRef(0) = False
@@ -109,7 +109,7 @@ errHand:
     End Sub
 
     Private Sub TimerRF_Tick(ByVal sender As System.Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles TimerRF.Tick
         On Error GoTo errHand
         ' The timer turns itself off first, so the full refresh runs once per enable.
         TimerRF.Enabled = False
@@ -151,7 +151,7 @@ errHand:
     End Sub
 
     '' 添加列的单击时间
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo errHand
         ' Column clicks pass the column index on for sorting; failures are swallowed so a bad
         ' click never surfaces an error.
@@ -161,7 +161,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo errHand
         mdlOrderInform.ListViewSetOrder(ListView2, e.Column)
         Exit Sub
@@ -169,7 +169,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
         On Error GoTo errHand
         mdlOrderInform.ListViewSetOrder(ListView3, e.Column)
         Exit Sub
@@ -177,7 +177,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView4.ColumnClick
         On Error GoTo errHand
         mdlOrderInform.ListViewSetOrder(ListView4, e.Column)
         Exit Sub
@@ -185,7 +185,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView5.ColumnClick
         On Error GoTo errHand
         mdlOrderInform.ListViewSetOrder(ListView5, e.Column)
         Exit Sub
@@ -204,7 +204,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel1.Resize
         On Error GoTo errHand
         GroupBox2.Width = SuperTabControlPanel1.Width - GroupBox2.Left
         GroupBox2.Height = SuperTabControlPanel1.Height - GroupBox2.Top
@@ -217,7 +217,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel2.Resize
         On Error GoTo errHand
         ' Takes SuperTabControlPanel1's size as the reference for this tab as well.
         GroupBox3.Width = SuperTabControlPanel1.Width - GroupBox3.Left
@@ -229,7 +229,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel3.Resize
         On Error GoTo errHand
         GroupBox4.Width = SuperTabControlPanel1.Width - GroupBox4.Left
         GroupBox4.Height = SuperTabControlPanel1.Height - GroupBox4.Top
@@ -240,7 +240,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel4.Resize
         On Error GoTo errHand
         GroupBox5.Width = SuperTabControlPanel1.Width - GroupBox5.Left
         ' GroupBox6 is kept the same width as GroupBox5.
@@ -253,7 +253,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub SuperTabControlPanel5_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SuperTabControlPanel5_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel5.Resize
         On Error GoTo errHand
         GroupBox7.Width = SuperTabControlPanel1.Width - GroupBox7.Left
         GroupBox7.Height = SuperTabControlPanel1.Height - GroupBox7.Top
@@ -264,7 +264,7 @@ errHand:
         Err.Clear()
     End Sub
 
-    Private Sub frmSitedManage_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSitedManage_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ReSizeForm()
     End Sub
 
