@@ -67,7 +67,7 @@ Public Class PartDTests
         Return frm
     End Function
 
-    <Fact(Skip:="fails at times: a data-layer call returns nothing in a full run; open in the issue")>
+    <Fact>
     Public Sub GoodsOutBillIsSavedAndApprovedFromTheStockBillList()
         Dim frmList As Form = ProgramSession.OpenFromMenu(GetType(frmStockBill))
         Assert.NotNull(frmList)
@@ -201,7 +201,7 @@ Public Class PartDTests
         frm.Close()
     End Sub
 
-    <Fact(Skip:="fails at times: a data-layer call returns nothing in a full run; open in the issue")>
+    <Fact>
     Public Sub BreakfastVoucherIsUsedOnceAndOnlyOnItsDay()
         ProgramSession.OpenFromMenu(GetType(frmBreakFastList))
         Dim strToday As String = GetServerDate().ToString("yyyy-MM-dd")

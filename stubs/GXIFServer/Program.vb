@@ -166,6 +166,8 @@ Namespace GXIFServer
             ' StringBuilder output says utf-16 in its declaration; the bytes are UTF-8
             Dim bytes() As Byte = Encoding.UTF8.GetBytes(p_xml.Replace("encoding=""utf-16""", "encoding=""utf-8"""))
             p_ctx.Response.StatusCode = p_status
+            ' one request a connection: a client that reuses a connection the listener has let go fails
+            p_ctx.Response.KeepAlive = False
             p_ctx.Response.ContentType = "text/xml; charset=utf-8"
             p_ctx.Response.ContentLength64 = bytes.Length
             p_ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
