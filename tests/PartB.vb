@@ -66,7 +66,7 @@ Public Class PartBTests
         Return frm
     End Function
 
-    <Fact(Skip:="fails on the data-host stand-in; open in the issue")>
+    <Fact>
     Public Sub Deposit_then_checkout_takes_the_balance_and_closes_the_order()
         Dim strNo As String = NewOrder(300)
         Assert.True(PayDeposit(strNo, 200).m_blnUpdateFlag)

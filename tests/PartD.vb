@@ -106,7 +106,7 @@ Public Class PartDTests
         frm.Close()
     End Sub
 
-    <Fact(Skip:="fails on the data-host stand-in; open in the issue")>
+    <Fact>
     Public Sub ConsumablesAreCarriedOverIntoAGoodsOutBill()
         Dim frmCons As frmStockConsumable = CType(ProgramSession.OpenFromMenu(GetType(frmStockConsumable)), frmStockConsumable)
         Dim strItem As String = NewNo("I")
