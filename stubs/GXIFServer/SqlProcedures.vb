@@ -295,6 +295,9 @@ Namespace GXIFServer
             RegisterRoomState()
             RegisterOrders()
             RegisterHandOver()
+            RegisterBook()
+            RegisterReports()
+            RegisterNight()
         End Sub
 
     End Class
