@@ -42,8 +42,17 @@ Public Class PartFTests
         objItem.GetType().GetMethod("DoClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(objItem, Nothing)
     End Sub
 
-    Private Shared Function Open(Of T As Form)() As T
-        Return DirectCast(ProgramSession.OpenFromMenu(GetType(T)), T)
+    ''' <summary>
+    ''' Opens a root form as frmMain's menu does (a new instance, shown), after the program's start
+    ''' and login. frmMain's own window is not shown in the tests (its Load is the licence check),
+    ''' so the form is shown as a window of its own rather than as its MDI child.
+    ''' </summary>
+    Private Shared Function Open(Of T As {Form, New})() As T
+        ProgramSession.Start()
+        Dim frm As New T
+        frm.Show()
+        ProgramSession.Pump()
+        Return frm
     End Function
 
     ' ---------------------------------------------------------------- setup through the forms
