@@ -11,6 +11,13 @@ Partial Public Class frmCheckInEdit
         On Error GoTo L0
         If Button1.Enabled = False Then Exit Sub
         Button1.Enabled = False
+        '新入住: 宾客名下有预订单时先提醒, 取消则不入住
+        If m_blnNewFlag = True AndAlso Trim(TextBoxM1.Text).Length > 0 Then
+            If DisplayManNameBookInform(Trim(TextBoxM1.Text)) = 0 Then
+                Button1.Enabled = True
+                Exit Sub
+            End If
+        End If
         If SaveOrderInform() = True Then
             m_blnUpdateFlag = True
             m_blnSaveMainBill = False
