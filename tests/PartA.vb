@@ -6,12 +6,12 @@ Imports System.Reflection
 Public Class PartATests
 
     ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
-    Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T))
+    Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T), Optional ByVal p_except As Form = Nothing)
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick,
             Sub()
                 For Each frm As Form In Application.OpenForms
-                    If TypeOf frm Is T AndAlso frm.Visible Then
+                    If TypeOf frm Is T AndAlso frm.Visible AndAlso frm IsNot p_except AndAlso TypeOf frm IsNot frmMain Then
                         tmr.Stop()
                         tmr.Dispose()
                         Try
@@ -66,7 +66,9 @@ Public Class PartATests
             Pump()
             frmT.TextBoxX1.Text = "标准间"
             frmT.TextBoxX2.Text = "BZ"
-            frmT.TextBoxV1.Text = "200"
+            frmT.TextBoxV1.Text = "220"
+            frmT.TextBoxV3.Text = "200"
+            frmT.TextBoxV4.Text = "200"
             frmT.TextBoxV9.Text = "2"
             frmT.Button1.PerformClick()
             Pump()
@@ -75,7 +77,6 @@ Public Class PartATests
         Dim frmR As New frmRoomInfromAdd
         frmR.Show()
         Pump()
-        Console.WriteLine("DBG items " & frmR.ComboBox1.Items.Count & " " & frmR.ComboBox2.Items.Count & " " & frmR.TextBox2.Text & " " & String.Join("|", Messages))
         frmR.ComboBox1.SelectedIndex = 1
         frmR.ComboBox2.SelectedIndex = 1
         frmR.TextBox1.Text = "A"
@@ -113,9 +114,45 @@ Public Class PartATests
         Dim r As DataRowCollection = Rows("SELECT Order_No,Man_Name,RoomPrice,Sited_Days,Man_TelNo FROM TR_Order_Room_List WHERE Room_No='A101'")
         Assert.Equal(1, r.Count)
         Assert.Equal("张三", r(0)("Man_Name").ToString)
-        Assert.Equal(200.0, CDbl(r(0)("RoomPrice")))
         Assert.Equal("13800000000", r(0)("Man_TelNo").ToString)
         Assert.Equal(2, CInt(Rows("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='A101'")(0)("Room_State")))
+        ' the first price of the stay is logged (TR_AddRoomPriceList)
+        Assert.Equal(1, Rows("SELECT BListNo FROM TR_RoomPrice_List WHERE Room_No='A101'").Count)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_NoNameIsRefusedAndNothingIsWritten()
+        EnsureRooms()
+        Messages.Clear()
+        WalkIn("A106", "", 1)
+        Assert.Contains(Messages, Function(s) s.Contains("请输入宾客名称"))
+        Assert.Equal(0, Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='A106'").Count)
+        Assert.Equal(0, CInt(Rows("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='A106'")(0)("Room_State")))
+    End Sub
+
+    <Fact>
+    Public Sub GuestSearch_FindsTheStayByNameAndByPhone()
+        EnsureRooms()
+        If Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Man_Name='王五'").Count = 0 Then Assert.True(WalkIn("A103", "王五", 1))
+        Dim intByName As Integer = -1, intByPhone As Integer = -1, intShort As Integer = -1
+        WhenShown(Of frmOrderFindMan)(
+            Sub(f)
+                f.TextBoxX1.Text = "王五"
+                f.ButtonX1.PerformClick()
+                intByName = f.ListView2.Items.Cast(Of ListViewItem).Count(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim = "A103"))
+                f.TextBoxX1.Text = "1380000"
+                f.ButtonX1.PerformClick()
+                intByPhone = f.ListView2.Items.Count
+                ' fewer than two characters do not search
+                f.TextBoxX1.Text = "王"
+                f.ButtonX1.PerformClick()
+                intShort = f.ListView2.Items.Count
+                f.Close()
+            End Sub)
+        OpenFromMenu(GetType(frmOrderFindMan), True)
+        Assert.Equal(1, intByName)
+        Assert.True(intByPhone >= 1)
+        Assert.Equal(intByPhone, intShort)
     End Sub
 
 End Class

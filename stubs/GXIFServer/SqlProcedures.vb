@@ -298,6 +298,7 @@ Namespace GXIFServer
             RegisterBook()
             RegisterReports()
             RegisterNight()
+            RegisterFrontDesk()
         End Sub
 
     End Class
