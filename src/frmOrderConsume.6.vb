@@ -111,7 +111,7 @@ PROC_ERR:
     End Sub
 
   
-    Private Sub ButtonB1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonB1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonB1.Click
         On Error GoTo PROC_ERR
 
         If Not Me.ButtonB1.Enabled Then Exit Sub
@@ -272,7 +272,7 @@ PROC_ERR:
     End Sub
 
 
-    Private Sub ButtonB3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonB3_Click(sender As System.Object, e As System.EventArgs) Handles ButtonB3.Click
         On Error GoTo PROC_ERR
         If Not Me.ButtonB3.Enabled Then Exit Sub
 
@@ -351,7 +351,7 @@ PROC_ERR:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonB5_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonB5_Click(sender As System.Object, e As System.EventArgs) Handles ButtonB5.Click
         On Error GoTo PROC_ERR
 
         If Not Me.ButtonB5.Enabled Then Exit Sub
@@ -470,7 +470,7 @@ PROC_ERR:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonB6_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonB6_Click(sender As System.Object, e As System.EventArgs) Handles ButtonB6.Click
         On Error GoTo PROC_ERR
 
         If Not Me.ButtonB6.Enabled Then Exit Sub
@@ -670,7 +670,7 @@ PROC_ERR:
 
     End Sub
 
-    Private Sub ButtonB4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonB4_Click(sender As System.Object, e As System.EventArgs) Handles ButtonB4.Click
         On Error GoTo PROC_ERR
 
         If Not Me.ButtonB4.Enabled Then Exit Sub

@@ -1,5 +1,6 @@
 Imports DevComponents.DotNetBar
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmOrderConsume
     Inherits DevComponents.DotNetBar.OfficeForm
 

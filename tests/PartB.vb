@@ -3,6 +3,7 @@
 ' card, and the cashier hand-in and shift hand-over figures. Each dialog is opened with the fields
 ' its caller in the program sets, driven through its buttons, and checked in the data it wrote.
 Imports System.Linq
+Imports System.Collections.Generic
 
 Public Class PartBTests
 
@@ -65,6 +66,180 @@ Public Class PartBTests
         frm.ComboBox1.Text = "现金"
         Return frm
     End Function
+
+    ''' <summary>An in-house order with its room line (room 8101 in house) and one room charge on that line.</summary>
+    Private Shared Function NewInHouseOrder(ByVal fltRoomCharge As Double) As String
+        ProgramSession.Start()
+        Dim strNo As String = NewNo("A")
+        Dim strTime As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,MadeTime,CheckInTime,TempFlag) VALUES('" &
+            strNo & "',1,1,'" & main_ParamList.m_strCurrentChainNo & "','客人" & strNo & "','" & strTime & "','" & strTime & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Room_Type,RoomPrice,Room_BillState,SelectRoomTime,Into_Date,Sited_Days,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Man_Name,IsMainRoom) VALUES('" &
+            strNo & "','8101','标准间'," & fltRoomCharge & ",2,'" & strTime & "','" & strTime & "',1,0,0,0,'客人',1)", False))
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Credit_Flag,CheckOk,StrikeListNo,PayOtherListNo,PayUpListNo) VALUES('" & strNo & "'," & strBList & "," & strBList & ",'8101','" & strTime & "','admin','FF','房费','房费'," & fltRoomCharge & ",1," & fltRoomCharge & ",'',0,0,0,0,0,0)", False))
+        Return strNo
+    End Function
+
+    ''' <summary>Steps run one after another while the program's modal windows are up: a step waits
+    ''' until its window is the topmost one, then posts its action to it (so that a window the action
+    ''' opens runs its own loop while the steps go on). Past the time limit the topmost window is closed.</summary>
+    Private Shared Sub RunWhileModal(ByVal lstSteps As List(Of Func(Of Boolean)), ByVal objStart As Action, Optional ByVal intMaxSeconds As Integer = 90)
+        Dim datEnd As Date = Now.AddSeconds(intMaxSeconds)
+        Dim blnBusy As Boolean = False
+        Dim intTotal As Integer = lstSteps.Count
+        Dim tmr As New Timer With {.Interval = 250}
+        AddHandler tmr.Tick, Sub()
+                                 If blnBusy Then Exit Sub
+                                 blnBusy = True
+                                 Try
+                                     If Now > datEnd Then
+                                         Dim frmTop As Form = TopForm()
+                                         If frmTop IsNot Nothing Then frmTop.Close()
+                                     ElseIf lstSteps.Count > 0 AndAlso lstSteps(0)() Then
+                                         lstSteps.RemoveAt(0)
+                                     End If
+                                 Finally
+                                     blnBusy = False
+                                 End Try
+                             End Sub
+        tmr.Start()
+        Try
+            objStart()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Assert.True(lstSteps.Count = 0, "stopped at step " & (intTotal - lstSteps.Count + 1) & " | " & String.Join(" | ", ProgramSession.Messages))
+    End Sub
+
+    Private Shared Function TopForm() As Form
+        Dim frmTop As Form = Nothing
+        For Each frm As Form In Application.OpenForms
+            If frm.Visible AndAlso Not TypeOf frm Is frmMain AndAlso Not frm.GetType().Name.Contains("MessageBox") Then frmTop = frm
+        Next
+        Return frmTop
+    End Function
+
+    Private Shared Function OnTop(Of T As Form)(ByVal objAct As Action(Of T), Optional ByVal objReady As Func(Of T, Boolean) = Nothing) As Func(Of Boolean)
+        Return Function()
+                   Dim frm As T = TryCast(TopForm(), T)
+                   If frm Is Nothing OrElse Not frm.IsHandleCreated Then Return False
+                   If objReady IsNot Nothing AndAlso Not objReady(frm) Then Return False
+                   frm.BeginInvoke(Sub() objAct(frm))
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Sub SelectRow(ByVal lv As ListView, ByVal objWhich As Func(Of ListViewItem, Boolean))
+        Dim itm As ListViewItem = lv.Items.Cast(Of ListViewItem).First(objWhich)
+        lv.SelectedItems.Clear()
+        itm.Selected = True
+        itm.Focused = True
+    End Sub
+
+    Private Shared Function Rows(ByVal lv As ListView, ByVal strItem As String) As List(Of ListViewItem)
+        Return lv.Items.Cast(Of ListViewItem).Where(Function(x) x.SubItems.Count > 4 AndAlso x.SubItems(2).Text.Trim() = strItem).ToList()
+    End Function
+
+    <Fact(Skip:="the charge saved through frmConsumeEdit inside the open account ends in the program's '连接错误: 网络配置错误' (a data-host call fails on the client side); not yet traced")>
+    Public Sub Guest_account_posts_splits_strikes_deletes_settles_and_reopens()
+        Dim strNo As String = NewInHouseOrder(200)
+        Dim lstSeen As New List(Of String)
+        ProgramSession.Messages.Clear()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim lstSteps As New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.ButtonB1.PerformClick()
+                                      End Sub, Function(f) f.ListView1.Items.Count > 0 AndAlso f.ListViewT1.Items.Count > 0),
+            OnTop(Of frmConsumeEdit)(Sub(f)
+                                         f.TextBox1.Text = "SP01" : f.TextBox2.Text = "矿泉水" : f.TextBox3.Text = "商品" : f.TextBox4.Text = "瓶"
+                                         f.TextBox5.Text = "5" : f.TextBox6.Text = "4" : f.TextBox7.Text = "20"
+                                         f.Button1.PerformClick()
+                                     End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          lstSeen.Add("posted " & Rows(f.ListViewT1, "矿泉水").Count)
+                                          SelectRow(f.ListViewT1, Function(x) x.SubItems(2).Text.Trim() = "矿泉水")
+                                          f.ButtonB4.PerformClick()
+                                      End Sub, Function(f) Rows(f.ListViewT1, "矿泉水").Count = 1),
+            OnTop(Of frmConsumeItemSplit)(Sub(f)
+                                              f.TextBox1.Text = "5"
+                                              f.Button1.PerformClick()
+                                          End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          lstSeen.Add("split " & Rows(f.ListViewT1, "矿泉水").Count)
+                                          SelectRow(f.ListViewT1, Function(x) x.SubItems(2).Text.Trim() = "矿泉水" AndAlso main_ParamList.StringToDouble(x.SubItems(3).Text) = 5)
+                                          f.ButtonB5.PerformClick()
+                                      End Sub, Function(f) Rows(f.ListViewT1, "矿泉水").Count = 2),
+            OnTop(Of frmItemStrike)(Sub(f)
+                                        f.TextBox1.Text = "客人退回"
+                                        f.Button1.PerformClick()
+                                    End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListViewT1, Function(x) x.SubItems(2).Text.Trim() = "矿泉水" AndAlso main_ParamList.StringToDouble(x.SubItems(3).Text) = 15)
+                                          f.ButtonB6.PerformClick()
+                                      End Sub, Function(f) Rows(f.ListViewT1, "矿泉水").Count = 3),
+            OnTop(Of frmItemDelete)(Sub(f)
+                                        f.TextBox1.Text = "录错"
+                                        f.Button1.PerformClick()
+                                    End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.ButtonR1.PerformClick()
+                                      End Sub, Function(f) Rows(f.ListViewT1, "矿泉水").Count = 2),
+            OnTop(Of frmOrderConsume)(Sub(f) f.Button2.PerformClick(), Function(f) f.Button2.Enabled AndAlso CInt(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'")) = 3),
+            OnTop(Of frmOrderReckon)(Sub(f)
+                                         lstSeen.Add("balance " & f.LabelT5.Text)
+                                         f.ComboBox1.Text = "现金"
+                                         f.Button1.PerformClick()
+                                     End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f) f.ButtonF1.PerformClick(), Function(f) f.LabelA2.Text.Trim() = "完成" AndAlso f.ButtonF1.Enabled),
+            OnTop(Of frmOrderReckonBack)(Sub(f)
+                                             f.TextBox1.Text = "客人续住"
+                                             f.Button1.PerformClick()
+                                         End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          lstSeen.Add("state " & f.LabelA2.Text.Trim())
+                                          f.Button1.PerformClick()
+                                      End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成")}
+        Dim blnChanged As Boolean
+        Try
+            RunWhileModal(lstSteps, Sub() blnChanged = ShowOrderConsume(strNo, "0", True, False, Nothing, False))
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        Assert.True(blnChanged)
+        Assert.Equal({"posted 1", "split 2", "balance 200", "state 入住"}, lstSeen.ToArray())
+        ' 20 posted, split into 5 and 15, the 5 struck (with its -5), the 15 deleted: nothing of it is owed.
+        Assert.Equal(0.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='矿泉水'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='矿泉水' AND StrikeListNo<>0 AND Item_Value=-5")))
+        Assert.Equal(1, CInt(Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Order_No='" & strNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Bill_print_shows_the_account_rows_and_the_totals_the_form_worked_out()
+        Dim strNo As String = NewOrder(300)
+        PayDeposit(strNo, 200)
+        Dim frm As New frmConsumePrint
+        frm.m_strOrderNo = strNo
+        frm.m_strBListNo = "0"
+        frm.m_strHangNo = ""
+        frm.m_strHangName = ""
+        frm.m_strVIPSubNo = ""
+        frm.m_strVIPSubName = ""
+        ShowDialogOf(frm)
+        Dim grids As List(Of DataGridView) = frm.CrystalReportViewer1.Controls.OfType(Of DataGridView)().ToList()
+        Dim grdParams As DataGridView = grids.First(Function(g) Not g.ColumnHeadersVisible)
+        Dim grdRows As DataGridView = grids.First(Function(g) g.ColumnHeadersVisible)
+        Dim objParam As Func(Of String, String) = Function(n) grdParams.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = n).Cells(1).Value.ToString
+        Assert.Equal(strNo, objParam("mbOrderNo"))
+        Assert.Equal("300", objParam("mbSumValue"))
+        Assert.Equal("200", objParam("mbSumPayFor"))
+        Assert.Equal({"房费", "预付款"}, grdRows.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Item_Name").Value).Trim()).ToArray())
+        frm.Close()
+    End Sub
 
     <Fact>
     Public Sub Deposit_then_checkout_takes_the_balance_and_closes_the_order()

@@ -27,6 +27,7 @@ Namespace GXIFServer
             Proc("TR_ConsumeDelete", "CBListNo,TradeMan,DelFlag,Remarks", AddressOf ConsumeDelete)
             Proc("TR_ConsumeStrike", "CBListNo,TradeMan,Remarks", AddressOf ConsumeStrike)
             Proc("TR_OrderItemReckon", "NewOrderNo,CBListNos", AddressOf OrderItemReckon)
+            Proc("TR_RoomScoreItemSplit", "CBListNo,ItemCount,ScoreValue,PayForValue", AddressOf RoomScoreItemSplit)
             Proc("TR_SaveHangPayFor", "ChainNo,OrderNo,ConsumeListNo,PayFor,TradeMan,CListNo,Remarks,ManName", AddressOf SaveHangPayFor)
             Proc("TR_CustomSavePayFor", "ChainNo,CListNo,PayFor,FreeValue,PayForType,TradeMan,ClearFlag,Remarks,OrderNo,DepartName", AddressOf CustomSavePayFor)
         End Sub
@@ -195,6 +196,16 @@ Namespace GXIFServer
                      ",金额" & Convert.ToString(If(Convert.ToString(r("Item_Value")) = "0" OrElse r("Item_Value") Is DBNull.Value, r("PayFor_Value"), r("Item_Value"))) & "," & c.Str("Remarks"))
             c.Run("INSERT INTO TR_Strike_List(TradeTime,TradeMan,Remarks,Order_No,DelFlag) VALUES(" & c_strNow & ",@TradeMan,@LogText,@OrderNo,@DelFlag)")
             c.Run("DELETE FROM TR_Consume_List WHERE ListNo=@CBListNo")
+        End Sub
+
+        ' TR_RoomScoreItemSplit cblistno,count,charge,payment: the charge is split in two; a new
+        ' line takes the given count and amounts and the original keeps the rest.
+        Private Shared Sub RoomScoreItemSplit(ByVal c As ProcCall)
+            If c.Rows("SELECT ListNo FROM TR_Consume_List WHERE ListNo=@CBListNo AND ifnull(CheckOk,0)=0 AND ifnull(StrikeListNo,0)=0").Rows.Count = 0 Then Throw New InvalidOperationException("charge " & c.Str("CBListNo") & " not found, settled or reversed")
+            c.Run("INSERT INTO TR_Consume_List(Order_No,Room_No,BListNo,PayFor_Value,Item_Value,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,Item_Count,VIP_Flag,CheckOk,StrikeListNo,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,HavePrintTimes,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo)" &
+                  " SELECT Order_No,Room_No,BListNo,@PayForValue,@ScoreValue,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,@ItemCount,VIP_Flag,0,0,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,HavePrintTimes,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo" &
+                  " FROM TR_Consume_List WHERE ListNo=@CBListNo")
+            c.Run("UPDATE TR_Consume_List SET PayFor_Value=ifnull(PayFor_Value,0)-@PayForValue,Item_Value=ifnull(Item_Value,0)-@ScoreValue,Item_Count=ifnull(Item_Count,0)-@ItemCount WHERE ListNo=@CBListNo")
         End Sub
 
         ' TR_ConsumeStrike cblistno,trademan,reason: the charge is reversed by a line of the
