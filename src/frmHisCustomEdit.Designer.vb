@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmHisCustomEdit
     Inherits DevComponents.DotNetBar.OfficeForm
  
