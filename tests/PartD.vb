@@ -106,13 +106,16 @@ Public Class PartDTests
         frm.Close()
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub ConsumablesAreCarriedOverIntoAGoodsOutBill()
-        Dim frmCons As frmStockConsumable = CType(ProgramSession.OpenFromMenu(GetType(frmStockConsumable)), frmStockConsumable)
+        ' shown on its own: as an MDI child of the hidden main window it is never loaded under Mono
+        ProgramSession.Start()
+        Dim frmCons As frmStockConsumable = Shown(New frmStockConsumable)
         Dim strItem As String = NewNo("I")
         Dim strStock As String = StockIn(strItem, 10, 2)
         Dim strOrder As String = NewNo("D")
-        Dim strTime As String = Now.AddMinutes(-5).ToString("yyyy-MM-dd HH:mm:ss")
+        ' the form's cut-off is at most the server time ten minutes before it opened
+        Dim strTime As String = Now.AddHours(-1).ToString("yyyy-MM-dd HH:mm:ss")
         Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag) VALUES('" & strOrder & "',1,'" & Chain & "',0)", False))
         Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Unite,Item_Price,Item_Count,Item_Value,Stock_Flag,SBillNo) VALUES('" &
             strOrder & "',1,'8101','" & strTime & "','admin','" & strItem & "','矿泉水','饮料','瓶',5,2,10,1,'')", False))
@@ -149,7 +152,7 @@ Public Class PartDTests
         Return CStr(Scalar("SELECT MAX(ListNo) FROM TR_LendOut_List WHERE Order_No='" & strOrder & "'"))
     End Function
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub PaidRentalReturnChargesTheRoomAndFreesTheStock()
         Dim strOrder As String = ""
         Dim strListNo As String = NewLoan(1, strOrder)
