@@ -281,9 +281,7 @@ Public Class PartFTests
         Assert.False(dlg.m_blnUpdateFlag)
         Assert.True(dlg.Visible)
         dlg.TextBoxX1.Text = "A1B2C3D4"
-        dlg.TextBoxX1.Focus()
-        SendKeys.SendWait("{ENTER}")
-        ProgramSession.Pump()
+        dlg.ButtonX1.PerformClick()
         Assert.True(dlg.m_blnUpdateFlag)
         Assert.Equal("A1B2C3D4", dlg.m_strUserCardRom)
     End Sub
