@@ -52,7 +52,7 @@ Public Class frmLoginPswd
             ' The in-memory password and the usage log change only when the update succeeds; the
             ' form closes either way.
             If RunCommSql(sqlstr, True, False, False) = True Then
-                main_ParamList.m_strUserPswd = Trim(TextBoxItem4.Text)
+                main_ParamList.m_strUserPswd = Trim(strTemp)
                 Call WriteUsedInform("更改密码.")
 
                 MsgBox("已成功更改密码！", vbInformation, "提示")
