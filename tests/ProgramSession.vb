@@ -1,6 +1,7 @@
 ' Starts the program the way its start path does, behind the licence check: the settings through
 ' LoadParamInfor (as frmSplashScreen), then the administrator's login through frmLogin, then the
-' hotel parameters (as frmMain); opens a job's root form as frmMain's menu opens it. Message boxes
+' hotel parameters (as frmMain); opens a job's root form as frmMain's menu opens it, inside the
+' program's main window. Message boxes
 ' that the program shows are answered and their text kept in Messages.
 Imports System.Collections.Generic
 
@@ -19,9 +20,14 @@ Public Module ProgramSession
         main_LastDBLinkTime = Now.AddHours(-1)
         Assert.True(Login(AdminUser, AdminPassword), "login: " & String.Join(" | ", Messages))
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
-        m_frmMain = New frmMain
+        ' the program's main window (the default instance, as My.Application's MainForm), shown
+        ' without its Load: that is the licence check and the login, which the tests begin behind
+        m_frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        Dim objLoad = GetType(frmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        GetType(Form).GetEvent("Load").RemoveEventHandler(m_frmMain, [Delegate].CreateDelegate(GetType(EventHandler), m_frmMain, objLoad))
         main_Form = m_frmMain
-        m_frmMain.CreateControl()
+        m_frmMain.Show()
+        Pump()
     End Sub
 
     ''' <summary>Fills frmLogin as a person does and presses its OK button.</summary>
