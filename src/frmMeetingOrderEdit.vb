@@ -157,6 +157,8 @@ L0:
             sqlstr = sqlstr & " And a.MT_Day>='" & datStart.ToString("yyyy-MM-dd") & "' And a.MT_Day<='" & datEnd.ToString("yyyy-MM-dd") & " 23:59:59'"
             If Not m_blnIsNewFlag Then sqlstr = sqlstr & " And a.OrderNo<>'" & Replace(Trim(m_strOrderNo), "'", "''") & "'"
             mds = GetDateSet(sqlstr, True, False)
+            ' Without an answer the room can't be known to be free: nothing is saved.
+            If mds Is Nothing Then Exit Sub
             If Not mds Is Nothing Then
                 If mds.Tables.Count > 0 AndAlso mds.Tables(0).Rows.Count > 0 Then
                     strSql = Trim(mds.Tables(0).Rows(0)("OrderNo").ToString) & " " & CDate(mds.Tables(0).Rows(0)("MT_Day")).ToString("yyyy-MM-dd")

@@ -33,6 +33,20 @@ Public Class PartETests
         Return mi.Invoke(p_obj, p_args)
     End Function
 
+    ''' <summary>
+    ''' Opens a root form as frmMain's menu does, after the program's start and login. frmMain's own
+    ''' window is not shown in the tests (its Load is the licence check), and Mono creates no MDI child
+    ''' of a hidden parent, so the child's Load (which fills its lists) would never run: the form is
+    ''' shown as a window of its own instead.
+    ''' </summary>
+    Private Shared Function Open(Of T As {Form, New})() As T
+        ProgramSession.Start()
+        Dim frm As New T
+        frm.Show()
+        Pump()
+        Return frm
+    End Function
+
     Private Shared Function Rows(ByVal p_sql As String) As DataRowCollection
         Dim ds As DataSet = GetDateSet(p_sql, True, False)
         Assert.NotNull(ds)
@@ -56,7 +70,7 @@ Public Class PartETests
             frmB.Dispose()
         End If
         If Rows("SELECT ListNo FROM MT_Room_Inform WHERE MT_RoomNo='" & p_no & "'").Count > 0 Then Exit Sub
-        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        Dim frmRoom As frmMeetingRoom = Open(Of frmMeetingRoom)()
         WhenShown(Of frmMTRoomInformEdit)(
             Sub(f)
                 f.TextBoxX1.Text = p_no
@@ -68,6 +82,7 @@ Public Class PartETests
             End Sub)
         CallMember(frmRoom, "ButtonX1_Click", frmRoom.ButtonX1, EventArgs.Empty)
         Pump()
+        frmRoom.Close()
     End Sub
 
     <Fact>
@@ -77,7 +92,7 @@ Public Class PartETests
         Assert.Equal(1, r.Count)
         Assert.Equal("东厅", r(0)("MT_Name").ToString)
         Assert.Equal(40, CInt(r(0)("MT_ManCount")))
-        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        Dim frmRoom As frmMeetingRoom = Open(Of frmMeetingRoom)()
         Assert.Contains(frmRoom.ListView1.Items.Cast(Of ListViewItem)(), Function(x) x.Text.Trim = "M01")
     End Sub
 
@@ -85,7 +100,7 @@ Public Class PartETests
     Public Sub MeetingRoom_DuplicateNumberIsRefused()
         EnsureMeetingRoom("M02", "西厅")
         Messages.Clear()
-        Dim frmRoom As frmMeetingRoom = CType(OpenFromMenu(GetType(frmMeetingRoom)), frmMeetingRoom)
+        Dim frmRoom As frmMeetingRoom = Open(Of frmMeetingRoom)()
         WhenShown(Of frmMTRoomInformEdit)(
             Sub(f)
                 f.TextBoxX1.Text = "M02"
@@ -102,7 +117,7 @@ Public Class PartETests
 
     ''' <summary>Double-clicks the morning slot of p_day's tile for room p_no in frmMeetintBill's calendar.</summary>
     Private Shared Sub BookFromCalendar(ByVal p_no As String, ByVal p_day As Date, ByVal p_guest As String)
-        Dim frmBill As frmMeetintBill = CType(OpenFromMenu(GetType(frmMeetintBill)), frmMeetintBill)
+        Dim frmBill As frmMeetintBill = Open(Of frmMeetintBill)()
         Pump()
         Dim li As ListViewItem = frmBill.ListView0.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = p_no)
         li.Selected = True
@@ -117,9 +132,10 @@ Public Class PartETests
             End Sub)
         CallMember(frmBill, "MeetItem1_MyDoubleClick1", tile, EventArgs.Empty)
         Pump()
+        frmBill.Close()
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub MeetingBooking_FromCalendarWritesOrderAndDay()
         EnsureMeetingRoom("M03", "南厅")
         Dim datDay As Date = GetServerDate().Date.AddDays(2)
@@ -131,7 +147,7 @@ Public Class PartETests
         Assert.Equal(datDay, CDate(r(0)("MT_Day")).Date)
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub MeetingBooking_SameRoomDaySessionIsRefused()
         EnsureMeetingRoom("M04", "北厅")
         Dim datDay As Date = GetServerDate().Date.AddDays(3)
@@ -150,7 +166,7 @@ Public Class PartETests
                 If d.Visible Then d.Button2.PerformClick()
             End Sub)
         f.ShowDialog()
-        Assert.False(f.m_blnUpdateFlag)
+        Assert.False(f.m_blnUpdateFlag, String.Join(" | ", Messages))
         f.Dispose()
         Assert.Contains(Messages, Function(m) m.Contains("已被预订"))
         Assert.Equal(0, Rows("SELECT OrderNo FROM MT_Order_Inform WHERE GuestName='丙公司'").Count)
@@ -204,7 +220,7 @@ Public Class PartETests
         Assert.Contains(Messages, Function(m) m.Contains("正确的手机号"))
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub CustomBills_ListsChargesOfTheCustomerWithTotal()
         ProgramSession.Start()
         ' The charges come from checkouts (another part); here they go in through the program's own RunCommSql.
@@ -215,7 +231,7 @@ Public Class PartETests
             Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,ScoreValue,PayForValue,CustomListNo,HangState,InvoiceFlag,OrderNo,TradeMan,FreeFlag) VALUES('" & strDay & " 10:00:00','" & Chain() & "'," & v & ",0," & lngC & ",0,0,'B" & v & "','admin',0)", True, False, False))
         Next
         Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,ScoreValue,PayForValue,CustomListNo,HangState,InvoiceFlag,TradeMan,FreeFlag,DoType) VALUES('" & strDay & " 11:00:00','" & Chain() & "',0,100," & lngC & ",0,0,'admin',0,1)", True, False, False))
-        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        Dim frmC As frmCustomInform = Open(Of frmCustomInform)()
         frmC.IntegerInput1.Value = 100
         frmC.TextBoxX1.Text = "C9001"
         CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
@@ -230,6 +246,7 @@ Public Class PartETests
                 d.ButtonX3.PerformClick()
             End Sub)
         CallMember(frmC, "ButReport5_Click", frmC.ButReport5, EventArgs.Empty)
+        frmC.Close()
         Assert.Equal(3, lstRows.Count)
         Assert.EndsWith("|B120|120", lstRows(0))
         Assert.Equal("合计:|2笔|200.5", lstRows(2))
