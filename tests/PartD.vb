@@ -261,4 +261,310 @@ Public Class PartDTests
         Assert.False(frmView.Button1.Enabled)
         frmView.Close()
     End Sub
+
+    ''' <summary>A stay of the chain: an order and its room line; returns the line's ListNo (BListNo).</summary>
+    Private Shared Function NewStay(ByVal strRoomNo As String, ByVal strManName As String) As String
+        ProgramSession.Start()
+        Dim strOrder As String = NewNo("B")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag) VALUES('" & strOrder & "',1,'" & Chain & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Man_Name,Room_Type,Room_BillState) VALUES('" & strOrder & "','" & strRoomNo & "','" & strManName & "','标准间',2)", False))
+        Return CStr(Scalar("SELECT MAX(ListNo) FROM TR_Order_Room_List WHERE Order_No='" & strOrder & "'"))
+    End Function
+
+    ''' <summary>Acts on the first dialog of type T that the program opens (modal, so from a timer).</summary>
+    Private Shared Sub OnDialog(Of T As Form)(ByVal objAct As Action(Of T))
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                     If TypeOf frm Is T AndAlso frm.Visible Then
+                                         tmr.Stop()
+                                         tmr.Dispose()
+                                         objAct(DirectCast(frm, T))
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    <Fact>
+    Public Sub BreakfastVoucherIsIssuedForTomorrowToTheGuestOfTheRoom()
+        Dim strBListNo As String = NewStay("8201", "钱七")
+        Dim frm As frmBreakFastEdit = Shown(New frmBreakFastEdit With {.m_blnNewFlag = True, .m_strBListNo = strBListNo, .m_strCListNo = "0"})
+        Assert.True(frm.Button1.Enabled)
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.NotEqual("0", frm.m_strCListNo)
+        Dim lds As DataSet = GetDateSet("SELECT Room_No,RoomManName,Meal_Date,UsedFlag,PrintTimes,BListNo FROM TR_Room_BreakFast_List WHERE ListNo=" & frm.m_strCListNo, False, False)
+        Dim r As DataRow = lds.Tables(0).Rows(0)
+        Assert.Equal("8201", CStr(r("Room_No")))
+        Assert.Equal("钱七", CStr(r("RoomManName")))
+        Assert.Equal(Now.Date.AddDays(1), CDate(r("Meal_Date")).Date)
+        Assert.Equal(0L, CLng(r("UsedFlag")))
+        Assert.Equal(1, frm.ListView1.Items.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ParkingTicketIsIssuedWithItsPlateAndNotWithoutOne()
+        Dim strBListNo As String = NewStay("8202", "孙八")
+        Dim frm As frmParkingEdit = Shown(New frmParkingEdit With {.m_blnNewFlag = True, .m_strBListNo = strBListNo, .m_strCListNo = "0"})
+        frm.TextBoxX6.Text = "粤B1"
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal("0", frm.m_strCListNo)
+        frm.TextBoxX6.Text = "粤B12345"
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.NotEqual("0", frm.m_strCListNo)
+        Assert.Equal("粤B12345", CStr(Scalar("SELECT CarNo FROM TR_Room_Parking_List WHERE ListNo=" & frm.m_strCListNo)))
+        Assert.Equal("孙八", CStr(Scalar("SELECT RoomManName FROM TR_Room_Parking_List WHERE BListNo=" & strBListNo)))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_Parking_List WHERE BListNo=" & strBListNo)))
+        Assert.Equal(1, frm.ListView1.Items.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GoodsInBillMakesItsGoodsOutBillOnce()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 7, 3)
+        Dim strRecv As String = NewNo("领")
+        Assert.True(RunCommSql("INSERT INTO TR_Basic_Item(Chain_No,Item_Type,Item_Name) VALUES('" & Chain & "','仓库领用人','" & strRecv & "')", False))
+        Dim strIn As String = CStr(Scalar("SELECT Bill_No FROM TR_Stock_Bill WHERE StockName='" & strStock & "'"))
+        Dim frm As frmStockBillEditIn = Shown(New frmStockBillEditIn With {.m_blnNewFlag = False, .m_strBillNo = strIn, .m_blnReadOnly = True})
+        Assert.True(frm.Button13.Enabled)
+        Dim intOutLines As Integer = -1
+        OnDialog(Of frmStockSelStockName)(Sub(d)
+                                               d.ComboBox1.Text = "客房部"
+                                               d.ComboBox3.Text = strRecv
+                                               d.Button1.PerformClick()
+                                           End Sub)
+        OnDialog(Of frmStockBillEditOut)(Sub(d)
+                                              intOutLines = d.ListView1.Items.Count
+                                              d.Close()
+                                          End Sub)
+        frm.Button13.PerformClick()
+        ProgramSession.Pump()
+        Dim strOut As String = CStr(Scalar("SELECT Bill_No FROM TR_Stock_Bill WHERE OrderNo='" & strIn & "'"))
+        Assert.StartsWith("CK", strOut)
+        Assert.Equal(1, intOutLines)
+        Assert.Equal(strStock, CStr(Scalar("SELECT StockName FROM TR_Stock_Bill WHERE Bill_No='" & strOut & "'")))
+        Assert.Equal(strRecv, CStr(Scalar("SELECT OutReciveMan FROM TR_Stock_Bill WHERE Bill_No='" & strOut & "'")))
+        Assert.Equal(0L, CLng(Scalar("SELECT CheckFlag FROM TR_Stock_Bill WHERE Bill_No='" & strOut & "'")))
+        Assert.Equal(7.0, CDbl(Scalar("SELECT Item_CountOut FROM TR_Stock_Bill_Item WHERE Bill_No='" & strOut & "' AND Item_No='" & strItem & "'")))
+        frm.Close()
+        ' opened again, the bill finds its goods-out bill made and makes none
+        frm = Shown(New frmStockBillEditIn With {.m_blnNewFlag = False, .m_strBillNo = strIn, .m_blnReadOnly = True})
+        ProgramSession.Messages.Clear()
+        OnDialog(Of frmStockSelStockName)(Sub(d)
+                                               d.ComboBox1.Text = "客房部"
+                                               d.ComboBox3.Text = strRecv
+                                               d.Button1.PerformClick()
+                                           End Sub)
+        frm.Button13.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains(strOut))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill WHERE OrderNo='" & strIn & "'")))
+        frm.Close()
+    End Sub
+
+    Private Shared Function NewTransfer(ByVal strFrom As String, ByVal strTo As String, ByVal strItem As String, ByVal fltCount As Double) As String
+        Dim strBill As String = GetNewStockBillNo(5)
+        Assert.True(RunCommSql("INSERT INTO TR_MoveTo_Bill(Bill_No,Chain_No,MadeTime,Trade_Date,Trade_Man,Check_Flag,Check_Man,Remarks,Item_Count,Item_Value,OutStock_Name,OutBill_No,OutDepart_Name,OutReci_Man,InStock_Name,InBill_No,InComp_No,InComp_Name) VALUES('" &
+            strBill & "','" & Chain & "',GETDATE(),GETDATE(),'admin',0,'',''," & fltCount & "," & 2 * fltCount & ",'" & strFrom & "','','客房部','张三','" & strTo & "','','" & Chain & "','本店')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_MoveTo_Bill_Item(Bill_No,Item_No,Item_Name,Item_Unite,Item_Type,Item_Price,Item_Count,Item_Value) VALUES('" & strBill & "','" & strItem & "','矿泉水','瓶','饮料',2," & fltCount & "," & 2 * fltCount & ")", False))
+        Return strBill
+    End Function
+
+    <Fact>
+    Public Sub StockTransferMovesTheStockWhenApprovedAndBackWhenNot()
+        ProgramSession.OpenFromMenu(GetType(frmStockMoveBill))
+        Dim strItem As String = NewNo("I")
+        Dim strFrom As String = StockIn(strItem, 10, 2)
+        Dim strTo As String = NewNo("仓")
+        Assert.True(RunCommSql("INSERT INTO TR_Basic_Item(Chain_No,Item_Type,Item_Name) VALUES('" & Chain & "','仓库名称','" & strTo & "')", False))
+        Dim strBill As String = NewTransfer(strFrom, strTo, strItem, 4)
+        Dim frm As frmStockMoveBillEdit = Shown(New frmStockMoveBillEdit With {.m_blnNewFlag = False, .m_strBillNo = strBill, .m_blnReadOnly = False})
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frm.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.True(frm.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        Dim fltLeft As Double
+        GetItemAvgPrice(True, strItem, strFrom, fltLeft)
+        Assert.Equal(6.0, fltLeft)
+        Assert.Equal(2.0, GetItemAvgPrice(True, strItem, strTo, fltLeft))
+        Assert.Equal(4.0, fltLeft)
+        Assert.StartsWith("RK", CStr(Scalar("SELECT InBill_No FROM TR_MoveTo_Bill WHERE Bill_No='" & strBill & "'")))
+        frm.Close()
+        Dim frmBack As frmStockMoveBillEdit = Shown(New frmStockMoveBillEdit With {.m_blnNewFlag = False, .m_strBillNo = strBill, .m_blnReadOnly = False})
+        Assert.True(frmBack.Button8.Enabled)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmBack.Button8.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        GetItemAvgPrice(True, strItem, strFrom, fltLeft)
+        Assert.Equal(10.0, fltLeft)
+        GetItemAvgPrice(True, strItem, strTo, fltLeft)
+        Assert.Equal(0.0, fltLeft)
+        Assert.Equal(0L, CLng(Scalar("SELECT Check_Flag FROM TR_MoveTo_Bill WHERE Bill_No='" & strBill & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub StockTransferBeyondTheStockIsNotApproved()
+        ProgramSession.Start()
+        Dim strItem As String = NewNo("I")
+        Dim strFrom As String = StockIn(strItem, 3, 2)
+        Dim strBill As String = NewTransfer(strFrom, NewNo("仓"), strItem, 5)
+        Dim frm As frmStockMoveBillEdit = Shown(New frmStockMoveBillEdit With {.m_blnNewFlag = False, .m_strBillNo = strBill, .m_blnReadOnly = False})
+        ProgramSession.Messages.Clear()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frm.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("大于当前库存数"))
+        Assert.Equal(0L, CLng(Scalar("SELECT Check_Flag FROM TR_MoveTo_Bill WHERE Bill_No='" & strBill & "'")))
+        Assert.Null(Scalar("SELECT Bill_No FROM TR_Stock_Bill WHERE OrderNo='" & strBill & "'"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockReportsShowTheInOutAndBalanceOfTheApprovedBills()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 10, 2)
+        Dim frmOut As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmOut.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frmOut.Close()
+        Dim frm As frmStockRepInOutTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepInOutTJ)), frmStockRepInOutTJ)
+        frm.TextBox1.Text = strItem
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strItem)
+        ' opening count and value, in, out, closing
+        Assert.Equal({"0.00", "0.00", "10.00", "20.00", "4.00", "8.00", "6.00", "12.00"}, Enumerable.Range(4, 8).Select(Function(k) itm.SubItems(k).Text).ToArray())
+        Dim frmSum As frmStockRepSumAll = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepSumAll)), frmStockRepSumAll)
+        frmSum.TextBox1.Text = strItem
+        frmSum.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(frmSum.ListView1.Items.Cast(Of ListViewItem)(), Function(i) i.Text = strItem)
+        frm.Close()
+        frmSum.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MinibarSalesAreCarriedOverIntoAGoodsOutBill()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 10, 2)
+        Dim strOrder As String = NewNo("M")
+        Dim strTime As String = Now.AddHours(-1).ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag) VALUES('" & strOrder & "',1,'" & Chain & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Unite,Item_Price,Item_Count,Item_Value,Stock_Flag,SBillNo,RoomBar) VALUES('" &
+            strOrder & "',1,'8103','" & strTime & "','admin','" & strItem & "','矿泉水','饮料','瓶',5,3,15,1,'',1)", False))
+        Dim frm As frmStockRoomBarCheck = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRoomBarCheck)), frmStockRoomBarCheck)
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(frm.ListView2.Items.Cast(Of ListViewItem)(), Function(i) i.Text = strItem)
+        Dim strBill As String = ""
+        OnDialog(Of frmStockBillEditOut)(Sub(d)
+                                              d.ComboBox2.Text = strStock
+                                              d.ComboBox1.Text = "客房部"
+                                              d.Button5.PerformClick()
+                                              strBill = d.m_strBillNo
+                                              d.Close()
+                                          End Sub)
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.StartsWith("CK", strBill)
+        Assert.Equal(strBill, CStr(Scalar("SELECT SBillNo FROM TR_Consume_List WHERE Order_No='" & strOrder & "'")))
+        Assert.Equal(3.0, CDbl(Scalar("SELECT Item_CountOut FROM TR_Stock_Bill_Item WHERE Bill_No='" & strBill & "' AND Item_No='" & strItem & "'")))
+        Assert.DoesNotContain(frm.ListView2.Items.Cast(Of ListViewItem)(), Function(i) i.Text = strItem)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MinibarReportListsTheRoomsSalesOfTheDay()
+        ProgramSession.Start()
+        Dim strRoom As String = NewNo("R")
+        Dim strOrder As String = NewNo("M")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag) VALUES('" & strOrder & "',1,'" & Chain & "',0)", False))
+        For Each strValue As String In {"12", "8", "0"}
+            Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Unite,Item_Price,Item_Count,Item_Value,Stock_Flag,RoomBar) VALUES('" &
+                strOrder & "',1,'" & strRoom & "',GETDATE(),'admin','Q1','可乐','饮料','罐',4,1," & strValue & ",1,1)", False))
+        Next
+        Dim frm As frmReportRoomBar = DirectCast(ProgramSession.OpenFromMenu(GetType(frmReportRoomBar)), frmReportRoomBar)
+        frm.TextBox1.Text = strRoom
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        ' the free line is left out unless asked for; the totals row ends the list
+        Assert.Equal(2, frm.ListView1.Items.Cast(Of ListViewItem)().Count(Function(i) i.SubItems(3).Text = strRoom))
+        Dim itmSum As ListViewItem = frm.ListView1.Items(frm.ListView1.Items.Count - 1)
+        Assert.Equal("合计:", itmSum.Text)
+        Assert.Equal("20", itmSum.SubItems(7).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LuggageIsStoredWithItsSlipAndCollected()
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmGoodCheckList))
+        Dim frmList As frmGoodCheckList = DirectCast(frm, frmGoodCheckList)
+        Dim strNo As String = NewNo("J")
+        Dim blnSlip As Boolean = False
+        OnDialog(Of frmGoodCheckEdit)(Sub(d)
+                                           d.TextBox1.Text = strNo
+                                           d.TextBox2.Text = "周九"
+                                           d.TextBox3.Text = "8204"
+                                           d.TextBox4.Text = "行李箱一只"
+                                           OnDialog(Of frmRPTGoods)(Sub(p)
+                                                                        blnSlip = True
+                                                                        p.Close()
+                                                                    End Sub)
+                                           d.Button1.PerformClick()
+                                       End Sub)
+        frmList.ButtonX5.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(blnSlip)
+        Assert.Equal(0L, CLng(Scalar("SELECT GetOutFlag FROM TR_Goods_Check WHERE GoodsNo='" & strNo & "'")))
+        Dim itm As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strNo)
+        itm.Selected = True
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        OnDialog(Of frmGoodCheckEdit)(Sub(d) d.Button3.PerformClick())
+        frmList.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Equal(1L, CLng(Scalar("SELECT GetOutFlag FROM TR_Goods_Check WHERE GoodsNo='" & strNo & "'")))
+        Assert.Equal("admin", CStr(Scalar("SELECT GetOutMan FROM TR_Goods_Check WHERE GoodsNo='" & strNo & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LostItemIsLoggedAndHandedBackOnlyWithANote()
+        Dim frmList As frmLostItemList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLostItemList)), frmLostItemList)
+        Dim strMan As String = NewNo("拾")
+        OnDialog(Of frmLostItemEdit)(Sub(d)
+                                          d.TextBox1.Text = "黑色钱包"
+                                          d.TextBox2.Text = strMan
+                                          d.TextBox3.Text = "大堂沙发"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        frmList.ButtonX5.PerformClick()
+        ProgramSession.Pump()
+        Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Lost_List WHERE PickUpMan='" & strMan & "'"))
+        Assert.Equal(0L, CLng(Scalar("SELECT LostState FROM TR_Lost_List WHERE ListNo=" & strListNo)))
+        frmList.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strListNo).Selected = True
+        ProgramSession.Messages.Clear()
+        OnDialog(Of frmLostItemEdit)(Sub(d)
+                                          d.Button3.PerformClick()
+                                          d.TextBox4.Text = "失主凭证件领回"
+                                          d.Button3.PerformClick()
+                                      End Sub)
+        frmList.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("请输入领取说明"))
+        Assert.Equal(1L, CLng(Scalar("SELECT LostState FROM TR_Lost_List WHERE ListNo=" & strListNo)))
+        Assert.Equal("失主凭证件领回", CStr(Scalar("SELECT GetComm FROM TR_Lost_List WHERE ListNo=" & strListNo)))
+        frmList.Close()
+    End Sub
 End Class

@@ -299,6 +299,7 @@ Namespace GXIFServer
             RegisterReports()
             RegisterNight()
             RegisterFrontDesk()
+            RegisterStock()
         End Sub
 
     End Class
