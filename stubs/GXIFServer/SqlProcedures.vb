@@ -298,6 +298,7 @@ Namespace GXIFServer
             RegisterBook()
             RegisterReports()
             RegisterNight()
+            RegisterMore()
         End Sub
 
     End Class

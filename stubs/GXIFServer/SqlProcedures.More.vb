@@ -1,0 +1,327 @@
+' Stand-in for the rest of the HotelGXIF database's procedures that the program calls: the night
+' audit's reports (TR_SaveNightDayReport, TR_AutoCheckNightReport, TR_AutoReportCustomSource,
+' GY_AutoReportSitedList), bookings and stays (TR_SaveBookEdit, TR_OrderRoomAllSetVIP,
+' TR_RefCheckInRoomState, TR_SetRoomSitedPriceFromRate, TR_AddRoomPriceList, TR_RoomLinkToRoom,
+' TR_OrderRoomSplit, TR_OrderRoomReBackSited, TR_RoomScoreItemSplit, TR_MsgSaveToRoom), rate
+' plans (TR_RoomRatePriceDaySet, TR_RateAutoRoomType), agencies and agreement customers
+' (TR_Agency*, TR_Custom*), members (VIP_*, TR_VIPAddScoreValReckonItem), user groups
+' (TR_GroupQuanXian*, UT_AddUserGroup), the report plan (TR_HotelReportPlanLoad) and the guest
+' history (TR_RefreshHisCustomValue), as their callers use them.
+Imports System.Collections.Generic
+Imports System.Data
+
+Namespace GXIFServer
+
+    Partial Friend Class SqlProcedures
+
+        Private Sub RegisterMore()
+            Proc("TR_SaveNightDayReport", "ChainNo,HotelDay", AddressOf SaveNightDayReport)
+            Proc("TR_AutoCheckNightReport", "ChainNo,HotelDay,DoFlag", AddressOf AutoCheckNightReport)
+            Proc("TR_AutoReportCustomSource", "ChainNo,HotelDay", AddressOf AutoReportCustomSource)
+            Proc("GY_AutoReportSitedList", "ChainNo,HotelDay", AddressOf GYAutoReportSitedList)
+        End Sub
+
+#Region "Night audit reports"
+
+        ' The windows a saved report row compares: the day, month to date, the month before to
+        ' the same day, year to date, the same month to date a year back, the year to date a year back.
+        Private Shared Function ReportWindows(ByVal p_day As DateTime) As DateTime()()
+            Dim m As New DateTime(p_day.Year, p_day.Month, 1)
+            Dim y As New DateTime(p_day.Year, 1, 1)
+            Return {New DateTime() {p_day, p_day}, New DateTime() {m, p_day}, New DateTime() {m.AddMonths(-1), p_day.AddMonths(-1)},
+                    New DateTime() {y, p_day}, New DateTime() {m.AddYears(-1), p_day.AddYears(-1)}, New DateTime() {y.AddYears(-1), p_day.AddYears(-1)}}
+        End Function
+
+        Private Shared Sub SetWindow(ByVal c As ProcCall, ByVal p_window() As DateTime)
+            c.SetArg("A", p_window(0).ToString("yyyy-MM-dd"))
+            c.SetArg("B", p_window(1).ToString("yyyy-MM-dd"))
+            c.SetArg("Days", CInt((p_window(1) - p_window(0)).TotalDays) + 1)
+        End Sub
+
+        ' the rooms of the chain (by type when p_byType)
+        Private Const c_strChainRooms As String = " FROM TR_Room_Inform r,TR_Room_Type t WHERE r.TypeListNo=t.ListNo AND t.Chain_No=@ChainNo"
+
+        ' the charges k of the chain whose hotel day is in the window @A..@B
+        Private Const c_strChargesInWindow As String = " FROM TR_Consume_List k WHERE k.Order_No IN (SELECT Order_No FROM TR_Order_Inform WHERE Chain_No=@ChainNo)" &
+            " AND " & c_strChargeDay & " BETWEEN @A AND @B"
+
+        ' the lines saved by TR_AutoReportSitedList for the days of the window, d, with their order o
+        Private Const c_strSavedLines As String = " FROM TR_Rephoteldaylist d LEFT JOIN TR_Order_Inform o ON o.Order_No=d.Order_No WHERE d.Chain_No=@ChainNo AND date(d.HotelDate) BETWEEN @A AND @B"
+        ' a room let for the night: the room's first line, not hourly, not free
+        Private Const c_strLetNight As String = "d.rowid=1 AND ifnull(d.Sited_TimeFlag,0)=0 AND ifnull(d.Sited_FreeFlag,0)=0"
+
+        Private Shared Function Number(ByVal p_value As Object) As Double
+            If p_value Is DBNull.Value OrElse p_value Is Nothing Then Return 0
+            Return Convert.ToDouble(p_value, Globalization.CultureInfo.InvariantCulture)
+        End Function
+
+        Private Shared Function Ratio(ByVal p_num As Double, ByVal p_den As Double, Optional ByVal p_factor As Double = 1) As Double
+            If p_den = 0 Then Return 0
+            Return Math.Round(p_num * p_factor / p_den, 2)
+        End Function
+
+        ' name -> value of a grouped query (first column the name, second the value)
+        Private Shared Function Grouped(ByVal c As ProcCall, ByVal p_sql As String) As List(Of KeyValuePair(Of String, Double))
+            Dim l As New List(Of KeyValuePair(Of String, Double))
+            For Each r As DataRow In c.Rows(p_sql).Rows
+                l.Add(New KeyValuePair(Of String, Double)(Convert.ToString(r(0)).Trim(), Number(r(1))))
+            Next
+            Return l
+        End Function
+
+        ' One report section: its TypeID, the heading's name and value, its detail lines.
+        Private Class ReportSection
+            Public TypeID As Integer
+            Public Heading As String
+            Public Value As Double
+            Public Lines As New List(Of KeyValuePair(Of String, Double))
+        End Class
+
+        Private Shared Function Section(ByVal p_list As List(Of ReportSection), ByVal p_typeID As Integer, ByVal p_heading As String, ByVal p_value As Double) As ReportSection
+            Dim s As New ReportSection With {.TypeID = p_typeID, .Heading = p_heading, .Value = p_value}
+            p_list.Add(s)
+            Return s
+        End Function
+
+        ' the day report's sections for the window @A..@B (@Days days)
+        Private Shared Function DayReportSections(ByVal c As ProcCall, ByVal p_repairNow As Double) As List(Of ReportSection)
+            Dim l As New List(Of ReportSection)
+            Dim days As Integer = CInt(c.Num("Days"))
+            Dim rooms As Double = Number(c.Scalar("SELECT COUNT(*)" & c_strChainRooms)) * days
+            Dim s As ReportSection = Section(l, 1, "客房总数", rooms)
+            s.Lines.Add(New KeyValuePair(Of String, Double)("维修房数", p_repairNow))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("可出租房数", rooms - p_repairNow))
+
+            Dim tot As DataRow = c.Rows("SELECT SUM(CASE WHEN " & c_strLetNight & " THEN 1 ELSE 0 END),SUM(CASE WHEN " & c_strLetNight & " THEN ifnull(d.RoomPrice,0) ELSE 0 END)," &
+                "SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_TimeFlag,0)=1 THEN 1 ELSE 0 END),SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_FreeFlag,0)=1 THEN 1 ELSE 0 END)," &
+                "SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_LongFlag,0)>0 THEN 1 ELSE 0 END),SUM(ifnull(d.Man_Count,0))" & c_strSavedLines).Rows(0)
+            Dim letCount As Double = Number(tot(0))
+            Dim roomVal As Double = Number(c.Scalar("SELECT SUM(k.Item_Value)" & c_strChargesInWindow & " AND k.Item_Type='客房'"))
+            Dim byType As DataTable = c.Rows("SELECT t.Room_Type,COUNT(r.ListNo)*@Days AS Rooms," &
+                "(SELECT COUNT(*)" & c_strSavedLines & " AND d.Room_Type=t.Room_Type AND " & c_strLetNight & ") AS LetCount," &
+                "(SELECT SUM(ifnull(d.TJ_RoomVal,0))" & c_strSavedLines & " AND d.Room_Type=t.Room_Type) AS RoomVal," &
+                "(SELECT SUM(ifnull(d.RoomPrice,0))" & c_strSavedLines & " AND d.Room_Type=t.Room_Type AND " & c_strLetNight & ") AS PriceSum" &
+                " FROM TR_Room_Type t LEFT JOIN TR_Room_Inform r ON r.TypeListNo=t.ListNo WHERE t.Chain_No=@ChainNo GROUP BY t.Room_Type ORDER BY t.Room_Type")
+
+            Dim sLet As ReportSection = Section(l, 2, "客房出租数总数", letCount)
+            Dim sRate As ReportSection = Section(l, 3, "客房出租率", Ratio(letCount, rooms, 100))
+            Dim sAvg As ReportSection = Section(l, 4, "平均房价", Ratio(Number(tot(1)), letCount))
+            Dim sVal As ReportSection = Section(l, 5, "房租收入", roomVal)
+            Section(l, 6, "平均房租(房租/出租数)", Ratio(roomVal, letCount))
+            Section(l, 7, "住店人数", Number(tot(5)))
+            s = Section(l, 8, "住房项目统计", 0)
+            s.Lines.Add(New KeyValuePair(Of String, Double)("过夜房数", letCount))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("钟点房数", Number(tot(2))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("免费房数", Number(tot(3))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("长包房数", Number(tot(4))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("AVP(房费/住房数)", Ratio(roomVal, letCount)))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("RAP(房费/总房数)", Ratio(roomVal, rooms)))
+            Dim sRateT As ReportSection = Section(l, 17, "客房出租率-房型", Ratio(letCount, rooms, 100))
+            Dim sAvgT As ReportSection = Section(l, 18, "平均房价-房型", Ratio(Number(tot(1)), letCount))
+            For Each r As DataRow In byType.Rows
+                Dim name As String = Convert.ToString(r("Room_Type")).Trim()
+                sLet.Lines.Add(New KeyValuePair(Of String, Double)(name, Number(r("LetCount"))))
+                sVal.Lines.Add(New KeyValuePair(Of String, Double)(name, Number(r("RoomVal"))))
+                sRateT.Lines.Add(New KeyValuePair(Of String, Double)(name, Ratio(Number(r("LetCount")), Number(r("Rooms")), 100)))
+                sAvgT.Lines.Add(New KeyValuePair(Of String, Double)(name, Ratio(Number(r("PriceSum")), Number(r("LetCount")))))
+            Next
+            sRate.Lines.AddRange(sRateT.Lines)
+            sAvg.Lines.AddRange(sAvgT.Lines)
+
+            ' takings: the charges by kind and by item, the payments by way of payment
+            s = Section(l, 9, "营业收入项目类型统计", Number(c.Scalar("SELECT SUM(k.Item_Value)" & c_strChargesInWindow)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.Item_Type,''),SUM(k.Item_Value)" & c_strChargesInWindow & " AND ifnull(k.Item_Value,0)<>0 GROUP BY ifnull(k.Item_Type,'') ORDER BY 1")
+            s = Section(l, 10, "营业收入项目明细统计", Number(c.Scalar("SELECT SUM(k.Item_Value)" & c_strChargesInWindow)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.Item_Name,''),SUM(k.Item_Value)" & c_strChargesInWindow & " AND ifnull(k.Item_Value,0)<>0 GROUP BY ifnull(k.Item_Name,'') ORDER BY 1")
+            Const payments As String = " FROM TR_Consume_List k WHERE k.Order_No IN (SELECT Order_No FROM TR_Order_Inform WHERE Chain_No=@ChainNo) AND date(k.TradeTime) BETWEEN @A AND @B AND ifnull(k.PayFor_Value,0)<>0"
+            s = Section(l, 11, "收款项目统计Σ", Number(c.Scalar("SELECT SUM(k.PayFor_Value)" & payments)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.PayFor_Type,''),SUM(k.PayFor_Value)" & payments & " GROUP BY ifnull(k.PayFor_Type,'') ORDER BY 1")
+
+            ' the orders settled in the window: their charges by kind and item, their payments
+            Const settled As String = " FROM TR_Consume_List k,TR_Order_Inform o WHERE k.Order_No=o.Order_No AND o.Chain_No=@ChainNo AND o.Order_State=3 AND date(o.ReckonTime) BETWEEN @A AND @B"
+            s = Section(l, 12, "结账项目类型统计", Number(c.Scalar("SELECT SUM(k.Item_Value)" & settled)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.Item_Type,''),SUM(k.Item_Value)" & settled & " AND ifnull(k.Item_Value,0)<>0 GROUP BY ifnull(k.Item_Type,'') ORDER BY 1")
+            s = Section(l, 13, "结账项目明细统计", Number(c.Scalar("SELECT SUM(k.Item_Value)" & settled)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.Item_Name,''),SUM(k.Item_Value)" & settled & " AND ifnull(k.Item_Value,0)<>0 GROUP BY ifnull(k.Item_Name,'') ORDER BY 1")
+            s = Section(l, 14, "结账收款项目统计", Number(c.Scalar("SELECT SUM(k.PayFor_Value)" & settled)))
+            s.Lines = Grouped(c, "SELECT ifnull(k.PayFor_Type,''),SUM(k.PayFor_Value)" & settled & " AND ifnull(k.PayFor_Value,0)<>0 GROUP BY ifnull(k.PayFor_Type,'') ORDER BY 1")
+
+            ' members: cards issued, top-ups by card type and by way of payment, the totals
+            Const cards As String = " FROM VIP_Item i,VIP_Main v WHERE i.VIP_No=v.VIP_No AND v.Chain_No=@ChainNo AND date(i.RegisterTime) BETWEEN @A AND @B"
+            s = Section(l, 19, "会员办卡数量统计", Number(c.Scalar("SELECT COUNT(*)" & cards)))
+            s.Lines = Grouped(c, "SELECT ifnull(v.VIP_Type,''),COUNT(*)" & cards & " GROUP BY ifnull(v.VIP_Type,'') ORDER BY 1")
+            Const topUps As String = " FROM VIP_Consume_List p LEFT JOIN VIP_Main v ON v.VIP_No=p.VIP_No WHERE p.Chain_No=@ChainNo AND date(p.Trade_Date) BETWEEN @A AND @B AND ifnull(p.PayFor_Val,0)<>0"
+            s = Section(l, 20, "会员类型充值统计", Number(c.Scalar("SELECT SUM(p.PayFor_Val)" & topUps)))
+            s.Lines = Grouped(c, "SELECT ifnull(v.VIP_Type,''),SUM(p.PayFor_Val)" & topUps & " GROUP BY ifnull(v.VIP_Type,'') ORDER BY 1")
+            s = Section(l, 21, "会员充值方式统计", Number(c.Scalar("SELECT SUM(p.PayFor_Val)" & topUps)))
+            s.Lines = Grouped(c, "SELECT ifnull(p.PayMent_Type,''),SUM(p.PayFor_Val)" & topUps & " GROUP BY ifnull(p.PayMent_Type,'') ORDER BY 1")
+            s = Section(l, 22, "会员综合项目统计", 0)
+            Dim vip As DataRow = c.Rows("SELECT SUM(ifnull(p.PayFor_Val,0)),SUM(ifnull(p.PayFree_Val,0)),SUM(ifnull(p.Score_Val,0)),SUM(ifnull(p.Integ_Val,0)) FROM VIP_Consume_List p WHERE p.Chain_No=@ChainNo AND date(p.Trade_Date) BETWEEN @A AND @B").Rows(0)
+            s.Lines.Add(New KeyValuePair(Of String, Double)("会员充值", Number(vip(0))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("会员赠送", Number(vip(1))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("会员消费", Number(vip(2))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("会员积分", Number(vip(3))))
+            ' agreement customers: charged to account, paid back, let off
+            s = Section(l, 23, "协议应收账款统计", 0)
+            Dim dubt As DataRow = c.Rows("SELECT SUM(CASE WHEN DoType=0 THEN ifnull(PayForValue,0) ELSE 0 END),SUM(CASE WHEN DoType=1 AND ifnull(FreeFlag,0)=0 THEN ifnull(PayForValue,0) ELSE 0 END)," &
+                "SUM(CASE WHEN DoType=1 AND ifnull(FreeFlag,0)=1 THEN ifnull(PayForValue,0) ELSE 0 END) FROM TR_Custom_Dubt_List WHERE Chain_No=@ChainNo AND date(TradeTime) BETWEEN @A AND @B").Rows(0)
+            s.Lines.Add(New KeyValuePair(Of String, Double)("挂账金额", Number(dubt(0))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("回款金额", Number(dubt(1))))
+            s.Lines.Add(New KeyValuePair(Of String, Double)("免账金额", Number(dubt(2))))
+            Return l
+        End Function
+
+        ' TR_SaveNightDayReport chain,day: the day's business report, saved as TR_RepHotelDayReport
+        ' rows (TypeID the section, SubID 0 its heading, 1.. its lines), each with its value of
+        ' the day, month to date, the month before to the same day, year to date and the same
+        ' periods a year back. It reads the rooms in house that TR_AutoReportSitedList saved.
+        Private Shared Sub SaveNightDayReport(ByVal c As ProcCall)
+            Dim day As DateTime = DateOf(c.Arg("HotelDay")).Date
+            c.SetArg("Day", day.ToString("yyyy-MM-dd"))
+            c.Run("DELETE FROM TR_RepHotelDayReport WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day")
+            Dim repairNow As Double = Number(c.Scalar("SELECT COUNT(*)" & c_strChainRooms & " AND (r.Room_State=6 OR ifnull(r.Fault_Flag,0)=1)"))
+            Dim windows()() As DateTime = ReportWindows(day)
+            Dim values As New List(Of Dictionary(Of String, Double))
+            Dim daySections As List(Of ReportSection) = Nothing
+            For w As Integer = 0 To windows.Length - 1
+                SetWindow(c, windows(w))
+                ' the repair rooms are known for the day only: a window adds up the days saved before
+                Dim repair As Double = Number(c.Scalar("SELECT SUM(DayVal) FROM TR_RepHotelDayReport WHERE Chain_No=@ChainNo AND TypeID=1 AND ItemName='维修房数' AND date(HotelDate) BETWEEN @A AND @B"))
+                If windows(w)(0) <= day AndAlso day <= windows(w)(1) Then repair += repairNow
+                Dim sections As List(Of ReportSection) = DayReportSections(c, repair)
+                If w = 0 Then daySections = sections
+                Dim d As New Dictionary(Of String, Double)
+                For Each s As ReportSection In sections
+                    d(s.TypeID & "|" & s.Heading) = s.Value
+                    For Each line As KeyValuePair(Of String, Double) In s.Lines
+                        d(s.TypeID & "|" & line.Key) = line.Value
+                    Next
+                Next
+                values.Add(d)
+            Next
+            For Each s As ReportSection In daySections
+                SaveReportRow(c, values, s.TypeID, 0, s.Heading)
+                For i As Integer = 0 To s.Lines.Count - 1
+                    SaveReportRow(c, values, s.TypeID, i + 1, s.Lines(i).Key)
+                Next
+            Next
+        End Sub
+
+        Private Shared Sub SaveReportRow(ByVal c As ProcCall, ByVal p_values As List(Of Dictionary(Of String, Double)), ByVal p_typeID As Integer, ByVal p_subID As Integer, ByVal p_name As String)
+            Dim cols() As String = {"DayVal", "MonthVal", "MonthValB", "YearVal", "LMonthVal", "LYearVal"}
+            For w As Integer = 0 To cols.Length - 1
+                Dim v As Double = 0
+                p_values(w).TryGetValue(p_typeID & "|" & p_name, v)
+                c.SetArg(cols(w), v)
+            Next
+            c.SetArg("TypeID", p_typeID)
+            c.SetArg("SubID", p_subID)
+            c.SetArg("ItemName", p_name)
+            c.Run("INSERT INTO TR_RepHotelDayReport(HotelDate,Chain_No,TypeID,SubID,ItemName,DayVal,MonthVal,MonthValB,YearVal,LMonthVal,LYearVal)" &
+                  " VALUES(@Day,@ChainNo,@TypeID,@SubID,@ItemName,@DayVal,@MonthVal,@MonthValB,@YearVal,@LMonthVal,@LYearVal)")
+        End Sub
+
+        ' TR_AutoCheckNightReport chain,day,flag: after the audit, the day's reports that are not
+        ' saved yet are made (the rooms in house, the guests' accounts, and with flag 1 the
+        ' business report); the run is logged as TR_Night_Rent_List DoTypeID 2.
+        Private Shared Sub AutoCheckNightReport(ByVal c As ProcCall)
+            c.SetArg("Day", DateOf(c.Arg("HotelDay")).ToString("yyyy-MM-dd"))
+            If Number(c.Scalar("SELECT COUNT(*) FROM TR_Rephoteldaylist WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day")) = 0 Then AutoReportSitedList(c)
+            If Number(c.Scalar("SELECT COUNT(*) FROM TR_RepNightSitedList WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day")) = 0 Then SaveNightCheckSited(c)
+            If c.Num("DoFlag") = 1 AndAlso Number(c.Scalar("SELECT COUNT(*) FROM TR_RepHotelDayReport WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day")) = 0 Then SaveNightDayReport(c)
+            c.SetArg("UserName", "")
+            c.Run("INSERT INTO TR_Night_Rent_List(Chain_No,TradeTime,DoTypeID,CheckDate,UserName) VALUES(@ChainNo,datetime('now','localtime'),2,@Day,@UserName)")
+        End Sub
+
+        ' TR_AutoReportCustomSource chain,day: the sales of the day by room type (TypeID 0) and by
+        ' the orders' channel (Custom_Source, TypeID 1), saved as TR_RepHotelCustomSource: rooms
+        ' available, rooms let, average price, occupancy % and RevPer (average price x occupancy)
+        ' of the day, month to date (M) and year to date (Y), from the rooms in house that
+        ' TR_AutoReportSitedList saved.
+        Private Shared Sub AutoReportCustomSource(ByVal c As ProcCall)
+            Dim day As DateTime = DateOf(c.Arg("HotelDay")).Date
+            c.SetArg("Day", day.ToString("yyyy-MM-dd"))
+            c.Run("DELETE FROM TR_RepHotelCustomSource WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day")
+            Dim windows()() As DateTime = ReportWindows(day)
+            Dim groups()() As String = {New String() {"0", "t.Room_Type", "d.Room_Type"}, New String() {"1", "NULL", "ifnull(o.Custom_Source,'')"}}
+            Dim allRooms As Double = Number(c.Scalar("SELECT COUNT(*)" & c_strChainRooms))
+            For Each g() As String In groups
+                ' the names: every room type; every channel with a room let this year
+                Dim names As New List(Of String)
+                Dim rack As New Dictionary(Of String, Double)
+                Dim rooms As New Dictionary(Of String, Double)
+                If g(0) = "0" Then
+                    For Each r As DataRow In c.Rows("SELECT t.Room_Type,MAX(t.Room_Price),COUNT(r.ListNo) FROM TR_Room_Type t LEFT JOIN TR_Room_Inform r ON r.TypeListNo=t.ListNo WHERE t.Chain_No=@ChainNo GROUP BY t.Room_Type ORDER BY t.Room_Type").Rows
+                        Dim n As String = Convert.ToString(r(0)).Trim()
+                        names.Add(n)
+                        rack(n) = Number(r(1))
+                        rooms(n) = Number(r(2))
+                    Next
+                Else
+                    SetWindow(c, windows(3))
+                    For Each r As DataRow In c.Rows("SELECT DISTINCT " & g(2) & c_strSavedLines & " AND " & c_strLetNight & " ORDER BY 1").Rows
+                        Dim n As String = Convert.ToString(r(0)).Trim()
+                        names.Add(n)
+                        rack(n) = 0
+                        rooms(n) = allRooms
+                    Next
+                End If
+                Dim stats As New List(Of Dictionary(Of String, Double()))
+                For Each w As Integer In {0, 1, 3}
+                    SetWindow(c, windows(w))
+                    Dim d As New Dictionary(Of String, Double())
+                    For Each r As DataRow In c.Rows("SELECT " & g(2) & ",SUM(CASE WHEN " & c_strLetNight & " THEN 1 ELSE 0 END),SUM(ifnull(d.TJ_RoomVal,0))" & c_strSavedLines & " GROUP BY 1").Rows
+                        d(Convert.ToString(r(0)).Trim()) = {Number(r(1)), Number(r(2)), CInt(c.Num("Days"))}
+                    Next
+                    stats.Add(d)
+                Next
+                For Each n As String In names
+                    c.SetArg("TypeID", CInt(g(0)))
+                    c.SetArg("ItemName", n)
+                    c.SetArg("RoomPrice", rack(n))
+                    c.SetArg("RoomCount", rooms(n))
+                    Dim suffix() As String = {"", "M", "Y"}
+                    For k As Integer = 0 To 2
+                        Dim v() As Double = Nothing
+                        If Not stats(k).TryGetValue(n, v) Then v = {0, 0, 0}
+                        Dim days As Double = If(k = 0, 1, (windows(If(k = 1, 1, 3))(1) - windows(If(k = 1, 1, 3))(0)).TotalDays + 1)
+                        Dim avg As Double = Ratio(v(1), v(0))
+                        Dim rate As Double = Ratio(v(0), rooms(n) * days, 100)
+                        c.SetArg("CZCount" & suffix(k), v(0))
+                        c.SetArg("AVPrice" & suffix(k), avg)
+                        c.SetArg("CZRateVal" & suffix(k), rate)
+                        c.SetArg("RevPer" & suffix(k), Math.Round(avg * rate / 100, 2))
+                    Next
+                    c.Run("INSERT INTO TR_RepHotelCustomSource(HotelDate,Chain_No,TypeID,ItemName,RoomPrice,RoomCount,CZCount,AVPrice,CZRateVal,RevPer,CZCountM,AVPriceM,CZRateValM,RevPerM,CZCountY,AVPriceY,CZRateValY,RevPerY)" &
+                          " VALUES(@Day,@ChainNo,@TypeID,@ItemName,@RoomPrice,@RoomCount,@CZCount,@AVPrice,@CZRateVal,@RevPer,@CZCountM,@AVPriceM,@CZRateValM,@RevPerM,@CZCountY,@AVPriceY,@CZRateValY,@RevPerY)")
+                Next
+            Next
+        End Sub
+
+        ' GY_AutoReportSitedList chain,day: the apartment (long-stay) part of the rooms in house of
+        ' the day is made again from the orders (a stay changed to or from long-stay after the
+        ' audit counts as it now is); the other saved lines of the day stay as they were.
+        Private Shared Sub GYAutoReportSitedList(ByVal c As ProcCall)
+            c.SetArg("Day", DateOf(c.Arg("HotelDay")).ToString("yyyy-MM-dd"))
+            Const others As String = "FROM TR_Rephoteldaylist WHERE Chain_No=@ChainNo AND date(HotelDate)=@Day AND ifnull(Sited_LongFlag,0)=0"
+            Dim keep As DataTable = c.Rows("SELECT * " & others)
+            AutoReportSitedList(c)
+            c.Run("DELETE " & others)
+            Dim cols As New List(Of String)
+            For Each col As DataColumn In keep.Columns
+                If col.ColumnName <> "ListNo" Then cols.Add(col.ColumnName)
+            Next
+            Dim sql As String = "INSERT INTO TR_Rephoteldaylist(" & String.Join(",", cols) & ") VALUES(@K_" & String.Join(",@K_", cols) & ")"
+            For Each r As DataRow In keep.Rows
+                For Each col As String In cols
+                    c.SetArg("K_" & col, r(col))
+                Next
+                c.Run(sql)
+            Next
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace
