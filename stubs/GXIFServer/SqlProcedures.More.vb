@@ -19,6 +19,15 @@ Namespace GXIFServer
             Proc("TR_AutoCheckNightReport", "ChainNo,HotelDay,DoFlag", AddressOf AutoCheckNightReport)
             Proc("TR_AutoReportCustomSource", "ChainNo,HotelDay", AddressOf AutoReportCustomSource)
             Proc("GY_AutoReportSitedList", "ChainNo,HotelDay", AddressOf GYAutoReportSitedList)
+            Proc("TR_SaveBookEdit", "OrderNo,CustomName,Company,BookMan,TelNo,BookType,CustomType,CheckInTime,CheckOutTime,CheckDays,WillTime,LadyCount,ManCount,Remarks,CustomNo,VipSubNo,SalerName,Guaran,CustomSource,RateName,OTAOrderNo", AddressOf SaveBookEdit)
+            Proc("TR_OrderRoomAllSetVIP", "SubNo,OrderNo,TradeMan,ChainNo,ClearFlag", AddressOf OrderRoomAllSetVIP)
+            Proc("TR_RefCheckInRoomState", "RoomNo,BListNo,ChainNo,TradeMan", AddressOf RefCheckInRoomState)
+            Proc("TR_SetRoomSitedPriceFromRate", "BListNo,TradeMan", AddressOf SetRoomSitedPriceFromRate)
+            Proc("TR_AddRoomPriceList", "ChainNo,BListNo,OldPrice,NewPrice,TradeMan,Remarks", AddressOf AddRoomPriceList)
+            Proc("TR_RoomRatePriceDaySet", "RateListNo,StartDay,EndDay,DayIndex,Price", AddressOf RoomRatePriceDaySet)
+            Proc("TR_RoomLinkToRoom", "FromOrderNo,ToOrderNo,RoomNo,BListNo,TradeMan", AddressOf RoomLinkToRoom)
+            Proc("TR_MsgSaveToRoom", "ChainNo,MsgTime,TradeMan,RoomNo", AddressOf MsgSaveToRoom)
+            Proc("TR_HotelReportPlanLoad", "ChainNo,HotelMonth", AddressOf HotelReportPlanLoad)
         End Sub
 
 #Region "Night audit reports"
@@ -317,6 +326,191 @@ Namespace GXIFServer
                     c.SetArg("K_" & col, r(col))
                 Next
                 c.Run(sql)
+            Next
+        End Sub
+
+#End Region
+
+#Region "Bookings and stays"
+
+        ' TR_SaveBookEdit order,name,company,booker,tel,booktype,customtype,arrival,departure,days,
+        ' holduntil,ladies,men,remarks,customno,vipsubno,saler,guarantee,source,rate,otano: the
+        ' booking's details are changed; its room lines not yet in house take the new arrival
+        ' and departure.
+        Private Shared Sub SaveBookEdit(ByVal c As ProcCall)
+            For Each n As String In {"CheckInTime", "CheckOutTime", "WillTime"}
+                c.SetArg(n, DateOf(c.Arg(n)).ToString("yyyy-MM-dd HH:mm:ss"))
+            Next
+            If c.Run("UPDATE TR_Order_Inform SET Custom_Name=@CustomName,Custom_Company=@Company,Book_LinkMan=@BookMan,Book_LinkTel=@TelNo,Book_Type=@BookType,Custom_Type=@CustomType," &
+                     "CheckInTime=@CheckInTime,CheckOutTime=@CheckOutTime,CheckDays=@CheckDays,WillTime=@WillTime,Lady_Count=@LadyCount,Man_Count=@ManCount,Remarks=@Remarks,Custom_No=@CustomNo," &
+                     "Vip_SubNo=@VipSubNo,SalerName=@SalerName,intGuaran=@Guaran,Custom_Source=@CustomSource,RateName=@RateName,OTAOrderNo=@OTAOrderNo WHERE Order_No=@OrderNo") = 0 Then
+                Throw New InvalidOperationException("order " & c.Str("OrderNo") & " not found")
+            End If
+            c.SetArg("Days", Math.Max(1, CInt((DateOf(c.Arg("CheckOutTime")).Date - DateOf(c.Arg("CheckInTime")).Date).TotalDays)))
+            c.Run("UPDATE TR_Order_Room_List SET Into_Date=@CheckInTime,SelectRoomTime=@CheckInTime,Cancel_Date=@CheckOutTime,DefCancel_Time=@CheckOutTime,Sited_Days=@Days" &
+                  " WHERE Order_No=@OrderNo AND Room_BillState<2")
+        End Sub
+
+        ' the price of rate plan @Rate for the line's room type on @Day, or NULL when the plan has none
+        Private Const c_strLineRatePrice As String = "SELECT TR_GetRateDayRoomPrice(o.Chain_No,@Rate,l.Room_Type,@Day) FROM TR_Order_Room_List l,TR_Order_Inform o WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo"
+
+        ' logs a room line's price change as TR_AddRoomPriceList does
+        Private Shared Sub LogPriceChange(ByVal c As ProcCall, ByVal p_old As Object, ByVal p_new As Object, ByVal p_remarks As String)
+            c.SetArg("OldPrice", p_old)
+            c.SetArg("NewPrice", p_new)
+            c.SetArg("Remarks", p_remarks)
+            AddRoomPriceList(c)
+        End Sub
+
+        ' TR_OrderRoomAllSetVIP subno,order,trademan,chain,flag: flag 0 puts the member card on the
+        ' order and gives its rooms not yet gone the member's price (the card type's rate plan,
+        ' VIP_Type_List 'T6房价代码'); flag 1 takes the card off and puts the rooms back on the
+        ' room type's rack price. Each price changed is logged in TR_RoomPrice_List.
+        Private Shared Sub OrderRoomAllSetVIP(ByVal c As ProcCall)
+            Dim clear As Boolean = c.Num("ClearFlag") = 1
+            Dim rate As Object = DBNull.Value
+            If clear Then
+                c.Run("UPDATE TR_Order_Inform SET Vip_SubNo='',Custom_No=CASE WHEN Custom_No IN (SELECT VIP_No FROM VIP_Item WHERE Sub_No=@SubNo) THEN '' ELSE Custom_No END WHERE Order_No=@OrderNo")
+            Else
+                rate = c.Scalar("SELECT a.RateName FROM VIP_Type_List a,VIP_Main c,VIP_Item d WHERE a.Type_Name=c.VIP_Type AND c.VIP_No=d.VIP_No AND d.Sub_No=@SubNo AND a.Chain_No=@ChainNo AND a.Modul_Name='T6房价代码' LIMIT 1")
+                c.SetArg("Rate", rate)
+                c.Run("UPDATE TR_Order_Inform SET Vip_SubNo=@SubNo,Custom_No=ifnull((SELECT VIP_No FROM VIP_Item WHERE Sub_No=@SubNo),Custom_No)," &
+                      "RateName=CASE WHEN ifnull(@Rate,'')<>'' THEN @Rate ELSE RateName END WHERE Order_No=@OrderNo")
+                If rate Is DBNull.Value Then rate = c.Scalar("SELECT RateName FROM TR_Order_Inform WHERE Order_No=@OrderNo")
+            End If
+            c.SetArg("Rate", rate)
+            c.SetArg("Day", Now.ToString("yyyy-MM-dd"))
+            For Each r As DataRow In c.Rows("SELECT l.ListNo,l.RoomPrice,t.Room_Price FROM TR_Order_Room_List l,TR_Order_Inform o,TR_Room_Type t WHERE l.Order_No=o.Order_No AND t.Chain_No=o.Chain_No AND t.Room_Type=l.Room_Type" &
+                                            " AND l.Order_No=@OrderNo AND l.Room_BillState<3").Rows
+                c.SetArg("BListNo", r("ListNo"))
+                Dim price As Object = If(clear, r("Room_Price"), c.Scalar(c_strLineRatePrice))
+                If price Is DBNull.Value OrElse Number(price) = Number(r("RoomPrice")) Then Continue For
+                c.SetArg("Price", price)
+                c.Run("UPDATE TR_Order_Room_List SET RoomPrice=@Price,RateName=CASE WHEN @Rate IS NULL THEN RateName ELSE @Rate END WHERE ListNo=@BListNo")
+                LogPriceChange(c, r("RoomPrice"), price, If(clear, "清除会员价", "会员价:" & c.Str("SubNo")))
+            Next
+        End Sub
+
+        ' TR_RefCheckInRoomState room,blistno,chain,trademan: after a stay is edited the room's state
+        ' follows it: in house makes the room occupied (hourly when the stay is), a booked line
+        ' makes a vacant room booked.
+        Private Shared Sub RefCheckInRoomState(ByVal c As ProcCall)
+            Dim t As DataTable = c.Rows("SELECT l.Room_BillState,ifnull(l.Sited_TimeFlag,0) AS TimeFlag,l.Room_No FROM TR_Order_Room_List l WHERE l.ListNo=@BListNo")
+            If t.Rows.Count = 0 Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
+            If c.Str("RoomNo") = "" Then c.SetArg("RoomNo", t.Rows(0)("Room_No"))
+            Dim state As Object = c.Scalar("SELECT a.Room_State FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND a.Room_No=@RoomNo AND b.Chain_No=@ChainNo")
+            If state Is DBNull.Value Then Throw New InvalidOperationException("room " & c.Str("RoomNo") & " not found")
+            Dim bill As Integer = CInt(Number(t.Rows(0)("Room_BillState")))
+            Dim want As Integer = CInt(Number(state))
+            If bill = 2 Then
+                want = If(Number(t.Rows(0)("TimeFlag")) = 1, 3, 2)
+            ElseIf bill < 2 AndAlso want = 0 Then
+                want = 1
+            End If
+            If want = CInt(Number(state)) Then Return
+            Dim trademan As Object = c.Arg("TradeMan")
+            RoomTo(c, c.Arg("RoomNo"), want, "入住修改")
+            c.SetArg("TradeMan", trademan)
+        End Sub
+
+        ' TR_SetRoomSitedPriceFromRate blistno,trademan: the stay's price plan (TR_Order_RoomPrice_List)
+        ' is made again: the nights not yet charged are removed and each night from arrival to
+        ' departure that has none gets the price of the stay's rate plan for its room type on that
+        ' day (the stay's own price where the plan has none).
+        Private Shared Sub SetRoomSitedPriceFromRate(ByVal c As ProcCall)
+            Dim t As DataTable = c.Rows("SELECT l.SelectRoomTime,l.Cancel_Date,l.RoomPrice,CASE WHEN ifnull(l.RateName,'')<>'' THEN l.RateName ELSE o.RateName END AS Rate" &
+                                        " FROM TR_Order_Room_List l,TR_Order_Inform o WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo")
+            If t.Rows.Count = 0 Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
+            c.SetArg("Rate", t.Rows(0)("Rate"))
+            c.Run("DELETE FROM TR_Order_RoomPrice_List WHERE BListNo=@BListNo AND ifnull(UsedFlag,0)=0")
+            Dim first As DateTime = DateOf(t.Rows(0)("SelectRoomTime")).Date
+            Dim last As DateTime = DateOf(t.Rows(0)("Cancel_Date")).Date.AddDays(-1)
+            If last < first Then last = first
+            Dim d As DateTime = first
+            While d <= last
+                c.SetArg("Day", d.ToString("yyyy-MM-dd"))
+                Dim price As Object = c.Scalar(c_strLineRatePrice)
+                c.SetArg("Price", If(price Is DBNull.Value, t.Rows(0)("RoomPrice"), price))
+                c.Run("INSERT INTO TR_Order_RoomPrice_List(BListNo,TradeTime,UserName,HotelDay,RoomPrice,UsedFlag) SELECT @BListNo,datetime('now','localtime'),@TradeMan,@Day,@Price,0" &
+                      " WHERE NOT EXISTS(SELECT 1 FROM TR_Order_RoomPrice_List WHERE BListNo=@BListNo AND date(HotelDay)=@Day)")
+                d = d.AddDays(1)
+            End While
+        End Sub
+
+        ' TR_AddRoomPriceList chain,blistno,old,new,trademan,remarks: a stay's price change is logged
+        ' (TR_RoomPrice_List) with the arrival (LongTime) and the minutes since it (MinuteSum).
+        Private Shared Sub AddRoomPriceList(ByVal c As ProcCall)
+            Dim t As DataTable = c.Rows("SELECT l.Order_No,l.Room_No,l.SelectRoomTime,o.Chain_No FROM TR_Order_Room_List l,TR_Order_Inform o WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo")
+            Dim minutes As Integer = 0
+            If t.Rows.Count > 0 Then
+                c.SetArg("OrderNo", t.Rows(0)("Order_No"))
+                c.SetArg("RoomNo", t.Rows(0)("Room_No"))
+                If c.Str("ChainNo") = "" Then c.SetArg("ChainNo", t.Rows(0)("Chain_No"))
+                If t.Rows(0)("SelectRoomTime") IsNot DBNull.Value Then minutes = Math.Max(0, CInt((Now - DateOf(t.Rows(0)("SelectRoomTime"))).TotalMinutes))
+            Else
+                c.SetArg("OrderNo", "")
+                c.SetArg("RoomNo", "")
+            End If
+            c.SetArg("MinuteSum", minutes)
+            c.SetArg("LongTime", If(t.Rows.Count > 0, t.Rows(0)("SelectRoomTime"), DBNull.Value))
+            c.Run("INSERT INTO TR_RoomPrice_List(TradeMan,TradeTime,Old_Price,New_Price,Remarks,LongTime,Order_No,BListNo,MinuteSum,Room_No,Chain_No)" &
+                  " VALUES(@TradeMan,datetime('now','localtime'),@OldPrice,@NewPrice,@Remarks,@LongTime,@OrderNo,@BListNo,@MinuteSum,@RoomNo,@ChainNo)")
+        End Sub
+
+        ' TR_RoomRatePriceDaySet ratelistno,start,end,dayindex,price: the plan line's own price on
+        ' each day of the period (dayindex 0 every day, 1..7 only Sundays..Saturdays), TR_Room_Rate_Day.
+        Private Shared Sub RoomRatePriceDaySet(ByVal c As ProcCall)
+            If c.Scalar("SELECT ListNo FROM TR_Room_Rate_List WHERE ListNo=@RateListNo") Is DBNull.Value Then Throw New InvalidOperationException("rate line " & c.Str("RateListNo") & " not found")
+            Dim index As Integer = CInt(c.Num("DayIndex"))
+            Dim d As DateTime = DateOf(c.Arg("StartDay")).Date
+            Dim last As DateTime = DateOf(c.Arg("EndDay")).Date
+            While d <= last
+                If index = 0 OrElse CInt(d.DayOfWeek) = index - 1 Then
+                    c.SetArg("Day", d.ToString("yyyy-MM-dd"))
+                    If c.Run("UPDATE TR_Room_Rate_Day SET RatePrice=@Price WHERE RateListNo=@RateListNo AND date(RateDay)=@Day") = 0 Then
+                        c.Run("INSERT INTO TR_Room_Rate_Day(RateListNo,RateDay,RatePrice) VALUES(@RateListNo,@Day,@Price)")
+                    End If
+                End If
+                d = d.AddDays(1)
+            End While
+        End Sub
+
+        ' TR_RoomLinkToRoom fromorder,toorder,room,blistno,trademan: the room (its line and charges
+        ' not settled) joins the other order; an order left with no room is closed as cancelled.
+        Private Shared Sub RoomLinkToRoom(ByVal c As ProcCall)
+            If c.Str("FromOrderNo") = c.Str("ToOrderNo") Then Throw New InvalidOperationException("the room is on that order already")
+            If c.Scalar("SELECT Order_No FROM TR_Order_Inform WHERE Order_No=@ToOrderNo AND Order_State<2") Is DBNull.Value Then Throw New InvalidOperationException("order " & c.Str("ToOrderNo") & " is not open")
+            If c.Run("UPDATE TR_Order_Room_List SET Order_No=@ToOrderNo,IsMainRoom=0 WHERE ListNo=@BListNo AND Order_No=@FromOrderNo") = 0 Then
+                Throw New InvalidOperationException("room line " & c.Str("BListNo") & " is not on order " & c.Str("FromOrderNo"))
+            End If
+            c.Run("UPDATE TR_Consume_List SET Order_No=@ToOrderNo WHERE Order_No=@FromOrderNo AND (BListNo=@BListNo OR Room_No=@RoomNo) AND ifnull(CheckOk,0)=0")
+            If Number(c.Scalar("SELECT COUNT(*) FROM TR_Order_Room_List WHERE Order_No=@FromOrderNo")) = 0 Then
+                c.Run("UPDATE TR_Consume_List SET Order_No=@ToOrderNo WHERE Order_No=@FromOrderNo AND ifnull(CheckOk,0)=0")
+                c.Run("UPDATE TR_Order_Inform SET Order_State=2,ReckonTime=datetime('now','localtime'),ReckonMan=@TradeMan,Remarks=ifnull(Remarks,'') || ' 联房:' || @ToOrderNo WHERE Order_No=@FromOrderNo")
+            End If
+        End Sub
+
+        ' TR_MsgSaveToRoom chain,time,trademan,room: the message just saved for the room (the
+        ' user's newest TR_Message_List row for it since that time) is put on the room.
+        Private Shared Sub MsgSaveToRoom(ByVal c As ProcCall)
+            c.SetArg("MsgTime", DateOf(c.Arg("MsgTime")).AddMinutes(-1).ToString("yyyy-MM-dd HH:mm:ss"))
+            Dim msg As Object = c.Scalar("SELECT MAX(ListNo) FROM TR_Message_List WHERE Chain_No=@ChainNo AND Room_No=@RoomNo AND TradeMan=@TradeMan AND TradeTime>=@MsgTime")
+            If msg Is DBNull.Value Then msg = c.Scalar("SELECT MAX(ListNo) FROM TR_Message_List WHERE Chain_No=@ChainNo AND Room_No=@RoomNo")
+            If msg Is DBNull.Value Then Throw New InvalidOperationException("no message for room " & c.Str("RoomNo"))
+            c.SetArg("MsgListNo", msg)
+            c.Run("UPDATE TR_Room_Inform SET Msg_ListNo=@MsgListNo WHERE Room_No=@RoomNo AND TypeListNo IN (SELECT ListNo FROM TR_Room_Type WHERE Chain_No=@ChainNo)")
+        End Sub
+
+        ' TR_HotelReportPlanLoad chain,month: the month's plan (TR_RepHotelPlan) gets a row, at 0,
+        ' for each takings line of the business report that it has none for.
+        Private Shared Sub HotelReportPlanLoad(ByVal c As ProcCall)
+            c.SetArg("HotelMonth", DateOf(c.Arg("HotelMonth")).ToString("yyyy-MM-01"))
+            Dim items() As String = {"客房收入", "餐饮收入", "会议收入", "其他收入", "营业收入"}
+            For i As Integer = 0 To items.Length - 1
+                c.SetArg("ItemName", items(i))
+                c.SetArg("OrderID", i + 1)
+                c.Run("INSERT INTO TR_RepHotelPlan(Chain_No,HotelMonth,ItemName,MonthVal,YearVal,OrderID) SELECT @ChainNo,@HotelMonth,@ItemName,0,0,@OrderID" &
+                      " WHERE NOT EXISTS(SELECT 1 FROM TR_RepHotelPlan WHERE Chain_No=@ChainNo AND HotelMonth=@HotelMonth AND ItemName=@ItemName)")
             Next
         End Sub
 
