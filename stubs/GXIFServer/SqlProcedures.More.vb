@@ -28,6 +28,24 @@ Namespace GXIFServer
             Proc("TR_RoomLinkToRoom", "FromOrderNo,ToOrderNo,RoomNo,BListNo,TradeMan", AddressOf RoomLinkToRoom)
             Proc("TR_MsgSaveToRoom", "ChainNo,MsgTime,TradeMan,RoomNo", AddressOf MsgSaveToRoom)
             Proc("TR_HotelReportPlanLoad", "ChainNo,HotelMonth", AddressOf HotelReportPlanLoad)
+            Proc("TR_AgencySetRoomBill", "ChainNo,BListNo,AgencyNo,TradeMan,ClearFlag", AddressOf AgencySetRoomBill)
+            Proc("TR_AgencySetRoomBillAll", "ChainNo,BListNo,AgencyNo,TradeMan", AddressOf AgencySetRoomBillAll)
+            Proc("TR_AgencySavePayFor", "ChainNo,AListNo,PayFor,RDCount,PayForType,TradeMan,PayForMan,Remarks,RoomListNos", AddressOf AgencySavePayFor)
+            Proc("TR_AgencyReSetRoomTypePrice", "AListNo", Sub(c) ReSetRoomTypePrice(c, "TR_Agency_Inform", "TR_Agency_RoomType", "AListNo", ",AgencyVal", ",0"))
+            Proc("TR_CustomReSetRoomTypePrice", "AListNo", Sub(c) ReSetRoomTypePrice(c, "TR_Custom_Inform", "TR_Custom_RoomType_List", "CustomListNo", "", ""))
+            Proc("TR_CustomAddScoreVal", "ChainNo,CListNo,OrderNo,ScoreValue,ManName,TradeMan,InvoiceFlag,Remarks,DepartName", AddressOf CustomAddScoreVal)
+            Proc("TR_CustomDubtSendOther", "FromCListNo,ToCListNo,ListNos", AddressOf CustomDubtSendOther)
+            Proc("VIP_AddPayForVal", "ChainNo,VIPNo,SubNo,UserName,PayType,PayFor,PayFree,Remarks,OrderNo,SalerMan,TakePlace", AddressOf VIPAddPayForVal)
+            Proc("VIP_IntegralAdjust", "ChainNo,VIPNo,SubNo,UserName,Value,CashValue,Remarks,ForItem,RoomNo,DoFlag", AddressOf VIPIntegralAdjust)
+            Proc("TR_VIPAddScoreValReckonItem", "ChainNo,SubNo,ItemName,Price,ItemCount,ScoreValue,OrderNo,RoomNo,TradeMan,Remarks,BListNo", AddressOf VIPAddScoreValReckonItem)
+            Proc("TR_GroupQuanXianCopy", "SourceNo,TargetNo", AddressOf GroupQuanXianCopy)
+            Proc("TR_GroupQuanXianUpdate", "GroupNo", AddressOf GroupQuanXianUpdate)
+            Proc("UT_AddUserGroup", "GroupName", AddressOf AddUserGroup)
+            Proc("TR_RateAutoRoomType", "ChainNo,RateName,CustomType,DelayRZ,DelayZD,NoShow,Remarks,RateValue", AddressOf RateAutoRoomType)
+            Proc("TR_RoomScoreItemSplit", "CBListNo,ItemCount,ScoreValue,PayForValue", AddressOf RoomScoreItemSplit)
+            Proc("TR_OrderRoomSplit", "OrderNo,ChainNo,BListNos", AddressOf OrderRoomSplit)
+            Proc("TR_OrderRoomReBackSited", "OrderNo,BListNo,TradeMan", AddressOf OrderRoomReBackSited)
+            Proc("TR_RefreshHisCustomValue", "ListNo", AddressOf RefreshHisCustomValue)
         End Sub
 
 #Region "Night audit reports"
@@ -512,6 +530,314 @@ Namespace GXIFServer
                 c.Run("INSERT INTO TR_RepHotelPlan(Chain_No,HotelMonth,ItemName,MonthVal,YearVal,OrderID) SELECT @ChainNo,@HotelMonth,@ItemName,0,0,@OrderID" &
                       " WHERE NOT EXISTS(SELECT 1 FROM TR_RepHotelPlan WHERE Chain_No=@ChainNo AND HotelMonth=@HotelMonth AND ItemName=@ItemName)")
             Next
+        End Sub
+
+#End Region
+
+#Region "Agencies, agreement customers, members"
+
+        Private Shared Function ListNos(ByVal p_text As String) As List(Of Long)
+            Dim l As New List(Of Long)
+            For Each part As String In p_text.Split(","c)
+                Dim n As Long
+                If Long.TryParse(part.Trim(), n) AndAlso n > 0 Then l.Add(n)
+            Next
+            Return l
+        End Function
+
+        ' TR_AgencySetRoomBill chain,blistno,agencyno,trademan,flag: flag 0 puts the stay on the
+        ' agency (Comp_No): it takes the agency's price for its room type and a commission line a
+        ' night (TR_Agency_RoomList, AgState 0) is written for the nights of the stay; flag 1 takes
+        ' it off: its unpaid commission lines go and it is back on its rate plan's (else the rack)
+        ' price. A price changed is logged in TR_RoomPrice_List.
+        Private Shared Sub AgencySetRoomBill(ByVal c As ProcCall)
+            Dim t As DataTable = c.Rows("SELECT l.Order_No,l.Room_No,l.Room_Type,l.RoomPrice,l.SelectRoomTime,l.Cancel_Date,ifnull(l.Man_Name,'') AS Man_Name," &
+                                        "CASE WHEN ifnull(l.RateName,'')<>'' THEN l.RateName ELSE o.RateName END AS Rate,t.Room_Price FROM TR_Order_Room_List l,TR_Order_Inform o" &
+                                        " LEFT JOIN TR_Room_Type t ON t.Chain_No=o.Chain_No AND t.Room_Type=l.Room_Type WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo")
+            If t.Rows.Count = 0 Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
+            Dim r As DataRow = t.Rows(0)
+            c.SetArg("RoomType", r("Room_Type"))
+            c.Run("DELETE FROM TR_Agency_RoomList WHERE BListNo=@BListNo AND ifnull(AgState,0)=0")
+            Dim price As Object
+            If c.Num("ClearFlag") = 1 Then
+                c.Run("UPDATE TR_Order_Room_List SET Comp_No='' WHERE ListNo=@BListNo")
+                c.SetArg("Rate", r("Rate"))
+                c.SetArg("Day", Now.ToString("yyyy-MM-dd"))
+                price = c.Scalar(c_strLineRatePrice)
+                If price Is DBNull.Value Then price = r("Room_Price")
+            Else
+                Dim a As DataTable = c.Rows("SELECT a.ListNo,t.RoomPrice,ifnull(t.AgencyVal,0) AS AgencyVal FROM TR_Agency_Inform a LEFT JOIN TR_Agency_RoomType t ON t.AListNo=a.ListNo AND t.RoomType=@RoomType" &
+                                            " WHERE a.Comp_No=@AgencyNo AND a.Chain_No=@ChainNo")
+                If a.Rows.Count = 0 Then Throw New InvalidOperationException("agency " & c.Str("AgencyNo") & " not found")
+                c.Run("UPDATE TR_Order_Room_List SET Comp_No=@AgencyNo WHERE ListNo=@BListNo")
+                price = If(Number(a.Rows(0)("RoomPrice")) > 0, a.Rows(0)("RoomPrice"), DBNull.Value)
+                c.SetArg("AListNo", a.Rows(0)("ListNo"))
+                c.SetArg("AgencyVal", a.Rows(0)("AgencyVal"))
+                c.SetArg("OrderNo", r("Order_No"))
+                c.SetArg("RoomNo", r("Room_No"))
+                c.SetArg("ManName", r("Man_Name"))
+                c.SetArg("NightPrice", If(price Is DBNull.Value, r("RoomPrice"), price))
+                Dim first As DateTime = DateOf(r("SelectRoomTime")).Date
+                Dim last As DateTime = DateOf(r("Cancel_Date")).Date.AddDays(-1)
+                If last < first Then last = first
+                Dim d As DateTime = first
+                While d <= last
+                    c.SetArg("Day", d.ToString("yyyy-MM-dd"))
+                    c.Run("INSERT INTO TR_Agency_RoomList(AgencyVal,AListNo,AgState,RoomPrice,RoomDay,PayListNo,Order_No,Room_No,RoomType,ManName,BListNo,TradeMan,TradeTime)" &
+                          " SELECT @AgencyVal,@AListNo,0,@NightPrice,@Day,0,@OrderNo,@RoomNo,@RoomType,@ManName,@BListNo,@TradeMan,datetime('now','localtime')" &
+                          " WHERE NOT EXISTS(SELECT 1 FROM TR_Agency_RoomList WHERE BListNo=@BListNo AND date(RoomDay)=@Day)")
+                    d = d.AddDays(1)
+                End While
+            End If
+            If price Is DBNull.Value OrElse Number(price) = Number(r("RoomPrice")) Then Return
+            c.SetArg("Price", price)
+            c.Run("UPDATE TR_Order_Room_List SET RoomPrice=@Price WHERE ListNo=@BListNo")
+            LogPriceChange(c, r("RoomPrice"), price, If(c.Num("ClearFlag") = 1, "清除中介价", "中介价:" & c.Str("AgencyNo")))
+        End Sub
+
+        ' TR_AgencySetRoomBillAll chain,blistno,agencyno,trademan: every room of the stay's order not
+        ' yet gone is put on the agency as TR_AgencySetRoomBill does.
+        Private Shared Sub AgencySetRoomBillAll(ByVal c As ProcCall)
+            Dim lines As DataTable = c.Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Room_BillState<3 AND Order_No=(SELECT Order_No FROM TR_Order_Room_List WHERE ListNo=@BListNo)")
+            If lines.Rows.Count = 0 Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
+            For Each r As DataRow In lines.Rows
+                c.SetArg("BListNo", r("ListNo"))
+                c.SetArg("ClearFlag", 0)
+                AgencySetRoomBill(c)
+            Next
+        End Sub
+
+        ' TR_AgencySavePayFor chain,agency,amount,nights,paytype,trademan,payee,remarks,'1,2,..': the
+        ' commission paid to the agency (TR_Agency_PayList); the commission lines listed are
+        ' marked paid with it (AgState 1, PayListNo).
+        Private Shared Sub AgencySavePayFor(ByVal c As ProcCall)
+            If c.Scalar("SELECT ListNo FROM TR_Agency_Inform WHERE ListNo=@AListNo") Is DBNull.Value Then Throw New InvalidOperationException("agency " & c.Str("AListNo") & " not found")
+            c.Run("INSERT INTO TR_Agency_PayList(AListNo,PayForType,PayForVal,RDCount,TradeMan,TradeTime,PayForMan,Remarks) VALUES(@AListNo,@PayForType,@PayFor,@RDCount,@TradeMan,datetime('now','localtime'),@PayForMan,@Remarks)")
+            c.SetArg("PayListNo", c.Scalar("SELECT last_insert_rowid()"))
+            For Each n As Long In ListNos(c.Str("RoomListNos"))
+                c.SetArg("RoomListNo", n)
+                c.Run("UPDATE TR_Agency_RoomList SET AgState=1,PayListNo=@PayListNo,PayForTime=datetime('now','localtime') WHERE ListNo=@RoomListNo AND AListNo=@AListNo AND ifnull(AgState,0)=0")
+            Next
+        End Sub
+
+        ' TR_AgencyReSetRoomTypePrice / TR_CustomReSetRoomTypePrice listno: the agency's (agreement
+        ' customer's) prices by room type are made again: a row for each room type of its hotel
+        ' at the type's rack price (no commission).
+        Private Shared Sub ReSetRoomTypePrice(ByVal c As ProcCall, ByVal p_owner As String, ByVal p_table As String, ByVal p_key As String, ByVal p_extraCol As String, ByVal p_extraVal As String)
+            Dim chain As Object = c.Scalar("SELECT Chain_No FROM " & p_owner & " WHERE ListNo=@AListNo")
+            If chain Is DBNull.Value Then Throw New InvalidOperationException(p_owner & " " & c.Str("AListNo") & " not found")
+            c.SetArg("ChainNo", chain)
+            c.Run("DELETE FROM " & p_table & " WHERE " & p_key & "=@AListNo")
+            c.Run("INSERT INTO " & p_table & "(" & p_key & ",RoomType,RoomPrice" & p_extraCol & ") SELECT @AListNo,Room_Type,MAX(ifnull(Room_Price,0))" & p_extraVal &
+                  " FROM TR_Room_Type WHERE Chain_No=@ChainNo GROUP BY Room_Type ORDER BY MIN(ListNo)")
+        End Sub
+
+        ' TR_CustomAddScoreVal chain,clistno,order,amount,name,trademan,invoice,remarks,depart: an
+        ' amount put on the agreement customer's account (补账: TR_Custom_Dubt_List DoType 0,
+        ' ScoreValue), which adds to what it owes (HangSumAll).
+        Private Shared Sub CustomAddScoreVal(ByVal c As ProcCall)
+            If c.Run("UPDATE TR_Custom_Inform SET HangSumAll=ifnull(HangSumAll,0)+@ScoreValue,ScoreSumAll=ifnull(ScoreSumAll,0)+@ScoreValue WHERE ListNo=@CListNo") = 0 Then
+                Throw New InvalidOperationException("customer " & c.Str("CListNo") & " not found")
+            End If
+            c.Run("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks,OrderNo,ManName,DepartName,InvoiceFlag,PayOtherListNo,PayUpListNo,AppTypeID)" &
+                  " VALUES(datetime('now','localtime'),@ChainNo,@CListNo,0,@ScoreValue,'补账',@TradeMan,0,0,0,@Remarks,@OrderNo,@ManName,@DepartName,ifnull(@InvoiceFlag,0),0,0,0)")
+        End Sub
+
+        ' TR_CustomDubtSendOther from,to,'1,2,..': the account lines listed move from one agreement
+        ' customer to the other, and what each owes (HangSumAll) with them.
+        Private Shared Sub CustomDubtSendOther(ByVal c As ProcCall)
+            If c.Scalar("SELECT ListNo FROM TR_Custom_Inform WHERE ListNo=@ToCListNo") Is DBNull.Value Then Throw New InvalidOperationException("customer " & c.Str("ToCListNo") & " not found")
+            For Each n As Long In ListNos(c.Str("ListNos"))
+                c.SetArg("DubtListNo", n)
+                Dim owed As Double = Number(c.Scalar("SELECT ifnull(ScoreValue,0)-ifnull(PayForValue,0) FROM TR_Custom_Dubt_List WHERE ListNo=@DubtListNo AND CustomListNo=@FromCListNo"))
+                If c.Run("UPDATE TR_Custom_Dubt_List SET CustomListNo=@ToCListNo WHERE ListNo=@DubtListNo AND CustomListNo=@FromCListNo") = 0 Then Continue For
+                c.SetArg("Owed", owed)
+                c.Run("UPDATE TR_Custom_Inform SET HangSumAll=ifnull(HangSumAll,0)-@Owed WHERE ListNo=@FromCListNo")
+                c.Run("UPDATE TR_Custom_Inform SET HangSumAll=ifnull(HangSumAll,0)+@Owed WHERE ListNo=@ToCListNo")
+            Next
+        End Sub
+
+        ' the member card (VIP_Main) of the number or of the sub-card; its balance and points
+        Private Shared Function LoadCard(ByVal c As ProcCall) As DataRow
+            If Not c.Args.ContainsKey("VIPNo") Then c.SetArg("VIPNo", DBNull.Value)
+            Dim t As DataTable = c.Rows("SELECT v.VIP_No,ifnull(v.VIP_LiftSum,0) AS LiftSum,ifnull(v.VIP_IntegVal,0) AS IntegVal FROM VIP_Main v WHERE v.VIP_No=@VIPNo" &
+                                        " OR v.VIP_No=(SELECT VIP_No FROM VIP_Item WHERE Sub_No=@SubNo) LIMIT 1")
+            If t.Rows.Count = 0 Then Throw New InvalidOperationException("member card " & c.Str("VIPNo") & c.Str("SubNo") & " not found")
+            c.SetArg("VIPNo", t.Rows(0)("VIP_No"))
+            Return t.Rows(0)
+        End Function
+
+        Private Const c_strVipLog As String = "INSERT INTO VIP_Consume_List(Chain_No,VIP_No,Sub_No,Trade_Date,User_Name,Take_Place,Score_Item,Score_Val,Score_Cash,Score_Other,Integ_Val,LiftSum_Val,Remarks,OrderNo,PayMent_Type,PayFor_Val,PayFree_Val,PayOtherListNo,PayUpListNo,SalerMan,CommissVal,UserCommVal)" &
+            " VALUES(@ChainNo,@VIPNo,@SubNo,datetime('now','localtime'),@UserName,@TakePlace,@ScoreItem,@ScoreVal,0,0,@IntegVal,@LiftSum,@Remarks,@OrderNo,@PayType,@PayFor,@PayFree,0,0,@SalerMan,0,0)"
+
+        Private Shared Sub VipLogDefaults(ByVal c As ProcCall)
+            For Each n As String In {"TakePlace", "ScoreItem", "Remarks", "OrderNo", "PayType", "SalerMan"}
+                If c.Arg(n) Is DBNull.Value Then c.SetArg(n, "")
+            Next
+            For Each n As String In {"ScoreVal", "IntegVal", "PayFor", "PayFree"}
+                If c.Arg(n) Is DBNull.Value Then c.SetArg(n, 0)
+            Next
+        End Sub
+
+        ' VIP_AddPayForVal chain,card,subcard,user,paytype,amount,gift,remarks,order,saler,place: a
+        ' top-up of the member card: its balance grows by the amount and the gift; the top-up is
+        ' logged in VIP_Consume_List with the new balance (LiftSum_Val), which the caller reads.
+        Private Shared Sub VIPAddPayForVal(ByVal c As ProcCall)
+            Dim card As DataRow = LoadCard(c)
+            Dim balance As Double = Number(card("LiftSum")) + c.Num("PayFor") + c.Num("PayFree")
+            c.SetArg("LiftSum", balance)
+            c.Run("UPDATE VIP_Main SET VIP_LiftSum=@LiftSum WHERE VIP_No=@VIPNo")
+            c.SetArg("ScoreItem", "充值")
+            VipLogDefaults(c)
+            c.Run(c_strVipLog)
+        End Sub
+
+        ' VIP_IntegralAdjust chain,card,subcard,user,points,cash,remarks,item,room,flag: the card's
+        ' points change by the value (a redemption is negative); logged in VIP_Consume_List
+        ' (Integ_Val) and VIP_Integral_List.
+        Private Shared Sub VIPIntegralAdjust(ByVal c As ProcCall)
+            Dim card As DataRow = LoadCard(c)
+            c.SetArg("IntegNew", Number(card("IntegVal")) + c.Num("Value"))
+            c.Run("UPDATE VIP_Main SET VIP_IntegVal=@IntegNew WHERE VIP_No=@VIPNo")
+            c.SetArg("IntegVal", c.Num("Value"))
+            c.SetArg("LiftSum", card("LiftSum"))
+            c.SetArg("ScoreItem", c.Arg("ForItem"))
+            c.SetArg("TakePlace", c.Arg("RoomNo"))
+            VipLogDefaults(c)
+            c.Run(c_strVipLog)
+            c.Run("INSERT INTO VIP_Integral_List(Chain_No,VIP_No,User_Name,Trade_Date) VALUES(@ChainNo,@VIPNo,@UserName,datetime('now','localtime'))")
+        End Sub
+
+        ' TR_VIPAddScoreValReckonItem chain,subcard,item,price,count,amount,order,room,trademan,
+        ' remarks,blistno: a charge put on the stay and paid at once from the member card: the
+        ' card must hold the amount; its balance goes down (VIP_Consume_List logs it) and the
+        ' stay gets the charge, paid by 会员卡.
+        Private Shared Sub VIPAddScoreValReckonItem(ByVal c As ProcCall)
+            Dim card As DataRow = LoadCard(c)
+            Dim amount As Double = c.Num("ScoreValue")
+            If amount > Number(card("LiftSum")) Then Throw New InvalidOperationException("the member card's balance is short")
+            c.SetArg("LiftSum", Number(card("LiftSum")) - amount)
+            c.Run("UPDATE VIP_Main SET VIP_LiftSum=@LiftSum,VIP_UsedSum=ifnull(VIP_UsedSum,0)+@ScoreValue WHERE VIP_No=@VIPNo")
+            c.SetArg("UserName", c.Arg("TradeMan"))
+            c.SetArg("TakePlace", "客房")
+            c.SetArg("ScoreItem", c.Arg("ItemName"))
+            c.SetArg("ScoreVal", amount)
+            VipLogDefaults(c)
+            c.Run(c_strVipLog)
+            c.SetArg("VBListNo", c.Scalar("SELECT last_insert_rowid()"))
+            c.Run("INSERT INTO TR_Consume_List(Order_No,Room_No,BListNo,OrigBListNo,TradeTime,TradeUser,Item_No,Item_Name,Item_Spell,Item_Type,Item_Unite,Item_Price,Item_Count,Item_Value,Item_State,PayFor_Type,PayFor_Value," &
+                  "Remarks,Credit_Flag,StrikeListNo,HavePrintTimes,Stock_Flag,VIP_Flag,CheckOk,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo)" &
+                  " SELECT @OrderNo,@RoomNo,@BListNo,@BListNo,datetime('now','localtime'),@TradeMan,'',@ItemName,''," &
+                  "ifnull((SELECT Item_Type FROM TR_Basic_Item WHERE Item_Name=@ItemName LIMIT 1),''),'',@Price,@ItemCount,@ScoreValue,'会员','会员卡',@ScoreValue,@Remarks,0,0,0,0,1,0,0,0,@VBListNo,'',0,''")
+        End Sub
+
+#End Region
+
+#Region "User groups, rate plans, accounts, guest history"
+
+        ' TR_GroupQuanXianCopy source,target: the target group's rights become the source's.
+        Private Shared Sub GroupQuanXianCopy(ByVal c As ProcCall)
+            If Number(c.Scalar("SELECT COUNT(*) FROM Sys_Group_Quanxian WHERE Group_No=@SourceNo")) = 0 Then Throw New InvalidOperationException("group " & c.Str("SourceNo") & " has no rights")
+            c.Run("DELETE FROM Sys_Group_Quanxian WHERE Group_No=@TargetNo")
+            c.Run("INSERT INTO Sys_Group_Quanxian(Modul_Name,Modul_Caption,Use_Flag,Group_No) SELECT Modul_Name,Modul_Caption,Use_Flag,@TargetNo FROM Sys_Group_Quanxian WHERE Group_No=@SourceNo")
+        End Sub
+
+        ' the rights rows (Use_Flag 0) a group lacks for the modules of Sys_Menu_List
+        Private Const c_strAddMissingRights As String = "INSERT INTO Sys_Group_Quanxian(Modul_Name,Modul_Caption,Use_Flag,Group_No) SELECT m.Modul_Name,MAX(m.Parent_Modul),0,@GroupNo FROM Sys_Menu_List m" &
+            " WHERE NOT EXISTS(SELECT 1 FROM Sys_Group_Quanxian q WHERE q.Group_No=@GroupNo AND q.Modul_Name=m.Modul_Name) GROUP BY m.Modul_Name"
+
+        ' TR_GroupQuanXianUpdate group: the group gets a right (off) for each module it has none
+        ' for; the rights of modules no longer in Sys_Menu_List go.
+        Private Shared Sub GroupQuanXianUpdate(ByVal c As ProcCall)
+            c.Run(c_strAddMissingRights)
+            c.Run("DELETE FROM Sys_Group_Quanxian WHERE Group_No=@GroupNo AND Modul_Name NOT IN (SELECT Modul_Name FROM Sys_Menu_List)")
+        End Sub
+
+        ' UT_AddUserGroup name: the new group (User_Group) gets its hotel (User_Group_Chain) and a
+        ' right, off, for each module.
+        Private Shared Sub AddUserGroup(ByVal c As ProcCall)
+            Dim g As DataTable = c.Rows("SELECT Group_No,Chain_No,Chain_Name FROM User_Group WHERE Group_Name=@GroupName")
+            If g.Rows.Count = 0 Then Throw New InvalidOperationException("group " & c.Str("GroupName") & " not found")
+            c.SetArg("GroupNo", g.Rows(0)("Group_No"))
+            c.SetArg("ChainNo", g.Rows(0)("Chain_No"))
+            c.SetArg("ChainName", g.Rows(0)("Chain_Name"))
+            c.Run("INSERT INTO User_Group_Chain(Group_No,Chain_No,Chain_Name) SELECT @GroupNo,@ChainNo,@ChainName WHERE NOT EXISTS(SELECT 1 FROM User_Group_Chain WHERE Group_No=@GroupNo AND Chain_No=@ChainNo)")
+            c.Run(c_strAddMissingRights)
+        End Sub
+
+        ' TR_RateAutoRoomType chain,rate,customtype,delayrz,delayzd,noshow,remarks,ratio: the rate
+        ' plan gets a line for each room type of the hotel it has none for, at the type's rack
+        ' price times the ratio.
+        Private Shared Sub RateAutoRoomType(ByVal c As ProcCall)
+            If c.Str("RateName") = "" Then Throw New InvalidOperationException("no rate name")
+            Dim ratio As Double = c.Num("RateValue")
+            If ratio <= 0 Then ratio = 1
+            c.SetArg("Ratio", ratio)
+            c.Run("INSERT INTO TR_Room_Rate_List(Room_Type,RatePrice,Chain_No,RateName,NoShow,Remarks,CustomType,DelayRZ,DelayZD,RateValue)" &
+                  " SELECT t.Room_Type,round(MAX(ifnull(t.Room_Price,0))*@Ratio,2),@ChainNo,@RateName,@NoShow,@Remarks,@CustomType,@DelayRZ,@DelayZD,@Ratio FROM TR_Room_Type t WHERE t.Chain_No=@ChainNo" &
+                  " AND NOT EXISTS(SELECT 1 FROM TR_Room_Rate_List r WHERE r.Chain_No=@ChainNo AND r.RateName=@RateName AND r.Room_Type=t.Room_Type) GROUP BY t.Room_Type ORDER BY MIN(t.ListNo)")
+        End Sub
+
+        ' TR_RoomScoreItemSplit cblistno,count,charge,payment: a charge not settled is split in two:
+        ' a new line takes the part given, the original keeps the rest.
+        Private Shared Sub RoomScoreItemSplit(ByVal c As ProcCall)
+            If c.Scalar("SELECT ListNo FROM TR_Consume_List WHERE ListNo=@CBListNo AND ifnull(CheckOk,0)=0 AND ifnull(StrikeListNo,0)=0") Is DBNull.Value Then
+                Throw New InvalidOperationException("charge " & c.Str("CBListNo") & " not found, settled or reversed")
+            End If
+            c.Run("INSERT INTO TR_Consume_List(Order_No,Room_No,BListNo,PayFor_Value,Item_Value,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,Item_Count,VIP_Flag,CheckOk,StrikeListNo,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,HavePrintTimes,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo)" &
+                  " SELECT Order_No,Room_No,BListNo,@PayForValue,@ScoreValue,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,@ItemCount,VIP_Flag,0,0,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,0,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo" &
+                  " FROM TR_Consume_List WHERE ListNo=@CBListNo")
+            c.Run("UPDATE TR_Consume_List SET PayFor_Value=ifnull(PayFor_Value,0)-@PayForValue,Item_Value=ifnull(Item_Value,0)-@ScoreValue,Item_Count=ifnull(Item_Count,0)-@ItemCount WHERE ListNo=@CBListNo")
+        End Sub
+
+        ' TR_OrderRoomSplit order,chain,'1,2,..': the room lines listed leave the order for a new
+        ' one (a copy of it, numbered as TR_GetNewOrderNo numbers) with their charges not
+        ' settled; the first of them is the new order's main room.
+        Private Shared Sub OrderRoomSplit(ByVal c As ProcCall)
+            Dim lines As List(Of Long) = ListNos(c.Str("BListNos"))
+            If lines.Count = 0 Then Throw New InvalidOperationException("no room lines")
+            If Number(c.Scalar("SELECT COUNT(*) FROM TR_Order_Room_List WHERE Order_No=@OrderNo")) <= lines.Count Then Throw New InvalidOperationException("the order keeps no room")
+            c.SetArg("NewOrderNo", c.Scalar("SELECT TR_GetNewOrderNo(@ChainNo,datetime('now','localtime'))"))
+            Dim cols As New List(Of String)
+            For Each col As DataColumn In c.Rows("SELECT * FROM TR_Order_Inform WHERE 0").Columns
+                If col.ColumnName <> "Order_No" Then cols.Add(col.ColumnName)
+            Next
+            c.Run("INSERT INTO TR_Order_Inform(Order_No," & String.Join(",", cols) & ") SELECT @NewOrderNo," & String.Join(",", cols) & " FROM TR_Order_Inform WHERE Order_No=@OrderNo")
+            For i As Integer = 0 To lines.Count - 1
+                c.SetArg("BListNo", lines(i))
+                c.SetArg("Main", If(i = 0, 1, 0))
+                If c.Run("UPDATE TR_Order_Room_List SET Order_No=@NewOrderNo,IsMainRoom=@Main WHERE ListNo=@BListNo AND Order_No=@OrderNo") = 0 Then
+                    Throw New InvalidOperationException("room line " & lines(i) & " is not on order " & c.Str("OrderNo"))
+                End If
+                c.Run("UPDATE TR_Consume_List SET Order_No=@NewOrderNo WHERE Order_No=@OrderNo AND BListNo=@BListNo AND ifnull(CheckOk,0)=0")
+            Next
+            c.Run("UPDATE TR_Order_Room_List SET IsMainRoom=1 WHERE ListNo=(SELECT MIN(ListNo) FROM TR_Order_Room_List WHERE Order_No=@OrderNo) AND NOT EXISTS(SELECT 1 FROM TR_Order_Room_List WHERE Order_No=@OrderNo AND IsMainRoom=1)")
+        End Sub
+
+        ' TR_OrderRoomReBackSited order,blistno,trademan: a guest who left comes back: the line is
+        ' in house again with its departure cleared to its planned one, the room occupied and a
+        ' settled order open again.
+        Private Shared Sub OrderRoomReBackSited(ByVal c As ProcCall)
+            If Not LoadLine(c) Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
+            If c.Num("Line_Room_BillState") <> 3 Then Throw New InvalidOperationException("the guest of room line " & c.Str("BListNo") & " has not left")
+            c.Run("UPDATE TR_Order_Room_List SET Room_BillState=2,Cancel_Date=CASE WHEN DefCancel_Time>datetime('now','localtime') THEN DefCancel_Time ELSE datetime('now','localtime','+1 day') END WHERE ListNo=@BListNo")
+            c.Run("UPDATE TR_Order_Inform SET Order_State=1,ReckonTime=NULL,ReckonMan='' WHERE Order_No=@Line_Order_No AND Order_State=3")
+            RoomTo(c, c.Arg("Line_Room_No"), InHouseState(c), "恢复入住")
+        End Sub
+
+        ' TR_RefreshHisCustomValue listno: the guest history's totals again from the stays of the
+        ' guest (by ID number, else by name): orders (His_SumCount), nights (His_SumRooms) and
+        ' charges (His_SumValue).
+        Private Shared Sub RefreshHisCustomValue(ByVal c As ProcCall)
+            Dim h As DataTable = c.Rows("SELECT ifnull(His_IDNo,'') AS IDNo,ifnull(His_Name,'') AS Name,Chain_No FROM TR_His_Custom_Inform WHERE ListNo=@ListNo")
+            If h.Rows.Count = 0 Then Throw New InvalidOperationException("guest " & c.Str("ListNo") & " not found")
+            c.SetArg("IDNo", h.Rows(0)("IDNo"))
+            c.SetArg("Name", h.Rows(0)("Name"))
+            Dim guest As String = If(Convert.ToString(h.Rows(0)("IDNo")).Trim() <> "", "b.Man_IDNo=@IDNo", "b.Man_Name=@Name")
+            Const stays As String = " FROM TR_Order_Room_List b,TR_Order_Inform a WHERE a.Order_No=b.Order_No AND b.Room_BillState IN (2,3) AND "
+            c.Run("UPDATE TR_His_Custom_Inform SET His_SumCount=(SELECT COUNT(DISTINCT b.Order_No)" & stays & guest & ")," &
+                  "His_SumRooms=(SELECT ifnull(SUM(ifnull(b.Sited_Days,0)),0)" & stays & guest & ")," &
+                  "His_SumValue=(SELECT ifnull(SUM(k.Item_Value),0) FROM TR_Consume_List k WHERE k.BListNo IN (SELECT b.ListNo" & stays & guest & ")) WHERE ListNo=@ListNo")
         End Sub
 
 #End Region
