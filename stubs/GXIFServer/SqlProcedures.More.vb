@@ -1,10 +1,10 @@
 ' Stand-in for the rest of the HotelGXIF database's procedures that the program calls: the night
 ' audit's reports (TR_SaveNightDayReport, TR_AutoCheckNightReport, TR_AutoReportCustomSource,
 ' GY_AutoReportSitedList), bookings and stays (TR_SaveBookEdit, TR_OrderRoomAllSetVIP,
-' TR_RefCheckInRoomState, TR_SetRoomSitedPriceFromRate, TR_AddRoomPriceList, TR_RoomLinkToRoom,
-' TR_OrderRoomSplit, TR_OrderRoomReBackSited, TR_RoomScoreItemSplit, TR_MsgSaveToRoom), rate
+' TR_RefCheckInRoomState, TR_SetRoomSitedPriceFromRate, TR_RoomLinkToRoom,
+' TR_OrderRoomSplit, TR_OrderRoomReBackSited, TR_MsgSaveToRoom), rate
 ' plans (TR_RoomRatePriceDaySet, TR_RateAutoRoomType), agencies and agreement customers
-' (TR_Agency*, TR_Custom*), members (VIP_*, TR_VIPAddScoreValReckonItem), user groups
+' (TR_Agency*, TR_Custom*), members (VIP_AddPayForVal, VIP_IntegralAdjust, TR_VIPAddScoreValReckonItem), user groups
 ' (TR_GroupQuanXian*, UT_AddUserGroup), the report plan (TR_HotelReportPlanLoad) and the guest
 ' history (TR_RefreshHisCustomValue), as their callers use them.
 Imports System.Collections.Generic
@@ -23,7 +23,6 @@ Namespace GXIFServer
             Proc("TR_OrderRoomAllSetVIP", "SubNo,OrderNo,TradeMan,ChainNo,ClearFlag", AddressOf OrderRoomAllSetVIP)
             Proc("TR_RefCheckInRoomState", "RoomNo,BListNo,ChainNo,TradeMan", AddressOf RefCheckInRoomState)
             Proc("TR_SetRoomSitedPriceFromRate", "BListNo,TradeMan", AddressOf SetRoomSitedPriceFromRate)
-            Proc("TR_AddRoomPriceList", "ChainNo,BListNo,OldPrice,NewPrice,TradeMan,Remarks", AddressOf AddRoomPriceList)
             Proc("TR_RoomRatePriceDaySet", "RateListNo,StartDay,EndDay,DayIndex,Price", AddressOf RoomRatePriceDaySet)
             Proc("TR_RoomLinkToRoom", "FromOrderNo,ToOrderNo,RoomNo,BListNo,TradeMan", AddressOf RoomLinkToRoom)
             Proc("TR_MsgSaveToRoom", "ChainNo,MsgTime,TradeMan,RoomNo", AddressOf MsgSaveToRoom)
@@ -42,7 +41,6 @@ Namespace GXIFServer
             Proc("TR_GroupQuanXianUpdate", "GroupNo", AddressOf GroupQuanXianUpdate)
             Proc("UT_AddUserGroup", "GroupName", AddressOf AddUserGroup)
             Proc("TR_RateAutoRoomType", "ChainNo,RateName,CustomType,DelayRZ,DelayZD,NoShow,Remarks,RateValue", AddressOf RateAutoRoomType)
-            Proc("TR_RoomScoreItemSplit", "CBListNo,ItemCount,ScoreValue,PayForValue", AddressOf RoomScoreItemSplit)
             Proc("TR_OrderRoomSplit", "OrderNo,ChainNo,BListNos", AddressOf OrderRoomSplit)
             Proc("TR_OrderRoomReBackSited", "OrderNo,BListNo,TradeMan", AddressOf OrderRoomReBackSited)
             Proc("TR_RefreshHisCustomValue", "ListNo", AddressOf RefreshHisCustomValue)
@@ -372,7 +370,7 @@ Namespace GXIFServer
         ' the price of rate plan @Rate for the line's room type on @Day, or NULL when the plan has none
         Private Const c_strLineRatePrice As String = "SELECT TR_GetRateDayRoomPrice(o.Chain_No,@Rate,l.Room_Type,@Day) FROM TR_Order_Room_List l,TR_Order_Inform o WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo"
 
-        ' logs a room line's price change as TR_AddRoomPriceList does
+        ' logs a room line's price change as TR_AddRoomPriceList (SqlProcedures.FrontDesk.vb) does
         Private Shared Sub LogPriceChange(ByVal c As ProcCall, ByVal p_old As Object, ByVal p_new As Object, ByVal p_remarks As String)
             c.SetArg("OldPrice", p_old)
             c.SetArg("NewPrice", p_new)
@@ -453,26 +451,6 @@ Namespace GXIFServer
                       " WHERE NOT EXISTS(SELECT 1 FROM TR_Order_RoomPrice_List WHERE BListNo=@BListNo AND date(HotelDay)=@Day)")
                 d = d.AddDays(1)
             End While
-        End Sub
-
-        ' TR_AddRoomPriceList chain,blistno,old,new,trademan,remarks: a stay's price change is logged
-        ' (TR_RoomPrice_List) with the arrival (LongTime) and the minutes since it (MinuteSum).
-        Private Shared Sub AddRoomPriceList(ByVal c As ProcCall)
-            Dim t As DataTable = c.Rows("SELECT l.Order_No,l.Room_No,l.SelectRoomTime,o.Chain_No FROM TR_Order_Room_List l,TR_Order_Inform o WHERE l.Order_No=o.Order_No AND l.ListNo=@BListNo")
-            Dim minutes As Integer = 0
-            If t.Rows.Count > 0 Then
-                c.SetArg("OrderNo", t.Rows(0)("Order_No"))
-                c.SetArg("RoomNo", t.Rows(0)("Room_No"))
-                If c.Str("ChainNo") = "" Then c.SetArg("ChainNo", t.Rows(0)("Chain_No"))
-                If t.Rows(0)("SelectRoomTime") IsNot DBNull.Value Then minutes = Math.Max(0, CInt((Now - DateOf(t.Rows(0)("SelectRoomTime"))).TotalMinutes))
-            Else
-                c.SetArg("OrderNo", "")
-                c.SetArg("RoomNo", "")
-            End If
-            c.SetArg("MinuteSum", minutes)
-            c.SetArg("LongTime", If(t.Rows.Count > 0, t.Rows(0)("SelectRoomTime"), DBNull.Value))
-            c.Run("INSERT INTO TR_RoomPrice_List(TradeMan,TradeTime,Old_Price,New_Price,Remarks,LongTime,Order_No,BListNo,MinuteSum,Room_No,Chain_No)" &
-                  " VALUES(@TradeMan,datetime('now','localtime'),@OldPrice,@NewPrice,@Remarks,@LongTime,@OrderNo,@BListNo,@MinuteSum,@RoomNo,@ChainNo)")
         End Sub
 
         ' TR_RoomRatePriceDaySet ratelistno,start,end,dayindex,price: the plan line's own price on
@@ -776,18 +754,6 @@ Namespace GXIFServer
             c.Run("INSERT INTO TR_Room_Rate_List(Room_Type,RatePrice,Chain_No,RateName,NoShow,Remarks,CustomType,DelayRZ,DelayZD,RateValue)" &
                   " SELECT t.Room_Type,round(MAX(ifnull(t.Room_Price,0))*@Ratio,2),@ChainNo,@RateName,@NoShow,@Remarks,@CustomType,@DelayRZ,@DelayZD,@Ratio FROM TR_Room_Type t WHERE t.Chain_No=@ChainNo" &
                   " AND NOT EXISTS(SELECT 1 FROM TR_Room_Rate_List r WHERE r.Chain_No=@ChainNo AND r.RateName=@RateName AND r.Room_Type=t.Room_Type) GROUP BY t.Room_Type ORDER BY MIN(t.ListNo)")
-        End Sub
-
-        ' TR_RoomScoreItemSplit cblistno,count,charge,payment: a charge not settled is split in two:
-        ' a new line takes the part given, the original keeps the rest.
-        Private Shared Sub RoomScoreItemSplit(ByVal c As ProcCall)
-            If c.Scalar("SELECT ListNo FROM TR_Consume_List WHERE ListNo=@CBListNo AND ifnull(CheckOk,0)=0 AND ifnull(StrikeListNo,0)=0") Is DBNull.Value Then
-                Throw New InvalidOperationException("charge " & c.Str("CBListNo") & " not found, settled or reversed")
-            End If
-            c.Run("INSERT INTO TR_Consume_List(Order_No,Room_No,BListNo,PayFor_Value,Item_Value,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,Item_Count,VIP_Flag,CheckOk,StrikeListNo,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,HavePrintTimes,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo)" &
-                  " SELECT Order_No,Room_No,BListNo,@PayForValue,@ScoreValue,TradeTime,TradeUser,Item_Name,PayFor_Type,Item_State,Remarks,Item_Type,@ItemCount,VIP_Flag,0,0,OrigBListNo,Item_No,Item_Spell,Item_Unite,Item_Price,Credit_Flag,0,Stock_Flag,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo" &
-                  " FROM TR_Consume_List WHERE ListNo=@CBListNo")
-            c.Run("UPDATE TR_Consume_List SET PayFor_Value=ifnull(PayFor_Value,0)-@PayForValue,Item_Value=ifnull(Item_Value,0)-@ScoreValue,Item_Count=ifnull(Item_Count,0)-@ItemCount WHERE ListNo=@CBListNo")
         End Sub
 
         ' TR_OrderRoomSplit order,chain,'1,2,..': the room lines listed leave the order for a new

@@ -299,6 +299,7 @@ Namespace GXIFServer
             RegisterReports()
             RegisterNight()
             RegisterMore()
+            RegisterFrontDesk()
         End Sub
 
     End Class
