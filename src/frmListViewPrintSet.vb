@@ -3,11 +3,11 @@ Imports System.Drawing.Printing
 ''' <summary>
 ''' Print setup for a list window: the caller hands over its ListView (and up to two sub lists
 ''' printed after it), the title and subtitle; the user picks the printer, the paper orientation
-''' and whether the columns are scaled to the page width, then prints or previews. Under Mono
-''' printing goes through the print preview. "Save" keeps the choices in the report config
-''' (mdlIniFile) under the list's form name and list name, the key ReadReportConfigSub reads: the
-''' first flag there makes the list's header clickable, and m_blnSaveConfitFlag tells the caller
-''' to read it again.
+''' and whether the columns are scaled to the page width, then prints or previews. Where no
+''' printer is installed (Mono without CUPS), printing goes through the print preview. "Save"
+''' keeps the choices in the report config (mdlIniFile) under the list's form name and list name,
+''' the key ReadReportConfigSub reads: the first flag there makes the list's header clickable, and
+''' m_blnSaveConfitFlag tells the caller to read it again.
 ''' </summary>
 Public Class frmListViewPrintSet
     Public m_objListView As ListView
@@ -106,11 +106,11 @@ err_:
         objPreview.Dispose()
     End Sub
 
-    '打印 (Mono: through the preview)
+    '打印 (to the chosen printer; where no printer is installed, through the preview)
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         On Error GoTo err_
         If SetDocument() = False Then Exit Sub
-        If Type.GetType("Mono.Runtime") Is Nothing Then
+        If PrinterSettings.InstalledPrinters.Count > 0 Then
             m_objDocument.Print()
         Else
             ShowPreview()

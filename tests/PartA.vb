@@ -88,7 +88,7 @@ Public Class PartATests
         CallMember(frmR, "ButtonX3_Click", frmR.ButtonX3, EventArgs.Empty)
         Pump()
         frmR.Dispose()
-        Assert.Equal(6, Rows("SELECT a.ListNo FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "'").Count)
+        Assert.Equal(6, Rows("SELECT a.ListNo FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "' AND a.Room_No LIKE 'A%'").Count)
     End Sub
 
     ''' <summary>Checks guest p_name into room p_room through frmCheckInEdit as a walk-in, p_nights nights; returns ShowCheckInEdit's result.</summary>

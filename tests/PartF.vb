@@ -81,7 +81,7 @@ Public Class PartFTests
                                           dlg.Button1.PerformClick()
                                       End Sub)
         frm.ButtonX1.PerformClick()
-        ProgramSession.Pump()
+        ProgramSession.Pump(Function() frm.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = strName))
         Assert.Contains(frm.ListView1.Items.Cast(Of ListViewItem)(), Function(i) i.Text = strName)
         frm.Close()
         Return CInt(Scalar("SELECT ListNo FROM TR_Room_Type WHERE Room_Type='" & strName & "'"))
