@@ -17,6 +17,24 @@ Public Class PartCTests
         Return Nothing
     End Function
 
+    ''' <summary>Calls a member of the program's form that its Designer or the framework joins to an event.</summary>
+    Private Shared Function CallMember(ByVal p_obj As Object, ByVal p_name As String, ByVal ParamArray p_args() As Object) As Object
+        Return p_obj.GetType().GetMethod(p_name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(p_obj, p_args)
+    End Function
+
+    ''' <summary>
+    ''' Opens a report window from frmMain's menu. frmMain's own window is not created in the tests (its
+    ''' Load is the licence check), so Windows Forms never creates its MDI children and never raises
+    ''' their Load: it is raised here as the window's first showing raises it.
+    ''' </summary>
+    Private Shared Function OpenReport(Of T As Form)() As T
+        Dim frm As T = CType(ProgramSession.OpenFromMenu(GetType(T)), T)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+        ProgramSession.Pump()
+        Return frm
+    End Function
+
     Private Shared Function Headers(ByVal p_lv As ListView) As String()
         Return p_lv.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text).ToArray()
     End Function
@@ -34,13 +52,12 @@ Public Class PartCTests
         Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('现金',50,'" & p_strPrefix & "2')", False))
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub MealReport_ShowsBillsByPayTypeFromMenu()
         ProgramSession.Start()
         Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
         WriteMealBills("M")
-        Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
-        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmGPMealReport = OpenReport(Of frmGPMealReport)()
         Try
             ' The window opens on yesterday's takings by bill and pay type.
             Assert.Equal(New String() {"单号", "挂账", "现金", "合计"}, Headers(frm.ListView1))
@@ -63,18 +80,17 @@ Public Class PartCTests
         End Try
     End Sub
 
-    <Fact(Skip:="fails today; open in the issue")>
+    <Fact>
     Public Sub MealReport_DepartmentAndDatesFilterTheBills()
         ProgramSession.Start()
         Assert.True(RunCommSql("DELETE FROM GXIFM_Reckon_List", False)) : Assert.True(RunCommSql("DELETE FROM GXIFM_Meal_Bill", False))
         WriteMealBills("D")
-        Dim frm As frmGPMealReport = CType(ProgramSession.OpenFromMenu(GetType(frmGPMealReport)), frmGPMealReport)
-        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmGPMealReport = OpenReport(Of frmGPMealReport)()
         Try
             ' The departments come from the bills.
             Assert.Contains("西餐厅", frm.ComboBoxD1.Items.Cast(Of Object).Select(Function(o) o.ToString()))
             frm.ComboBoxD1.Text = "西餐厅"
-            frm.ButtonX1.PerformClick()
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
             ProgramSession.Pump()
             Assert.Null(Cells(frm.ListView1, "D1"))
             Assert.Equal(New String() {"单号", "现金", "合计"}, Headers(frm.ListView1))
@@ -82,7 +98,7 @@ Public Class PartCTests
             ' A range that ends before the bills' day shows none of them.
             frm.ComboBoxD1.Text = "<所有>"
             frm.DateTime2.Value = frm.DateTime1.Value.AddDays(-1)
-            frm.ButtonX1.PerformClick()
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
             ProgramSession.Pump()
             Assert.Equal(1, frm.ListView1.Items.Count)
             Assert.Equal(New String() {"合计", "0"}, Cells(frm.ListView1, "合计"))
