@@ -163,4 +163,31 @@ Public Class PartCTests
         frm.Close()
         frm.Dispose()
     End Sub
+    <Fact>
+    Public Sub BillItemReport_ListsTheOrdersChargesOfTheDay()
+        ProgramSession.Start()
+        Dim frm As frmReportBillItemTJ = OpenReport(Of frmReportBillItemTJ)()
+        Try
+            ' An in-house order with a room charge inside the report's day, as check-in and the night audit leave them.
+            Dim strNo As String = "C" & Now.ToString("HHmmssfff")
+            Dim strTime As String = frm.DateTime1.Value.AddMinutes(5).ToString("yyyy-MM-dd HH:mm:ss")
+            Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+            Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,MadeTime,CheckInTime,TempFlag) VALUES('" &
+                strNo & "',1,1,'" & strChain & "','客人" & strNo & "','" & strTime & "','" & strTime & "',0)", False))
+            Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+                "Credit_Flag,CheckOk,PayOtherListNo,PayUpListNo) VALUES('" & strNo & "',1,1,'8101','" & strTime & "','admin','FF','房费','房费',268,1,268,'',0,0,0,0,0)", False))
+            frm.TextBox1.Text = strNo
+            ' A room charge is no stock item: with "stock items only" checked the report leaves it out.
+            frm.CheckBox1.Checked = True
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.Null(Cells(frm.ListView1, strTime))
+            frm.CheckBox1.Checked = False
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Dim row As String() = Cells(frm.ListView1, strTime)
+            Assert.NotNull(row)
+            Assert.Equal(New String() {"admin", strNo, "8101", "房费", "268", "1", "268"}, row.Skip(1).Take(7).ToArray())
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
