@@ -25,7 +25,7 @@ Public Class PartFTests
     ''' Runs objAction on the dialog of type T once the program has shown it (modally, from the
     ''' button that the test presses next).
     ''' </summary>
-    Private Shared Sub WhenShown(Of T As Form)(ByVal objAction As Action(Of T))
+    Private Shared Sub WhenShown(Of T As Form)(ByVal objAction As Action(Of T), Optional ByVal intMaxMs As Integer = 4000)
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  Dim frmFound As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
@@ -37,7 +37,7 @@ Public Class PartFTests
         tmr.Start()
         ' A dialog that the action left open (its save refused) is closed after a while, so that
         ' the test goes on to its checks instead of waiting on it.
-        Dim tmrEnd As New Timer With {.Interval = 4000}
+        Dim tmrEnd As New Timer With {.Interval = intMaxMs}
         AddHandler tmrEnd.Tick, Sub()
                                     tmrEnd.Stop()
                                     tmr.Stop()
@@ -221,6 +221,264 @@ Public Class PartFTests
         ProgramSession.Pump()
         frm.Close()
         Assert.Equal(5.5, CDbl(Scalar("SELECT Item_Price FROM TR_Item_List WHERE Item_Name='" & strItem & "' AND TypeListNo=" & intType)))
+    End Sub
+
+    ' ---------------------------------------------------------------- users, groups, rights, login
+
+    ''' <summary>
+    ''' Adds a user group through frmLoginUser (opened from the menu, as a dialog) and its add-group
+    ''' button (frmLoginGroupAdd), then a user of that group through its add-user button
+    ''' (frmLoginUserAdd); the user's password starts empty, as the program stores a new user.
+    ''' </summary>
+    Friend Shared Sub AddGroupAndUser(ByVal strGroup As String, ByVal strUserNo As String, ByVal strUserName As String)
+        Dim blnGroupShown As Boolean = False, blnUserShown As Boolean = False
+        WhenShown(Of frmLoginUser)(Sub(frm)
+                                       WhenShown(Of frmLoginGroupAdd)(Sub(dlg)
+                                                                          dlg.TextBox2.Text = strGroup
+                                                                          dlg.Button1.PerformClick()
+                                                                      End Sub)
+                                       frm.ButtonX1.PerformClick()
+                                       blnGroupShown = frm.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().Any(Function(n) n.Text = strGroup)
+                                       WhenShown(Of frmLoginUserAdd)(Sub(dlg)
+                                                                         dlg.ComboBox1.SelectedIndex = dlg.ComboBox1.Items.IndexOf(strGroup)
+                                                                         dlg.TextBox2.Text = strUserNo
+                                                                         dlg.TextBox1.Text = strUserName
+                                                                         dlg.Button1.PerformClick()
+                                                                     End Sub)
+                                       frm.ButtonX4.PerformClick()
+                                       blnUserShown = frm.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = strGroup).Nodes.Cast(Of TreeNode)().Any(Function(n) n.Text = strUserNo & "|" & strUserName)
+                                       frm.ButtonX7.PerformClick()
+                                   End Sub, 20000)
+        ProgramSession.OpenFromMenu(GetType(frmLoginUser), True)
+        Assert.True(blnGroupShown, "group listed: " & String.Join(" | ", ProgramSession.Messages))
+        Assert.True(blnUserShown, "user listed: " & String.Join(" | ", ProgramSession.Messages))
+    End Sub
+
+    ''' <summary>The administrator logs in again, as the session began.</summary>
+    Private Shared Sub BackToAdmin()
+        Assert.True(ProgramSession.Login(ProgramSession.AdminUser, ProgramSession.AdminPassword))
+    End Sub
+
+    <Fact>
+    Public Sub New_user_in_a_new_group_logs_in_with_the_rights_set_in_frmLoginLimit()
+        ProgramSession.Start()
+        Dim strGroup As String = NewName("组")
+        Dim strUser As String = NewName("u")
+        AddGroupAndUser(strGroup, strUser, "员工" & strUser)
+        Dim intGroup As Integer = CInt(Scalar("SELECT Group_No FROM User_Group WHERE Group_Name='" & strGroup & "'"))
+        Assert.Equal(main_ParamList.m_strCurrentChainNo, CStr(Scalar("SELECT Chain_No FROM User_Group WHERE Group_No=" & intGroup)))
+        ' The group's rights, as frmLoginLimit shows them for the group: all off at first; the
+        ' group-add right is ticked and saved.
+        Dim intTicked As Integer = -1
+        WhenShown(Of frmLoginLimit)(Sub(dlg)
+                                        ProgramSession.Pump(Function() dlg.ComboBox1.Items.Contains(strGroup))
+                                        dlg.ComboBox1.SelectedIndex = dlg.ComboBox1.Items.IndexOf(strGroup)
+                                        ProgramSession.Pump(Function() dlg.TreeView1.Nodes.Count > 0 AndAlso dlg.TreeView1.Nodes(0).Nodes.Count > 0)
+                                        Dim lstNodes As List(Of TreeNode) = dlg.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().ToList()
+                                        intTicked = lstNodes.Where(Function(n) n.Checked).Count()
+                                        lstNodes.First(Function(n) CStr(n.Tag) = "men_bar324").Checked = True
+                                        dlg.ButtonX2.PerformClick()
+                                        dlg.ButtonX3.PerformClick()
+                                    End Sub, 20000)
+        ProgramSession.OpenFromMenu(GetType(frmLoginLimit), True)
+        Assert.Equal(0, intTicked)
+        Assert.Equal(1L, CLng(Scalar("SELECT Use_Flag FROM Sys_Group_Quanxian WHERE Group_No='" & intGroup & "' AND Modul_Name='men_bar324'")))
+        Try
+            Assert.True(ProgramSession.Login(strUser, ""), String.Join(" | ", ProgramSession.Messages))
+            Assert.Equal(strUser, main_ParamList.m_strUserNo)
+            Assert.Equal(intGroup.ToString, main_ParamList.m_strUsrGroupNo)
+            Assert.True(GetUserLimits("men_bar324"))
+            Assert.False(GetUserLimits("men_bar325"))
+            Assert.False(GetUserLimits("men_bar99"))
+        Finally
+            BackToAdmin()
+        End Try
+        Assert.True(GetUserLimits("men_bar325"))
+    End Sub
+
+    <Fact>
+    Public Sub Login_locks_the_account_after_more_than_five_wrong_passwords()
+        ProgramSession.Start()
+        Dim strUser As String = NewName("k")
+        AddGroupAndUser(NewName("组"), strUser, "锁" & strUser)
+        ProgramSession.Messages.Clear()
+        ' Six wrong passwords in one login window, as a person retrying.
+        Dim frm As New frmLogin
+        frm.Show()
+        ProgramSession.Pump(Function() frm.ComboBox2.Enabled)
+        For i As Integer = 1 To 6
+            frm.ComboBox2.Text = strUser
+            frm.TextBox1.Text = "wrong" & i
+            frm.ButtonX1.PerformClick()
+            ProgramSession.Pump()
+        Next
+        Assert.False(frm.m_blnUpdateFlag)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("还有 3 次机会"))
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("该账户已锁定"))
+        frm.Dispose()
+        Try
+            ' The right password is refused now: the account is locked for a day.
+            Assert.False(ProgramSession.Login(strUser, ""))
+            Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("账户已锁定"))
+        Finally
+            If main_ParamList.m_strUserNo <> ProgramSession.AdminUser Then BackToAdmin()
+        End Try
+        Assert.True(CDate(Scalar("SELECT LockTime FROM User_QuanXian WHERE Use_No='" & strUser & "'")) > Now.AddHours(23))
+    End Sub
+
+    <Fact>
+    Public Sub Password_changed_twice_in_one_session_in_frmLoginPswd()
+        ProgramSession.Start()
+        Dim strUser As String = NewName("p")
+        AddGroupAndUser(NewName("组"), strUser, "密" & strUser)
+        Try
+            Assert.True(ProgramSession.Login(strUser, ""))
+            For Each objPair In {({"", "pw1"}), ({"pw1", "Pass4567"})}
+                Dim strOld As String = objPair(0), strNew As String = objPair(1)
+                ProgramSession.Messages.Clear()
+                WhenShown(Of frmLoginPswd)(Sub(dlg)
+                                               dlg.TextBoxItem2.Text = strOld
+                                               dlg.TextBoxItem3.Text = strNew
+                                               dlg.TextBoxItem4.Text = strNew
+                                               ClickItem(dlg.ButtonItem1)
+                                           End Sub)
+                ProgramSession.OpenFromMenu(GetType(frmLoginPswd), True)
+                Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("已成功更改密码"))
+                Assert.Equal(CipherString(strNew), CStr(Scalar("SELECT User_Password FROM User_QuanXian WHERE Use_No='" & strUser & "'")))
+            Next
+            Assert.False(ProgramSession.Login(strUser, "pw1"))
+            Assert.True(ProgramSession.Login(strUser, "Pass4567"))
+        Finally
+            BackToAdmin()
+        End Try
+    End Sub
+
+    ' ---------------------------------------------------------------- night audit
+
+    Private Shared Function CallMember(ByVal objTarget As Object, ByVal strName As String, ByVal ParamArray objArgs() As Object) As Object
+        Return objTarget.GetType().GetMethod(strName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(objTarget, objArgs)
+    End Function
+
+    ''' <summary>A walk-in guest in the room through the program's check-in (mdlPublic.ShowCheckInEdit).</summary>
+    Private Shared Function WalkIn(ByVal strRoom As String, ByVal strName As String, ByVal dblPrice As Double) As Boolean
+        WhenShown(Of frmCheckInEdit)(Sub(f)
+                                         ProgramSession.Pump(Function() f.LabelR1.Text.Contains(strRoom))
+                                         f.TextBoxM1.Text = strName
+                                         f.TextBoxM4.Text = "13900000000"
+                                         f.TextBox1.Text = "2"
+                                         ' the room type's price, where the form has not put it in
+                                         If Val(f.TextBox2.Text) = 0 Then f.TextBox2.Text = dblPrice.ToString
+                                         CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                                         ProgramSession.Pump()
+                                         If Not f.IsDisposed Then f.Close()
+                                     End Sub, 15000)
+        Return ShowCheckInEdit("", "", strRoom, True, "", False)
+    End Function
+
+    <Fact>
+    Public Sub Night_audit_posts_the_room_charge_of_the_day_and_moves_the_hotel_date_on()
+        ProgramSession.Start()
+        Dim strChain As String = main_ParamList.m_strCurrentChainNo
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 188)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strRoom As String = "N" & Now.ToString("mmss") & "101"
+        AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "夜审客", 188), String.Join(" | ", ProgramSession.Messages))
+        Dim lds As DataSet = GetDateSet("SELECT ListNo,RoomPrice FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'", False, False)
+        Assert.Equal(1, lds.Tables(0).Rows.Count)
+        Dim intLine As Integer = CInt(lds.Tables(0).Rows(0)("ListNo"))
+        Dim dblPrice As Double = CDbl(lds.Tables(0).Rows(0)("RoomPrice"))
+        Assert.Equal(188.0, dblPrice)
+        ' The day to close is yesterday and the guest came in then; the audit runs after midnight.
+        Dim strDay As String = Now.AddDays(-1).ToString("yyyy-MM-dd")
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & strDay & " 14:00:00' WHERE ListNo=" & intLine, True, False, False))
+        Assert.True(RunCommSql("EXECUTE TR_ReSetHotelDate '" & strChain & "','" & strDay & "'", True, False, False))
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim frm As frmNightCheck = Nothing
+        Try
+            frm = CType(ProgramSession.OpenFromMenu(GetType(frmNightCheck)), frmNightCheck)
+            Assert.Equal(strDay, frm.DateTimeA1.Value.ToString("yyyy-MM-dd"))
+            Assert.True(frm.ButtonA1.Enabled, "audit button")
+            CallMember(frm, "ButtonA1_Click", frm.ButtonA1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Assert.False(frm.ButtonA1.Enabled)
+            Assert.Equal(Now.ToString("yyyy-MM-dd"), frm.DateTimeA1.Value.ToString("yyyy-MM-dd"))
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+            If frm IsNot Nothing Then frm.Close()
+        End Try
+        ' one room charge of the day, at the stay's price
+        Dim ldsCharge As DataSet = GetDateSet("SELECT Item_Value,Remarks FROM TR_Consume_List WHERE BListNo=" & intLine & " AND Item_Name='房费'", False, False)
+        Assert.Equal(1, ldsCharge.Tables(0).Rows.Count)
+        Assert.Equal(dblPrice, CDbl(ldsCharge.Tables(0).Rows(0)("Item_Value")))
+        Assert.EndsWith(strDay, CStr(ldsCharge.Tables(0).Rows(0)("Remarks")))
+        ' the hotel date moved on, and the day's in-house rows were saved for the reports
+        Assert.Equal(Now.ToString("yyyy-MM-dd"), CDate(Scalar("SELECT SystemDate FROM TR_Night_Date WHERE Chain_No='" & strChain & "'")).ToString("yyyy-MM-dd"))
+        Assert.Equal(dblPrice, CDbl(Scalar("SELECT TJ_RoomVal FROM TR_Rephoteldaylist WHERE BListNo=" & intLine & " AND HotelDate LIKE '" & strDay & "%'")))
+        Assert.Equal(dblPrice, CDbl(Scalar("SELECT SumValue FROM TR_RepNightSitedList WHERE BListNo=" & intLine & " AND HotelDate LIKE '" & strDay & "%'")))
+    End Sub
+
+    ' ---------------------------------------------------------------- devices
+
+    <Fact>
+    Public Sub LockReader_writes_a_guest_card_reads_it_back_and_cancels_it()
+        ProgramSession.Start()
+        Dim strRoom As String = "L" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        m_intSeq += 1
+        ' opened as the room-status view's card button opens it, tied to no room
+        Dim dlg As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlg.Show()
+        ProgramSession.Pump(Function() dlg.Button1.Enabled)
+        Assert.True(dlg.Button1.Enabled, "encoder opened")
+        Dim datEnd As Date = Now.Date.AddDays(2).AddHours(12)
+        dlg.TextBox1.Text = strRoom
+        dlg.DateTime1.Value = Now.Date.AddHours(14)
+        dlg.DateTime2.Value = datEnd
+        dlg.CheckBox1.Checked = False
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '制卡%'")))
+        ' the card read back: its room and the end of its period
+        dlg.TextBox1.Text = ""
+        dlg.DateTime2.Value = Now.Date
+        dlg.Button3.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(strRoom, dlg.TextBox1.Text)
+        Assert.Equal(datEnd, dlg.DateTime2.Value)
+        ' cancelled: logged, and the card then reads as blank
+        dlg.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '注销%'")))
+        dlg.Button3.PerformClick()
+        Assert.Equal("", dlg.TextBox1.Text)
+        dlg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ManIDReader_reads_the_card_on_the_reader_into_the_guest_fields()
+        ProgramSession.Start()
+        Dim strFile As String = IO.Path.Combine(main_ParamList.m_strAppPath, "IDCard.txt")
+        IO.File.WriteAllLines(strFile, {"Name=李四", "Sex=女", "Nation=汉", "Address=某市某路2号", "IDNo=110101198502031234", "Issuer=某市公安局", "Birth=1985-02-03", "ValidFrom=2016-01-01", "ValidTo=2036-01-01"}, Text.Encoding.UTF8)
+        ' the workstation's reader model, as its settings name it
+        Dim strKeepType As String = main_ParamList.m_strManIDCardType
+        main_ParamList.m_strManIDCardType = "华视CVR100UD"
+        Try
+            Dim dlg As New frmManIDReader
+            dlg.Show()
+            ProgramSession.Pump(Function() dlg.LabelT4.Text.Length > 0)
+            dlg.Button1.PerformClick()
+            ProgramSession.Pump()
+            Assert.True(dlg.m_blnUpdateFlag)
+            Assert.Equal("李四", dlg.m_strCustomName)
+            Assert.Equal("110101198502031234", dlg.m_strManIDNo)
+            Assert.Equal(#2/3/1985#, dlg.m_datBorth)
+            If Not dlg.IsDisposed Then dlg.Close()
+        Finally
+            main_ParamList.m_strManIDCardType = strKeepType
+            IO.File.Delete(strFile)
+        End Try
     End Sub
 
     ' ---------------------------------------------------------------- parameters

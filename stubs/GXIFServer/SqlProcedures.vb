@@ -299,6 +299,7 @@ Namespace GXIFServer
             RegisterReports()
             RegisterNight()
             RegisterFrontDesk()
+            RegisterUsers()
         End Sub
 
     End Class
