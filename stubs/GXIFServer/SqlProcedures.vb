@@ -298,6 +298,7 @@ Namespace GXIFServer
             RegisterBook()
             RegisterReports()
             RegisterNight()
+            RegisterMore()
             RegisterFrontDesk()
             RegisterUsers()
         End Sub
