@@ -300,7 +300,6 @@ Namespace GXIFServer
             RegisterNight()
             RegisterMore()
             RegisterFrontDesk()
-            RegisterUsers()
         End Sub
 
     End Class
