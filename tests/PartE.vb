@@ -279,4 +279,109 @@ Public Class PartETests
         f.Dispose()
     End Sub
 
+    ''' <summary>A member type (no form of the program enters one), then card p_no through frmVIPNewEdit as frmRoomStateView's 登记会员卡 opens it.</summary>
+    Private Shared Sub NewMemberCard(ByVal p_no As String, ByVal p_name As String)
+        ProgramSession.Start()
+        If Rows("SELECT Type_Name FROM VIP_Type WHERE Type_Name='银卡'").Count = 0 Then
+            Assert.True(RunCommSql("INSERT INTO VIP_Type(Type_Name,PayForCase) VALUES('银卡','')", True, False, False))
+        End If
+        WhenShown(Of frmVIPNewEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = p_no
+                d.ComboBoxEx1.Text = "银卡"
+                d.TextBoxX2.Text = p_name
+                d.TextBoxX4.Text = "13900000002"
+                d.Button1.PerformClick()
+            End Sub)
+        Dim f As New frmVIPNewEdit
+        f.m_blnIsNewFlag = True
+        f.m_strBListNo = ""
+        f.ShowDialog()
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MemberCard_NewCardTopUpAndReport()
+        NewMemberCard("E5V001", "王五")
+        Dim r As DataRowCollection = Rows("SELECT a.VIP_Type,a.VIP_LiftSum,b.Sub_Name,b.Sub_TelNo FROM VIP_Main a,VIP_Item b WHERE a.VIP_No=b.VIP_No AND b.Sub_No='E5V001'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("银卡", r(0)("VIP_Type").ToString)
+        ' The top-up, as frmOrderConsume opens it for the stay's member (card number only); its receipt is closed.
+        WhenShown(Of frmVIPPayForPrint)(Sub(p) p.Close())
+        WhenShown(Of frmVIPInputCash)(
+            Sub(d)
+                d.ComboBox1.Text = "现金"
+                d.TextBox1.Text = "500"
+                d.TextBox2.Text = "50"
+                d.Button1.PerformClick()
+            End Sub)
+        Dim f As New frmVIPInputCash
+        f.m_strVIPNo = ""
+        f.m_strVIPSubNo = "E5V001"
+        f.m_strVIPName = ""
+        f.m_strVIPSubName = "王五"
+        f.m_strVIPChainNo = Trim(main_ParamList.m_strCurrentChainNo)
+        f.ShowDialog()
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        Assert.Equal(550.0, f.m_fltNewPayFor)
+        f.Dispose()
+        Assert.Equal(550.0, CDbl(Rows("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='E5V001'")(0)(0)))
+        ' The top-up report (menu 会员充值报告) finds it by card number.
+        Dim frmR As frmReportVIPPayForList = CType(OpenFromMenu(GetType(frmReportVIPPayForList)), frmReportVIPPayForList)
+        frmR.TextBox1.Text = "E5V001"
+        CallMember(frmR, "Button1_Click", frmR.Button1, EventArgs.Empty)
+        Dim lst As List(Of ListViewItem) = frmR.ListView1.Items.Cast(Of ListViewItem)().Where(Function(x) x.Text = "E5V001").ToList
+        frmR.Close()
+        Assert.Equal(1, lst.Count)
+        Assert.Equal("500", lst(0).SubItems(5).Text)
+        Assert.Equal("50", lst(0).SubItems(6).Text)
+        Assert.Equal("现金", lst(0).SubItems(7).Text)
+    End Sub
+
+    ''' <summary>frmVIPIntegralDH for card p_no holding p_points with item p_item picked; returns the dialog after it closed.</summary>
+    Private Shared Function Redeem(ByVal p_no As String, ByVal p_points As Double, ByVal p_item As String) As frmVIPIntegralDH
+        WhenShown(Of frmVPTVIPIntegDH)(Sub(p) p.Close())
+        WhenShown(Of frmVIPIntegralDH)(
+            Sub(d)
+                d.ComboT1.SelectedItem = d.ComboT1.Items.Cast(Of DevComponents.AdvTree.Node)().First(Function(n) n.Text = p_item)
+                d.TextBox6.Text = "前台兑换"
+                d.Button1.PerformClick()
+                If d.Visible Then d.Button2.PerformClick()
+            End Sub)
+        Dim f As New frmVIPIntegralDH
+        f.m_strVIPNo = p_no
+        f.m_strVIPName = "赵六"
+        f.m_strVIPSubNo = p_no
+        f.m_strVIPSubName = "赵六"
+        f.m_strVIPType = "银卡"
+        f.m_fltOldIntegral = p_points
+        f.ShowDialog()
+        f.Dispose()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub MemberPoints_RedemptionTakesItemPointsAndRefusesShortCard()
+        NewMemberCard("E5V002", "赵六")
+        ' Points come from stays (another part): here through the procedure's own adjustment; the
+        ' redemption items have no form of the program either.
+        Assert.True(RunCommSql("EXECUTE VIP_IntegralAdjust '" & Chain() & "','E5V002','E5V002','admin',300,0,'入住积分','','',1", True, False, False))
+        If Rows("SELECT InteItemName FROM VIP_Ingegral_Item WHERE InteItemName='E5早餐券'").Count = 0 Then
+            Assert.True(RunCommSql("INSERT INTO VIP_Ingegral_Item(InteItemName,InteItemValue,RoomType,CheckDays,Chain_No) VALUES('E5早餐券',200,'',0,'" & Chain() & "')", True, False, False))
+        End If
+        Messages.Clear()
+        Dim f As frmVIPIntegralDH = Redeem("E5V002", 300, "E5早餐券")
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        Assert.Equal(200.0, f.m_fltDHIntegralVal)
+        Assert.Equal("E5早餐券", f.m_strDHItemName)
+        Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='E5V002'")(0)(0)))
+        ' 100 points left: the same item again is refused and nothing changes.
+        Messages.Clear()
+        f = Redeem("E5V002", 100, "E5早餐券")
+        Assert.False(f.m_blnUpdateFlag)
+        Assert.Contains(Messages, Function(m) m.Contains("没有足够的积分"))
+        Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='E5V002'")(0)(0)))
+    End Sub
+
 End Class
