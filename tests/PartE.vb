@@ -384,4 +384,121 @@ Public Class PartETests
         Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='E5V002'")(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub CustomAccount_NewCustomerChargeAndPaymentMoveWhatIsOwed()
+        ' 协议客户管理 → 新增 (frmCustomInformEdit): an account customer with a limit of 3000.
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        WhenShown(Of frmCustomInformEdit)(
+            Sub(d)
+                d.TextBoxA1.Text = "E5C01"
+                d.TextBoxA2.Text = "东方贸易"
+                d.ComboBoxA1.Text = "协议单位"
+                d.CheckBox1.Checked = True
+                d.TextBoxD2.Text = "3000"
+                d.Button1.PerformClick()
+                d.Button2.PerformClick()
+            End Sub)
+        CallMember(frmC, "ButtonA1_Click", frmC.ButtonA1, EventArgs.Empty)
+        Dim r As DataRowCollection = Rows("SELECT ListNo,CustomName,CustomState,HangFlag,HangLimit,HangSumAll FROM TR_Custom_Inform WHERE CustomNo='E5C01' AND Chain_No='" & Chain() & "'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("正常", r(0)("CustomState").ToString)
+        Assert.Equal(1, CInt(r(0)("HangFlag")))
+        Assert.Equal(3000.0, CDbl(r(0)("HangLimit")))
+        Dim strCListNo As String = r(0)("ListNo").ToString
+        ' Its account (账目明细, frmCustomRepDubtList): a charge of 800 (补账), then a payment of 300 in cash (回款).
+        frmC.TextBoxX1.Text = "E5C01"
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strCListNo).Selected = True
+        WhenShown(Of frmCustomRepDubtList)(
+            Sub(l)
+                WhenShown(Of frmCustomDubtEdit)(
+                    Sub(d)
+                        d.TextBox1.Text = "800"
+                        d.TextBox3.Text = "会议费"
+                        d.Button1.PerformClick()
+                    End Sub)
+                CallMember(l, "ButtonX3_Click", l.ButtonX3, EventArgs.Empty)
+                WhenShown(Of frmRPTCustomPay)(Sub(p) p.Close())
+                WhenShown(Of frmCustomDubtEdit)(
+                    Sub(d)
+                        d.TextBox1.Text = "300"
+                        d.Button1.PerformClick()
+                    End Sub)
+                CallMember(l, "Button4_Click", l.Button4, EventArgs.Empty)
+                l.Close()
+            End Sub)
+        CallMember(frmC, "ButReport1_Click", frmC.ButReport1, EventArgs.Empty)
+        Dim d1 As DataRowCollection = Rows("SELECT DoType,ScoreValue,PayForValue,PayForType FROM TR_Custom_Dubt_List WHERE CustomListNo=" & strCListNo & " ORDER BY ListNo")
+        Assert.Equal(2, d1.Count)
+        Assert.Equal(800.0, CDbl(d1(0)("ScoreValue")))
+        Assert.Equal(300.0, CDbl(d1(1)("PayForValue")))
+        Assert.Equal("现金", d1(1)("PayForType").ToString)
+        ' What the customer owes (HangSumAll, the limit's use at check-in) is the charge less the payment.
+        Assert.Equal(500.0, CDbl(Rows("SELECT HangSumAll FROM TR_Custom_Inform WHERE ListNo=" & strCListNo)(0)(0)))
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        Dim li As ListViewItem = frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strCListNo)
+        frmC.Close()
+        Assert.Equal("500", li.SubItems(6).Text)
+    End Sub
+
+    <Fact>
+    Public Sub CustomAccount_DuplicateNumberIsRefused()
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        Messages.Clear()
+        For Each strName As String In {"南方商贸", "北方商贸"}
+            WhenShown(Of frmCustomInformEdit)(
+                Sub(d)
+                    d.TextBoxA1.Text = "E5C02"
+                    d.TextBoxA2.Text = strName
+                    d.Button1.PerformClick()
+                    d.Button2.PerformClick()
+                End Sub)
+            CallMember(frmC, "ButtonA1_Click", frmC.ButtonA1, EventArgs.Empty)
+        Next
+        frmC.Close()
+        Assert.Contains(Messages, Function(m) m.Contains("已经存在协议编号为 E5C02"))
+        Dim r As DataRowCollection = Rows("SELECT CustomName FROM TR_Custom_Inform WHERE CustomNo='E5C02'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("南方商贸", r(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Agency_NewAgencyGetsRoomTypesAndItsPriceIsSaved()
+        ProgramSession.Start()
+        ' The room type through the setup form (Part F's own path).
+        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Room_Type='E5大床房' AND Chain_No='" & Chain() & "'").Count = 0 Then
+            PartFTests.AddRoomType("E5大床房", 400)
+        End If
+        ' 中介公司信息 → 新增 (frmAgencyEdit): saving a new agency lists the chain's room types at
+        ' their rack rate; 修改 (frmAgencyItemEdit) on one of them sets its agreed price and commission.
+        Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
+        Dim lstTypes As New List(Of String)
+        WhenShown(Of frmAgencyEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = "E5A01"
+                d.TextBoxX2.Text = "远方旅行社"
+                d.Button1.PerformClick()
+                Pump()
+                For Each x As ListViewItem In d.ListView1.Items
+                    lstTypes.Add(x.SubItems(1).Text & "|" & x.SubItems(2).Text & "|" & x.SubItems(3).Text)
+                Next
+                d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = "E5大床房").Selected = True
+                WhenShown(Of frmAgencyItemEdit)(
+                    Sub(p)
+                        p.TextBoxX3.Text = "360"
+                        p.TextBoxX4.Text = "40"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                d.Close()
+            End Sub)
+        CallMember(frmA, "ButtonX5_Click", frmA.ButtonX5, EventArgs.Empty)
+        frmA.Close()
+        Assert.Contains("E5大床房|400|400", lstTypes)
+        Dim r As DataRowCollection = Rows("SELECT b.RoomPrice,b.AgencyVal FROM TR_Agency_Inform a,TR_Agency_RoomType b WHERE b.AListNo=a.ListNo AND a.Comp_No='E5A01' AND b.RoomType='E5大床房'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal(360.0, CDbl(r(0)("RoomPrice")))
+        Assert.Equal(40.0, CDbl(r(0)("AgencyVal")))
+    End Sub
+
 End Class

@@ -246,7 +246,8 @@ Namespace GXIFServer
 
         ' TR_CustomSavePayFor chain,clistno,payfor,free,paytype,trademan,clearflag,remarks,order,
         ' depart: an agreement customer's payment (DoType 1, 回款) and, when given, the amount
-        ' let off (FreeFlag 1), in TR_Custom_Dubt_List, which the caller reads back.
+        ' let off (FreeFlag 1), in TR_Custom_Dubt_List, which the caller reads back; what the
+        ' customer owes (HangSumAll) goes down by both.
         Private Shared Sub CustomSavePayFor(ByVal c As ProcCall)
             Const insert As String = "INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks,OrderNo,DepartName,InvoiceFlag,PayOtherListNo,PayUpListNo,AppTypeID)" &
                 " VALUES(" & c_strNow & ",@ChainNo,@CListNo,@Value,0,@PayForType,@TradeMan,@Free,@ClearFlag,1,@Remarks,@OrderNo,@DepartName,0,0,0,0)"
@@ -260,6 +261,8 @@ Namespace GXIFServer
                 c.SetArg("Free", 1)
                 c.Run(insert)
             End If
+            c.SetArg("Paid", c.Num("PayFor") + c.Num("FreeValue"))
+            c.Run("UPDATE TR_Custom_Inform SET HangSumAll=ifnull(HangSumAll,0)-@Paid WHERE ListNo=@CListNo")
         End Sub
 
     End Class
