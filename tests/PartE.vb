@@ -501,4 +501,28 @@ Public Class PartETests
         Assert.Equal(40.0, CDbl(r(0)("AgencyVal")))
     End Sub
 
+    <Fact>
+    Public Sub BlackList_NewEntryIsSavedAndListedAndANamelessOneRefused()
+        ' 黑名单信息管理 → 新增 (frmBlackListEdit): first with no name, then with one.
+        Dim frmB As frmBlackList = CType(OpenFromMenu(GetType(frmBlackList)), frmBlackList)
+        Messages.Clear()
+        WhenShown(Of frmBlackListEdit)(
+            Sub(d)
+                d.TextBox2.Text = "110101199001011234"
+                d.Button1.PerformClick()
+                Assert.True(d.Visible)
+                d.TextBox1.Text = "钱七"
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmB, "ButtonX5_Click", frmB.ButtonX5, EventArgs.Empty)
+        Dim lst As List(Of ListViewItem) = frmB.ListView1.Items.Cast(Of ListViewItem)().Where(Function(x) x.Text = "钱七").ToList
+        frmB.Close()
+        Assert.Contains(Messages, Function(m) m.Contains("请输黑名单姓名"))
+        Dim r As DataRowCollection = Rows("SELECT BlackIDNo,TradeMan FROM TR_BlackList WHERE BlackName='钱七'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("110101199001011234", r(0)("BlackIDNo").ToString)
+        Assert.Equal(1, lst.Count)
+        Assert.Equal("110101199001011234", lst(0).SubItems(3).Text)
+    End Sub
+
 End Class
