@@ -143,7 +143,7 @@ Public Class PartBTests
         Return lv.Items.Cast(Of ListViewItem).Where(Function(x) x.SubItems.Count > 4 AndAlso x.SubItems(2).Text.Trim() = strItem).ToList()
     End Function
 
-    <Fact(Skip:="the charge saved through frmConsumeEdit inside the open account ends in the program's '连接错误: 网络配置错误' (a data-host call fails on the client side); not yet traced")>
+    <Fact(Skip:="stops at the delete (step 8): frmOrderConsume.ButtonB6 reads the row's time back with CDate(""yy-MM-dd HH:mm:ss""), which fails under the invariant culture and ends the handler silently; under LANG=zh_CN.UTF-8 it still stopped there, not yet traced")>
     Public Sub Guest_account_posts_splits_strikes_deletes_settles_and_reopens()
         Dim strNo As String = NewInHouseOrder(200)
         Dim lstSeen As New List(Of String)
@@ -409,5 +409,128 @@ Public Class PartBTests
                      main_ParamList.StringToDouble(frmO.ListView0.Items(0).SubItems(7).Text))
         frmA.Close()
         frmO.Close()
+    End Sub
+    ''' <summary>Runs a form's own handler (root forms shown as MDI children may report Visible=False under Mono).</summary>
+    Private Shared Sub Handler(ByVal frm As Form, ByVal strName As String)
+        frm.GetType().GetMethod(strName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(frm, {Nothing, EventArgs.Empty})
+        ProgramSession.Pump()
+    End Sub
+
+    Private Shared Function Listed(ByVal lv As ListView, ByVal strText As String) As Boolean
+        Return lv.Items.Cast(Of ListViewItem).Any(Function(x) x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(t) t.Text.Trim() = strText))
+    End Function
+
+    <Fact(Skip:="the in-house order is not found in frmBillDoc's second tab (ListView2) after the search; not yet traced")>
+    Public Sub Open_documents_list_the_order_in_house_and_after_checkout()
+        Dim strIn As String = NewOrder(90)
+        Dim strOut As String = NewOrder(60)
+        Checkout(strOut).Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
+        ProgramSession.Pump(Function() Not frm.TimerRF.Enabled)
+        frm.ComboBox2.Text = "单号"
+        frm.TextBox1.Text = strIn
+        frm.SuperTabControl1.SelectedTabIndex = 1
+        Handler(frm, "ButtonX1_Click")
+        Assert.True(Listed(frm.ListView2, strIn))
+        frm.TextBox1.Text = strOut
+        frm.SuperTabControl1.SelectedTabIndex = 2
+        Handler(frm, "ButtonX1_Click")
+        Assert.True(Listed(frm.ListView3, strOut))
+        Assert.False(Listed(frm.ListView3, strIn))
+        frm.Close()
+    End Sub
+
+    <Fact(Skip:="hangs (the runner spins) once frmCashOutList's add button opens frmCashOutEdit; not yet traced")>
+    Public Sub Petty_cash_entered_through_the_list_is_stored_and_listed()
+        ProgramSession.Start()
+        Dim strType As String = NewNo("支出")
+        Dim frmType As New frmBasicTypeEdit With {.m_blnNewFlag = True, .m_strItemType = "支出类型", .m_strChainNo = main_ParamList.m_strCurrentChainNo,
+                                                  .m_strItemName = "", .m_strItemText = "", .m_strListNo = "", .m_blnReadOnly = False}
+        ShowDialogOf(frmType)
+        frmType.TextBoxX3.Text = strType
+        frmType.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim strText As String = NewNo("买灯泡")
+        ProgramSession.Messages.Clear()
+        Dim frm As frmCashOutList = CType(ProgramSession.OpenFromMenu(GetType(frmCashOutList)), frmCashOutList)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmCashOutEdit)(Sub(f)
+                                         f.ComboBox1.SelectedItem = strType
+                                         f.TextBoxX1.Text = "66.5"
+                                         f.TextBoxX2.Text = strText
+                                         f.Button1.PerformClick()
+                                     End Sub)}, Sub() Handler(frm, "Button4_Click"), 30)
+        Assert.Equal(66.5, CDbl(Scalar("SELECT ItemValue FROM TR_CashOut_List WHERE ItemText='" & strText & "' AND ItemType='" & strType & "' AND ItemState=0")))
+        Assert.True(Listed(frm.ListView1, strText))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Invoice_written_from_the_account_is_listed_with_its_amount()
+        Dim strNo As String = NewInHouseOrder(300)
+        Dim strInv As String = NewNo("FP")
+        Dim frmEdit As New frmInvoiceEdit With {.m_blnCanShowOrder = False, .m_blnIsNewFlag = True, .m_strListNo = "0", .m_strOrderNo = strNo,
+                                                .m_strBListNo = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString}
+        ShowDialogOf(frmEdit)
+        frmEdit.TextBoxX1.Text = "某某公司"
+        frmEdit.TextBoxX2.Text = strInv
+        frmEdit.TextBoxX3.Text = "300"
+        frmEdit.TextBoxX4.Text = "280"
+        frmEdit.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(frmEdit.m_blnUpdateFlag)
+        Dim frm As frmInvoiceList = CType(ProgramSession.OpenFromMenu(GetType(frmInvoiceList)), frmInvoiceList)
+        frm.TextBox1.Text = strInv
+        Handler(frm, "Button1_Click")
+        Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).Single(Function(x) x.SubItems(8).Text.Trim() = strInv)
+        Assert.Equal(strNo, itm.SubItems(2).Text.Trim())
+        Assert.Equal(280.0, main_ParamList.StringToDouble(itm.SubItems(10).Text))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Hand_in_saved_marks_the_takings_and_shows_in_the_hand_in_list()
+        Dim strNo As String = NewOrder(45)
+        PayDeposit(strNo, 45)
+        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
+        ShowDialogOf(frmA)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmA, "Button0_Click"), 30)
+        Dim lngList As Long = CLng(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=45"))
+        Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmReportPayUpList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayUpList)), frmReportPayUpList)
+        frm.ComboBox1.Text = "<所有>"
+        Handler(frm, "ButtonX1_Click")
+        Assert.Contains(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) CStr(x.Tag) = lngList.ToString)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Hand_over_saved_marks_the_takings_and_shows_in_the_hand_over_list()
+        Dim strNo As String = NewOrder(35)
+        PayDeposit(strNo, 35)
+        Dim frmO As New frmReportPayOther With {.m_blnIsNewFlag = True}
+        ShowDialogOf(frmO)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmReportPayOtherEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmO, "Button0_Click"), 30)
+        Dim lngList As Long = CLng(Scalar("SELECT PayOtherListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=35"))
+        Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmReportPayOtherList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayOtherList)), frmReportPayOtherList)
+        Handler(frm, "ButtonX1_Click")
+        Assert.Contains(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) CStr(x.Tag) = lngList.ToString)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Cash_report_shows_a_new_cash_deposit_in_the_days_cash_column()
+        Dim frm As frmReportCashTJ = CType(ProgramSession.OpenFromMenu(GetType(frmReportCashTJ)), frmReportCashTJ)
+        Dim fltBefore As Double = main_ParamList.StringToDouble(CStr(frm.ListView1.Columns(1).Tag))
+        PayDeposit(NewOrder(0), 77)
+        Handler(frm, "ButtonX1_Click")
+        Assert.Equal("现金", frm.ListView1.Columns(1).Text)
+        Assert.Equal(fltBefore + 77, main_ParamList.StringToDouble(CStr(frm.ListView1.Columns(1).Tag)))
+        frm.Close()
     End Sub
 End Class
