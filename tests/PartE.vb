@@ -279,4 +279,250 @@ Public Class PartETests
         f.Dispose()
     End Sub
 
+    ''' <summary>A member type (no form of the program enters one), then card p_no through frmVIPNewEdit as frmRoomStateView's 登记会员卡 opens it.</summary>
+    Private Shared Sub NewMemberCard(ByVal p_no As String, ByVal p_name As String)
+        ProgramSession.Start()
+        If Rows("SELECT Type_Name FROM VIP_Type WHERE Type_Name='银卡'").Count = 0 Then
+            Assert.True(RunCommSql("INSERT INTO VIP_Type(Type_Name,PayForCase) VALUES('银卡','')", True, False, False))
+        End If
+        WhenShown(Of frmVIPNewEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = p_no
+                d.ComboBoxEx1.Text = "银卡"
+                d.TextBoxX2.Text = p_name
+                d.TextBoxX4.Text = "13900000002"
+                d.Button1.PerformClick()
+            End Sub)
+        Dim f As New frmVIPNewEdit
+        f.m_blnIsNewFlag = True
+        f.m_strBListNo = ""
+        f.ShowDialog()
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MemberCard_NewCardTopUpAndReport()
+        NewMemberCard("E5V001", "王五")
+        Dim r As DataRowCollection = Rows("SELECT a.VIP_Type,a.VIP_LiftSum,b.Sub_Name,b.Sub_TelNo FROM VIP_Main a,VIP_Item b WHERE a.VIP_No=b.VIP_No AND b.Sub_No='E5V001'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("银卡", r(0)("VIP_Type").ToString)
+        ' The top-up, as frmOrderConsume opens it for the stay's member (card number only); its receipt is closed.
+        WhenShown(Of frmVIPPayForPrint)(Sub(p) p.Close())
+        WhenShown(Of frmVIPInputCash)(
+            Sub(d)
+                d.ComboBox1.Text = "现金"
+                d.TextBox1.Text = "500"
+                d.TextBox2.Text = "50"
+                d.Button1.PerformClick()
+            End Sub)
+        Dim f As New frmVIPInputCash
+        f.m_strVIPNo = ""
+        f.m_strVIPSubNo = "E5V001"
+        f.m_strVIPName = ""
+        f.m_strVIPSubName = "王五"
+        f.m_strVIPChainNo = Trim(main_ParamList.m_strCurrentChainNo)
+        f.ShowDialog()
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        Assert.Equal(550.0, f.m_fltNewPayFor)
+        f.Dispose()
+        Assert.Equal(550.0, CDbl(Rows("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='E5V001'")(0)(0)))
+        ' The top-up report (menu 会员充值报告) finds it by card number.
+        Dim frmR As frmReportVIPPayForList = CType(OpenFromMenu(GetType(frmReportVIPPayForList)), frmReportVIPPayForList)
+        frmR.TextBox1.Text = "E5V001"
+        CallMember(frmR, "Button1_Click", frmR.Button1, EventArgs.Empty)
+        Dim lst As List(Of ListViewItem) = frmR.ListView1.Items.Cast(Of ListViewItem)().Where(Function(x) x.Text = "E5V001").ToList
+        frmR.Close()
+        Assert.Equal(1, lst.Count)
+        Assert.Equal("500", lst(0).SubItems(5).Text)
+        Assert.Equal("50", lst(0).SubItems(6).Text)
+        Assert.Equal("现金", lst(0).SubItems(7).Text)
+    End Sub
+
+    ''' <summary>frmVIPIntegralDH for card p_no holding p_points with item p_item picked; returns the dialog after it closed.</summary>
+    Private Shared Function Redeem(ByVal p_no As String, ByVal p_points As Double, ByVal p_item As String) As frmVIPIntegralDH
+        WhenShown(Of frmVPTVIPIntegDH)(Sub(p) p.Close())
+        WhenShown(Of frmVIPIntegralDH)(
+            Sub(d)
+                d.ComboT1.SelectedItem = d.ComboT1.Items.Cast(Of DevComponents.AdvTree.Node)().First(Function(n) n.Text = p_item)
+                d.TextBox6.Text = "前台兑换"
+                d.Button1.PerformClick()
+                If d.Visible Then d.Button2.PerformClick()
+            End Sub)
+        Dim f As New frmVIPIntegralDH
+        f.m_strVIPNo = p_no
+        f.m_strVIPName = "赵六"
+        f.m_strVIPSubNo = p_no
+        f.m_strVIPSubName = "赵六"
+        f.m_strVIPType = "银卡"
+        f.m_fltOldIntegral = p_points
+        f.ShowDialog()
+        f.Dispose()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub MemberPoints_RedemptionTakesItemPointsAndRefusesShortCard()
+        NewMemberCard("E5V002", "赵六")
+        ' Points come from stays (another part): here through the procedure's own adjustment; the
+        ' redemption items have no form of the program either.
+        Assert.True(RunCommSql("EXECUTE VIP_IntegralAdjust '" & Chain() & "','E5V002','E5V002','admin',300,0,'入住积分','','',1", True, False, False))
+        If Rows("SELECT InteItemName FROM VIP_Ingegral_Item WHERE InteItemName='E5早餐券'").Count = 0 Then
+            Assert.True(RunCommSql("INSERT INTO VIP_Ingegral_Item(InteItemName,InteItemValue,RoomType,CheckDays,Chain_No) VALUES('E5早餐券',200,'',0,'" & Chain() & "')", True, False, False))
+        End If
+        Messages.Clear()
+        Dim f As frmVIPIntegralDH = Redeem("E5V002", 300, "E5早餐券")
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        Assert.Equal(200.0, f.m_fltDHIntegralVal)
+        Assert.Equal("E5早餐券", f.m_strDHItemName)
+        Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='E5V002'")(0)(0)))
+        ' 100 points left: the same item again is refused and nothing changes.
+        Messages.Clear()
+        f = Redeem("E5V002", 100, "E5早餐券")
+        Assert.False(f.m_blnUpdateFlag)
+        Assert.Contains(Messages, Function(m) m.Contains("没有足够的积分"))
+        Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='E5V002'")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CustomAccount_NewCustomerChargeAndPaymentMoveWhatIsOwed()
+        ' 协议客户管理 → 新增 (frmCustomInformEdit): an account customer with a limit of 3000.
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        WhenShown(Of frmCustomInformEdit)(
+            Sub(d)
+                d.TextBoxA1.Text = "E5C01"
+                d.TextBoxA2.Text = "东方贸易"
+                d.ComboBoxA1.Text = "协议单位"
+                d.CheckBox1.Checked = True
+                d.TextBoxD2.Text = "3000"
+                d.Button1.PerformClick()
+                d.Button2.PerformClick()
+            End Sub)
+        CallMember(frmC, "ButtonA1_Click", frmC.ButtonA1, EventArgs.Empty)
+        Dim r As DataRowCollection = Rows("SELECT ListNo,CustomName,CustomState,HangFlag,HangLimit,HangSumAll FROM TR_Custom_Inform WHERE CustomNo='E5C01' AND Chain_No='" & Chain() & "'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("正常", r(0)("CustomState").ToString)
+        Assert.Equal(1, CInt(r(0)("HangFlag")))
+        Assert.Equal(3000.0, CDbl(r(0)("HangLimit")))
+        Dim strCListNo As String = r(0)("ListNo").ToString
+        ' Its account (账目明细, frmCustomRepDubtList): a charge of 800 (补账), then a payment of 300 in cash (回款).
+        frmC.TextBoxX1.Text = "E5C01"
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strCListNo).Selected = True
+        WhenShown(Of frmCustomRepDubtList)(
+            Sub(l)
+                WhenShown(Of frmCustomDubtEdit)(
+                    Sub(d)
+                        d.TextBox1.Text = "800"
+                        d.TextBox3.Text = "会议费"
+                        d.Button1.PerformClick()
+                    End Sub)
+                CallMember(l, "ButtonX3_Click", l.ButtonX3, EventArgs.Empty)
+                WhenShown(Of frmRPTCustomPay)(Sub(p) p.Close())
+                WhenShown(Of frmCustomDubtEdit)(
+                    Sub(d)
+                        d.TextBox1.Text = "300"
+                        d.Button1.PerformClick()
+                    End Sub)
+                CallMember(l, "Button4_Click", l.Button4, EventArgs.Empty)
+                l.Close()
+            End Sub)
+        CallMember(frmC, "ButReport1_Click", frmC.ButReport1, EventArgs.Empty)
+        Dim d1 As DataRowCollection = Rows("SELECT DoType,ScoreValue,PayForValue,PayForType FROM TR_Custom_Dubt_List WHERE CustomListNo=" & strCListNo & " ORDER BY ListNo")
+        Assert.Equal(2, d1.Count)
+        Assert.Equal(800.0, CDbl(d1(0)("ScoreValue")))
+        Assert.Equal(300.0, CDbl(d1(1)("PayForValue")))
+        Assert.Equal("现金", d1(1)("PayForType").ToString)
+        ' What the customer owes (HangSumAll, the limit's use at check-in) is the charge less the payment.
+        Assert.Equal(500.0, CDbl(Rows("SELECT HangSumAll FROM TR_Custom_Inform WHERE ListNo=" & strCListNo)(0)(0)))
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        Dim li As ListViewItem = frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strCListNo)
+        frmC.Close()
+        Assert.Equal("500", li.SubItems(6).Text)
+    End Sub
+
+    <Fact>
+    Public Sub CustomAccount_DuplicateNumberIsRefused()
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        Messages.Clear()
+        For Each strName As String In {"南方商贸", "北方商贸"}
+            WhenShown(Of frmCustomInformEdit)(
+                Sub(d)
+                    d.TextBoxA1.Text = "E5C02"
+                    d.TextBoxA2.Text = strName
+                    d.Button1.PerformClick()
+                    d.Button2.PerformClick()
+                End Sub)
+            CallMember(frmC, "ButtonA1_Click", frmC.ButtonA1, EventArgs.Empty)
+        Next
+        frmC.Close()
+        Assert.Contains(Messages, Function(m) m.Contains("已经存在协议编号为 E5C02"))
+        Dim r As DataRowCollection = Rows("SELECT CustomName FROM TR_Custom_Inform WHERE CustomNo='E5C02'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("南方商贸", r(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Agency_NewAgencyGetsRoomTypesAndItsPriceIsSaved()
+        ProgramSession.Start()
+        ' The room type through the setup form (Part F's own path).
+        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Room_Type='E5大床房' AND Chain_No='" & Chain() & "'").Count = 0 Then
+            PartFTests.AddRoomType("E5大床房", 400)
+        End If
+        ' 中介公司信息 → 新增 (frmAgencyEdit): saving a new agency lists the chain's room types at
+        ' their rack rate; 修改 (frmAgencyItemEdit) on one of them sets its agreed price and commission.
+        Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
+        Dim lstTypes As New List(Of String)
+        WhenShown(Of frmAgencyEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = "E5A01"
+                d.TextBoxX2.Text = "远方旅行社"
+                d.Button1.PerformClick()
+                Pump()
+                For Each x As ListViewItem In d.ListView1.Items
+                    lstTypes.Add(x.SubItems(1).Text & "|" & x.SubItems(2).Text & "|" & x.SubItems(3).Text)
+                Next
+                d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = "E5大床房").Selected = True
+                WhenShown(Of frmAgencyItemEdit)(
+                    Sub(p)
+                        p.TextBoxX3.Text = "360"
+                        p.TextBoxX4.Text = "40"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                d.Close()
+            End Sub)
+        CallMember(frmA, "ButtonX5_Click", frmA.ButtonX5, EventArgs.Empty)
+        frmA.Close()
+        Assert.Contains("E5大床房|400|400", lstTypes)
+        Dim r As DataRowCollection = Rows("SELECT b.RoomPrice,b.AgencyVal FROM TR_Agency_Inform a,TR_Agency_RoomType b WHERE b.AListNo=a.ListNo AND a.Comp_No='E5A01' AND b.RoomType='E5大床房'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal(360.0, CDbl(r(0)("RoomPrice")))
+        Assert.Equal(40.0, CDbl(r(0)("AgencyVal")))
+    End Sub
+
+    <Fact>
+    Public Sub BlackList_NewEntryIsSavedAndListedAndANamelessOneRefused()
+        ' 黑名单信息管理 → 新增 (frmBlackListEdit): first with no name, then with one.
+        Dim frmB As frmBlackList = CType(OpenFromMenu(GetType(frmBlackList)), frmBlackList)
+        Messages.Clear()
+        WhenShown(Of frmBlackListEdit)(
+            Sub(d)
+                d.TextBox2.Text = "110101199001011234"
+                d.Button1.PerformClick()
+                Assert.True(d.Visible)
+                d.TextBox1.Text = "钱七"
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmB, "ButtonX5_Click", frmB.ButtonX5, EventArgs.Empty)
+        Dim lst As List(Of ListViewItem) = frmB.ListView1.Items.Cast(Of ListViewItem)().Where(Function(x) x.Text = "钱七").ToList
+        frmB.Close()
+        Assert.Contains(Messages, Function(m) m.Contains("请输黑名单姓名"))
+        Dim r As DataRowCollection = Rows("SELECT BlackIDNo,TradeMan FROM TR_BlackList WHERE BlackName='钱七'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("110101199001011234", r(0)("BlackIDNo").ToString)
+        Assert.Equal(1, lst.Count)
+        Assert.Equal("110101199001011234", lst(0).SubItems(3).Text)
+    End Sub
+
 End Class
