@@ -495,6 +495,8 @@ Public Class PartDTests
                 strOrder & "',1,'" & strRoom & "',GETDATE(),'admin','Q1','可乐','饮料','罐',4,1," & strValue & ",1,1)", False))
         Next
         Dim frm As frmReportRoomBar = DirectCast(ProgramSession.OpenFromMenu(GetType(frmReportRoomBar)), frmReportRoomBar)
+        frm.DateTime1.Value = Now.AddHours(-1)
+        frm.DateTime2.Value = Now.AddHours(1)
         frm.TextBox1.Text = strRoom
         frm.Button1.PerformClick()
         ProgramSession.Pump()
@@ -510,6 +512,8 @@ Public Class PartDTests
     Public Sub LuggageIsStoredWithItsSlipAndCollected()
         Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmGoodCheckList))
         Dim frmList As frmGoodCheckList = DirectCast(frm, frmGoodCheckList)
+        frmList.DateTime1.Value = Now.AddHours(-1)
+        frmList.DateTime2.Value = Now.AddHours(1)
         Dim strNo As String = NewNo("J")
         Dim blnSlip As Boolean = False
         OnDialog(Of frmGoodCheckEdit)(Sub(d)
@@ -542,6 +546,8 @@ Public Class PartDTests
     <Fact>
     Public Sub LostItemIsLoggedAndHandedBackOnlyWithANote()
         Dim frmList As frmLostItemList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLostItemList)), frmLostItemList)
+        frmList.DateTime1.Value = Now.AddHours(-1)
+        frmList.DateTime2.Value = Now.AddHours(1)
         Dim strMan As String = NewNo("拾")
         OnDialog(Of frmLostItemEdit)(Sub(d)
                                           d.TextBox1.Text = "黑色钱包"
@@ -565,6 +571,40 @@ Public Class PartDTests
         Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("请输入领取说明"))
         Assert.Equal(1L, CLng(Scalar("SELECT LostState FROM TR_Lost_List WHERE ListNo=" & strListNo)))
         Assert.Equal("失主凭证件领回", CStr(Scalar("SELECT GetComm FROM TR_Lost_List WHERE ListNo=" & strListNo)))
+        frmList.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutInspectionIsConfirmedOnceFromItsList()
+        Dim strBListNo As String = NewStay("8205", "吴十")
+        ' the inspection as the housekeeping end reports it
+        Assert.True(RunCommSql("INSERT INTO TR_RoomCancelOkList(Chain_No,BListNo,RoomNo,TradeTime,SendTime,SendUser,SendCount,ViewFlag,ViewUser) VALUES('" & Chain & "'," & strBListNo & ",'8205',GETDATE(),GETDATE(),'hk',1,0,'')", False))
+        Dim strListNo As String = CStr(Scalar("SELECT MAX(ListNo) FROM TR_RoomCancelOkList WHERE BListNo=" & strBListNo))
+        Dim frmList As frmCancelRoomCheckOkList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmCancelRoomCheckOkList)), frmCancelRoomCheckOkList)
+        frmList.DateTime1.Value = Now.AddHours(-1)
+        frmList.DateTime2.Value = Now.AddHours(1)
+        frmList.Button1.PerformClick()
+        ProgramSession.Pump()
+        frmList.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strListNo).Selected = True
+        Dim blnOpen As Boolean = False
+        OnDialog(Of frmCancelRoomCheckOkEdit)(Sub(d)
+                                                   blnOpen = d.Button2.Enabled
+                                                   d.Button2.PerformClick()
+                                               End Sub)
+        frmList.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(blnOpen)
+        Assert.Equal(1L, CLng(Scalar("SELECT ViewFlag FROM TR_RoomCancelOkList WHERE ListNo=" & strListNo)))
+        Assert.Equal("admin", CStr(Scalar("SELECT ViewUser FROM TR_RoomCancelOkList WHERE ListNo=" & strListNo)))
+        ' opened again, it is seen as confirmed
+        OnDialog(Of frmCancelRoomCheckOkEdit)(Sub(d)
+                                                   blnOpen = d.Button2.Enabled
+                                                   d.Close()
+                                               End Sub)
+        frmList.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strListNo).Selected = True
+        frmList.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.False(blnOpen)
         frmList.Close()
     End Sub
 End Class
