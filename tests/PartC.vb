@@ -190,4 +190,74 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HotelDayReport_ShowsTheDaysRowsSavedByTheNightAudit()
+        ProgramSession.Start()
+        ' A charge on the hotel day before the current one, as the front desk leaves it.
+        Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
+        Dim strNo As String = "R" & Now.ToString("HHmmssfff")
+        Dim strItem As String = "日报" & strNo
+        Dim strTime As String = datDay.ToString("yyyy-MM-dd") & " 12:00:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,MadeTime,CheckInTime,TempFlag) VALUES('" &
+            strNo & "',1,1,'" & strChain & "','客人" & strNo & "','" & strTime & "','" & strTime & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Credit_Flag,CheckOk,PayOtherListNo,PayUpListNo) VALUES('" & strNo & "',1,1,'8101','" & strTime & "','admin','ZZ','" & strItem & "','杂项',75.5,1,75.5,'',0,0,0,0,0)", False))
+        ' The night audit's "make the reports again" dialog saves the day's report rows.
+        Dim dlg As New frmNightCheckReReport
+        dlg.m_datHotelDate = GetHotelSystemDate()
+        dlg.Show()
+        ProgramSession.Pump()
+        Try
+            Assert.Equal(datDay, dlg.DateTimeA1.Value.Date)
+            CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Assert.Contains("营业日报OK", dlg.ListView1.Items(0).Text)
+        Finally
+            dlg.Close()
+            dlg.Dispose()
+        End Try
+        Dim frm As frmReportHotelDayReport = OpenReport(Of frmReportHotelDayReport)()
+        Try
+            Assert.Equal(datDay, frm.DateTime1.Value.Date)
+            frm.CheckBoxX9.Checked = True
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            ' The item's line under "takings by item" shows the day's value.
+            Dim row As String() = Cells(frm.ListView1, "  " & strItem)
+            Assert.NotNull(row)
+            Assert.Equal("75.5", row(1))
+            ' Leaving the takings-by-item section out drops the line.
+            frm.CheckBoxX9.Checked = False
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.Null(Cells(frm.ListView1, "  " & strItem))
+            Assert.True(frm.ListView1.Items.Count > 0)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RoomStateTJ_CountsTheRoomsOfABuildingByState()
+        ProgramSession.Start()
+        ' A building of three rooms entered through the setup forms; one is put under repair.
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "统" & strTag
+        Dim strBuild As String = "楼" & strTag
+        Dim strPrefix As String = "C" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 200)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
+        Assert.True(RunCommSql("UPDATE TR_Room_Inform SET Room_State=6 WHERE Room_No='" & strPrefix & "102'", False))
+        Dim frm As frmReportRoomStateTJ = OpenReport(Of frmReportRoomStateTJ)()
+        Try
+            Assert.Contains(strBuild, frm.ComboBox1.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            frm.ComboBox1.Text = strBuild
+            CallMember(frm, "RefreshItemTJ")
+            Dim lines As String() = frm.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim()).ToArray()
+            Assert.Equal(New String() {"空房:<2间>", strPrefix & "101, " & strPrefix & "103", "维修房:<1间>", strPrefix & "102"}, lines.Take(4).ToArray())
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
