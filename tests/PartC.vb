@@ -260,4 +260,62 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+
+    ''' <summary>Checks guest p_strName into room p_strRoom through frmCheckInEdit, as the front desk's walk-in does.</summary>
+    Private Shared Function WalkIn(ByVal p_strRoom As String, ByVal p_strName As String) As Boolean
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms
+                    If TypeOf f Is frmCheckInEdit AndAlso f.Visible Then
+                        tmr.Stop()
+                        tmr.Dispose()
+                        Dim dlg As frmCheckInEdit = CType(f, frmCheckInEdit)
+                        ProgramSession.Pump(Function() dlg.LabelR1.Text.Contains(p_strRoom), 5000)
+                        dlg.TextBoxM1.Text = p_strName
+                        dlg.TextBoxM4.Text = "13800000000"
+                        dlg.TextBox1.Text = "1"
+                        CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                        ProgramSession.Pump()
+                        dlg.Close()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        tmr.Start()
+        Return ShowCheckInEdit("", "", p_strRoom, True, "", False)
+    End Function
+
+    <Fact>
+    Public Sub DayComeIn_ListsTheDaysArrival()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "到" & strTag
+        Dim strBuild As String = "到楼" & strTag
+        Dim strPrefix As String = "D" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 180)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
+        Dim strGuest As String = "到客" & strTag
+        Assert.True(WalkIn(strPrefix & "101", strGuest), String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmReportDayComeIn = OpenReport(Of frmReportDayComeIn)()
+        Try
+            ' The report day runs from the night-audit time to the same time next day.
+            Dim datNow As Date = GetServerDate()
+            Dim datDay As Date = datNow.Date
+            If datNow.TimeOfDay < frm.DateTime2.Value.TimeOfDay Then datDay = datDay.AddDays(-1)
+            frm.DateTime1.Value = datDay
+            frm.TextBox1.Text = strGuest
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Dim row As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = strPrefix & "101")
+            Assert.NotNull(row)
+            Assert.Equal("入住", row.SubItems(2).Text)
+            ' The day before holds no such arrival.
+            frm.DateTime1.Value = datDay.AddDays(-1)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.DoesNotContain(frm.ListView1.Items.Cast(Of ListViewItem), Function(i) i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = strPrefix & "101")
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
