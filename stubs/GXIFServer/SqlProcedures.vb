@@ -300,6 +300,7 @@ Namespace GXIFServer
             RegisterNight()
             RegisterMore()
             RegisterFrontDesk()
+            RegisterTables()
         End Sub
 
     End Class
