@@ -301,6 +301,7 @@ Namespace GXIFServer
             RegisterMore()
             RegisterFrontDesk()
             RegisterStock()
+            RegisterTables()
         End Sub
 
     End Class
