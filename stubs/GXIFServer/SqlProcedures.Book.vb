@@ -1,4 +1,5 @@
-' Stand-in for the HotelGXIF database's booking logic: the procedure TR_AddNewRoomOrderBook (a
+' Stand-in for the HotelGXIF database's booking logic: the procedures TR_SaveBookEdit (a booking's details
+' saved) and TR_AddNewRoomOrderBook (a
 ' room put on a booking), the scalar functions TR_GetRateDayRoomPrice (a rate plan's price of a
 ' room type on a day), MTF_GetRoomIsFree (a meeting room's session taken or not) and
 ' TR_GetVipSameCity (a member card of the hotel's own city) and the table-valued function
@@ -11,15 +12,18 @@ Namespace GXIFServer
 
     ' The price of a rate plan (TR_Room_Rate_List, by name) for a room type on a day: the day's own
     ' price (TR_Room_Rate_Day) where one is set, else the plan's price. A plan line with no room
-    ' type applies to every type; the type's own line wins.
+    ' type applies to every type; the type's own line wins. Where no line applies (no plan named,
+    ' as a walk-in without a default rate code) it is the room type's walk-in price, Room_PriceS,
+    ' which its callers read it as and restore to when the rate code is cleared.
     <SqliteFunction(Name:="TR_GetRateDayRoomPrice", Arguments:=4, FuncType:=FunctionType.Scalar)>
     Friend Class FnGetRateDayRoomPrice
         Inherits SqliteFunction
         Public Overrides Function Invoke(ByVal args() As Object) As Object
             Dim c As ProcCall = SqlProcedures.Current.NewCall("ChainNo,RateName,RoomType,Day", args)
             c.SetArg("Day", SqlProcedures.DateOf(c.Arg("Day")).ToString("yyyy-MM-dd"))
-            Return c.Scalar("SELECT " & SqlProcedures.c_strRateDayPrice & " FROM TR_Room_Rate_List r WHERE r.Chain_No=@ChainNo AND r.RateName=@RateName" &
-                            " AND (r.Room_Type=@RoomType OR ifnull(r.Room_Type,'')='') ORDER BY CASE WHEN r.Room_Type=@RoomType THEN 0 ELSE 1 END LIMIT 1")
+            Return c.Scalar("SELECT ifnull((SELECT " & SqlProcedures.c_strRateDayPrice & " FROM TR_Room_Rate_List r WHERE r.Chain_No=@ChainNo AND r.RateName=@RateName" &
+                            " AND (r.Room_Type=@RoomType OR ifnull(r.Room_Type,'')='') ORDER BY CASE WHEN r.Room_Type=@RoomType THEN 0 ELSE 1 END LIMIT 1)," &
+                            "(SELECT t.Room_PriceS FROM TR_Room_Type t WHERE t.Chain_No=@ChainNo AND t.Room_Type=@RoomType LIMIT 1))")
         End Function
     End Class
 
@@ -59,8 +63,21 @@ Namespace GXIFServer
             ' the booking as a room line, tentative (0) or confirmed (1); a confirmed one books
             ' the room when it is vacant.
             Proc("TR_AddNewRoomOrderBook", "OrderNo,RoomNo,TradeMan,Price,StartTime,EndTime,BookOk", AddressOf AddNewRoomOrderBook)
+            ' TR_SaveBookEdit (frmBookEdit's save of a booking already made): the order's guest,
+            ' contact, types, dates, counts, remarks, member, agreement, saler, guarantee, source,
+            ' rate code and OTA number, as the booking form shows them.
+            Proc("TR_SaveBookEdit", "OrderNo,CustomName,Company,LinkMan,LinkTel,BookType,CustomType,CheckInTime,CheckOutTime,CheckDays,WillTime,LadyCount,ManCount,Remarks,VipSubNo,CustomNo,SalerName,Guaran,CustomSource,RateName,OTAOrderNo", AddressOf SaveBookEdit)
             ' TR_GetRateDayRoomTypePrice(chain,rate,day): Room_Type, RatePrice of each type the plan has.
             TableFunction("TR_GetRateDayRoomTypePrice", "ChainNo,RateName,Day", AddressOf GetRateDayRoomTypePrice)
+        End Sub
+
+        Private Shared Sub SaveBookEdit(ByVal c As ProcCall)
+            If c.Run("UPDATE TR_Order_Inform SET Custom_Name=@CustomName,Custom_Company=@Company,Book_LinkMan=@LinkMan,Book_LinkTel=@LinkTel,Book_Type=@BookType," &
+                     "Custom_Type=@CustomType,CheckInTime=@CheckInTime,CheckOutTime=@CheckOutTime,CheckDays=@CheckDays,WillTime=@WillTime,Lady_Count=@LadyCount," &
+                     "Man_Count=@ManCount,Remarks=@Remarks,Vip_SubNo=@VipSubNo,Custom_No=@CustomNo,SalerName=@SalerName,intGuaran=@Guaran," &
+                     "Custom_Source=@CustomSource,RateName=@RateName,OTAOrderNo=@OTAOrderNo WHERE Order_No=@OrderNo") = 0 Then
+                Throw New InvalidOperationException("order " & c.Str("OrderNo") & " not found")
+            End If
         End Sub
 
         Private Shared Sub AddNewRoomOrderBook(ByVal c As ProcCall)

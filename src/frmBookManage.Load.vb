@@ -1,0 +1,13 @@
+' The load of frmBookManage, which no file of the first commit defines although its filter lists
+' (InitBasic) and first list are called for: the lists are filled, then the current tab is loaded
+' as the refresh button loads it.
+Partial Public Class frmBookManage
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Private Sub frmBookManage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_blnIsFristRef = True
+        InitBasic()
+        m_blnIsFristRef = False
+        ButtonX1_Click(ButtonX1, EventArgs.Empty)
+    End Sub
+End Class
