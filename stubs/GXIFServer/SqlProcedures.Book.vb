@@ -1,5 +1,4 @@
-' Stand-in for the HotelGXIF database's booking logic: the procedures TR_SaveBookEdit (a booking's details
-' saved) and TR_AddNewRoomOrderBook (a
+' Stand-in for the HotelGXIF database's booking logic: the procedure TR_AddNewRoomOrderBook (a
 ' room put on a booking), the scalar functions TR_GetRateDayRoomPrice (a rate plan's price of a
 ' room type on a day), MTF_GetRoomIsFree (a meeting room's session taken or not) and
 ' TR_GetVipSameCity (a member card of the hotel's own city) and the table-valued function
@@ -63,21 +62,8 @@ Namespace GXIFServer
             ' the booking as a room line, tentative (0) or confirmed (1); a confirmed one books
             ' the room when it is vacant.
             Proc("TR_AddNewRoomOrderBook", "OrderNo,RoomNo,TradeMan,Price,StartTime,EndTime,BookOk", AddressOf AddNewRoomOrderBook)
-            ' TR_SaveBookEdit (frmBookEdit's save of a booking already made): the order's guest,
-            ' contact, types, dates, counts, remarks, member, agreement, saler, guarantee, source,
-            ' rate code and OTA number, as the booking form shows them.
-            Proc("TR_SaveBookEdit", "OrderNo,CustomName,Company,LinkMan,LinkTel,BookType,CustomType,CheckInTime,CheckOutTime,CheckDays,WillTime,LadyCount,ManCount,Remarks,VipSubNo,CustomNo,SalerName,Guaran,CustomSource,RateName,OTAOrderNo", AddressOf SaveBookEdit)
             ' TR_GetRateDayRoomTypePrice(chain,rate,day): Room_Type, RatePrice of each type the plan has.
             TableFunction("TR_GetRateDayRoomTypePrice", "ChainNo,RateName,Day", AddressOf GetRateDayRoomTypePrice)
-        End Sub
-
-        Private Shared Sub SaveBookEdit(ByVal c As ProcCall)
-            If c.Run("UPDATE TR_Order_Inform SET Custom_Name=@CustomName,Custom_Company=@Company,Book_LinkMan=@LinkMan,Book_LinkTel=@LinkTel,Book_Type=@BookType," &
-                     "Custom_Type=@CustomType,CheckInTime=@CheckInTime,CheckOutTime=@CheckOutTime,CheckDays=@CheckDays,WillTime=@WillTime,Lady_Count=@LadyCount," &
-                     "Man_Count=@ManCount,Remarks=@Remarks,Vip_SubNo=@VipSubNo,Custom_No=@CustomNo,SalerName=@SalerName,intGuaran=@Guaran," &
-                     "Custom_Source=@CustomSource,RateName=@RateName,OTAOrderNo=@OTAOrderNo WHERE Order_No=@OrderNo") = 0 Then
-                Throw New InvalidOperationException("order " & c.Str("OrderNo") & " not found")
-            End If
         End Sub
 
         Private Shared Sub AddNewRoomOrderBook(ByVal c As ProcCall)

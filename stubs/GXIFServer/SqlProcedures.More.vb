@@ -19,7 +19,7 @@ Namespace GXIFServer
             Proc("TR_AutoCheckNightReport", "ChainNo,HotelDay,DoFlag", AddressOf AutoCheckNightReport)
             Proc("TR_AutoReportCustomSource", "ChainNo,HotelDay", AddressOf AutoReportCustomSource)
             Proc("GY_AutoReportSitedList", "ChainNo,HotelDay", AddressOf GYAutoReportSitedList)
-            Proc("TR_SaveBookEdit", "OrderNo,CustomName,Company,BookMan,TelNo,BookType,CustomType,CheckInTime,CheckOutTime,CheckDays,WillTime,LadyCount,ManCount,Remarks,CustomNo,VipSubNo,SalerName,Guaran,CustomSource,RateName,OTAOrderNo", AddressOf SaveBookEdit)
+            Proc("TR_SaveBookEdit", "OrderNo,CustomName,Company,BookMan,TelNo,BookType,CustomType,CheckInTime,CheckOutTime,CheckDays,WillTime,LadyCount,ManCount,Remarks,VipSubNo,CustomNo,SalerName,Guaran,CustomSource,RateName,OTAOrderNo", AddressOf SaveBookEdit)
             Proc("TR_OrderRoomAllSetVIP", "SubNo,OrderNo,TradeMan,ChainNo,ClearFlag", AddressOf OrderRoomAllSetVIP)
             Proc("TR_RefCheckInRoomState", "RoomNo,BListNo,ChainNo,TradeMan", AddressOf RefCheckInRoomState)
             Proc("TR_SetRoomSitedPriceFromRate", "BListNo,TradeMan", AddressOf SetRoomSitedPriceFromRate)
@@ -350,7 +350,7 @@ Namespace GXIFServer
 #Region "Bookings and stays"
 
         ' TR_SaveBookEdit order,name,company,booker,tel,booktype,customtype,arrival,departure,days,
-        ' holduntil,ladies,men,remarks,customno,vipsubno,saler,guarantee,source,rate,otano: the
+        ' holduntil,ladies,men,remarks,vipsubno,customno,saler,guarantee,source,rate,otano: the
         ' booking's details are changed; its room lines not yet in house take the new arrival
         ' and departure.
         Private Shared Sub SaveBookEdit(ByVal c As ProcCall)
