@@ -155,4 +155,300 @@ Public Class PartATests
         Assert.Equal(intByPhone, intShort)
     End Sub
 
+#Region "Room-status board (frmRoomStateView) and its jobs"
+
+    ''' <summary>The rooms C301-C312 (floor 3), entered once through frmRoomInfromAdd like EnsureRooms; each board test uses its own.</summary>
+    Private Shared Sub EnsureBoardRooms()
+        EnsureRooms()
+        If Rows("SELECT a.ListNo FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "' AND a.Room_No='C301'").Count > 0 Then Exit Sub
+        Dim frmR As New frmRoomInfromAdd
+        frmR.Show()
+        Pump()
+        frmR.ComboBox1.SelectedIndex = 1
+        frmR.ComboBox2.SelectedIndex = 1
+        frmR.TextBox1.Text = "C"
+        frmR.TextBox2.Text = "3"
+        frmR.TextBox3.Text = "3"
+        frmR.TextBox4.Text = "1"
+        frmR.TextBox5.Text = "1"
+        frmR.TextBox6.Text = "12"
+        frmR.TextBox7.Text = "2"
+        CallMember(frmR, "ButtonX1_Click", frmR.ButtonX1, EventArgs.Empty)
+        Assert.Equal(12, frmR.ListView1.Items.Count)
+        CallMember(frmR, "ButtonX3_Click", frmR.ButtonX3, EventArgs.Empty)
+        Pump()
+        frmR.Dispose()
+    End Sub
+
+    ''' <summary>Opens the board from the menu (or takes the open one) and refreshes it.</summary>
+    Private Shared Function Board() As frmRoomStateView
+        For Each frmOld As frmRoomStateView In main_Form.MdiChildren.OfType(Of frmRoomStateView)().ToList()
+            frmOld.Close()
+        Next
+        Dim frm As frmRoomStateView = CType(OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        Assert.NotNull(frm)
+        ' frmMain stays hidden here (showing it runs the licence check), so its MDI child gets no
+        ' handle and no Load: run the board's own Load, then its Deactivate, which stops its timers
+        ' (their background refresh) as the program does whenever the board is not the active window.
+        ' Each test closes its board at the end.
+        CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
+        CallMember(frm, "刷新房态MenuItem_Click", frm, EventArgs.Empty)
+        Return frm
+    End Function
+
+    ''' <summary>Selects p_room on the board and returns the state the board shows for it.</summary>
+    Private Shared Function BoardState(ByVal frm As frmRoomStateView, ByVal p_room As String, Optional ByRef p_listNo As String = "", Optional ByRef p_orderNo As String = "") As String
+        Dim strState As String = ""
+        Assert.True(frm.RoomView1.FindRoomNo(p_room), p_room & " is not on the board")
+        Assert.Equal(p_room, frm.RoomView1.GetSelectRoomNo(strState, p_listNo, p_orderNo))
+        Return strState
+    End Function
+
+    Private Shared Function RoomState(ByVal p_room As String) As Integer
+        Return CInt(Rows("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & p_room & "'")(0)("Room_State"))
+    End Function
+
+    Private Shared Function Tile(ByVal frm As frmRoomStateView, ByVal p_room As String) As RoomSuit
+        Return frm.RoomView1.Controls.OfType(Of RoomSuit)().First(Function(s) s.Tag IsNot Nothing AndAlso s.m_strRoomNo = p_room)
+    End Function
+
+    ''' <summary>Checks p_name into p_room unless the room is already occupied.</summary>
+    Private Shared Sub EnsureInHouse(ByVal p_room As String, ByVal p_name As String)
+        If RoomState(p_room) <> 2 Then Assert.True(WalkIn(p_room, p_name, 1), String.Join(" | ", Messages))
+    End Sub
+
+    Private Shared Sub ClickAnsweringYes(ByVal frm As Form, ByVal p_handler As String)
+        MessageAnswer = DialogResult.Yes
+        Try
+            CallMember(frm, p_handler, frm, EventArgs.Empty)
+        Finally
+            MessageAnswer = DialogResult.OK
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Board_ShowsEveryRoomByStateWithItsColours()
+        EnsureBoardRooms()
+        EnsureInHouse("C301", "钱二")
+        Dim frm As frmRoomStateView = Board()
+        Dim intRooms As Integer = Rows("SELECT a.ListNo FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "'").Count
+        Assert.Equal(intRooms, frm.RoomView1.GetCurrentRoomCount())
+        Dim strListNo As String = "", strOrderNo As String = ""
+        Assert.Equal("在住房", BoardState(frm, "C301", strListNo, strOrderNo))
+        Dim r As DataRowCollection = Rows("SELECT ListNo,Order_No FROM TR_Order_Room_List WHERE Room_No='C301' AND Room_BillState=2")
+        Assert.Equal(r(0)("ListNo").ToString, strListNo)
+        Assert.Equal(r(0)("Order_No").ToString.Trim, strOrderNo)
+        Assert.Equal("空房", BoardState(frm, "C302"))
+        ' each tile takes its state's colour as it paints itself, and the states differ
+        Tile(frm, "C301").RefreshSuit()
+        Tile(frm, "C302").RefreshSuit()
+        Assert.Equal(main_ParamList.m_RoomColor.GetStateColor("在住房"), Tile(frm, "C301").BackColor)
+        Assert.Equal(main_ParamList.m_RoomColor.GetStateColor("空房"), Tile(frm, "C302").BackColor)
+        Assert.NotEqual(Tile(frm, "C301").BackColor, Tile(frm, "C302").BackColor)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_SetDirtyThenCleanWritesTheRoomState()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C303"))
+        ClickAnsweringYes(frm, "设置为脏房MenuItem_Click")
+        Assert.Equal(5, RoomState("C303"))
+        Assert.Equal("退客房", BoardState(frm, "C303"))
+        Assert.True(frm.RoomView1.GetRoomIsDirty())
+        WhenShown(Of frmRoomSetOk)(
+            Sub(f)
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "清扫完成MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal(0, RoomState("C303"))
+        Assert.Equal("空房", BoardState(frm, "C303"))
+        Assert.False(frm.RoomView1.GetRoomIsDirty())
+        Assert.True(Rows("SELECT ListNo FROM TR_Room_State_List WHERE Room_No='C303' AND StateOld=5 AND StateNew=0").Count >= 1)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_GroupCleanCleansTheCheckedRooms()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C304"))
+        ClickAnsweringYes(frm, "设置为脏房MenuItem_Click")
+        Assert.Equal(5, RoomState("C304"))
+        Dim intListed As Integer = 0
+        WhenShown(Of frmRoomSetOkGroup)(
+            Sub(f)
+                For Each i As ListViewItem In f.ListView1.Items
+                    i.Checked = (i.Text.Trim = "C304")
+                    If i.Checked Then intListed += 1
+                Next
+                CallMember(f, "Button2_Click", f.Button2, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "批量清扫MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal(1, intListed)
+        Assert.Equal(0, RoomState("C304"))
+        Assert.Equal("空房", BoardState(frm, "C304"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_LockThenUnlockTheRoom()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C305"))
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                f.TextBoxX3.Text = "等客人看房"
+                CallMember(f, "Button2_Click", f.Button2, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Dim r As DataRow = Rows("SELECT Room_State,Keep_Flag,Keep_Mark FROM TR_Room_Inform WHERE Room_No='C305'")(0)
+        Assert.Equal(7, CInt(r("Room_State")))
+        Assert.Equal(1, CInt(r("Keep_Flag")))
+        Assert.Equal("等客人看房", r("Keep_Mark").ToString)
+        Assert.Equal("锁房", BoardState(frm, "C305"))
+        Dim blnCanUnlock As Boolean = False
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                blnCanUnlock = f.Button3.Enabled AndAlso Not f.Button2.Enabled
+                CallMember(f, "Button3_Click", f.Button3, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Assert.True(blnCanUnlock)
+        Assert.Equal(0, RoomState("C305"))
+        Assert.Equal("空房", BoardState(frm, "C305"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_SendsACheckOutRequestForAnOccupiedRoom()
+        EnsureBoardRooms()
+        EnsureInHouse("C306", "孙三")
+        Dim frm As frmRoomStateView = Board()
+        Dim strListNo As String = ""
+        Assert.Equal("在住房", BoardState(frm, "C306", strListNo))
+        Dim strShown As String = ""
+        WhenShown(Of frmRoomSendCancel)(
+            Sub(f)
+                strShown = f.LabelT1.Text & "|" & f.LabelT2.Text
+                f.ComboBox1.Text = "房间清扫"
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "发送退房请求MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal("C306|孙三", strShown)
+        Dim r As DataRowCollection = Rows("SELECT RoomNo,SendID,ViewFlag,SubNo FROM TR_RoomCancelList WHERE BListNo=" & strListNo)
+        Assert.Equal(1, r.Count)
+        Assert.Equal("C306", r(0)("RoomNo").ToString.Trim)
+        Assert.Equal(1, CInt(r(0)("SendID")))
+        Assert.Equal(0, CInt(r(0)("ViewFlag")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_LinksAnotherStayIntoTheSelectedRoom()
+        EnsureBoardRooms()
+        EnsureInHouse("C307", "周四")
+        EnsureInHouse("C308", "吴五")
+        Dim frm As frmRoomStateView = Board()
+        Dim strOrderNo As String = ""
+        Assert.Equal("在住房", BoardState(frm, "C307", "", strOrderNo))
+        Dim intOffered As Integer = 0
+        WhenShown(Of frmRomLinkToMe)(
+            Sub(f)
+                For Each i As ListViewItem In f.ListView1.Items
+                    i.Checked = (i.Text.Trim = "C308")
+                    If i.Checked Then intOffered += 1
+                Next
+                CallMember(f, "ButtonR1_Click", f.ButtonR1, EventArgs.Empty)
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        ClickAnsweringYes(frm, "宾客联房MenuItem_Click")
+        Assert.Equal(1, intOffered)
+        Assert.Equal(strOrderNo, Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='C308' AND Room_BillState=2")(0)("Order_No").ToString.Trim)
+        Dim strOrder8 As String = ""
+        Assert.Equal("在住房", BoardState(frm, "C308", "", strOrder8))
+        Assert.Equal(strOrderNo, strOrder8)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_StateCountsMatchTheRooms()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Dim dicCounts As New Collections.Generic.Dictionary(Of String, Integer)
+        WhenShown(Of frmRoomStateViewTJ)(
+            Sub(f)
+                For Each i As ListViewItem In f.ListView1.Items
+                    dicCounts(i.Text.Trim) = CInt(i.SubItems(1).Text)
+                Next
+                f.Close()
+            End Sub)
+        CallMember(frm, "ButtonT5_Click", frm, EventArgs.Empty)
+        Dim strFrom As String = " FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "'"
+        Assert.Equal(Rows("SELECT a.ListNo" & strFrom).Count, dicCounts("所有状态"))
+        Assert.Equal(Rows("SELECT a.ListNo" & strFrom & " AND a.Room_State=0").Count, dicCounts("空房"))
+        Assert.Equal(Rows("SELECT a.ListNo" & strFrom & " AND (a.Room_State=2 OR a.Room_State=3)").Count, dicCounts("在住房"))
+        Assert.True(dicCounts("空房") > 0)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_RegistersAMemberCardForTheGuest()
+        EnsureBoardRooms()
+        EnsureInHouse("C309", "郑六")
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, "C309"))
+        Dim strCard As String = "M" & Now.ToString("HHmmssfff")
+        Dim strGuest As String = ""
+        WhenShown(Of frmVIPNewEdit)(
+            Sub(f)
+                strGuest = f.TextBoxX2.Text
+                f.TextBoxX1.Text = strCard
+                If f.ComboBoxEx1.Text.Trim = "" Then f.ComboBoxEx1.Text = "普通卡"
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "登记会员卡ToolStripMenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal("郑六", strGuest)
+        Dim r As DataRowCollection = Rows("SELECT a.VIP_Name,b.Sub_TelNo FROM VIP_Main a,VIP_Item b WHERE a.VIP_No=b.VIP_No AND a.VIP_No='" & strCard & "'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("郑六", r(0)("VIP_Name").ToString)
+        Assert.Equal("13800000000", r(0)("Sub_TelNo").ToString)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Board_DoubleClickOnAFreeRoomStartsItsCheckIn()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C310"))
+        Dim strRoomShown As String = ""
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("C310"), 5000)
+                strRoomShown = f.LabelR1.Text
+                f.TextBoxM1.Text = "王七"
+                f.TextBoxM4.Text = "13900000000"
+                f.TextBox1.Text = "1"
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                Pump()
+                f.Close()
+            End Sub)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Tile(frm, "C310"), New Object() {EventArgs.Empty})
+        Assert.Contains("C310", strRoomShown)
+        Assert.Equal(2, RoomState("C310"))
+        Assert.Equal("在住房", BoardState(frm, "C310"))
+        frm.Close()
+    End Sub
+
+#End Region
+
 End Class

@@ -2363,3 +2363,14 @@ INSERT INTO Sys_Group_Quanxian (Group_No, Modul_Name, Modul_Caption, Use_Flag) V
 INSERT INTO Sys_Group_Quanxian (Group_No, Modul_Name, Modul_Caption, Use_Flag) VALUES (1, 'men_bar591', 'men_bar591', 1);
 INSERT INTO Sys_Group_Quanxian (Group_No, Modul_Name, Modul_Caption, Use_Flag) VALUES (1, 'men_bar592', 'men_bar592', 1);
 INSERT INTO Sys_Group_Quanxian (Group_No, Modul_Name, Modul_Caption, Use_Flag) VALUES (1, 'men_bar593', 'men_bar593', 1);
+
+-- The room states and their board colours (ARGB as text): frmConfig only changes these rows.
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (1, '空房', '-7278960', '', '-16777216');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (2, '预订房', '-10496', '', '-16777216');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (3, '在住房', '-2354116', '', '-1');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (4, '钟点房', '-29696', '', '-16777216');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (5, '退客房', '-6270419', '', '-1');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (6, '维修房', '-9868951', '', '-1');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (7, '免费房', '-7876885', '', '-16777216');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (8, '锁房', '-8388480', '', '-1');
+INSERT INTO TR_Room_State (ListNo, State_Name, State_Color, Remarks, TextColor) VALUES (9, '长包房', '-12490271', '', '-1');

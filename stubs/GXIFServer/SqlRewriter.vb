@@ -344,6 +344,36 @@ Namespace GXIFServer
                     End If
                 End If
             End If
+            ' UPDATE T SET x=a.y FROM T a, U b WHERE ... -> UPDATE T SET x=y WHERE rowid IN (SELECT a.rowid FROM T a, U b WHERE ...):
+            ' SQLite would take the T of the FROM list for a second copy of the table and update every row.
+            If f < items.Count AndAlso items(f).IsWord("UPDATE") Then
+                Dim s As Integer = NextIndex(items, f + 1)
+                Dim fr As Integer = s + 1
+                Do While fr < items.Count AndAlso Not items(fr).IsWord("FROM")
+                    fr += 1
+                Loop
+                If s < items.Count AndAlso items(s).Kind = SqlKind.Ident AndAlso fr < items.Count Then
+                    Dim target As String = items(s).Text
+                    Dim aliasName As String = Nothing
+                    For k As Integer = fr + 1 To items.Count - 1
+                        If items(k).IsWord("WHERE") Then Exit For
+                        If Not String.Equals(items(k).Text, target, StringComparison.OrdinalIgnoreCase) Then Continue For
+                        Dim nx As Integer = NextIndex(items, k + 1)
+                        If nx < items.Count AndAlso items(nx).IsWord("AS") Then nx = NextIndex(items, nx + 1)
+                        If nx < items.Count AndAlso items(nx).Kind = SqlKind.Ident AndAlso Not s_keywords.Contains(items(nx).Text) Then aliasName = items(nx).Text Else aliasName = target
+                        Exit For
+                    Next
+                    Dim setPart As List(Of SqlNode) = items.GetRange(s + 1, fr - s - 1)
+                    ' only when the SET part names no column of the other tables
+                    If aliasName IsNot Nothing AndAlso Not setPart.Any(Function(n) n.Kind = SqlKind.Ident AndAlso n.Text.Contains(".") AndAlso Not n.Text.StartsWith(aliasName & ".", StringComparison.OrdinalIgnoreCase)) Then
+                        For Each n As SqlNode In setPart
+                            If n.Kind = SqlKind.Ident AndAlso n.Text.StartsWith(aliasName & ".", StringComparison.OrdinalIgnoreCase) Then n.Text = n.Text.Substring(aliasName.Length + 1)
+                        Next
+                        Dim rest As String = RenderList(items.GetRange(fr, items.Count - fr))
+                        items = New List(Of SqlNode) From {New SqlNode(SqlKind.Raw, "UPDATE " & target & " " & RenderList(setPart) & " WHERE rowid IN (SELECT " & aliasName & ".rowid " & rest & ")")}
+                    End If
+                End If
+            End If
             ' INSERT Table(...) VALUES ... -> INSERT INTO Table(...) VALUES ...
             If f < items.Count AndAlso items(f).IsWord("INSERT") Then
                 Dim s As Integer = NextIndex(items, f + 1)
