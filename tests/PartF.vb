@@ -445,9 +445,154 @@ Public Class PartFTests
         Assert.Equal(dblPrice, CDbl(Scalar("SELECT SumValue FROM TR_RepNightSitedList WHERE BListNo=" & intLine & " AND HotelDate LIKE '" & strDay & "%'")))
     End Sub
 
+    ' ---------------------------------------------------------------- workstations, approvals, codes
+
+    <Fact>
+    Public Sub WorkPCList_lists_the_request_and_PCRegistCode_refuses_a_wrong_number()
+        ProgramSession.Start()
+        Dim strRemark As String = NewName("申请")
+        ' this workstation's request, sent from the registration dialog's apply button
+        Dim dlgApply As New frmPCRegistCode
+        dlgApply.Show()
+        ProgramSession.Pump()
+        dlgApply.TextBox3.Text = strRemark
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            CallMember(dlgApply, "Button3_Click", dlgApply.Button3, EventArgs.Empty)
+            ProgramSession.Pump()
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        If Not dlgApply.IsDisposed Then dlgApply.Close()
+        Dim strPCNo As String = Trim(main_ParamList.m_strLockPCSerialNo)
+        Assert.Equal("", CStr(Scalar("SELECT PCSerialCode FROM TR_WorkPC_List WHERE PCSerialNo='" & strPCNo & "'")))
+        ' listed, unauthorised; its authorise button opens the registration dialog, which refuses a
+        ' number of the wrong length and a made-up number of the right length
+        Dim frm As frmWorkPCList = CType(ProgramSession.OpenFromMenu(GetType(frmWorkPCList)), frmWorkPCList)
+        frm.TextBoxX1.Text = strPCNo
+        CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+        ProgramSession.Pump()
+        Dim objRow As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text.Trim = strPCNo)
+        Assert.Equal("", objRow.SubItems(2).Text.Trim)
+        objRow.Selected = True
+        ProgramSession.Messages.Clear()
+        Dim blnRefused As Boolean = True
+        WhenShown(Of frmPCRegistCode)(Sub(dlg)
+                                          dlg.TextBox2.Text = "12345"
+                                          dlg.Button1.PerformClick()
+                                          dlg.TextBox2.Text = New String("7"c, 60)
+                                          dlg.Button1.PerformClick()
+                                          blnRefused = Not dlg.m_blnUpdateFlag AndAlso dlg.Visible
+                                          dlg.Close()
+                                      End Sub)
+        CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+        ProgramSession.Pump()
+        frm.Close()
+        Assert.True(blnRefused)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("长度不满足"))
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("注册号错误"))
+        Assert.Equal("", CStr(Scalar("SELECT PCSerialCode FROM TR_WorkPC_List WHERE PCSerialNo='" & strPCNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub BasicType_adds_a_code_of_the_selected_kind_for_the_branch()
+        Dim strName As String = NewName("源")
+        Dim blnListed As Boolean = False
+        ' the menu opens the codes window as a dialog
+        WhenShown(Of frmBasicType)(Sub(frm)
+                                       Dim objKind As DevComponents.DotNetBar.BaseItem = frm.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().First(Function(i) i.Text = "客源类型")
+                                       CallMember(frm.ItemPanel1, "OnItemClicked", objKind)
+                                       WhenShown(Of frmBasicTypeEdit)(Sub(dlg)
+                                                                          dlg.TextBoxX3.Text = strName
+                                                                          dlg.TextBoxX4.Text = "网络"
+                                                                          dlg.Button1.PerformClick()
+                                                                      End Sub)
+                                       ClickItem(frm.ButtonItem1)
+                                       blnListed = frm.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = strName)
+                                       frm.Close()
+                                   End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmBasicType), True)
+        Assert.True(blnListed)
+        Assert.Equal("网络", CStr(Scalar("SELECT Item_Text FROM TR_Basic_Item WHERE Item_Type='客源类型' AND Item_Name='" & strName & "' AND Chain_No='" & main_ParamList.m_strCurrentChainNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub CheckItem_price_request_is_approved_in_frmCheckItemList_and_the_waiting_desk_sees_it()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strRoom As String = "S" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString & "101"
+        AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "审核客", 200), String.Join(" | ", ProgramSession.Messages))
+        Dim strLine As String = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'"))
+        ' the desk asks for a lower price, as frmRoomPriceSet opens the request
+        Dim dlgNew As New frmCheckItemNew With {.m_intCheckTypeID = 0, .m_strListNo = strLine, .m_fltNewPrice = 150}
+        dlgNew.Show()
+        ProgramSession.Pump()
+        dlgNew.TextBox1.Text = "熟客"
+        CallMember(dlgNew, "ButtonX2_Click", dlgNew.ButtonX2, EventArgs.Empty)
+        ProgramSession.Pump()
+        Assert.True(dlgNew.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        Dim strCheck As String = dlgNew.m_strCheckListNo
+        Assert.Contains("房号:" & strRoom, CStr(Scalar("SELECT ItemText FROM TR_CheckItem_List WHERE ListNo=" & strCheck)))
+        ' the supervisor approves it from the approvals list
+        Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
+        CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+        ProgramSession.Pump()
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strCheck).Selected = True
+        WhenShown(Of frmCheckItemEdit)(Sub(dlg)
+                                           dlg.TextBoxX2.Text = "同意"
+                                           CallMember(dlg, "Button3_Click", dlg.Button3, EventArgs.Empty)
+                                       End Sub)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            CallMember(frm, "Button4_Click", frm.Button4, EventArgs.Empty)
+            ProgramSession.Pump()
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        frm.Close()
+        Assert.Equal(1L, CLng(Scalar("SELECT ItemState FROM TR_CheckItem_List WHERE ListNo=" & strCheck)))
+        Assert.Equal("同意", CStr(Scalar("SELECT CheckText FROM TR_CheckItem_List WHERE ListNo=" & strCheck)))
+        ' the desk's waiting dialog sees the approval
+        Dim dlgSend As New frmCheckItemSend With {.m_strCListNo = strCheck}
+        dlgSend.Show()
+        ProgramSession.Pump(Function() dlgSend.m_blnUpdateFlag, 8000)
+        Assert.True(dlgSend.m_blnUpdateFlag)
+        If Not dlgSend.IsDisposed Then dlgSend.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LockClearOut_erases_the_room_card_at_check_out_and_logs_it()
+        ProgramSession.Start()
+        Dim strRoom As String = "C" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        m_intSeq += 1
+        ' a guest card of the room on the encoder
+        Dim dlgMake As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlgMake.Show()
+        ProgramSession.Pump(Function() Not dlgMake.Timer1.Enabled)
+        dlgMake.TextBox1.Text = strRoom
+        CallMember(dlgMake, "Button1_Click", dlgMake.Button1, EventArgs.Empty)
+        dlgMake.Close()
+        ' check-out asks for the card back (mdlLockPublic.LockClearRoomKey)
+        Dim blnKeep As Boolean = main_ParamList.m_blnLockClearDo
+        main_ParamList.m_blnLockClearDo = True
+        Try
+            WhenShown(Of frmLockClearOut)(Sub(dlg)
+                                              ProgramSession.Pump(Function() Not dlg.Timer1.Enabled)
+                                              CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
+                                          End Sub, 8000)
+            Assert.True(LockClearRoomKey("", strRoom, ""))
+        Finally
+            main_ParamList.m_blnLockClearDo = blnKeep
+        End Try
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '注销%'")))
+    End Sub
+
     ' ---------------------------------------------------------------- devices
 
-    <Fact(Skip:="passes when PartFTests runs alone; in the full suite the card write logs no row (no INSERT reaches the data host), not yet traced")>
+    <Fact>
     Public Sub LockReader_writes_a_guest_card_reads_it_back_and_cancels_it()
         ProgramSession.Start()
         Dim strRoom As String = "L" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
@@ -455,7 +600,8 @@ Public Class PartFTests
         ' opened as the room-status view's card button opens it, tied to no room
         Dim dlg As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
         dlg.Show()
-        ProgramSession.Pump(Function() dlg.Button1.Enabled)
+        ' the card buttons start enabled; the encoder is open once the form's timer has run
+        ProgramSession.Pump(Function() Not dlg.Timer1.Enabled)
         Assert.True(dlg.Button1.Enabled, "encoder opened")
         Dim datEnd As Date = Now.Date.AddDays(2).AddHours(12)
         dlg.TextBox1.Text = strRoom

@@ -2045,6 +2045,25 @@ CREATE TABLE WX_Seckill_Main (
 -- The hotel (branch 001); frmLogin lists it from Chain_Infor.
 INSERT INTO Chain_Infor (Chain_No, Chain_Name, NoShowUser) VALUES ('001', '本店', 0);
 
+-- the kinds of basic code that the program names (frmBasicType lists them; their codes are entered there)
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('客源类型', '01', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('付款方式', '02', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('仓库名称', '03', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('配送营业班次', '04', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('房价代码', '05', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('项目单位', '06', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('营销员', '07', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('工程维护类型', '08', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('会议室类型', '09', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('仓库领用部门', '10', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('预订方式', '11', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('配送员', '12', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('证件类型', '13', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('换房原因', '14', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('微信商城类型', '15', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('客房属性', '16', 0);
+INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('仓库领用人', '17', 0);
+
 -- The administrator group, its branch, and its user.
 INSERT INTO User_Group (Group_No, Group_Name, App_ID, Chain_No, Chain_Name, RoomRate1, RoomRate2, ReportDays, CashCheckMax, ReSitedDays)
     VALUES (1, '系统管理员', 0, '001', '本店', 100, 100, 5, 0, 0);
