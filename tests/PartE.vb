@@ -525,4 +525,142 @@ Public Class PartETests
         Assert.Equal("110101199001011234", lst(0).SubItems(3).Text)
     End Sub
 
+    <Fact>
+    Public Sub Message_NewMessageIsListedAndCompletingClosesIt()
+        ' 消息留言信息管理 → 新增 (frmMessageEdit), then the listed message opened again and 已看完成.
+        Dim frmL As frmMessageList = CType(OpenFromMenu(GetType(frmMessageList)), frmMessageList)
+        Dim strText As String = "叫醒服务" & Now.Ticks.ToString
+        WhenShown(Of frmMessageEdit)(
+            Sub(d)
+                d.TextBox2.Text = strText
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmL, "ButtonX5_Click", frmL.ButtonX5, EventArgs.Empty)
+        Dim r As DataRowCollection = Rows("SELECT ListNo,MsgState,TradeMan FROM TR_Message_List WHERE MsgText='" & strText & "'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal(0, CInt(r(0)("MsgState")))
+        Assert.Equal(main_ParamList.m_strUserName, r(0)("TradeMan").ToString)
+        Dim li As ListViewItem = frmL.ListView1.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(x) Trim(CStr(x.Tag)) = r(0)("ListNo").ToString)
+        Assert.NotNull(li)
+        li.Selected = True
+        Dim strState As String = ""
+        WhenShown(Of frmMessageEdit)(
+            Sub(d)
+                strState = d.LabelT3.Text
+                d.Button3.PerformClick()
+            End Sub)
+        CallMember(frmL, "ButtonX4_Click", frmL.ButtonX4, EventArgs.Empty)
+        frmL.Close()
+        Assert.Equal("有效", strState)
+        r = Rows("SELECT MsgState,MsgOkMan FROM TR_Message_List WHERE MsgText='" & strText & "'")
+        Assert.Equal(1, CInt(r(0)("MsgState")))
+        Assert.Equal(main_ParamList.m_strUserName, r(0)("MsgOkMan").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub BlackList_NameEnteredAtCheckInShowsTheWarning()
+        ' A blacklisted guest (frmBlackListEdit), then a walk-in (mdlPublic.ShowCheckInEdit) where the name is typed and Enter pressed.
+        Dim frmB As frmBlackList = CType(OpenFromMenu(GetType(frmBlackList)), frmBlackList)
+        Dim strName As String = "黑" & Now.ToString("HHmmssfff")
+        WhenShown(Of frmBlackListEdit)(
+            Sub(d)
+                d.TextBox1.Text = strName
+                d.TextBox2.Text = "110101198001015678"
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmB, "ButtonX5_Click", frmB.ButtonX5, EventArgs.Empty)
+        frmB.Close()
+        PartFTests.AddRoomType("E6黑名单房", 200)
+        PartFTests.AddBuilding("E6楼")
+        PartFTests.AddRooms("E6楼", "E6黑名单房", "E6", 1, 1, 1)
+        Dim strShown As String = Nothing
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("E6101"))
+                WhenShown(Of frmBlackDisplay)(
+                    Sub(b)
+                        strShown = b.TextBox1.Text & "|" & b.TextBox2.Text
+                        b.Button1.PerformClick()
+                    End Sub)
+                f.TextBoxM1.Text = strName
+                CallMember(f, "TextBoxM1_KeyDown", f.TextBoxM1, New KeyEventArgs(Keys.Enter))
+                f.Close()
+            End Sub)
+        Assert.False(ShowCheckInEdit("", "", "E6101", True, "", False))
+        Assert.Equal(strName & "|110101198001015678", strShown)
+    End Sub
+
+    <Fact(Skip:="the run hangs inside the voucher dialogs (frmVoucherType / frmVocuherAdd); not yet traced")>
+    Public Sub Voucher_NewTypeThenBatchOfNumbersIsCreated()
+        ' 电子券管理 → 类型 → 新增 (frmVoucherTypeEdit), then 批量添加 (frmVocuherAdd): numbers 1..3 with a prefix.
+        Dim frmL As frmVoucherList = CType(OpenFromMenu(GetType(frmVoucherList)), frmVoucherList)
+        Dim strType As String = "代金" & Now.ToString("HHmmss")
+        Dim strPre As String = "Q" & Now.ToString("mmss")
+        WhenShown(Of frmVoucherType)(
+            Sub(t)
+                WhenShown(Of frmVoucherTypeEdit)(
+                    Sub(d)
+                        d.TextBox1.Text = strType
+                        d.TextBox2.Text = "50"
+                        d.TextBox3.Text = "30"
+                        d.Button1.PerformClick()
+                    End Sub)
+                t.Button1.PerformClick()
+                t.Close()
+            End Sub)
+        CallMember(frmL, "ButtonX1_Click", frmL.ButtonX1, EventArgs.Empty)
+        Dim intCount As Integer = -1
+        WhenShown(Of frmVocuherAdd)(
+            Sub(a)
+                a.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strType).Selected = True
+                Pump()
+                a.TextBox1.Text = "1"
+                a.TextBox2.Text = "3"
+                a.TextBox4.Text = strPre
+                a.ButtonM1.PerformClick()
+                intCount = a.ListView1.Items.Count
+                a.MButton1.PerformClick()
+                If a.Visible Then a.Close()
+            End Sub)
+        CallMember(frmL, "Button6_Click", frmL.Button6, EventArgs.Empty)
+        frmL.Close()
+        Assert.Equal(3, intCount)
+        Dim r As DataRowCollection = Rows("SELECT Item_No,Item_Type,Item_Value,Item_Days,Item_State FROM TR_Vouchers_Item WHERE Item_No LIKE '" & strPre & "%' ORDER BY Item_No")
+        Assert.Equal(3, r.Count)
+        Assert.Equal(strPre & "1", r(0)("Item_No").ToString.Trim)
+        Assert.Equal(strType, r(2)("Item_Type").ToString.Trim)
+        Assert.Equal(50.0, CDbl(r(2)("Item_Value")))
+        Assert.Equal(30, CInt(r(2)("Item_Days")))
+        Assert.Equal(0, CInt(r(2)("Item_State")))
+    End Sub
+
+    <Fact>
+    Public Sub FlashSale_NewCampaignIsSavedOnceAndThenUpdated()
+        ' As frmWXReportItemTJ's 新建 opens it: save a new campaign, then change the title and save again.
+        ProgramSession.Start()
+        Dim strTitle As String = "秒杀" & Now.ToString("HHmmssfff")
+        Dim strListNo As String = ""
+        Dim f As New frmWXSeckillEdit
+        f.m_blnIsNewFlag = True
+        f.m_strMListNo = "0"
+        WhenShown(Of frmWXSeckillEdit)(
+            Sub(d)
+                d.TextBox1.Text = strTitle
+                d.Button1.PerformClick()
+                strListNo = d.m_strMListNo
+                d.TextBox1.Text = strTitle & "B"
+                d.Button1.PerformClick()
+                d.Button2.PerformClick()
+            End Sub)
+        Messages.Clear()
+        f.ShowDialog()
+        Assert.True(f.m_blnUpdateFlag, String.Join(" | ", Messages))
+        f.Dispose()
+        Dim r As DataRowCollection = Rows("SELECT ListNo,TitleText,StateID FROM WX_Seckill_Main WHERE TitleText LIKE '" & strTitle & "%'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal(strListNo, r(0)("ListNo").ToString)
+        Assert.Equal(strTitle & "B", r(0)("TitleText").ToString.Trim)
+        Assert.Equal(0, CInt(r(0)("StateID")))
+    End Sub
+
 End Class

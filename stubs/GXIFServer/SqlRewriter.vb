@@ -156,6 +156,8 @@ Namespace GXIFServer
                         End While
                     End If
                     cur.Add(New SqlNode(SqlKind.Num, p_sql.Substring(s, i - s), "N"c))
+                    ' SQL Server ends a number at a letter ("=0Order By"); SQLite needs the space
+                    If i < n AndAlso Char.IsLetter(p_sql(i)) AndAlso Char.ToUpper(p_sql(i)) <> "X"c Then cur.Add(New SqlNode(SqlKind.Space, " "))
                 ElseIf c = "("c Then
                     Dim g As New SqlNode(SqlKind.Group, Nothing)
                     g.Items = New List(Of SqlNode)
