@@ -317,4 +317,22 @@ L0:
             ComboBox4.Focus()
         End If
     End Sub
+    Private Sub frmHisCustomEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        m_blnUpdateFlag = False
+        InitHisCustomInform()
+    End Sub
+
+    '保存
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If SaveItem() Then
+            m_blnUpdateFlag = True
+            Me.Close()
+        End If
+    End Sub
+
+    '取消
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
 End Class

@@ -663,4 +663,20 @@ Public Class PartETests
         Assert.Equal(0, CInt(r(0)("StateID")))
     End Sub
 
+    <Fact>
+    Public Sub GuestHistory_NewRecordIsSavedFromTheHistoryWindow()
+        ProgramSession.Start()
+        Dim strName As String = "史" & Now.ToString("HHmmssfff")
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmHisCustom))
+        WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                           f.TextBoxX1.Text = strName
+                                           f.TextBoxX2.Text = "110101199001011234"
+                                           f.Button1.PerformClick()
+                                       End Sub)
+        CallMember(frm, "ButtonX5_Click", frm, EventArgs.Empty)
+        ProgramSession.Pump()
+        frm.Close()
+        Assert.Equal(1, Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "' AND His_IDNo='110101199001011234'").Count)
+    End Sub
+
 End Class
