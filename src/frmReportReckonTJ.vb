@@ -298,7 +298,7 @@ err_err:
         If CheckBox2.Checked Then sqlstr = sqlstr & " AND b.intVIPCity=1"
         '-------------------------------------------------------------------------------
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             ' The keyword matches order number, member number and agreement number exactly. It
             ' matches room, payment text and guest name as a substring.
             l_strTmpSql = l_strTmpSql & " AND (b.Order_No='" & l_strKeyNo & _
@@ -330,7 +330,7 @@ err_err:
         If CheckBox1.Checked Then sqlstr = sqlstr & " AND InvoiceFlg=1"
         If CheckBox2.Checked Then sqlstr = sqlstr & " AND intVIPCity=1"
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (Order_No='" & l_strKeyNo & _
                 "' OR RoomNoTemp LIKE '%" & l_strKeyNo & _
                 "%' OR PayForTypeTemp LIKE '%" & l_strKeyNo & _
@@ -552,7 +552,7 @@ err_err:
         '-------------------------------------------------------------------------------
         Dim l_strKeyNo As String
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _
@@ -643,7 +643,7 @@ err_err:
         '-------------------------------------------------------------------------------
         Dim l_strKeyNo As String
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _
@@ -671,7 +671,7 @@ err_err:
         If CheckBox2.Checked Then sqlstr = sqlstr & " AND b.intVIPCity=1"
         '-------------------------------------------------------------------------------
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _
@@ -819,7 +819,7 @@ err_err:
         '-------------------------------------------------------------------------------
         Dim l_strKeyNo As String
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _
@@ -847,7 +847,7 @@ err_err:
         If CheckBox1.Checked Then sqlstr = sqlstr & " AND b.InvoiceFlg=1"
         If CheckBox2.Checked Then sqlstr = sqlstr & " AND b.intVIPCity=1"
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _
@@ -981,7 +981,7 @@ err_err:
         If CheckBox1.Checked Then sqlstr = sqlstr & " AND b.InvoiceFlg=1"
         If CheckBox2.Checked Then sqlstr = sqlstr & " AND b.intVIPCity=1"
         l_strKeyNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strKeyNo.Length > 0 Then
+        If Len(l_strKeyNo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & l_strKeyNo & _
                 "' OR a.Room_No='" & l_strKeyNo & _
                 "' OR a.PayFor_Type='" & l_strKeyNo & _

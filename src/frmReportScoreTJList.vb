@@ -224,7 +224,7 @@ errH:
             sqlstr = sqlstr & " AND a.TradeUser='" & Replace(Trim(Me.ComboBox1.Text), "'", "''") & "'"
         End If
         strCInfo = Replace(Trim(Me.TextBox1.Text), "'", "''")
-        If strCInfo.Length > 0 Then
+        If Len(strCInfo) > 0 Then
             ' The search text matches an exact order number or room number, or any part of the
             ' guest name.
             sqlstr = sqlstr & " AND (a.Order_No='" & strCInfo & "' OR a.Room_No='" & strCInfo & "' OR c.Man_Name LIKE '%" & strCInfo & "%')"
@@ -244,7 +244,7 @@ errH:
             sqlstr = sqlstr & " AND a.TradeUser='" & Replace(Trim(Me.ComboBox1.Text), "'", "''") & "'"
         End If
         strCInfo = Replace(Trim(Me.TextBox1.Text), "'", "''")
-        If strCInfo.Length > 0 Then
+        If Len(strCInfo) > 0 Then
             sqlstr = sqlstr & " AND (a.Order_No='" & strCInfo & "' OR a.Room_No='" & strCInfo & "' OR b.Custom_Name LIKE '%" & strCInfo & "%')"
         End If
 
@@ -274,7 +274,7 @@ errH:
         strCInfo = Replace(Trim(Me.TextBox1.Text), "'", "''")
         ' Settlement rows have no room number, so here the search text can match only the order
         ' number or the guest name.
-        If strCInfo.Length > 0 Then
+        If Len(strCInfo) > 0 Then
             If PX = 0 Then
                 sqlstr = sqlstr & " WHERE (a.Order_No='" & strCInfo & "' OR a.Custom_Name LIKE '%" & strCInfo & "%')"
             Else

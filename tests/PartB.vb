@@ -534,3 +534,108 @@ Public Class PartBTests
         frm.Close()
     End Sub
 End Class
+
+' ---- g4: reports
+' The payment, checkout and receipt reports and the hand-in reports B and C, each opened as the
+' program opens it and showing the figures of an account that the jobs above settled.
+Partial Public Class PartBTests
+
+    Private Shared Function Cell(ByVal lv As ListView, ByVal strFirst As String, ByVal intCol As Integer) As Double
+        Return main_ParamList.StringToDouble(lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text.Trim() = strFirst).SubItems(intCol).Text)
+    End Function
+
+    Private Shared Function SettledOrder() As String
+        Dim strNo As String = NewInHouseOrder(300)
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Dim frmPay As New frmConsumeEditB With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = strBList, .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
+        ShowDialogOf(frmPay)
+        frmPay.TextBox1.Text = "200"
+        frmPay.ComboBox1.Text = "现金"
+        frmPay.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frmOut As frmOrderReckon = Checkout(strNo)
+        frmOut.m_strBListNo = strBList
+        frmOut.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(3, CInt(Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Order_No='" & strNo & "'")))
+        Return strNo
+    End Function
+
+    <Fact>
+    Public Sub Payments_report_takes_in_the_deposit_and_the_balance_of_a_checkout()
+        ProgramSession.Start()
+        Dim frm As frmReportPayMentList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayMentList)), frmReportPayMentList)
+        frm.DateTime3.Value = Today
+        frm.DateTime1.Value = Today.AddDays(1)
+        Handler(frm, "Button1_Click")
+        Dim objCash As Func(Of Double) = Function() If(frm.ListView1.Items.Cast(Of ListViewItem).Any(Function(x) x.Text = "1.收款合计"), Cell(frm.ListView1, "1.收款合计", 1), 0)
+        Dim fltBefore As Double = objCash()
+        SettledOrder()
+        Handler(frm, "Button1_Click")
+        Assert.Equal(fltBefore + 300, objCash())
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Checkout_reports_list_the_settled_account_with_its_charges_and_payments()
+        Dim strNo As String = SettledOrder()
+        For Each t As Type In {GetType(frmReportReckonList), GetType(frmReportReckonTJ), GetType(frmReportScoreTJList)}
+            Dim frm As Form = ProgramSession.OpenFromMenu(t)
+            frm.Controls.Find("TextBox1", True)(0).Text = strNo
+            Handler(frm, "Button1_Click")
+            Dim lv As ListView = CType(frm.Controls.Find("ListView1", True)(0), ListView)
+            Dim rows As List(Of ListViewItem) = lv.Items.Cast(Of ListViewItem).Where(Function(x) x.Text = strNo).ToList()
+            Select Case t.Name
+                Case "frmReportReckonList"      ' item lines: the room charge, the deposit and the balance taken
+                    Assert.Equal({"总结账 0 100", "房费 300 0", "预付款 0 200"}, rows.Select(Function(x) x.SubItems(4).Text & " " & main_ParamList.StringToDouble(x.SubItems(8).Text) & " " & main_ParamList.StringToDouble(x.SubItems(9).Text)).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+                Case "frmReportReckonTJ"        ' one checkout: charged and paid
+                    Assert.Equal({"300 300"}, rows.Select(Function(x) x.SubItems(5).Text & " " & x.SubItems(6).Text).ToArray())
+                Case Else                       ' receipts: cash deposit, cash at checkout, the settled charges
+                    Assert.Equal(200.0, rows.Sum(Function(x) main_ParamList.StringToDouble(x.SubItems(7).Text)))
+                    Assert.Equal(100.0, rows.Sum(Function(x) main_ParamList.StringToDouble(x.SubItems(14).Text)))
+                    Assert.Equal(300.0, rows.Sum(Function(x) main_ParamList.StringToDouble(x.SubItems(26).Text)))
+            End Select
+            frm.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Hand_in_reports_B_and_C_opened_from_the_list_show_the_takings_handed_in()
+        Dim strNo As String = SettledOrder()
+        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
+        ShowDialogOf(frmA)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmA, "Button0_Click"), 30)
+        Dim strList As String = Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=200").ToString
+        Dim fltCash As Double = CDbl(Scalar("SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE PayUpListNo=" & strList & " AND PayFor_Type='现金'"))
+        Dim frm As frmReportPayUpList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayUpList)), frmReportPayUpList)
+        frm.ComboBox1.Text = "<所有>"
+        Handler(frm, "ButtonX1_Click")
+        Dim lstSeen As New List(Of String)
+        Try
+            For Each intType As Integer In {1, 2}
+                main_ParamList.m_intReportPayUpTypeID = intType       ' the hand-in report kind set in frmConfig
+                SelectRow(frm.ListView1, Function(x) CStr(x.Tag) = strList)
+                RunWhileModal(New List(Of Func(Of Boolean)) From {
+                    Function()
+                        Dim f As Form = TopForm()
+                        If Not (TypeOf f Is frmReportPayUpB OrElse TypeOf f Is frmReportPayUpC) Then Return False
+                        Dim lvPaid As ListView = CType(f.Controls.Find("ListView2", True)(0), ListView)
+                        lstSeen.Add(f.GetType().Name & " " & String.Join(",", lvPaid.Items.Cast(Of ListViewItem).Where(Function(x) x.SubItems(2).Text = strNo).Select(Function(x) x.SubItems(4).Text & x.SubItems(5).Text).OrderBy(Function(x) x, StringComparer.Ordinal)))
+                        If TypeOf f Is frmReportPayUpB Then
+                            lstSeen.Add("cash " & (Cell(CType(f, frmReportPayUpB).ListView1, "现金", 2) = fltCash))
+                        Else
+                            Dim lvOut As ListViewItem = CType(f, frmReportPayUpC).ListView4.Items.Cast(Of ListViewItem).First(Function(x) x.Text = strNo)
+                            lstSeen.Add("checkout " & lvOut.SubItems(4).Text & "/" & lvOut.SubItems(5).Text)
+                        End If
+                        f.BeginInvoke(Sub() f.Close())
+                        Return True
+                    End Function}, Sub() Handler(frm, "ButtonX5_Click"), 30)
+            Next
+        Finally
+            main_ParamList.m_intReportPayUpTypeID = 0
+        End Try
+        frm.Close()
+        Assert.Equal({"frmReportPayUpB 总结账100,预付款200", "cash True", "frmReportPayUpC 总结账100,预付款200", "checkout 300/300"}, lstSeen.ToArray())
+    End Sub
+End Class
