@@ -181,7 +181,7 @@ PROC_ERR:
         ' Single quotes are doubled because the term is pasted into SQL literals; each combo value
         ' below is treated the same way.
         strSearch = Replace(Trim(TextBox1.Text), "'", "''")
-        If strSearch.Length > 0 Then
+        If Len(strSearch) > 0 Then
             ' Order numbers match by suffix, name and spell by substring, and CustomNo, LinkMan
             ' and LinkTelNo only exactly.
             sqlstr = sqlstr & " And (a.OrderNo LIKE '%" & strSearch & "' OR b.CustomNo='" & strSearch & "' OR b.CustomName LIKE '%" & strSearch & "%' OR b.CustomSpell LIKE '%" & strSearch & "%' OR b.LinkMan='" & strSearch & "' OR b.LinkTelNo='" & strSearch & "')"

@@ -680,3 +680,174 @@ Public Class PartETests
     End Sub
 
 End Class
+
+' ---- g4: reports
+' The customer, agency, member-statement and WeChat-mall reports, each opened as the program opens
+' it and showing the figures of accounts, stays and bills written just before.
+Partial Public Class PartETests
+
+    Private Shared Function G4No(ByVal p_head As String) As String
+        Return p_head & Now.ToString("HHmmssfff")
+    End Function
+
+    Private Shared Function Num(ByVal p_li As ListViewItem, ByVal p_col As Integer) As Double
+        Return main_ParamList.StringToDouble(p_li.SubItems(p_col).Text)
+    End Function
+
+    ''' <summary>A stay of one night in room 8101 with a room charge of p_value, as check-in leaves it
+    ''' (its fields written here; a customer number when it is on an agreement); its room-line number.</summary>
+    Private Shared Function G4Stay(ByVal p_orderNo As String, ByVal p_value As Double, ByVal p_customNo As String) As String
+        ProgramSession.Start()
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,Custom_No,MadeTime,CheckInTime,TempFlag) VALUES('" &
+            p_orderNo & "',1,1,'" & Chain() & "','客人','" & p_customNo & "','" & strT & "','" & strT & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Room_Type,RoomPrice,Room_BillState,SelectRoomTime,Into_Date,Cancel_Date,Sited_Days,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Man_Name,IsMainRoom) VALUES('" &
+            p_orderNo & "','8101','标准间'," & p_value & ",2,'" & strT & "','" & strT & "','" & Now.AddDays(1).ToString("yyyy-MM-dd") & " 12:00:00',1,0,0,0,'客人',1)", False))
+        Dim strBList As String = Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & p_orderNo & "'")(0)(0).ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Credit_Flag,CheckOk,StrikeListNo,PayOtherListNo,PayUpListNo) VALUES('" & p_orderNo & "'," & strBList & "," & strBList & ",'8101','" & strT & "','admin','FF','房费','客房'," & p_value & ",1," & p_value & ",'',0,0,0,0,0,0)", False))
+        Return strBList
+    End Function
+
+    <Fact>
+    Public Sub CustomerReports_ShowTheAccountChargePaymentAndTheSettledStay()
+        ProgramSession.Start()
+        Dim strC As String = G4No("G4C")
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Inform(CustomNo,CustomName,CustomType,CustomState,HangFlag,HangLimit,HangSumAll,ScoreSumAll,Chain_No) VALUES('" & strC & "','西湖公司','协议单位','正常',1,5000,0,0,'" & Chain() & "')", True, False, False))
+        Dim strCListNo As String = Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='" & strC & "'")(0)(0).ToString
+        ' A stay on the agreement, settled in cash (frmOrderReckon).
+        Dim strNo As String = G4No("G4O")
+        Dim frmOut As New frmOrderReckon With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = G4Stay(strNo, 260, strC), .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
+        frmOut.Show()
+        Pump()
+        frmOut.ComboBox1.Text = "现金"
+        frmOut.Button1.PerformClick()
+        Pump()
+        Assert.True(frmOut.m_blnUpdateFlag)
+        ' Its account (协议客户管理 → 账目明细): a charge of 800, then 300 repaid in cash.
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        frmC.TextBoxX1.Text = strC
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strCListNo).Selected = True
+        WhenShown(Of frmCustomRepDubtList)(
+            Sub(l)
+                WhenShown(Of frmCustomDubtEdit)(Sub(d)
+                                                    d.TextBox1.Text = "800"
+                                                    d.TextBox3.Text = "会议费"
+                                                    d.Button1.PerformClick()
+                                                End Sub)
+                CallMember(l, "ButtonX3_Click", l.ButtonX3, EventArgs.Empty)
+                WhenShown(Of frmRPTCustomPay)(Sub(p) p.Close())
+                WhenShown(Of frmCustomDubtEdit)(Sub(d)
+                                                    d.TextBox1.Text = "300"
+                                                    d.Button1.PerformClick()
+                                                End Sub)
+                CallMember(l, "Button4_Click", l.Button4, EventArgs.Empty)
+                l.Close()
+            End Sub)
+        CallMember(frmC, "ButReport1_Click", frmC.ButReport1, EventArgs.Empty)
+        ' Each report button opens its report; searched by the customer number, it shows:
+        Dim lstSeen As New List(Of String)
+        Dim objRead As Action(Of Form, Func(Of ListView, String)) =
+            Sub(f, p_read)
+                f.Controls.Find("TextBox1", True)(0).Text = strC
+                CallMember(f, "Button1_Click", Nothing, EventArgs.Empty)
+                lstSeen.Add(f.GetType().Name & " " & p_read(CType(f.Controls.Find("ListView1", True)(0), ListView)))
+                f.Close()
+            End Sub
+        WhenShown(Of frmCustomRepReceiveTJ)(Sub(f) objRead(f, Function(lv) String.Join("/", {8, 9, 11}.Select(Function(i) Num(lv.Items(0), i)))))
+        CallMember(frmC, "ButReport2_Click", Nothing, EventArgs.Empty)
+        WhenShown(Of frmCustomRepPayForList)(Sub(f) objRead(f, Function(lv) Num(lv.Items(0), 4) & lv.Items(0).SubItems(6).Text))
+        CallMember(frmC, "ButReport3_Click", Nothing, EventArgs.Empty)
+        WhenShown(Of frmCustomRepScoreTJ)(Sub(f) objRead(f, Function(lv) Num(lv.Items(0), 6) & "/" & Num(lv.Items(0), 16)))
+        CallMember(frmC, "ButReport4_Click", Nothing, EventArgs.Empty)
+        WhenShown(Of frmCustomRepReceiveYLB)(Sub(f) objRead(f, Function(lv) String.Join(",", lv.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text.Trim()))))))
+        CallMember(frmC, "ButReport6_Click", Nothing, EventArgs.Empty)
+        frmC.Close()
+        Assert.Equal({"frmCustomRepReceiveTJ 800/300/500", "frmCustomRepPayForList 300现金", "frmCustomRepScoreTJ 1/260"}, lstSeen.Take(3).ToArray())
+        ' the account's lines: the charge and the payment, then the total
+        Assert.Contains("|未清||800||补账:会议费|,", lstSeen(3))
+        Assert.Contains("|未清|||300|回款:|,", lstSeen(3))
+        Assert.EndsWith(",总计:|||||800|300||", lstSeen(3))
+    End Sub
+
+    <Fact>
+    Public Sub AgencyReport_ShowsTheNightAndCommissionOfAStayPutOnTheAgency()
+        ProgramSession.Start()
+        Dim strAg As String = G4No("G4A")
+        ' The agency and its price for the room type, as frmAgencyEdit and frmAgencyItemEdit save them.
+        Assert.True(RunCommSql("INSERT INTO TR_Agency_Inform(Comp_No,Comp_Name,Comp_LinkMan,Comp_TelNo,Chain_No) VALUES('" & strAg & "','假日旅行社','张','138','" & Chain() & "')", False))
+        Dim strAL As String = Rows("SELECT ListNo FROM TR_Agency_Inform WHERE Comp_No='" & strAg & "'")(0)(0).ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Agency_RoomType(AListNo,RoomType,RoomPrice,AgencyVal) VALUES(" & strAL & ",'标准间',200,30)", False))
+        ' A one-night stay put on the agency, with the statement frmCheckInEdit sends.
+        Dim strBList As String = G4Stay(G4No("G4O"), 260, "")
+        Assert.True(RunCommSql("EXECUTE TR_AgencySetRoomBill '" & Chain() & "'," & strBList & ",'" & strAg & "','admin',0", False))
+        Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
+        CallMember(frmA, "ButtonX9_Click", Nothing, EventArgs.Empty)
+        Pump()
+        Dim frmR As frmAgencyReportHZ = Application.OpenForms.OfType(Of frmAgencyReportHZ)().Single()
+        Dim li As ListViewItem = frmR.ListView1.Items.Cast(Of ListViewItem)().Single(Function(x) x.Text = strAg)
+        frmR.Close()
+        frmA.Close()
+        Assert.Equal("200/1/30", String.Join("/", {4, 5, 6}.Select(Function(i) Num(li, i))))
+    End Sub
+
+    <Fact>
+    Public Sub MemberStatement_ShowsTheTopUpAndTheBalance()
+        Dim strV As String = G4No("G4V")
+        NewMemberCard(strV, "赵六")
+        WhenShown(Of frmVIPPayForPrint)(Sub(p) p.Close())
+        WhenShown(Of frmVIPInputCash)(Sub(d)
+                                          d.ComboBox1.Text = "现金"
+                                          d.TextBox1.Text = "500"
+                                          d.TextBox2.Text = "50"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        Dim fv As New frmVIPInputCash With {.m_strVIPNo = "", .m_strVIPSubNo = strV, .m_strVIPName = "", .m_strVIPSubName = "赵六", .m_strVIPChainNo = Trim(main_ParamList.m_strCurrentChainNo)}
+        fv.ShowDialog()
+        fv.Dispose()
+        Dim frm As New frmReportConsumeDubtVIP(strV)
+        frm.Show()
+        Pump()
+        CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+        Dim li As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().Single(Function(x) x.SubItems(2).Text = strV)
+        frm.Close()
+        Assert.Equal("充值 500/50/550", li.SubItems(6).Text & " " & String.Join("/", {8, 9, 14}.Select(Function(i) Num(li, i))))
+    End Sub
+
+    <Fact>
+    Public Sub WXMallReport_ShowsAPaidBillByItemTypeBillAndPayment()
+        ProgramSession.Start()
+        Dim strBill As String = G4No("G4W")
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        ' A paid mall bill (state 1) with its item and payment, as the WeChat mall writes them.
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Inform(Bill_No,Sub_No,BillState,ItemCount,ItemValue,DListNo,TradeTime,PayForTime,PayForType,ReceiveMan) VALUES('" & strBill & "','S1',1,3,66,0,'" & strT & "','" & strT & "','微信支付','李')", False))
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Item(Item_No,Item_Name,wxitemtype,Item_Unite,Item_Price,Item_Count,Bill_No) VALUES('W01','月饼','食品','盒',22,3,'" & strBill & "')", False))
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_PayFor(PayForType,PayForVal,Bill_No,TradeTime) VALUES('微信支付',66,'" & strBill & "','" & strT & "')", False))
+        Dim frm As frmWXReportItemTJ = CType(OpenFromMenu(GetType(frmWXReportItemTJ)), frmWXReportItemTJ)
+        Pump(Function() Not frm.TimerRF.Enabled)
+        frm.DateTime1.Value = Today
+        frm.DateTime2.Value = Today.AddHours(23.9999)
+        frm.CheckBox2.Checked = True
+        frm.TextBox1.Text = strBill
+        Dim lstSeen As New List(Of String)
+        For Each p As KeyValuePair(Of Integer, ListView) In {New KeyValuePair(Of Integer, ListView)(0, frm.ListView5), New KeyValuePair(Of Integer, ListView)(1, frm.ListView1), New KeyValuePair(Of Integer, ListView)(5, frm.ListView6)}
+            frm.TabControl1.SelectedTabIndex = p.Key
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            lstSeen.Add(String.Join(",", p.Value.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text.Trim())))))
+        Next
+        frm.Close()
+        Assert.StartsWith(strBill & "|", lstSeen(0))
+        Assert.Contains("|S1|3|66|已支付|", lstSeen(0))
+        Assert.Equal("食品|3|66,合计: 1 条|3|66", lstSeen(1))
+        ' by payment: as billed, then as paid (the second section's heading carries no sum)
+        Assert.Equal("微信支付|66,合计:|66,|,∑按实际付款时间统计|0,付款方式|付款金额,微信支付|66,合计:|66", lstSeen(2))
+    End Sub
+
+    <Theory(Skip:="the window does not open under Mono: its Chart (System.Windows.Forms.DataVisualization) throws NotImplementedException in BeginInit, a known limit in README")>
+    <InlineData(GetType(frmReportSalerJobTJ))>
+    <InlineData(GetType(frmReportCustomTypeTJ))>
+    Public Sub ChartReports_Open(ByVal p_type As Type)
+        Assert.NotNull(OpenFromMenu(p_type))
+    End Sub
+End Class
