@@ -318,4 +318,109 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+    ' ---- g6
+    ' One stay of g6's own, as the front desk leaves it: a room type, building and rooms entered
+    ' through the setup forms, a walk-in through frmCheckInEdit (which logs its price), a move to the
+    ' next room through frmRoomChange, and the night rows of the day before the hotel date saved by
+    ' frmNightCheckReReport for a guest who came in on that day. {type, first room, room now, guest, order, day}
+    Private Shared m_strG6Stay As String()
+
+    Private Shared Function G6Stay() As String()
+        If m_strG6Stay IsNot Nothing Then Return m_strG6Stay
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "六" & strTag
+        Dim strPrefix As String = "G" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 188)
+        PartFTests.AddBuilding("六楼" & strTag)
+        PartFTests.AddRooms("六楼" & strTag, strType, strPrefix, 1, 1, 2)
+        Dim strGuest As String = "六客" & strTag
+        Assert.True(WalkIn(strPrefix & "101", strGuest), String.Join(" | ", ProgramSession.Messages))
+        Dim t As DataTable = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strPrefix & "101' AND Room_BillState=2")
+        Dim strLine As String = CStr(t.Rows(0)("ListNo"))
+        Dim dlg As New frmRoomChange
+        dlg.m_strOrderNo = CStr(t.Rows(0)("Order_No"))
+        dlg.m_strBListNo = strLine
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = strPrefix & "102"
+        CallMember(dlg, "TextBox1_KeyDown", dlg.TextBox1, New KeyEventArgs(Keys.Enter))
+        CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+        ProgramSession.Pump()
+        dlg.Close()
+        dlg.Dispose()
+        Assert.Equal(strPrefix & "102", CStr(Sql("SELECT Room_No FROM TR_Order_Room_List WHERE ListNo=" & strLine).Rows(0)(0)))
+        ' The guest came in yesterday, and the night audit closes that day (as Part F's audit test has it).
+        Dim datDay As Date = Now.Date.AddDays(-1)
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE ListNo=" & strLine, False))
+        Assert.True(RunCommSql("EXECUTE TR_ReSetHotelDate '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & datDay.ToString("yyyy-MM-dd") & "'", True, False, False))
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim audit As Form = ProgramSession.OpenFromMenu(GetType(frmNightCheck))
+        Try
+            CallMember(audit, "ButtonA1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+            audit.Close()
+        End Try
+        m_strG6Stay = {strType, strPrefix & "101", strPrefix & "102", strGuest, CStr(t.Rows(0)("Order_No")), datDay.ToString("yyyy-MM-dd")}
+        Return m_strG6Stay
+    End Function
+
+    ''' <summary>The cells of the first row that has a cell p_strCell.</summary>
+    Private Shared Function RowWith(ByVal p_lv As ListView, ByVal p_strCell As String) As String()
+        For Each lvi As ListViewItem In p_lv.Items
+            Dim cells As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.Trim()).ToArray()
+            If cells.Contains(p_strCell) Then Return cells
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A control of the form (the Designer declares them Friend).</summary>
+    Private Shared Function Ctl(ByVal p_frm As Object, ByVal p_name As String) As Object
+        Return p_frm.GetType().GetProperty(p_name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(p_frm)
+    End Function
+
+    Private Shared Function Dump(ByVal p_lv As ListView) As String
+        Return String.Join(" / ", p_lv.Items.Cast(Of ListViewItem).Take(6).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))) & " | " & String.Join(" | ", ProgramSession.Messages)
+    End Function
+
+    ' The stay reports: each opened from the menu over the days of the stay; the row of the stay
+    ' (its first room, its room now, or its room type) shows the figure in the column named.
+    <Theory>
+    <InlineData("frmReportRoomNowSitedList", 2, "房价", "188")>
+    <InlineData("frmReportRoomSitedList", 2, "消费金额", "188")>
+    <InlineData("frmReportNightSitedList", 2, "累计消费", "188")>
+    <InlineData("frmReportRoomChangeList", 1, "新房价", "188")>
+    <InlineData("frmReportRoomPriceList", 1, "新房价", "188")>
+    <InlineData("frmReportSiteRoomList", 2, "房费收入", "188")>
+    <InlineData("frmReportSiteRoomListB", 2, "收入合计", "188")>
+    <InlineData("frmReportSiteRoomTJ", 2, "房费收入", "188")>
+    <InlineData("frmReportSiteRoomSum", 0, "散客次数", "1")>
+    Public Sub StayReports_ShowTheStayWithItsFigure(ByVal p_strForm As String, ByVal p_intKey As Integer, ByVal p_strColumn As String, ByVal p_strFigure As String)
+        Dim stay As String() = G6Stay()
+        ProgramSession.Messages.Clear()
+        Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            If CType(frm, Form).Controls.Find("DateTime2", True).Length > 0 Then
+                Ctl(frm, "DateTime1").Value = CDate(stay(5))
+                If p_strForm <> "frmReportNightSitedList" Then Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            End If
+            ' The walk-in's price is logged unchanged: the price report's "changed only" box is cleared.
+            If p_strForm = "frmReportRoomPriceList" Then Ctl(frm, "CheckBox1").Checked = False
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim strKey As String = stay(p_intKey)
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim row As String() = RowWith(lv, strKey)
+            Assert.True(row IsNot Nothing, p_strForm & ": no row " & strKey & ": " & Dump(lv))
+            Assert.Equal(p_strFigure, row(Array.IndexOf(Headers(lv), p_strColumn)))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
