@@ -423,4 +423,138 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+
+    ' An outlet's bill of yesterday, as the outlet's own system writes it: p_intPersons guests, p_dblValue paid in cash.
+    Private Shared Sub WriteOutletBill(ByVal p_strOutlet As String, ByVal p_strBill As String, ByVal p_strRuns As String, ByVal p_intPersons As Integer, ByVal p_dblValue As Double)
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+        Dim strCols As String = If(p_strOutlet = "Sn", "Consum_Sum", "Consum_ZKQ,Consum_Ser")
+        Dim strVals As String = If(p_strOutlet = "Sn", p_dblValue.ToString(), p_dblValue.ToString() & ",0")
+        Assert.True(RunCommSql("INSERT INTO GXIFM_" & p_strOutlet & "_Bill (Bill_No,ReckonTime,Chain_No,Table_No,ReckonMan,Runs_Name,Man_Count," & strCols & ",AllBillRate,PayFor_Sum) VALUES ('" &
+            p_strBill & "','" & strDay & "','" & strChain & "','T1','admin','" & p_strRuns & "'," & p_intPersons & "," & strVals & ",0," & p_dblValue & ")", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_" & p_strOutlet & "_Reckon (PayForType,PayForVal,Bill_No) VALUES ('现金'," & p_dblValue & ",'" & p_strBill & "')", False))
+    End Sub
+
+    ' The POS and sauna reports: the takings page lists the bill with what was paid; the business
+    ' page counts the bill, its guests and takings under its kind of business.
+    <Theory>
+    <InlineData("frmGPCommPosReport", "CommPos")>
+    <InlineData("frmGPSnReport", "Sn")>
+    Public Sub OutletReports_ShowTheOutletsBills(ByVal p_strForm As String, ByVal p_strOutlet As String)
+        ProgramSession.Start()
+        Dim strTag As String = p_strOutlet & Now.ToString("HHmmssfff")
+        WriteOutletBill(p_strOutlet, strTag, "类" & strTag, 3, 86.5)
+        ProgramSession.Messages.Clear()
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lv1 As ListView = Ctl(frm, "ListView1")
+            Dim row As String() = Cells(lv1, strTag)
+            Assert.True(row IsNot Nothing, Dump(lv1))
+            Assert.Equal("86.5", row(Array.IndexOf(Headers(lv1), "现金")))
+            Ctl(frm, "SuperTabControl1").SelectedTabIndex = 3
+            ProgramSession.Pump()
+            Dim lv4 As ListView = Ctl(frm, "ListView4")
+            Dim intCol As Integer = Array.IndexOf(Headers(lv4), "类" & strTag)
+            Assert.True(intCol > 0, String.Join("#", Headers(lv4)))
+            Assert.Equal("1", Cells(lv4, "单据数量")(intCol))
+            Assert.Equal("3", Cells(lv4, "总 人 数")(intCol))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DepartReport_ShowsTheCashiersTakingsByPayType()
+        ProgramSession.Start()
+        ' A settled bill of a department's till, as that till writes it, taken yesterday by a cashier of its own.
+        Dim strBill As String = "P" & Now.ToString("HHmmssfff")
+        Dim strMan As String = "收" & strBill
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''")
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_Inform (Bill_No,BillState,ReckonTime,TradeTime,ReckonMan,Chain_No,DListNo,ItemValue,ShouldValue,FactValue,AllBillRate) VALUES ('" &
+            strBill & "',2,'" & strDay & "','" & strDay & "','" & strMan & "','" & strChain & "',0,70,70,70,0)", False))
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_PayFor (PayForType,PayForVal,Bill_No) VALUES ('现金',50,'" & strBill & "')", False))
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_PayFor (PayForType,PayForVal,Bill_No) VALUES ('挂账',20,'" & strBill & "')", False))
+        ProgramSession.Messages.Clear()
+        Dim frm As frmGPDepartReport = OpenReport(Of frmGPDepartReport)()
+        Try
+            frm.ComboBox1.Text = strMan
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lines As String() = frm.ListView1.Items.Cast(Of ListViewItem).Take(4).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.Trim()))).ToArray()
+            Assert.True(lines.Length = 4, Dump(frm.ListView1))
+            Assert.Equal({strMan & ",挂账,20", ",现金,50", "小计:,,70"}, lines.Take(3).ToArray())
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StayReport_SortsOnAColumnClick()
+        Dim stay As String() = G6Stay()
+        Dim frm As frmReportSiteRoomTJ = OpenReport(Of frmReportSiteRoomTJ)()
+        Try
+            frm.DateTime1.Value = CDate(stay(5))
+            frm.DateTime2.Value = Now.Date.AddDays(1)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Dim rooms As Func(Of String()) = Function() frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+            Assert.True(Array.IndexOf(rooms(), stay(2)) < Array.IndexOf(rooms(), stay(1)), "the room used comes first")
+            ' A click on the room number column sorts by it, from the highest; a second click turns the order round.
+            CallMember(frm, "ListView1_ColumnClick", frm.ListView1, New ColumnClickEventArgs(1))
+            Assert.Equal(rooms().OrderByDescending(Function(s) s, StringComparer.CurrentCulture).ToArray(), rooms())
+            CallMember(frm, "ListView1_ColumnClick", frm.ListView1, New ColumnClickEventArgs(1))
+            Assert.Equal(rooms().OrderBy(Function(s) s, StringComparer.CurrentCulture).ToArray(), rooms())
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StayReport_PrintsItsListThroughThePrintSetup()
+        Dim stay As String() = G6Stay()
+        Dim frm As frmReportRoomChangeList = OpenReport(Of frmReportRoomChangeList)()
+        Try
+            frm.TextBox1.Text = stay(4)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.Equal(1, frm.ListView1.Items.Count)
+            ProgramSession.Messages.Clear()
+            Dim dlg As frmListViewPrintSet = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     dlg = Application.OpenForms.OfType(Of frmListViewPrintSet)().FirstOrDefault()
+                                     If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
+                                     tmr.Stop()
+                                     Assert.Same(frm.ListView1, dlg.m_objListView)
+                                     dlg.ButtonX1.PerformClick()
+                                 End Sub
+            tmr.Start()
+            CallMember(frm, "Button2_Click", frm.Button2, EventArgs.Empty)
+            tmr.Dispose()
+            ' The print setup had the window's list with its title and query; it printed and closed.
+            Assert.NotNull(dlg)
+            Assert.Equal(frm.Text, dlg.m_strReportTitle)
+            Assert.Contains("查找:" & stay(4), dlg.m_strReportSubTitle)
+            Assert.True(dlg.IsDisposed)
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' The windows with a chart cannot be made under Mono: their Designer's Chart.BeginInit is not implemented.
+    <Theory(Skip:="frmReportHotelYearReport, frmReportRoomTypeTJ and frmReportUserJobTJ hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
+    <InlineData(GetType(frmReportHotelYearReport))>
+    <InlineData(GetType(frmReportRoomTypeTJ))>
+    <InlineData(GetType(frmReportUserJobTJ))>
+    Public Sub ChartReports_OpenFromTheMenu(ByVal p_type As Type)
+        ProgramSession.Start()
+        Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        frm.Close()
+    End Sub
 End Class
