@@ -546,6 +546,47 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' Drilling down from the row of the stay opens the stay (frmCheckInEdit) or its account
+    ' (frmOrderConsume) on the stay's order and room line.
+    <Theory>
+    <InlineData("frmReportRoomNowSitedList", "ListView1_DoubleClick", 2, "frmCheckInEdit")>
+    <InlineData("frmReportRoomSitedList", "ListView1_DoubleClick", 2, "frmCheckInEdit")>
+    <InlineData("frmReportNightSitedList", "ListView1_DoubleClick", 2, "frmOrderConsume")>
+    <InlineData("frmReportRoomChangeList", "Button4_Click", 1, "frmOrderConsume")>
+    Public Sub StayReports_DrillDownToTheStay(ByVal p_strForm As String, ByVal p_strHandler As String, ByVal p_intKey As Integer, ByVal p_strDialog As String)
+        Dim stay As String() = G6Stay()
+        Dim strLine As String = CStr(Sql("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & stay(4) & "'").Rows(0)(0))
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            If frm.Controls.Find("DateTime2", True).Length > 0 Then
+                Ctl(frm, "DateTime1").Value = CDate(stay(5))
+                If p_strForm <> "frmReportNightSitedList" Then Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            End If
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim itm As ListViewItem = lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim() = stay(p_intKey)))
+            lv.SelectedItems.Clear()
+            itm.Selected = True
+            Dim strShown As String = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim dlg As Object = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = p_strDialog AndAlso f.Visible)
+                                     If dlg Is Nothing Then Exit Sub
+                                     tmr.Stop()
+                                     strShown = dlg.m_strOrderNo & "/" & dlg.m_strBListNo
+                                     dlg.Close()
+                                 End Sub
+            tmr.Start()
+            CallMember(frm, p_strHandler, lv, EventArgs.Empty)
+            tmr.Dispose()
+            Assert.Equal(stay(4) & "/" & strLine, strShown)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' The windows with a chart cannot be made under Mono: their Designer's Chart.BeginInit is not implemented.
     <Theory(Skip:="frmReportHotelYearReport, frmReportRoomTypeTJ and frmReportUserJobTJ hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
     <InlineData(GetType(frmReportHotelYearReport))>
