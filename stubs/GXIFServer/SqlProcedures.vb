@@ -268,7 +268,7 @@ Namespace GXIFServer
         Private Sub Materialise(ByVal p_name As String, ByVal p_table As DataTable, ByVal p_tr As SqliteTransaction)
             Dim cols As New List(Of String)
             For Each col As DataColumn In p_table.Columns
-                cols.Add("""" & col.ColumnName.Replace("""", """""") & """")
+                cols.Add("""" & col.ColumnName.Replace("""", """""") & """" & ColumnType(col.DataType))
             Next
             Using cmd As New SqliteCommand("DROP TABLE IF EXISTS temp." & p_name, m_conn, p_tr)
                 cmd.ExecuteNonQuery()
@@ -289,6 +289,19 @@ Namespace GXIFServer
                 End Using
             Next
         End Sub
+
+        ' The declared type of a column of a function's result, as the function's columns have one: a
+        ' column left untyped is read back as Object when its first value is NULL, and such a DataSet
+        ' cannot be written to the client.
+        Private Shared Function ColumnType(ByVal p_type As Type) As String
+            Select Case Type.GetTypeCode(p_type)
+                Case TypeCode.DateTime : Return " datetime"
+                Case TypeCode.String : Return " nvarchar"
+                Case TypeCode.Double, TypeCode.Single, TypeCode.Decimal : Return " float"
+                Case TypeCode.Int16, TypeCode.Int32, TypeCode.Int64, TypeCode.Byte, TypeCode.Boolean : Return " int"
+            End Select
+            Return ""
+        End Function
 
         ''' <summary>The procedures and functions written so far (SqlProcedures.*.vb).</summary>
         Private Sub RegisterAll()
