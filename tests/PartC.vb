@@ -419,6 +419,14 @@ Public Class PartCTests
             Assert.True(row IsNot Nothing, p_strForm & ": no row " & strKey & ": " & Dump(lv))
             Assert.Equal(p_strFigure, row(Array.IndexOf(Headers(lv), p_strColumn)))
             Assert.Empty(ProgramSession.Messages)
+            ' The stay is a day stay: where the window filters by kind of stay, hourly stays leave it out
+            ' (the room list keeps each room, without its figures).
+            If CType(frm, Form).Controls.Find("ComboBox2", True).Length > 0 AndAlso p_strForm <> "frmReportRoomPriceList" Then
+                Ctl(frm, "ComboBox2").Text = "钟点房"
+                CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+                row = RowWith(lv, strKey)
+                Assert.True(row Is Nothing OrElse row(Array.IndexOf(Headers(lv), p_strColumn)) = "", p_strForm & ": " & Dump(lv))
+            End If
         Finally
             frm.Close()
         End Try
