@@ -318,4 +318,292 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+    ' ---- g6
+    ' One stay of g6's own, as the front desk leaves it: a room type, building and rooms entered
+    ' through the setup forms, a walk-in through frmCheckInEdit (which logs its price), a move to the
+    ' next room through frmRoomChange, and the night rows of the day before the hotel date saved by
+    ' frmNightCheckReReport for a guest who came in on that day. {type, first room, room now, guest, order, day}
+    Private Shared m_strG6Stay As String()
+
+    Private Shared Function G6Stay() As String()
+        If m_strG6Stay IsNot Nothing Then Return m_strG6Stay
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "六" & strTag
+        Dim strPrefix As String = "G" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 188)
+        PartFTests.AddBuilding("六楼" & strTag)
+        PartFTests.AddRooms("六楼" & strTag, strType, strPrefix, 1, 1, 2)
+        Dim strGuest As String = "六客" & strTag
+        Assert.True(WalkIn(strPrefix & "101", strGuest), String.Join(" | ", ProgramSession.Messages))
+        Dim t As DataTable = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strPrefix & "101' AND Room_BillState=2")
+        Dim strLine As String = CStr(t.Rows(0)("ListNo"))
+        Dim dlg As New frmRoomChange
+        dlg.m_strOrderNo = CStr(t.Rows(0)("Order_No"))
+        dlg.m_strBListNo = strLine
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = strPrefix & "102"
+        CallMember(dlg, "TextBox1_KeyDown", dlg.TextBox1, New KeyEventArgs(Keys.Enter))
+        CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+        ProgramSession.Pump()
+        dlg.Close()
+        dlg.Dispose()
+        Assert.Equal(strPrefix & "102", CStr(Sql("SELECT Room_No FROM TR_Order_Room_List WHERE ListNo=" & strLine).Rows(0)(0)))
+        ' The guest came in yesterday, and the night audit closes that day (as Part F's audit test has it).
+        Dim datDay As Date = Now.Date.AddDays(-1)
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE ListNo=" & strLine, False))
+        Assert.True(RunCommSql("EXECUTE TR_ReSetHotelDate '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & datDay.ToString("yyyy-MM-dd") & "'", True, False, False))
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim audit As Form = ProgramSession.OpenFromMenu(GetType(frmNightCheck))
+        Try
+            CallMember(audit, "ButtonA1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+            audit.Close()
+        End Try
+        m_strG6Stay = {strType, strPrefix & "101", strPrefix & "102", strGuest, CStr(t.Rows(0)("Order_No")), datDay.ToString("yyyy-MM-dd")}
+        Return m_strG6Stay
+    End Function
+
+    ''' <summary>The cells of the first row that has a cell p_strCell.</summary>
+    Private Shared Function RowWith(ByVal p_lv As ListView, ByVal p_strCell As String) As String()
+        For Each lvi As ListViewItem In p_lv.Items
+            Dim cells As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.Trim()).ToArray()
+            If cells.Contains(p_strCell) Then Return cells
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A control of the form (the Designer declares them Friend).</summary>
+    Private Shared Function Ctl(ByVal p_frm As Object, ByVal p_name As String) As Object
+        Return p_frm.GetType().GetProperty(p_name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(p_frm)
+    End Function
+
+    Private Shared Function Dump(ByVal p_lv As ListView) As String
+        Return String.Join(" / ", p_lv.Items.Cast(Of ListViewItem).Take(6).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))) & " | " & String.Join(" | ", ProgramSession.Messages)
+    End Function
+
+    ' The stay reports: each opened from the menu over the days of the stay; the row of the stay
+    ' (its first room, its room now, or its room type) shows the figure in the column named.
+    <Theory>
+    <InlineData("frmReportRoomNowSitedList", 2, "房价", "188")>
+    <InlineData("frmReportRoomSitedList", 2, "消费金额", "188")>
+    <InlineData("frmReportNightSitedList", 2, "累计消费", "188")>
+    <InlineData("frmReportRoomChangeList", 1, "新房价", "188")>
+    <InlineData("frmReportRoomPriceList", 1, "新房价", "188")>
+    <InlineData("frmReportSiteRoomList", 2, "房费收入", "188")>
+    <InlineData("frmReportSiteRoomListB", 2, "收入合计", "188")>
+    <InlineData("frmReportSiteRoomTJ", 2, "房费收入", "188")>
+    <InlineData("frmReportSiteRoomSum", 0, "散客次数", "1")>
+    Public Sub StayReports_ShowTheStayWithItsFigure(ByVal p_strForm As String, ByVal p_intKey As Integer, ByVal p_strColumn As String, ByVal p_strFigure As String)
+        Dim stay As String() = G6Stay()
+        ProgramSession.Messages.Clear()
+        Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            If CType(frm, Form).Controls.Find("DateTime2", True).Length > 0 Then
+                Ctl(frm, "DateTime1").Value = CDate(stay(5))
+                If p_strForm <> "frmReportNightSitedList" Then Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            End If
+            ' The walk-in's price is logged unchanged: the price report's "changed only" box is cleared.
+            If p_strForm = "frmReportRoomPriceList" Then Ctl(frm, "CheckBox1").Checked = False
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim strKey As String = stay(p_intKey)
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim row As String() = RowWith(lv, strKey)
+            Assert.True(row IsNot Nothing, p_strForm & ": no row " & strKey & ": " & Dump(lv))
+            Assert.Equal(p_strFigure, row(Array.IndexOf(Headers(lv), p_strColumn)))
+            Assert.Empty(ProgramSession.Messages)
+            ' The stay is a day stay: where the window filters by kind of stay, hourly stays leave it out
+            ' (the room list keeps each room, without its figures).
+            If CType(frm, Form).Controls.Find("ComboBox2", True).Length > 0 AndAlso p_strForm <> "frmReportRoomPriceList" Then
+                Ctl(frm, "ComboBox2").Text = "钟点房"
+                CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+                row = RowWith(lv, strKey)
+                Assert.True(row Is Nothing OrElse row(Array.IndexOf(Headers(lv), p_strColumn)) = "", p_strForm & ": " & Dump(lv))
+            End If
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' An outlet's bill of yesterday, as the outlet's own system writes it: p_intPersons guests, p_dblValue paid in cash.
+    Private Shared Sub WriteOutletBill(ByVal p_strOutlet As String, ByVal p_strBill As String, ByVal p_strRuns As String, ByVal p_intPersons As Integer, ByVal p_dblValue As Double)
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''")
+        Dim strCols As String = If(p_strOutlet = "Sn", "Consum_Sum", "Consum_ZKQ,Consum_Ser")
+        Dim strVals As String = If(p_strOutlet = "Sn", p_dblValue.ToString(), p_dblValue.ToString() & ",0")
+        Assert.True(RunCommSql("INSERT INTO GXIFM_" & p_strOutlet & "_Bill (Bill_No,ReckonTime,Chain_No,Table_No,ReckonMan,Runs_Name,Man_Count," & strCols & ",AllBillRate,PayFor_Sum) VALUES ('" &
+            p_strBill & "','" & strDay & "','" & strChain & "','T1','admin','" & p_strRuns & "'," & p_intPersons & "," & strVals & ",0," & p_dblValue & ")", False))
+        Assert.True(RunCommSql("INSERT INTO GXIFM_" & p_strOutlet & "_Reckon (PayForType,PayForVal,Bill_No) VALUES ('现金'," & p_dblValue & ",'" & p_strBill & "')", False))
+    End Sub
+
+    ' The POS and sauna reports: the takings page lists the bill with what was paid; the business
+    ' page counts the bill, its guests and takings under its kind of business.
+    <Theory>
+    <InlineData("frmGPCommPosReport", "CommPos")>
+    <InlineData("frmGPSnReport", "Sn")>
+    Public Sub OutletReports_ShowTheOutletsBills(ByVal p_strForm As String, ByVal p_strOutlet As String)
+        ProgramSession.Start()
+        Dim strTag As String = p_strOutlet & Now.ToString("HHmmssfff")
+        WriteOutletBill(p_strOutlet, strTag, "类" & strTag, 3, 86.5)
+        ProgramSession.Messages.Clear()
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lv1 As ListView = Ctl(frm, "ListView1")
+            Dim row As String() = Cells(lv1, strTag)
+            Assert.True(row IsNot Nothing, Dump(lv1))
+            Assert.Equal("86.5", row(Array.IndexOf(Headers(lv1), "现金")))
+            Ctl(frm, "SuperTabControl1").SelectedTabIndex = 3
+            ProgramSession.Pump()
+            Dim lv4 As ListView = Ctl(frm, "ListView4")
+            Dim intCol As Integer = Array.IndexOf(Headers(lv4), "类" & strTag)
+            Assert.True(intCol > 0, String.Join("#", Headers(lv4)))
+            Assert.Equal("1", Cells(lv4, "单据数量")(intCol))
+            Assert.Equal("3", Cells(lv4, "总 人 数")(intCol))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DepartReport_ShowsTheCashiersTakingsByPayType()
+        ProgramSession.Start()
+        ' A settled bill of a department's till, as that till writes it, taken yesterday by a cashier of its own.
+        Dim strBill As String = "P" & Now.ToString("HHmmssfff")
+        Dim strMan As String = "收" & strBill
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''")
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_Inform (Bill_No,BillState,ReckonTime,TradeTime,ReckonMan,Chain_No,DListNo,ItemValue,ShouldValue,FactValue,AllBillRate) VALUES ('" &
+            strBill & "',2,'" & strDay & "','" & strDay & "','" & strMan & "','" & strChain & "',0,70,70,70,0)", False))
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_PayFor (PayForType,PayForVal,Bill_No) VALUES ('现金',50,'" & strBill & "')", False))
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_PayFor (PayForType,PayForVal,Bill_No) VALUES ('挂账',20,'" & strBill & "')", False))
+        ProgramSession.Messages.Clear()
+        Dim frm As frmGPDepartReport = OpenReport(Of frmGPDepartReport)()
+        Try
+            frm.ComboBox1.Text = strMan
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lines As String() = frm.ListView1.Items.Cast(Of ListViewItem).Take(4).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.Trim()))).ToArray()
+            Assert.True(lines.Length = 4, Dump(frm.ListView1))
+            Assert.Equal({strMan & ",挂账,20", ",现金,50", "小计:,,70"}, lines.Take(3).ToArray())
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StayReport_SortsOnAColumnClick()
+        Dim stay As String() = G6Stay()
+        Dim frm As frmReportSiteRoomTJ = OpenReport(Of frmReportSiteRoomTJ)()
+        Try
+            frm.DateTime1.Value = CDate(stay(5))
+            frm.DateTime2.Value = Now.Date.AddDays(1)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Dim rooms As Func(Of String()) = Function() frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+            Assert.True(Array.IndexOf(rooms(), stay(2)) < Array.IndexOf(rooms(), stay(1)), "the room used comes first")
+            ' A click on the room number column sorts by it, from the highest; a second click turns the order round.
+            CallMember(frm, "ListView1_ColumnClick", frm.ListView1, New ColumnClickEventArgs(1))
+            Assert.Equal(rooms().OrderByDescending(Function(s) s, StringComparer.CurrentCulture).ToArray(), rooms())
+            CallMember(frm, "ListView1_ColumnClick", frm.ListView1, New ColumnClickEventArgs(1))
+            Assert.Equal(rooms().OrderBy(Function(s) s, StringComparer.CurrentCulture).ToArray(), rooms())
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StayReport_PrintsItsListThroughThePrintSetup()
+        Dim stay As String() = G6Stay()
+        Dim frm As frmReportRoomChangeList = OpenReport(Of frmReportRoomChangeList)()
+        Try
+            frm.TextBox1.Text = stay(4)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.Equal(1, frm.ListView1.Items.Count)
+            ProgramSession.Messages.Clear()
+            Dim dlg As frmListViewPrintSet = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     dlg = Application.OpenForms.OfType(Of frmListViewPrintSet)().FirstOrDefault()
+                                     If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
+                                     tmr.Stop()
+                                     Assert.Same(frm.ListView1, dlg.m_objListView)
+                                     dlg.ButtonX1.PerformClick()
+                                 End Sub
+            tmr.Start()
+            CallMember(frm, "Button2_Click", frm.Button2, EventArgs.Empty)
+            tmr.Dispose()
+            ' The print setup had the window's list with its title and query; it printed and closed.
+            Assert.NotNull(dlg)
+            Assert.Equal(frm.Text, dlg.m_strReportTitle)
+            Assert.Contains("查找:" & stay(4), dlg.m_strReportSubTitle)
+            Assert.True(dlg.IsDisposed)
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' Drilling down from the row of the stay opens the stay (frmCheckInEdit) or its account
+    ' (frmOrderConsume) on the stay's order and room line.
+    <Theory>
+    <InlineData("frmReportRoomNowSitedList", "ListView1_DoubleClick", 2, "frmCheckInEdit")>
+    <InlineData("frmReportRoomSitedList", "ListView1_DoubleClick", 2, "frmCheckInEdit")>
+    <InlineData("frmReportNightSitedList", "ListView1_DoubleClick", 2, "frmOrderConsume")>
+    <InlineData("frmReportRoomChangeList", "Button4_Click", 1, "frmOrderConsume")>
+    Public Sub StayReports_DrillDownToTheStay(ByVal p_strForm As String, ByVal p_strHandler As String, ByVal p_intKey As Integer, ByVal p_strDialog As String)
+        Dim stay As String() = G6Stay()
+        Dim strLine As String = CStr(Sql("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & stay(4) & "'").Rows(0)(0))
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump()
+            If frm.Controls.Find("DateTime2", True).Length > 0 Then
+                Ctl(frm, "DateTime1").Value = CDate(stay(5))
+                If p_strForm <> "frmReportNightSitedList" Then Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            End If
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim itm As ListViewItem = lv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim() = stay(p_intKey)))
+            lv.SelectedItems.Clear()
+            itm.Selected = True
+            Dim strShown As String = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim dlg As Object = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = p_strDialog AndAlso f.Visible)
+                                     If dlg Is Nothing Then Exit Sub
+                                     tmr.Stop()
+                                     strShown = dlg.m_strOrderNo & "/" & dlg.m_strBListNo
+                                     dlg.Close()
+                                 End Sub
+            tmr.Start()
+            CallMember(frm, p_strHandler, lv, EventArgs.Empty)
+            tmr.Dispose()
+            Assert.Equal(stay(4) & "/" & strLine, strShown)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' The windows with a chart cannot be made under Mono: their Designer's Chart.BeginInit is not implemented.
+    <Theory(Skip:="frmReportHotelYearReport, frmReportRoomTypeTJ and frmReportUserJobTJ hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
+    <InlineData(GetType(frmReportHotelYearReport))>
+    <InlineData(GetType(frmReportRoomTypeTJ))>
+    <InlineData(GetType(frmReportUserJobTJ))>
+    Public Sub ChartReports_OpenFromTheMenu(ByVal p_type As Type)
+        ProgramSession.Start()
+        Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        frm.Close()
+    End Sub
 End Class
