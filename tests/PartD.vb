@@ -608,3 +608,135 @@ Public Class PartDTests
         frmList.Close()
     End Sub
 End Class
+
+' ---- g7
+' Part D (g7): maintenance jobs, room repairs and the room-state change log, the car-park fee
+' waiver and the parking-ticket list, the in and out stock reports, the supplier ledger, the bill
+' prints, central supply, rental items and the breakfast report.
+Partial Public Class PartDTests
+
+    Private Shared m_blnG7Rooms As Boolean
+
+    ''' <summary>Room G710k of a room type and building entered through Part F's setup forms (made once).</summary>
+    Private Shared Function G7Room(ByVal k As Integer) As String
+        If Not m_blnG7Rooms Then
+            ProgramSession.Start()
+            PartFTests.AddRoomType("G7标准间", 200)
+            PartFTests.AddBuilding("G7楼")
+            PartFTests.AddRooms("G7楼", "G7标准间", "G7", 1, 1, 4)
+            m_blnG7Rooms = True
+        End If
+        Return "G710" & k
+    End Function
+
+    ''' <summary>A code of the chain's basic list, as the back office keeps them (no setup form enters these kinds).</summary>
+    Private Shared Sub BasicItem(ByVal strType As String, ByVal strName As String)
+        ProgramSession.Start()
+        Assert.True(RunCommSql("INSERT INTO TR_Basic_Item(Chain_No,Item_Type,Item_Name) VALUES('" & Chain & "','" & strType & "','" & strName & "')", False))
+    End Sub
+
+    Private Shared Function Items(ByVal lvw As ListView) As IEnumerable(Of ListViewItem)
+        Return lvw.Items.Cast(Of ListViewItem)()
+    End Function
+
+    <Fact>
+    Public Sub MaintenanceJobIsLoggedAndEditedFromItsList()
+        BasicItem("工程维护类型", "空调")
+        Dim frm As frmMaintainList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmMaintainList)), frmMaintainList)
+        Dim strRoom As String = NewNo("W")
+        OnDialog(Of frmMaintainEdit)(Sub(d)
+                                          d.TextBox1.Text = strRoom
+                                          d.ComboBox1.Text = "空调"
+                                          d.TextBox2.Text = "空调不制冷"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        frm.TextBox2.Text = strRoom
+        frm.Button1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({"admin", strRoom, "空调", "空调不制冷"}, {itm.SubItems(1).Text, itm.SubItems(2).Text, itm.SubItems(5).Text, itm.SubItems(6).Text})
+        ' edited: without a note it is not saved, with one it is
+        itm.Selected = True
+        OnDialog(Of frmMaintainEdit)(Sub(d)
+                                          d.TextBox2.Text = ""
+                                          d.Button1.PerformClick()
+                                          d.TextBox2.Text = "已换压缩机"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        frm.Button5.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal("已换压缩机", Items(frm.ListView1).Single().SubItems(6).Text)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Maintain_List WHERE RoomNo='" & strRoom & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RoomRepairPutsTheRoomUnderRepairUntilItIsDone()
+        Dim strRoom As String = G7Room(1)
+        ' as the room-status board's menu opens it: a room and no record
+        Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmNew.TextBox2.Text = "卫生间漏水"
+        frmNew.Button2.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(frmNew.m_blnUpdateFlag)
+        Assert.Equal(6L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        Assert.Equal("G7标准间", CStr(Scalar("SELECT Room_Type FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "' AND BillState=0")))
+        Dim frm As frmRoomFaultList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmRoomFaultList)), frmRoomFaultList)
+        frm.ComboBoxX1.Text = "待处理"
+        frm.TextBoxX1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strRoom, "待处理", "空房", "卫生间漏水"}, {itm.Text, itm.SubItems(3).Text, itm.SubItems(6).Text, itm.SubItems(7).Text})
+        itm.Selected = True
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        OnDialog(Of frmRoomFaultEdit)(Sub(d) d.Button3.PerformClick())
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Empty(frm.ListView1.Items)
+        Assert.Equal(1L, CLng(Scalar("SELECT BillState FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "'")))
+        ' repaired, the room waits to be cleaned
+        Assert.Equal(5L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RoomStateLogShowsTheChangesAndReassignsACleaning()
+        Dim strRoom As String = G7Room(2)
+        Dim frmFault As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmFault.Button2.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim frmDone As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmDone.Button3.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        ' cleaned as the room-status board's menu does it
+        Dim frmOk As frmRoomSetOk = Shown(New frmRoomSetOk With {.m_strRoomNo = strRoom})
+        frmOk.ComboBox1.Text = "admin"
+        frmOk.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmReportRoomStateList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmReportRoomStateList)), frmReportRoomStateList)
+        frm.TextBoxX1.Text = strRoom
+        frm.ComboBoxX1.Text = "<所有>"
+        frm.ButtonX1.PerformClick()
+        Assert.Equal({"设置维修房", "维修完成", "清扫房间"}, Items(frm.ListView1).Where(Function(i) i.SubItems(3).Text = strRoom).Select(Function(i) CStr(Scalar("SELECT Remarks FROM TR_Room_State_List WHERE ListNo=" & CStr(i.Tag)))).ToArray())
+        frm.ComboBoxX1.Text = "所有清扫"
+        frm.ButtonX1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single(Function(i) i.SubItems(3).Text = strRoom)
+        Assert.Equal("admin", itm.SubItems(7).Text)
+        itm.Selected = True
+        OnDialog(Of frmReportRoomStateEdit)(Sub(d)
+                                                 d.ComboBox2.Text = "李保洁"
+                                                 d.CheckBoxB2.Checked = True
+                                                 d.Button1.PerformClick()
+                                             End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Dim r As DataRow = GetDateSet("SELECT User_Name,DoType FROM TR_Room_State_List WHERE ListNo=" & CStr(itm.Tag), False, False).Tables(0).Rows(0)
+        Assert.Equal("李保洁", CStr(r("User_Name")))
+        Assert.Equal(3L, CLng(r("DoType")))
+        frm.Close()
+    End Sub
+End Class
