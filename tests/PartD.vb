@@ -739,4 +739,99 @@ Partial Public Class PartDTests
         Assert.Equal(3L, CLng(r("DoType")))
         frm.Close()
     End Sub
+    <Fact>
+    Public Sub ParkingTicketListShowsTheTicketsOfTheDayAndOpensThem()
+        Dim strRoom As String = NewNo("P")
+        Dim frmNew As frmParkingEdit = Shown(New frmParkingEdit With {.m_blnNewFlag = True, .m_strBListNo = NewStay(strRoom, "郑一"), .m_strCListNo = "0"})
+        frmNew.TextBoxX6.Text = "粤B54321"
+        frmNew.Button1.PerformClick()
+        ProgramSession.Pump()
+        frmNew.Close()
+        Dim frm As frmParkingList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmParkingList)), frmParkingList)
+        frm.TextBox1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        ' the ticket and the totals row
+        Assert.Equal(2, frm.ListView1.Items.Count)
+        Dim itm As ListViewItem = frm.ListView1.Items(0)
+        Assert.Equal({strRoom, "粤B54321", "admin", "郑一"}, {itm.SubItems(2).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(12).Text})
+        Assert.Equal("合计:  1 条", frm.ListView1.Items(1).Text)
+        itm.Selected = True
+        Dim intLines As Integer = -1
+        OnDialog(Of frmParkingEdit)(Sub(d)
+                                         intLines = d.ListView1.Items.Count
+                                         d.Close()
+                                     End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1, intLines)
+        frm.Close()
+    End Sub
+
+    ''' <summary>Reads the parking card as frmParkReadCard takes a typed card number (Enter).</summary>
+    Private Shared Sub ReadParkCard(ByVal strCard As String)
+        OnDialog(Of frmParkReadCard)(Sub(d)
+                                          d.TextBox0.Text = strCard
+                                          GetType(frmParkReadCard).GetMethod("TextBox0_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d, {d.TextBox0, New KeyEventArgs(Keys.Enter)})
+                                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CarParkFeeIsWaivedForAGuestOfARoomAndThenByHand()
+        Dim strRoom As String = NewNo("C")
+        Dim strBListNo As String = NewStay(strRoom, "冯二")
+        Dim strCard As String = NewNo("K")
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Card_List(Chain_No,CardNo) VALUES('" & Chain & "','" & strCard & "')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Order_List(Chain_No,CardNo,CardType,CarNo,StartTime,BillState,BillValue,Sub_Hours) VALUES('" & Chain & "','" & strCard & "','2','粤B77777','" & Now.AddHours(-3).ToString("yyyy-MM-dd HH:mm:ss") & "',0,0,0)", False))
+        Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Car_Order_List WHERE CardNo='" & strCard & "'"))
+        Dim strCarNo As String = "", strMsgs As String = "", blnBackOpen As Boolean = False, blnHandOpen As Boolean = False
+        Dim strByRoom As String = ""
+        OnDialog(Of frmParkSubHour)(Sub(frm)
+                                         ReadParkCard(strCard)
+                                         frm.ButtonX2.PerformClick()
+                                         strCarNo = frm.LabelT3.Text
+                                         frm.CheckB2.Checked = True
+                                         OnDialog(Of frmParkRoomSelList)(Sub(d)
+                                                                              d.TextBox1.Text = strRoom
+                                                                              d.Button3.PerformClick()
+                                                                              d.ListView1.Items(0).Selected = True
+                                                                              d.Button2.PerformClick()
+                                                                          End Sub)
+                                         frm.ButtonX4.PerformClick()
+                                         ProgramSession.MessageAnswer = DialogResult.Yes
+                                         frm.ButtonX3.PerformClick()
+                                         strByRoom = String.Join("|", GetDateSet("SELECT Sub_Hours,Sub_BListNo,Sub_RoomNo,Sub_Man FROM TR_Car_Order_List WHERE ListNo=" & strListNo, False, False).Tables(0).Rows(0).ItemArray)
+                                         ' read again: it is waived already; a full waiver by hand needs its reason
+                                         ProgramSession.Messages.Clear()
+                                         ReadParkCard(strCard)
+                                         frm.ButtonX2.PerformClick()
+                                         frm.CheckB9.Checked = True
+                                         OnDialog(Of frmParkSubByHand)(Sub(d)
+                                                                            d.ButtonX2.PerformClick()
+                                                                            blnHandOpen = d.Visible
+                                                                            d.TextBoxX1.Text = "经理签免"
+                                                                            d.ButtonX2.PerformClick()
+                                                                        End Sub)
+                                         frm.ButtonX5.PerformClick()
+                                         strMsgs = String.Join(" | ", ProgramSession.Messages)
+                                         ' no card reader here: the exit cannot be undone unread
+                                         OnDialog(Of frmParkOutReBack)(Sub(d)
+                                                                            d.ButtonX2.PerformClick()
+                                                                            blnBackOpen = d.Visible
+                                                                            d.Close()
+                                                                        End Sub)
+                                         frm.ButtonX6.PerformClick()
+                                         ProgramSession.MessageAnswer = DialogResult.OK
+                                         frm.Close()
+                                     End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmParkSubHour), True)
+        Assert.Equal("粤B77777", strCarNo)
+        Assert.Equal("2|" & strBListNo & "|" & strRoom & "|冯二", strByRoom)
+        Assert.Contains("已经减免 2 小时", strMsgs)
+        Assert.True(blnHandOpen)
+        Assert.True(blnBackOpen)
+        Dim r As DataRow = GetDateSet("SELECT Sub_Hours,Sub_BListNo,Sub_RoomNo,Sub_Man,Sub_User,Remarks,BillState FROM TR_Car_Order_List WHERE ListNo=" & strListNo, False, False).Tables(0).Rows(0)
+        ' the hand waiver replaces the room's: full, no room
+        Assert.Equal({"999", "0", "临时", "", "admin", "经理签免", "0"}, r.ItemArray.Select(Function(o) o.ToString()).ToArray())
+    End Sub
 End Class
