@@ -834,4 +834,96 @@ Partial Public Class PartDTests
         ' the hand waiver replaces the room's: full, no room
         Assert.Equal({"999", "0", "临时", "", "admin", "经理签免", "0"}, r.ItemArray.Select(Function(o) o.ToString()).ToArray())
     End Sub
+
+    ''' <summary>A goods-in bill of one line (approved or not), from a supplier, at a given time.</summary>
+    Private Shared Function InBill(ByVal strStock As String, ByVal strItem As String, ByVal fltCount As Double, ByVal fltPrice As Double, ByVal intCheck As Integer, ByVal strComp As String, ByVal datTime As Date) As String
+        Dim strBill As String = GetNewStockBillNo(0)
+        Dim strTime As String = datTime.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Stock_Bill(Bill_No,Chain_No,TradeType,CheckFlag,TradeTime,BillDate,StockName,InCompNo,InCompName,ItemCount,ItemValue) VALUES('" & strBill & "','" & Chain & "',0," & intCheck & ",'" & strTime & "','" & strTime & "','" & strStock & "','" & strComp & "','" & strComp & "公司'," & fltCount & "," & fltCount * fltPrice & ")", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Stock_Bill_Item(Bill_No,Item_No,Item_Name,Item_Type,Item_Unite,Item_Price,Item_CountIn,Item_ValueIn,Item_CountOut,Item_ValueOut) VALUES('" & strBill & "','" & strItem & "','毛巾','布草','条'," & fltPrice & "," & fltCount & "," & fltCount * fltPrice & ",0,0)", False))
+        Return strBill
+    End Function
+
+    ''' <summary>The totals row of a report tab: refreshed by the query button with the tab selected; two figures from column k.</summary>
+    Private Shared Function TabTotals(ByVal tab As DevComponents.DotNetBar.SuperTabControl, ByVal btn As Button, ByVal lvw As ListView, ByVal intTab As Integer, ByVal k As Integer) As String
+        tab.SelectedTabIndex = intTab
+        btn.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = lvw.Items(lvw.Items.Count - 1)
+        Assert.Equal("合计:", itm.Text)
+        Return itm.SubItems(k).Text & "/" & itm.SubItems(k + 1).Text
+    End Function
+
+    <Fact>
+    Public Sub GoodsInReportTotalsTheBillsByItemAndSupplier()
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I"), strComp As String = NewNo("S")
+        InBill(strStock, strItem, 10, 2, 1, strComp, Now)
+        InBill(strStock, strItem, 5, 3, 0, strComp, Now)
+        Dim frm As frmStockRepInTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepInTJ)), frmStockRepInTJ)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.ComboBox1.Text = strStock
+        ' the bills, approved or not; the items and the suppliers: approved only
+        Assert.Equal("15.00/35.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView1, 0, 8))
+        Assert.Equal("10.00/20.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView3, 2, 5))
+        Assert.Equal("10.00/20.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView4, 3, 3))
+        Assert.Equal(strComp, frm.ListView4.Items(0).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutReportTotalsTheBillsByItemAndDepartment()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 10, 2)
+        Dim frmOut As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmOut.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frmOut.Close()
+        Dim frm As frmStockRepOutTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepOutTJ)), frmStockRepOutTJ)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.ComboBox1.Text = strStock
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView1, 0, 8))
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView3, 2, 5))
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView4, 3, 2))
+        Assert.Equal("客房部", frm.ListView4.Items(0).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockOnHandSplitsOpeningAndPeriodAtTheDayBoundaryAndOpensTheItemLedger()
+        ' the period's dates are written with two spaces before the time: a bill late on the last day still counts
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I")
+        InBill(strStock, strItem, 3, 2, 1, "", Now.Date.AddMinutes(-1))
+        InBill(strStock, strItem, 10, 2, 1, "", Now.Date.AddHours(23.5))
+        Dim frm As frmStockRepSumAll = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepSumAll)), frmStockRepSumAll)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.9999)
+        frm.TextBox1.Text = strItem
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single(Function(i) i.Text = strItem)
+        ' opening, in, out
+        Assert.Equal({"3", "6", "10", "20", "0", "0"}, Enumerable.Range(5, 6).Select(Function(k) itm.SubItems(k).Text).ToArray())
+        itm.Selected = True
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        Dim frmLedger As frmStockRepItemDubt = Application.OpenForms.OfType(Of frmStockRepItemDubt)().Single()
+        frmLedger.DateTime1.Value = Now.Date.AddDays(-1)
+        frmLedger.DateTime2.Value = Now.Date
+        frmLedger.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim itmSum As ListViewItem = frmLedger.ListView1.Items(frmLedger.ListView1.Items.Count - 1)
+        Assert.Equal({"13.00", "26.00", "0.00", "0.00"}, Enumerable.Range(7, 4).Select(Function(k) itmSum.SubItems(k).Text).ToArray())
+        frmLedger.Close()
+        frm.Close()
+    End Sub
 End Class
