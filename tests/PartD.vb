@@ -926,4 +926,47 @@ Partial Public Class PartDTests
         frmLedger.Close()
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub SupplierIsAddedOnceAndItsLedgerShowsItsApprovedBills()
+        Dim frm As frmStockCompany = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockCompany)), frmStockCompany)
+        Dim strComp As String = NewNo("S")
+        For Each strName As String In {"华南布草", "另一家"}
+            Dim strN As String = strName
+            OnDialog(Of frmStockCompanyEdit)(Sub(d)
+                                                  d.TextBox1.Text = strComp
+                                                  d.TextBox2.Text = strN
+                                                  d.TextBox4.Text = "陈经理"
+                                                  d.Button1.PerformClick()
+                                                  If d.Visible Then d.Close()
+                                              End Sub)
+            ProgramSession.Messages.Clear()
+            frm.Button1.PerformClick()
+            ProgramSession.Pump()
+        Next
+        ' a second supplier of the same number is refused
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("已经存在公司编号 " & strComp))
+        Assert.Equal("华南布草", CStr(Scalar("SELECT Comp_Name FROM TR_Stock_Company WHERE Comp_No='" & strComp & "'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Company WHERE Comp_No='" & strComp & "'")))
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I")
+        InBill(strStock, strItem, 6, 5, 1, strComp, Now)
+        InBill(strStock, strItem, 4, 5, 1, strComp, Now)
+        InBill(strStock, strItem, 9, 5, 0, strComp, Now)
+        frm.TextBox1.Text = strComp
+        frm.Button6.PerformClick()
+        ProgramSession.Pump()
+        Items(frm.ListView1).Single(Function(i) i.Text = strComp).Selected = True
+        frm.Button7.PerformClick()
+        ProgramSession.Pump()
+        Dim frmLedger As frmStockCompanyDubt = Application.OpenForms.OfType(Of frmStockCompanyDubt)().Single()
+        frmLedger.DateTime1.Value = Now.Date
+        frmLedger.DateTime2.Value = Now.Date.AddHours(23.99)
+        Assert.Equal("2 条/ ", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView1, 0, 1))
+        Assert.Equal("10.00/50.00", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView1, 0, 8))
+        Assert.Equal("10.00/50.00", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView3, 2, 1))
+        frmLedger.Close()
+        frm.Close()
+    End Sub
 End Class
