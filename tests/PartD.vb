@@ -5,6 +5,7 @@
 ' sets, driven through its buttons, and checked in the data it wrote.
 
 Imports System.Linq
+Imports System.Collections.Generic
 
 Public Class PartDTests
 
@@ -968,5 +969,54 @@ Partial Public Class PartDTests
         Assert.Equal("10.00/50.00", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView3, 2, 1))
         frmLedger.Close()
         frm.Close()
+    End Sub
+
+    ''' <summary>What the print window's report stand-in shows: its parameters (name=value) and its rows' column k.</summary>
+    Private Shared Function ReportShown(ByVal viewer As Control, ByVal strColumn As String) As String
+        Dim grids As List(Of DataGridView) = viewer.Controls.OfType(Of DataGridView)().ToList()
+        Dim strParams As String = String.Join(",", grids.First(Function(g) Not g.ColumnHeadersVisible).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & "=" & CStr(r.Cells(1).Value)))
+        Return strParams & ";" & String.Join(",", grids.First(Function(g) g.ColumnHeadersVisible).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(strColumn).Value)))
+    End Function
+
+    <Fact>
+    Public Sub BillPrintsShowTheBillsHeaderLinesAndTotals()
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        BasicItem("仓库领用部门", "客房部")
+        Dim strItem As String = NewNo("I"), strComp As String = NewNo("S")
+        Dim strIn As String = InBill(strStock, strItem, 10, 2, 1, strComp, Now)
+        Dim frmNew As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        Dim strOut As String = frmNew.m_strBillNo
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmNew.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frmNew.Close()
+        Dim strInShown As String = "", strOutShown As String = ""
+        OnDialog(Of frmStockOrderInPrint)(Sub(d)
+                                               strInShown = ReportShown(d.CrystalReportViewer1, "Item_CountIn")
+                                               d.Close()
+                                           End Sub)
+        Dim frmIn As frmStockBillEditIn = Shown(New frmStockBillEditIn With {.m_blnNewFlag = False, .m_strBillNo = strIn, .m_blnReadOnly = True})
+        frmIn.Button4.PerformClick()
+        ProgramSession.Pump()
+        frmIn.Close()
+        OnDialog(Of frmStockOrderOutPrint)(Sub(d)
+                                                strOutShown = ReportShown(d.CrystalReportViewer1, "Item_CountOut")
+                                                d.Close()
+                                            End Sub)
+        Dim frmOut As frmStockBillEditOut = Shown(New frmStockBillEditOut With {.m_blnNewFlag = False, .m_strBillNo = strOut, .m_blnReadOnly = True})
+        frmOut.Button4.PerformClick()
+        ProgramSession.Pump()
+        frmOut.Close()
+        For Each s As String In {"strBillNo=" & strIn, "strStockName=" & strStock, "strCompany=" & strComp & "|" & strComp & "公司", "fltSumCount=10", "fltSumValue=20"}
+            Assert.Contains(s & ",", strInShown)
+        Next
+        Assert.EndsWith(";10", strInShown)
+        For Each s As String In {"strBillNo=" & strOut, "strStockName=" & strStock, "strDepartName=客房部", "strReciveMan=张三", "fltSumCount=4", "fltSumValue=8"}
+            Assert.True(strOutShown.Contains(s & ","), strOutShown)
+        Next
+        Assert.EndsWith(";4", strOutShown)
     End Sub
 End Class
