@@ -1019,4 +1019,104 @@ Partial Public Class PartDTests
         Next
         Assert.EndsWith(";4", strOutShown)
     End Sub
+
+    ''' <summary>A central-supply item of a new type of its own, entered through frmCGSItemList's type and item dialogs.</summary>
+    Private Shared Function AddSupplyItem(ByVal strNo As String, ByVal strName As String, ByVal fltPrice As Double) As frmCGSItemList
+        Dim frm As frmCGSItemList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmCGSItemList)), frmCGSItemList)
+        OnDialog(Of frmCGSItemType)(Sub(d)
+                                         d.TextBox1.Text = strNo & "类"
+                                         d.TextBox2.Text = "客房用品"
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Items(frm.ListView2).Single(Function(i) i.Text = strNo & "类").Selected = True
+        ProgramSession.Pump()
+        OnDialog(Of frmCGSItemEdit)(Sub(d)
+                                         d.CheckBox4.Checked = False
+                                         d.TextBoxX1.Text = strNo
+                                         d.TextBoxX2.Text = strName
+                                         d.ComboBoxEx2.Text = "条"
+                                         d.TextBoxX6.Text = fltPrice.ToString
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub SupplyItemIsAddedUnderItsTypeAndNotTwice()
+        Dim strNo As String = NewNo("G")
+        Dim frm As frmCGSItemList = AddSupplyItem(strNo, "浴巾" & strNo, 12.5)
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strNo, "浴巾" & strNo, "条", "12.5"}, Enumerable.Range(0, 4).Select(Function(k) itm.SubItems(k).Text).ToArray())
+        ProgramSession.Messages.Clear()
+        OnDialog(Of frmCGSItemEdit)(Sub(d)
+                                         d.CheckBox4.Checked = False
+                                         d.TextBoxX1.Text = strNo
+                                         d.TextBoxX2.Text = "另一种"
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("已经存在项目编号为:" & strNo))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM CGS_Item_List WHERE ItemNo='" & strNo & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SupplyRequestIsFilledEditedSubmittedAndReported()
+        Dim strNo As String = NewNo("G")
+        AddSupplyItem(strNo, "枕套" & strNo, 3).Close()
+        Dim strRuns As String = NewNo("班")
+        BasicItem("配送营业班次", strRuns)
+        Dim frmList As frmGMSOrderInform = DirectCast(ProgramSession.OpenFromMenu(GetType(frmGMSOrderInform)), frmGMSOrderInform)
+        Dim intLines As Integer = -1
+        Dim strBill As String = ""
+        OnDialog(Of frmGMSOrderEdit)(Sub(d)
+                                          d.ComboBox2.Text = strRuns
+                                          d.TextBox7.Text = "周末补货"
+                                          d.MButton1.PerformClick()
+                                          strBill = d.m_strBillNo
+                                          OnDialog(Of frmGMSItemSelList)(Sub(s)
+                                                                              s.TextBox1.Text = strNo
+                                                                              ProgramSession.Pump()
+                                                                              s.ListView3.Items(0).Checked = True
+                                                                              s.TextBox2.Text = "6"
+                                                                              s.Button3.PerformClick()
+                                                                              If s.Visible Then s.Close()
+                                                                          End Sub)
+                                          d.Button4.PerformClick()
+                                          intLines = d.ListView1.Items.Cast(Of ListViewItem)().Count(Function(i) i.SubItems(1).Text = strNo)
+                                          d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = strNo).Selected = True
+                                          OnDialog(Of frmGMSBillItemEdit)(Sub(e)
+                                                                               e.TextBox1.Text = "8"
+                                                                               e.Button1.PerformClick()
+                                                                               If e.Visible Then e.Close()
+                                                                           End Sub)
+                                          d.Button5.PerformClick()
+                                          ProgramSession.MessageAnswer = DialogResult.Yes
+                                          d.Button1.PerformClick()
+                                          ProgramSession.MessageAnswer = DialogResult.OK
+                                          If d.Visible Then d.Close()
+                                      End Sub)
+        frmList.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1, intLines)
+        Assert.Equal(1L, CLng(Scalar("SELECT BillState FROM CGS_Bill_Inform WHERE Bill_No='" & strBill & "'")))
+        ' submitted: what is sent is what was asked for
+        Assert.Equal("8|8|3", String.Join("|", GetDateSet("SELECT CGS_Count,Send_Count,Item_Price FROM CGS_Bill_Item WHERE Bill_No='" & strBill & "'", False, False).Tables(0).Rows(0).ItemArray))
+        Dim frm As frmGMSReport = DirectCast(ProgramSession.OpenFromMenu(GetType(frmGMSReport)), frmGMSReport)
+        frm.TextBox1.Text = strNo
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).First(Function(i) i.SubItems(1).Text = strBill)
+        Assert.Equal({strNo, "8", "8", "3", "24"}, {itm.SubItems(2).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(8).Text, itm.SubItems(9).Text})
+        frm.Close()
+        frmList.Close()
+    End Sub
 End Class
