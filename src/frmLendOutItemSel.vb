@@ -18,8 +18,8 @@ Public Class frmLendOutItemSel
         m_strListNo = Trim(ListView1.SelectedItems(0).Tag)
         ' The SubItems indexes follow the order RefreshType adds columns: 1 is ItemPrice, 4 is the
         ' free mark, 5 is ItemValue. Reordering the adds in RefreshType breaks these reads.
-        m_fltItemPrice = main_ParamList.StringToLong(ListView1.SelectedItems(0).SubItems(1).Text)
-        m_fltItemValue = main_ParamList.StringToLong(ListView1.SelectedItems(0).SubItems(5).Text)
+        m_fltItemPrice = main_ParamList.StringToDouble(ListView1.SelectedItems(0).SubItems(1).Text)
+        m_fltItemValue = main_ParamList.StringToDouble(ListView1.SelectedItems(0).SubItems(5).Text)
         ' The list writes "X" when FreeFlag is null or not above zero, so any other mark counts as
         ' free.
         If Trim(ListView1.SelectedItems(0).SubItems(4).Text) = "X" Then

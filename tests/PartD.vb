@@ -1119,4 +1119,73 @@ Partial Public Class PartDTests
         frm.Close()
         frmList.Close()
     End Sub
+
+    ''' <summary>A new loan from frmLendOutList: the room picker opens by itself, then the item and the count.</summary>
+    Private Shared Sub Lend(ByVal frmList As frmLendOutList, ByVal strRoom As String, ByVal strItem As String, ByVal intCount As Integer)
+        OnDialog(Of frmOrderRoomSelList)(Sub(r)
+                                              r.TextBox1.Text = strRoom
+                                              r.Button3.PerformClick()
+                                              r.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = strRoom).Selected = True
+                                              r.Button2.PerformClick()
+                                              OnDialog(Of frmLendOutEdit)(Sub(d)
+                                                                               OnDialog(Of frmLendOutItemSel)(Sub(s)
+                                                                                                                   s.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strItem).Selected = True
+                                                                                                                   s.Button1.PerformClick()
+                                                                                                               End Sub)
+                                                                               d.ButtonX1.PerformClick()
+                                                                               d.TextBox4.Text = intCount.ToString
+                                                                               d.Button1.PerformClick()
+                                                                               If d.Visible Then d.Close()
+                                                                           End Sub)
+                                          End Sub)
+        frmList.ButtonX5.PerformClick()
+        ProgramSession.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub RentalItemIsLentToAGuestWithinItsStockAtItsPrices()
+        Dim frmItems As frmLendOutItem = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLendOutItem)), frmLendOutItem)
+        Dim strItem As String = NewNo("熨斗")
+        OnDialog(Of frmLendOutItemEdit)(Sub(d)
+                                             d.TextBoxX1.Text = strItem
+                                             d.TextBoxX2.Text = "80.5"
+                                             d.TextBoxX3.Text = "2"
+                                             d.TextBoxX6.Text = "12.5"
+                                             d.Button1.PerformClick()
+                                             If d.Visible Then d.Close()
+                                         End Sub)
+        frmItems.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(Items(frmItems.ListView1), Function(i) i.Text = strItem)
+        frmItems.Close()
+        Dim strRoom As String = NewNo("L")
+        Dim strBListNo As String = NewStay(strRoom, "褚三")
+        Dim frm As frmLendOutList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLendOutList)), frmLendOutList)
+        Lend(frm, strRoom, strItem, 2)
+        ' the loan keeps the item's damage price and fee as entered, cents and all
+        Assert.Equal("2|12.5|80.5|褚三|" & strBListNo & "|0", String.Join("|", GetDateSet("SELECT LendOutCount,ItemValue,ItemPrice,Custom_Name,BListNo,LendOutState FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'", False, False).Tables(0).Rows(0).ItemArray))
+        Assert.Equal(2L, CLng(Scalar("SELECT LendCount FROM TR_LendOut_Item WHERE ItemName='" & strItem & "'")))
+        ' all lent out: the next one is refused
+        ProgramSession.Messages.Clear()
+        Lend(frm, strRoom, strItem, 1)
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("库存数不足"))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'")))
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.TextBoxX1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strRoom, "褚三", strItem, "2"}, {itm.SubItems(3).Text, itm.SubItems(4).Text, itm.SubItems(5).Text, itm.SubItems(6).Text})
+        itm.Selected = True
+        Dim strState As String = ""
+        OnDialog(Of frmLendOutEdit)(Sub(d)
+                                         strState = d.LabelT6.Text
+                                         d.Close()
+                                     End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal("未归还", strState)
+        frm.Close()
+    End Sub
 End Class

@@ -877,7 +877,7 @@ CREATE TABLE TR_Item_Type (
 CREATE TABLE TR_LendOut_Item (
     ListNo INTEGER PRIMARY KEY,
     ItemCount int,
-    LendCount float,
+    LendCount float DEFAULT 0,
     ItemName nvarchar(100),
     Chain_No varchar(50),
     ItemSpell varchar(50),
