@@ -1188,4 +1188,35 @@ Partial Public Class PartDTests
         Assert.Equal("未归还", strState)
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub BreakfastReportCountsTheIncludedAndTheServedBreakfastsOfTheStays()
+        ProgramSession.Start()
+        Dim strRoom As String = NewNo("F")
+        Dim strOrder As String = NewNo("B")
+        Dim strFmt As String = "yyyy-MM-dd HH:mm:ss"
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag,Custom_Type) VALUES('" & strOrder & "',1,'" & Chain & "',0,'散客')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Man_Name,Room_Type,Room_BillState,Breakfast,Man_Count,Sited_TimeFlag,Sited_FreeFlag,Sited_LongFlag,SelectRoomTime,Cancel_Date) VALUES('" &
+            strOrder & "','" & strRoom & "','卫四','标准间',2,2,2,0,0,0,'" & Now.AddDays(-1).ToString(strFmt) & "','" & Now.AddDays(3).ToString(strFmt) & "')", False))
+        Dim strBListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strOrder & "'"))
+        ' two vouchers for today; one is used at the restaurant
+        For k As Integer = 1 To 2
+            Assert.True(RunCommSql("INSERT INTO TR_Room_BreakFast_List(Chain_No,Order_No,Room_No,RoomManName,Meal_Date,PrintTimes,UsedFlag,TradeTime,UserName,BListNo) VALUES('" & Chain & "','" & strOrder & "','" & strRoom & "','卫四','" & Now.ToString("yyyy-MM-dd") & "',1,0,GETDATE(),'admin'," & strBListNo & ")", False))
+        Next
+        Dim lngVoucher As Long = CLng(Scalar("SELECT MAX(ListNo) FROM TR_Room_BreakFast_List WHERE Order_No='" & strOrder & "'"))
+        Dim frmUse As frmBreakFastLock = Shown(New frmBreakFastLock)
+        Assert.Contains("成功", frmUse.UseBreakFastCode("BRF:" & lngVoucher.ToString("00000000") & "42" & strBListNo))
+        frmUse.Close()
+        Dim frm As frmBreakFastTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmBreakFastTJ)), frmBreakFastTJ)
+        frm.DateTime1.Value = Now.AddHours(-1)
+        frm.TextBox1.Text = strRoom
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        ' the stay and the totals row: breakfasts included, guests, breakfasts served
+        Assert.Equal(2, frm.ListView1.Items.Count)
+        Assert.Equal({strOrder, strRoom, "卫四"}, {frm.ListView1.Items(0).Text, frm.ListView1.Items(0).SubItems(1).Text, frm.ListView1.Items(0).SubItems(9).Text})
+        Dim itmSum As ListViewItem = frm.ListView1.Items(1)
+        Assert.Equal({"合计:", "2", "2", "1"}, {itmSum.Text, itmSum.SubItems(11).Text, itmSum.SubItems(12).Text, itmSum.SubItems(13).Text})
+        frm.Close()
+    End Sub
 End Class
