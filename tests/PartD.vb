@@ -1219,4 +1219,22 @@ Partial Public Class PartDTests
         Assert.Equal({"合计:", "2", "2", "1"}, {itmSum.Text, itmSum.SubItems(11).Text, itmSum.SubItems(12).Text, itmSum.SubItems(13).Text})
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub CancelledRepairGivesTheRoomBackItsStateBefore()
+        Dim strRoom As String = G7Room(3)
+        ' the room was locked when it was put under repair
+        Assert.True(RunCommSql("EXECUTE TR_SetRoomState '" & strRoom & "',7,2,'admin','','" & Chain & "','锁房',0,0", False))
+        Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmNew.Button2.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(6L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim frm As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Equal(2L, CLng(Scalar("SELECT BillState FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "'")))
+        Assert.Equal(7L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+    End Sub
 End Class
