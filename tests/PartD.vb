@@ -728,15 +728,17 @@ Partial Public Class PartDTests
         Dim itm As ListViewItem = Items(frm.ListView1).Single(Function(i) i.SubItems(3).Text = strRoom)
         Assert.Equal("admin", itm.SubItems(7).Text)
         itm.Selected = True
+        Dim strCleaner As String = NewNo("保洁")
+        BasicItem("清扫人员", strCleaner)
         OnDialog(Of frmReportRoomStateEdit)(Sub(d)
-                                                 d.ComboBox2.Text = "李保洁"
+                                                 d.ComboBox2.Text = strCleaner
                                                  d.CheckBoxB2.Checked = True
                                                  d.Button1.PerformClick()
                                              End Sub)
         frm.ButtonX4.PerformClick()
         ProgramSession.Pump()
         Dim r As DataRow = GetDateSet("SELECT User_Name,DoType FROM TR_Room_State_List WHERE ListNo=" & CStr(itm.Tag), False, False).Tables(0).Rows(0)
-        Assert.Equal("李保洁", CStr(r("User_Name")))
+        Assert.Equal(strCleaner, CStr(r("User_Name")))
         Assert.Equal(3L, CLng(r("DoType")))
         frm.Close()
     End Sub
