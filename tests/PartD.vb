@@ -5,6 +5,7 @@
 ' sets, driven through its buttons, and checked in the data it wrote.
 
 Imports System.Linq
+Imports System.Collections.Generic
 
 Public Class PartDTests
 
@@ -606,5 +607,636 @@ Public Class PartDTests
         ProgramSession.Pump()
         Assert.False(blnOpen)
         frmList.Close()
+    End Sub
+End Class
+
+' ---- g7
+' Part D (g7): maintenance jobs, room repairs and the room-state change log, the car-park fee
+' waiver and the parking-ticket list, the in and out stock reports, the supplier ledger, the bill
+' prints, central supply, rental items and the breakfast report.
+Partial Public Class PartDTests
+
+    Private Shared m_blnG7Rooms As Boolean
+
+    ''' <summary>Room G710k of a room type and building entered through Part F's setup forms (made once).</summary>
+    Private Shared Function G7Room(ByVal k As Integer) As String
+        If Not m_blnG7Rooms Then
+            ProgramSession.Start()
+            PartFTests.AddRoomType("G7标准间", 200)
+            PartFTests.AddBuilding("G7楼")
+            PartFTests.AddRooms("G7楼", "G7标准间", "G7", 1, 1, 4)
+            m_blnG7Rooms = True
+        End If
+        Return "G710" & k
+    End Function
+
+    ''' <summary>A code of the chain's basic list, as the back office keeps them (no setup form enters these kinds).</summary>
+    Private Shared Sub BasicItem(ByVal strType As String, ByVal strName As String)
+        ProgramSession.Start()
+        Assert.True(RunCommSql("INSERT INTO TR_Basic_Item(Chain_No,Item_Type,Item_Name) VALUES('" & Chain & "','" & strType & "','" & strName & "')", False))
+    End Sub
+
+    Private Shared Function Items(ByVal lvw As ListView) As IEnumerable(Of ListViewItem)
+        Return lvw.Items.Cast(Of ListViewItem)()
+    End Function
+
+    <Fact>
+    Public Sub MaintenanceJobIsLoggedAndEditedFromItsList()
+        BasicItem("工程维护类型", "空调")
+        Dim frm As frmMaintainList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmMaintainList)), frmMaintainList)
+        Dim strRoom As String = NewNo("W")
+        OnDialog(Of frmMaintainEdit)(Sub(d)
+                                          d.TextBox1.Text = strRoom
+                                          d.ComboBox1.Text = "空调"
+                                          d.TextBox2.Text = "空调不制冷"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        frm.TextBox2.Text = strRoom
+        frm.Button1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({"admin", strRoom, "空调", "空调不制冷"}, {itm.SubItems(1).Text, itm.SubItems(2).Text, itm.SubItems(5).Text, itm.SubItems(6).Text})
+        ' edited: without a note it is not saved, with one it is
+        itm.Selected = True
+        OnDialog(Of frmMaintainEdit)(Sub(d)
+                                          d.TextBox2.Text = ""
+                                          d.Button1.PerformClick()
+                                          d.TextBox2.Text = "已换压缩机"
+                                          d.Button1.PerformClick()
+                                      End Sub)
+        frm.Button5.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal("已换压缩机", Items(frm.ListView1).Single().SubItems(6).Text)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Maintain_List WHERE RoomNo='" & strRoom & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RoomRepairPutsTheRoomUnderRepairUntilItIsDone()
+        Dim strRoom As String = G7Room(1)
+        ' as the room-status board's menu opens it: a room and no record
+        Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmNew.TextBox2.Text = "卫生间漏水"
+        frmNew.Button2.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(frmNew.m_blnUpdateFlag)
+        Assert.Equal(6L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        Assert.Equal("G7标准间", CStr(Scalar("SELECT Room_Type FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "' AND BillState=0")))
+        Dim frm As frmRoomFaultList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmRoomFaultList)), frmRoomFaultList)
+        frm.ComboBoxX1.Text = "待处理"
+        frm.TextBoxX1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strRoom, "待处理", "空房", "卫生间漏水"}, {itm.Text, itm.SubItems(3).Text, itm.SubItems(6).Text, itm.SubItems(7).Text})
+        itm.Selected = True
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        OnDialog(Of frmRoomFaultEdit)(Sub(d) d.Button3.PerformClick())
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Empty(frm.ListView1.Items)
+        Assert.Equal(1L, CLng(Scalar("SELECT BillState FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "'")))
+        ' repaired, the room waits to be cleaned
+        Assert.Equal(5L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RoomStateLogShowsTheChangesAndReassignsACleaning()
+        Dim strRoom As String = G7Room(2)
+        Dim frmFault As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmFault.Button2.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim frmDone As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmDone.Button3.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        ' cleaned as the room-status board's menu does it
+        Dim frmOk As frmRoomSetOk = Shown(New frmRoomSetOk With {.m_strRoomNo = strRoom})
+        frmOk.ComboBox1.Text = "admin"
+        frmOk.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmReportRoomStateList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmReportRoomStateList)), frmReportRoomStateList)
+        frm.TextBoxX1.Text = strRoom
+        frm.ComboBoxX1.Text = "<所有>"
+        frm.ButtonX1.PerformClick()
+        Assert.Equal({"设置维修房", "维修完成", "清扫房间"}, Items(frm.ListView1).Where(Function(i) i.SubItems(3).Text = strRoom).Select(Function(i) CStr(Scalar("SELECT Remarks FROM TR_Room_State_List WHERE ListNo=" & CStr(i.Tag)))).ToArray())
+        frm.ComboBoxX1.Text = "所有清扫"
+        frm.ButtonX1.PerformClick()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single(Function(i) i.SubItems(3).Text = strRoom)
+        Assert.Equal("admin", itm.SubItems(7).Text)
+        itm.Selected = True
+        Dim strCleaner As String = NewNo("保洁")
+        BasicItem("清扫人员", strCleaner)
+        OnDialog(Of frmReportRoomStateEdit)(Sub(d)
+                                                 d.ComboBox2.Text = strCleaner
+                                                 d.CheckBoxB2.Checked = True
+                                                 d.Button1.PerformClick()
+                                             End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Dim r As DataRow = GetDateSet("SELECT User_Name,DoType FROM TR_Room_State_List WHERE ListNo=" & CStr(itm.Tag), False, False).Tables(0).Rows(0)
+        Assert.Equal(strCleaner, CStr(r("User_Name")))
+        Assert.Equal(3L, CLng(r("DoType")))
+        frm.Close()
+    End Sub
+    <Fact>
+    Public Sub ParkingTicketListShowsTheTicketsOfTheDayAndOpensThem()
+        Dim strRoom As String = NewNo("P")
+        Dim frmNew As frmParkingEdit = Shown(New frmParkingEdit With {.m_blnNewFlag = True, .m_strBListNo = NewStay(strRoom, "郑一"), .m_strCListNo = "0"})
+        frmNew.TextBoxX6.Text = "粤B54321"
+        frmNew.Button1.PerformClick()
+        ProgramSession.Pump()
+        frmNew.Close()
+        Dim frm As frmParkingList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmParkingList)), frmParkingList)
+        frm.TextBox1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        ' the ticket and the totals row
+        Assert.Equal(2, frm.ListView1.Items.Count)
+        Dim itm As ListViewItem = frm.ListView1.Items(0)
+        Assert.Equal({strRoom, "粤B54321", "admin", "郑一"}, {itm.SubItems(2).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(12).Text})
+        Assert.Equal("合计:  1 条", frm.ListView1.Items(1).Text)
+        itm.Selected = True
+        Dim intLines As Integer = -1
+        OnDialog(Of frmParkingEdit)(Sub(d)
+                                         intLines = d.ListView1.Items.Count
+                                         d.Close()
+                                     End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1, intLines)
+        frm.Close()
+    End Sub
+
+    ''' <summary>Reads the parking card as frmParkReadCard takes a typed card number (Enter).</summary>
+    Private Shared Sub ReadParkCard(ByVal strCard As String)
+        OnDialog(Of frmParkReadCard)(Sub(d)
+                                          d.TextBox0.Text = strCard
+                                          GetType(frmParkReadCard).GetMethod("TextBox0_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d, {d.TextBox0, New KeyEventArgs(Keys.Enter)})
+                                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CarParkFeeIsWaivedForAGuestOfARoomAndThenByHand()
+        Dim strRoom As String = NewNo("C")
+        Dim strBListNo As String = NewStay(strRoom, "冯二")
+        Dim strCard As String = NewNo("K")
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Card_List(Chain_No,CardNo) VALUES('" & Chain & "','" & strCard & "')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Order_List(Chain_No,CardNo,CardType,CarNo,StartTime,BillState,BillValue,Sub_Hours) VALUES('" & Chain & "','" & strCard & "','2','粤B77777','" & Now.AddHours(-3).ToString("yyyy-MM-dd HH:mm:ss") & "',0,0,0)", False))
+        Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Car_Order_List WHERE CardNo='" & strCard & "'"))
+        Dim strCarNo As String = "", strMsgs As String = "", blnBackOpen As Boolean = False, blnHandOpen As Boolean = False
+        Dim strByRoom As String = ""
+        OnDialog(Of frmParkSubHour)(Sub(frm)
+                                         ReadParkCard(strCard)
+                                         frm.ButtonX2.PerformClick()
+                                         strCarNo = frm.LabelT3.Text
+                                         frm.CheckB2.Checked = True
+                                         OnDialog(Of frmParkRoomSelList)(Sub(d)
+                                                                              d.TextBox1.Text = strRoom
+                                                                              d.Button3.PerformClick()
+                                                                              d.ListView1.Items(0).Selected = True
+                                                                              d.Button2.PerformClick()
+                                                                          End Sub)
+                                         frm.ButtonX4.PerformClick()
+                                         ProgramSession.MessageAnswer = DialogResult.Yes
+                                         frm.ButtonX3.PerformClick()
+                                         strByRoom = String.Join("|", GetDateSet("SELECT Sub_Hours,Sub_BListNo,Sub_RoomNo,Sub_Man FROM TR_Car_Order_List WHERE ListNo=" & strListNo, False, False).Tables(0).Rows(0).ItemArray)
+                                         ' read again: it is waived already; a full waiver by hand needs its reason
+                                         ProgramSession.Messages.Clear()
+                                         ReadParkCard(strCard)
+                                         frm.ButtonX2.PerformClick()
+                                         frm.CheckB9.Checked = True
+                                         OnDialog(Of frmParkSubByHand)(Sub(d)
+                                                                            d.ButtonX2.PerformClick()
+                                                                            blnHandOpen = d.Visible
+                                                                            d.TextBoxX1.Text = "经理签免"
+                                                                            d.ButtonX2.PerformClick()
+                                                                        End Sub)
+                                         frm.ButtonX5.PerformClick()
+                                         strMsgs = String.Join(" | ", ProgramSession.Messages)
+                                         ' no card reader here: the exit cannot be undone unread
+                                         OnDialog(Of frmParkOutReBack)(Sub(d)
+                                                                            d.ButtonX2.PerformClick()
+                                                                            blnBackOpen = d.Visible
+                                                                            d.Close()
+                                                                        End Sub)
+                                         frm.ButtonX6.PerformClick()
+                                         ProgramSession.MessageAnswer = DialogResult.OK
+                                         frm.Close()
+                                     End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmParkSubHour), True)
+        Assert.Equal("粤B77777", strCarNo)
+        Assert.Equal("2|" & strBListNo & "|" & strRoom & "|冯二", strByRoom)
+        Assert.Contains("已经减免 2 小时", strMsgs)
+        Assert.True(blnHandOpen)
+        Assert.True(blnBackOpen)
+        Dim r As DataRow = GetDateSet("SELECT Sub_Hours,Sub_BListNo,Sub_RoomNo,Sub_Man,Sub_User,Remarks,BillState FROM TR_Car_Order_List WHERE ListNo=" & strListNo, False, False).Tables(0).Rows(0)
+        ' the hand waiver replaces the room's: full, no room
+        Assert.Equal({"999", "0", "临时", "", "admin", "经理签免", "0"}, r.ItemArray.Select(Function(o) o.ToString()).ToArray())
+    End Sub
+
+    ''' <summary>A goods-in bill of one line (approved or not), from a supplier, at a given time.</summary>
+    Private Shared Function InBill(ByVal strStock As String, ByVal strItem As String, ByVal fltCount As Double, ByVal fltPrice As Double, ByVal intCheck As Integer, ByVal strComp As String, ByVal datTime As Date) As String
+        Dim strBill As String = GetNewStockBillNo(0)
+        Dim strTime As String = datTime.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Stock_Bill(Bill_No,Chain_No,TradeType,CheckFlag,TradeTime,BillDate,StockName,InCompNo,InCompName,ItemCount,ItemValue) VALUES('" & strBill & "','" & Chain & "',0," & intCheck & ",'" & strTime & "','" & strTime & "','" & strStock & "','" & strComp & "','" & strComp & "公司'," & fltCount & "," & fltCount * fltPrice & ")", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Stock_Bill_Item(Bill_No,Item_No,Item_Name,Item_Type,Item_Unite,Item_Price,Item_CountIn,Item_ValueIn,Item_CountOut,Item_ValueOut) VALUES('" & strBill & "','" & strItem & "','毛巾','布草','条'," & fltPrice & "," & fltCount & "," & fltCount * fltPrice & ",0,0)", False))
+        Return strBill
+    End Function
+
+    ''' <summary>The totals row of a report tab: refreshed by the query button with the tab selected; two figures from column k.</summary>
+    Private Shared Function TabTotals(ByVal tab As DevComponents.DotNetBar.SuperTabControl, ByVal btn As Button, ByVal lvw As ListView, ByVal intTab As Integer, ByVal k As Integer) As String
+        tab.SelectedTabIndex = intTab
+        btn.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = lvw.Items(lvw.Items.Count - 1)
+        Assert.Equal("合计:", itm.Text)
+        Return itm.SubItems(k).Text & "/" & itm.SubItems(k + 1).Text
+    End Function
+
+    <Fact>
+    Public Sub GoodsInReportTotalsTheBillsByItemAndSupplier()
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I"), strComp As String = NewNo("S")
+        InBill(strStock, strItem, 10, 2, 1, strComp, Now)
+        InBill(strStock, strItem, 5, 3, 0, strComp, Now)
+        Dim frm As frmStockRepInTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepInTJ)), frmStockRepInTJ)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.ComboBox1.Text = strStock
+        ' the bills, approved or not; the items and the suppliers: approved only
+        Assert.Equal("15.00/35.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView1, 0, 8))
+        Assert.Equal("10.00/20.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView3, 2, 5))
+        Assert.Equal("10.00/20.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView4, 3, 3))
+        Assert.Equal(strComp, frm.ListView4.Items(0).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GoodsOutReportTotalsTheBillsByItemAndDepartment()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 10, 2)
+        Dim frmOut As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmOut.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frmOut.Close()
+        Dim frm As frmStockRepOutTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepOutTJ)), frmStockRepOutTJ)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.ComboBox1.Text = strStock
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView1, 0, 8))
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView3, 2, 5))
+        Assert.Equal("4.00/8.00", TabTotals(frm.TabControl1, frm.Button1, frm.ListView4, 3, 2))
+        Assert.Equal("客房部", frm.ListView4.Items(0).Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockOnHandSplitsOpeningAndPeriodAtTheDayBoundaryAndOpensTheItemLedger()
+        ' the period's dates are written with two spaces before the time: a bill late on the last day still counts
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I")
+        InBill(strStock, strItem, 3, 2, 1, "", Now.Date.AddMinutes(-1))
+        InBill(strStock, strItem, 10, 2, 1, "", Now.Date.AddHours(23.5))
+        Dim frm As frmStockRepSumAll = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepSumAll)), frmStockRepSumAll)
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.9999)
+        frm.TextBox1.Text = strItem
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single(Function(i) i.Text = strItem)
+        ' opening, in, out
+        Assert.Equal({"3", "6", "10", "20", "0", "0"}, Enumerable.Range(5, 6).Select(Function(k) itm.SubItems(k).Text).ToArray())
+        itm.Selected = True
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        Dim frmLedger As frmStockRepItemDubt = Application.OpenForms.OfType(Of frmStockRepItemDubt)().Single()
+        frmLedger.DateTime1.Value = Now.Date.AddDays(-1)
+        frmLedger.DateTime2.Value = Now.Date
+        frmLedger.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim itmSum As ListViewItem = frmLedger.ListView1.Items(frmLedger.ListView1.Items.Count - 1)
+        Assert.Equal({"13.00", "26.00", "0.00", "0.00"}, Enumerable.Range(7, 4).Select(Function(k) itmSum.SubItems(k).Text).ToArray())
+        frmLedger.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SupplierIsAddedOnceAndItsLedgerShowsItsApprovedBills()
+        Dim frm As frmStockCompany = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockCompany)), frmStockCompany)
+        Dim strComp As String = NewNo("S")
+        For Each strName As String In {"华南布草", "另一家"}
+            Dim strN As String = strName
+            OnDialog(Of frmStockCompanyEdit)(Sub(d)
+                                                  d.TextBox1.Text = strComp
+                                                  d.TextBox2.Text = strN
+                                                  d.TextBox4.Text = "陈经理"
+                                                  d.Button1.PerformClick()
+                                                  If d.Visible Then d.Close()
+                                              End Sub)
+            ProgramSession.Messages.Clear()
+            frm.Button1.PerformClick()
+            ProgramSession.Pump()
+        Next
+        ' a second supplier of the same number is refused
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("已经存在公司编号 " & strComp))
+        Assert.Equal("华南布草", CStr(Scalar("SELECT Comp_Name FROM TR_Stock_Company WHERE Comp_No='" & strComp & "'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Company WHERE Comp_No='" & strComp & "'")))
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        Dim strItem As String = NewNo("I")
+        InBill(strStock, strItem, 6, 5, 1, strComp, Now)
+        InBill(strStock, strItem, 4, 5, 1, strComp, Now)
+        InBill(strStock, strItem, 9, 5, 0, strComp, Now)
+        frm.TextBox1.Text = strComp
+        frm.Button6.PerformClick()
+        ProgramSession.Pump()
+        Items(frm.ListView1).Single(Function(i) i.Text = strComp).Selected = True
+        frm.Button7.PerformClick()
+        ProgramSession.Pump()
+        Dim frmLedger As frmStockCompanyDubt = Application.OpenForms.OfType(Of frmStockCompanyDubt)().Single()
+        frmLedger.DateTime1.Value = Now.Date
+        frmLedger.DateTime2.Value = Now.Date.AddHours(23.99)
+        Assert.Equal("2 条/ ", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView1, 0, 1))
+        Assert.Equal("10.00/50.00", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView1, 0, 8))
+        Assert.Equal("10.00/50.00", TabTotals(frmLedger.TabControl1, frmLedger.Button1, frmLedger.ListView3, 2, 1))
+        frmLedger.Close()
+        frm.Close()
+    End Sub
+
+    ''' <summary>What the print window's report stand-in shows: its parameters (name=value) and its rows' column k.</summary>
+    Private Shared Function ReportShown(ByVal viewer As Control, ByVal strColumn As String) As String
+        Dim grids As List(Of DataGridView) = viewer.Controls.OfType(Of DataGridView)().ToList()
+        Dim strParams As String = String.Join(",", grids.First(Function(g) Not g.ColumnHeadersVisible).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & "=" & CStr(r.Cells(1).Value)))
+        Return strParams & ";" & String.Join(",", grids.First(Function(g) g.ColumnHeadersVisible).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(strColumn).Value)))
+    End Function
+
+    <Fact>
+    Public Sub BillPrintsShowTheBillsHeaderLinesAndTotals()
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        BasicItem("仓库领用部门", "客房部")
+        Dim strItem As String = NewNo("I"), strComp As String = NewNo("S")
+        Dim strIn As String = InBill(strStock, strItem, 10, 2, 1, strComp, Now)
+        Dim frmNew As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        Dim strOut As String = frmNew.m_strBillNo
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frmNew.Button7.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frmNew.Close()
+        Dim strInShown As String = "", strOutShown As String = ""
+        OnDialog(Of frmStockOrderInPrint)(Sub(d)
+                                               strInShown = ReportShown(d.CrystalReportViewer1, "Item_CountIn")
+                                               d.Close()
+                                           End Sub)
+        Dim frmIn As frmStockBillEditIn = Shown(New frmStockBillEditIn With {.m_blnNewFlag = False, .m_strBillNo = strIn, .m_blnReadOnly = True})
+        frmIn.Button4.PerformClick()
+        ProgramSession.Pump()
+        frmIn.Close()
+        OnDialog(Of frmStockOrderOutPrint)(Sub(d)
+                                                strOutShown = ReportShown(d.CrystalReportViewer1, "Item_CountOut")
+                                                d.Close()
+                                            End Sub)
+        Dim frmOut As frmStockBillEditOut = Shown(New frmStockBillEditOut With {.m_blnNewFlag = False, .m_strBillNo = strOut, .m_blnReadOnly = True})
+        frmOut.Button4.PerformClick()
+        ProgramSession.Pump()
+        frmOut.Close()
+        For Each s As String In {"strBillNo=" & strIn, "strStockName=" & strStock, "strCompany=" & strComp & "|" & strComp & "公司", "fltSumCount=10", "fltSumValue=20"}
+            Assert.Contains(s & ",", strInShown)
+        Next
+        Assert.EndsWith(";10", strInShown)
+        For Each s As String In {"strBillNo=" & strOut, "strStockName=" & strStock, "strDepartName=客房部", "strReciveMan=张三", "fltSumCount=4", "fltSumValue=8"}
+            Assert.True(strOutShown.Contains(s & ","), strOutShown)
+        Next
+        Assert.EndsWith(";4", strOutShown)
+    End Sub
+
+    ''' <summary>A central-supply item of a new type of its own, entered through frmCGSItemList's type and item dialogs.</summary>
+    Private Shared Function AddSupplyItem(ByVal strNo As String, ByVal strName As String, ByVal fltPrice As Double) As frmCGSItemList
+        Dim frm As frmCGSItemList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmCGSItemList)), frmCGSItemList)
+        OnDialog(Of frmCGSItemType)(Sub(d)
+                                         d.TextBox1.Text = strNo & "类"
+                                         d.TextBox2.Text = "客房用品"
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Items(frm.ListView2).Single(Function(i) i.Text = strNo & "类").Selected = True
+        ProgramSession.Pump()
+        OnDialog(Of frmCGSItemEdit)(Sub(d)
+                                         d.CheckBox4.Checked = False
+                                         d.TextBoxX1.Text = strNo
+                                         d.TextBoxX2.Text = strName
+                                         d.ComboBoxEx2.Text = "条"
+                                         d.TextBoxX6.Text = fltPrice.ToString
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub SupplyItemIsAddedUnderItsTypeAndNotTwice()
+        Dim strNo As String = NewNo("G")
+        Dim frm As frmCGSItemList = AddSupplyItem(strNo, "浴巾" & strNo, 12.5)
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strNo, "浴巾" & strNo, "条", "12.5"}, Enumerable.Range(0, 4).Select(Function(k) itm.SubItems(k).Text).ToArray())
+        ProgramSession.Messages.Clear()
+        OnDialog(Of frmCGSItemEdit)(Sub(d)
+                                         d.CheckBox4.Checked = False
+                                         d.TextBoxX1.Text = strNo
+                                         d.TextBoxX2.Text = "另一种"
+                                         d.Button1.PerformClick()
+                                         If d.Visible Then d.Close()
+                                     End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("已经存在项目编号为:" & strNo))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM CGS_Item_List WHERE ItemNo='" & strNo & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SupplyRequestIsFilledEditedSubmittedAndReported()
+        Dim strNo As String = NewNo("G")
+        AddSupplyItem(strNo, "枕套" & strNo, 3).Close()
+        Dim strRuns As String = NewNo("班")
+        BasicItem("配送营业班次", strRuns)
+        Dim frmList As frmGMSOrderInform = DirectCast(ProgramSession.OpenFromMenu(GetType(frmGMSOrderInform)), frmGMSOrderInform)
+        Dim intLines As Integer = -1
+        Dim strBill As String = ""
+        OnDialog(Of frmGMSOrderEdit)(Sub(d)
+                                          d.ComboBox2.Text = strRuns
+                                          d.TextBox7.Text = "周末补货"
+                                          d.MButton1.PerformClick()
+                                          strBill = d.m_strBillNo
+                                          OnDialog(Of frmGMSItemSelList)(Sub(s)
+                                                                              s.TextBox1.Text = strNo
+                                                                              ProgramSession.Pump()
+                                                                              s.ListView3.Items(0).Checked = True
+                                                                              s.TextBox2.Text = "6"
+                                                                              s.Button3.PerformClick()
+                                                                              If s.Visible Then s.Close()
+                                                                          End Sub)
+                                          d.Button4.PerformClick()
+                                          intLines = d.ListView1.Items.Cast(Of ListViewItem)().Count(Function(i) i.SubItems(1).Text = strNo)
+                                          d.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = strNo).Selected = True
+                                          OnDialog(Of frmGMSBillItemEdit)(Sub(e)
+                                                                               e.TextBox1.Text = "8"
+                                                                               e.Button1.PerformClick()
+                                                                               If e.Visible Then e.Close()
+                                                                           End Sub)
+                                          d.Button5.PerformClick()
+                                          ProgramSession.MessageAnswer = DialogResult.Yes
+                                          d.Button1.PerformClick()
+                                          ProgramSession.MessageAnswer = DialogResult.OK
+                                          If d.Visible Then d.Close()
+                                      End Sub)
+        frmList.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(1, intLines)
+        Assert.Equal(1L, CLng(Scalar("SELECT BillState FROM CGS_Bill_Inform WHERE Bill_No='" & strBill & "'")))
+        ' submitted: what is sent is what was asked for
+        Assert.Equal("8|8|3", String.Join("|", GetDateSet("SELECT CGS_Count,Send_Count,Item_Price FROM CGS_Bill_Item WHERE Bill_No='" & strBill & "'", False, False).Tables(0).Rows(0).ItemArray))
+        Dim frm As frmGMSReport = DirectCast(ProgramSession.OpenFromMenu(GetType(frmGMSReport)), frmGMSReport)
+        frm.TextBox1.Text = strNo
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).First(Function(i) i.SubItems(1).Text = strBill)
+        Assert.Equal({strNo, "8", "8", "3", "24"}, {itm.SubItems(2).Text, itm.SubItems(6).Text, itm.SubItems(7).Text, itm.SubItems(8).Text, itm.SubItems(9).Text})
+        frm.Close()
+        frmList.Close()
+    End Sub
+
+    ''' <summary>A new loan from frmLendOutList: the room picker opens by itself, then the item and the count.</summary>
+    Private Shared Sub Lend(ByVal frmList As frmLendOutList, ByVal strRoom As String, ByVal strItem As String, ByVal intCount As Integer)
+        OnDialog(Of frmOrderRoomSelList)(Sub(r)
+                                              r.TextBox1.Text = strRoom
+                                              r.Button3.PerformClick()
+                                              r.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = strRoom).Selected = True
+                                              r.Button2.PerformClick()
+                                              OnDialog(Of frmLendOutEdit)(Sub(d)
+                                                                               OnDialog(Of frmLendOutItemSel)(Sub(s)
+                                                                                                                   s.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strItem).Selected = True
+                                                                                                                   s.Button1.PerformClick()
+                                                                                                               End Sub)
+                                                                               d.ButtonX1.PerformClick()
+                                                                               d.TextBox4.Text = intCount.ToString
+                                                                               d.Button1.PerformClick()
+                                                                               If d.Visible Then d.Close()
+                                                                           End Sub)
+                                          End Sub)
+        frmList.ButtonX5.PerformClick()
+        ProgramSession.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub RentalItemIsLentToAGuestWithinItsStockAtItsPrices()
+        Dim frmItems As frmLendOutItem = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLendOutItem)), frmLendOutItem)
+        Dim strItem As String = NewNo("熨斗")
+        OnDialog(Of frmLendOutItemEdit)(Sub(d)
+                                             d.TextBoxX1.Text = strItem
+                                             d.TextBoxX2.Text = "80.5"
+                                             d.TextBoxX3.Text = "2"
+                                             d.TextBoxX6.Text = "12.5"
+                                             d.Button1.PerformClick()
+                                             If d.Visible Then d.Close()
+                                         End Sub)
+        frmItems.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Assert.Contains(Items(frmItems.ListView1), Function(i) i.Text = strItem)
+        frmItems.Close()
+        Dim strRoom As String = NewNo("L")
+        Dim strBListNo As String = NewStay(strRoom, "褚三")
+        Dim frm As frmLendOutList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLendOutList)), frmLendOutList)
+        Lend(frm, strRoom, strItem, 2)
+        ' the loan keeps the item's damage price and fee as entered, cents and all
+        Assert.Equal("2|12.5|80.5|褚三|" & strBListNo & "|0", String.Join("|", GetDateSet("SELECT LendOutCount,ItemValue,ItemPrice,Custom_Name,BListNo,LendOutState FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'", False, False).Tables(0).Rows(0).ItemArray))
+        Assert.Equal(2L, CLng(Scalar("SELECT LendCount FROM TR_LendOut_Item WHERE ItemName='" & strItem & "'")))
+        ' all lent out: the next one is refused
+        ProgramSession.Messages.Clear()
+        Lend(frm, strRoom, strItem, 1)
+        Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("库存数不足"))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'")))
+        frm.DateTime1.Value = Now.Date
+        frm.DateTime2.Value = Now.Date.AddHours(23.99)
+        frm.TextBoxX1.Text = strRoom
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Dim itm As ListViewItem = Items(frm.ListView1).Single()
+        Assert.Equal({strRoom, "褚三", strItem, "2"}, {itm.SubItems(3).Text, itm.SubItems(4).Text, itm.SubItems(5).Text, itm.SubItems(6).Text})
+        itm.Selected = True
+        Dim strState As String = ""
+        OnDialog(Of frmLendOutEdit)(Sub(d)
+                                         strState = d.LabelT6.Text
+                                         d.Close()
+                                     End Sub)
+        frm.ButtonX4.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal("未归还", strState)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BreakfastReportCountsTheIncludedAndTheServedBreakfastsOfTheStays()
+        ProgramSession.Start()
+        Dim strRoom As String = NewNo("F")
+        Dim strOrder As String = NewNo("B")
+        Dim strFmt As String = "yyyy-MM-dd HH:mm:ss"
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,Chain_No,TempFlag,Custom_Type) VALUES('" & strOrder & "',1,'" & Chain & "',0,'散客')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Man_Name,Room_Type,Room_BillState,Breakfast,Man_Count,Sited_TimeFlag,Sited_FreeFlag,Sited_LongFlag,SelectRoomTime,Cancel_Date) VALUES('" &
+            strOrder & "','" & strRoom & "','卫四','标准间',2,2,2,0,0,0,'" & Now.AddDays(-1).ToString(strFmt) & "','" & Now.AddDays(3).ToString(strFmt) & "')", False))
+        Dim strBListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strOrder & "'"))
+        ' two vouchers for today; one is used at the restaurant
+        For k As Integer = 1 To 2
+            Assert.True(RunCommSql("INSERT INTO TR_Room_BreakFast_List(Chain_No,Order_No,Room_No,RoomManName,Meal_Date,PrintTimes,UsedFlag,TradeTime,UserName,BListNo) VALUES('" & Chain & "','" & strOrder & "','" & strRoom & "','卫四','" & Now.ToString("yyyy-MM-dd") & "',1,0,GETDATE(),'admin'," & strBListNo & ")", False))
+        Next
+        Dim lngVoucher As Long = CLng(Scalar("SELECT MAX(ListNo) FROM TR_Room_BreakFast_List WHERE Order_No='" & strOrder & "'"))
+        Dim frmUse As frmBreakFastLock = Shown(New frmBreakFastLock)
+        Assert.Contains("成功", frmUse.UseBreakFastCode("BRF:" & lngVoucher.ToString("00000000") & "42" & strBListNo))
+        frmUse.Close()
+        Dim frm As frmBreakFastTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmBreakFastTJ)), frmBreakFastTJ)
+        frm.DateTime1.Value = Now.AddHours(-1)
+        frm.TextBox1.Text = strRoom
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        ' the stay and the totals row: breakfasts included, guests, breakfasts served
+        Assert.Equal(2, frm.ListView1.Items.Count)
+        Assert.Equal({strOrder, strRoom, "卫四"}, {frm.ListView1.Items(0).Text, frm.ListView1.Items(0).SubItems(1).Text, frm.ListView1.Items(0).SubItems(9).Text})
+        Dim itmSum As ListViewItem = frm.ListView1.Items(1)
+        Assert.Equal({"合计:", "2", "2", "1"}, {itmSum.Text, itmSum.SubItems(11).Text, itmSum.SubItems(12).Text, itmSum.SubItems(13).Text})
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CancelledRepairGivesTheRoomBackItsStateBefore()
+        Dim strRoom As String = G7Room(3)
+        ' the room was locked when it was put under repair
+        Assert.True(RunCommSql("EXECUTE TR_SetRoomState '" & strRoom & "',7,2,'admin','','" & Chain & "','锁房',0,0", False))
+        Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frmNew.Button2.PerformClick()
+        ProgramSession.Pump()
+        Assert.Equal(6L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Dim frm As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
+        frm.Button4.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        Assert.Equal(2L, CLng(Scalar("SELECT BillState FROM TR_Room_Fault_List WHERE Room_No='" & strRoom & "'")))
+        Assert.Equal(7L, CLng(Scalar("SELECT Room_State FROM TR_Room_Inform WHERE Room_No='" & strRoom & "'")))
     End Sub
 End Class
