@@ -128,7 +128,7 @@ ExitSub:
         If Me.m_blnReadOnly Then
             sqlstr = "SELECT * FROM TR_Agency_RoomList WHERE AListNo=" & Me.m_strBListNo & " AND PayListNo=" & Trim(Me.m_strPListNo)
             strFind = Replace(Trim(Me.TextBox1.Text), "'", "''")
-            If strFind.Length > 0 Then
+            If Len(strFind) > 0 Then
                 sqlstr = sqlstr & " AND (Order_No='" & strFind & "' OR Room_No='" & strFind & "' OR RoomType='" & strFind & "' OR ManName='" & strFind & "')"
             End If
         Else
@@ -141,7 +141,7 @@ ExitSub:
             End If
 
             strFind = Replace(Trim(Me.TextBox1.Text), "'", "''")
-            If strFind.Length > 0 Then
+            If Len(strFind) > 0 Then
                 sqlstr = sqlstr & " AND (Order_No='" & strFind & "' OR Room_No='" & strFind & "' OR RoomType='" & strFind & "' OR ManName='" & strFind & "')"
             End If
         End If
@@ -448,7 +448,7 @@ ExitSub:
 
         For lngIndex = 0 To lngListViewCount - 1
             If Me.ListView1.Items(lngIndex).Checked = True AndAlso (Trim(Me.ListView1.Items(lngIndex).Text) <> "合计:" And Trim(Me.ListView1.Items(lngIndex).SubItems(6).Text) <> "已结") Then
-                dblSumValue = dblSumValue + main_ParamList.StringToDouble(Me.ListView1.Items(lngIndex).SubItems(3).Text)
+                dblSumValue = dblSumValue + main_ParamList.StringToDouble(Me.ListView1.Items(lngIndex).SubItems(4).Text)
                 strBListNos = strBListNos & "," & Trim(Me.ListView1.Items(lngIndex).Tag)
                 lngRDCount = lngRDCount + 1
             End If

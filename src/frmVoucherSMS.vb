@@ -77,7 +77,8 @@ L0:
             p_tempstrTelNo = Trim(ListView2.Items(p_columnindex).SubItems(2).Text)
             p_tempstrVIPName = Trim(ListView2.Items(p_columnindex).SubItems(1).Text)
             p_tempstrVIPCode = Trim(ListView2.Items(p_columnindex).SubItems(1).Tag)
-            For i = 0 To m_vouch_num - 1 Step 1
+            ' One pass past the last voucher queues the last recipient's SMS.
+            For i = 0 To m_vouch_num Step 1
 
                 ' Vouchers are handed out in runs of p_vouchcount per recipient. With 2 per
                 ' person, vouchers 0 and 1 go to recipient 0 and vouchers 2 and 3 to recipient 1.
@@ -112,7 +113,7 @@ L0:
                     p_vouchcalcount = 1
                     p_columnindex = p_columnindex + 1
                 End If
-                If Trim(ListView1.Items(i).Tag) <> "1" Then
+                If i < m_vouch_num AndAlso Trim(ListView1.Items(i).Tag) <> "1" Then
                     p_tempstrTelNo = Trim(ListView2.Items(p_columnindex).SubItems(2).Text)
                     p_tempstrVIPName = Trim(ListView2.Items(p_columnindex).SubItems(1).Text)
                     p_tempstrVIPCode = Trim(ListView2.Items(p_columnindex).SubItems(1).Tag)

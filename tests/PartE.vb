@@ -590,7 +590,7 @@ Public Class PartETests
         Assert.Equal(strName & "|110101198001015678", strShown)
     End Sub
 
-    <Fact(Skip:="the run hangs inside the voucher dialogs (frmVoucherType / frmVocuherAdd); not yet traced")>
+    <Fact>
     Public Sub Voucher_NewTypeThenBatchOfNumbersIsCreated()
         ' 电子券管理 → 类型 → 新增 (frmVoucherTypeEdit), then 批量添加 (frmVocuherAdd): numbers 1..3 with a prefix.
         Dim frmL As frmVoucherList = CType(OpenFromMenu(GetType(frmVoucherList)), frmVoucherList)
@@ -677,6 +677,298 @@ Public Class PartETests
         ProgramSession.Pump()
         frm.Close()
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "' AND His_IDNo='110101199001011234'").Count)
+    End Sub
+
+    ' ---- g8
+
+    <Fact>
+    Public Sub Voucher_SentToAMemberIsActivatedItsSMSQueuedAndTheViewAcceptsIt()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strType As String = "G8券" & strTag
+        Dim strNo As String = "G" & strTag & "1"
+        ' a type (frmVoucherTypeEdit, as frmVoucherType's 新增 opens it) and one voucher (frmVocuherAdd, 批量添加)
+        WhenShown(Of frmVoucherTypeEdit)(
+            Sub(d)
+                d.TextBox1.Text = strType
+                d.TextBox2.Text = "20"
+                d.TextBox3.Text = "7"
+                d.Button1.PerformClick()
+            End Sub)
+        Dim t As New frmVoucherTypeEdit With {.m_blnNewFlag = True, .m_strListNo = "0", .m_strItemType = "", .m_strRemarks = ""}
+        t.ShowDialog()
+        t.Dispose()
+        WhenShown(Of frmVocuherAdd)(
+            Sub(a)
+                a.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strType).Selected = True
+                a.TextBox1.Text = "1"
+                a.TextBox2.Text = "1"
+                a.TextBox4.Text = "G" & strTag
+                a.ButtonM1.PerformClick()
+                a.MButton1.PerformClick()
+            End Sub)
+        Dim fa As New frmVocuherAdd
+        fa.ShowDialog()
+        fa.Dispose()
+        NewMemberCard("G8" & strTag, "赵八")
+        ' 电子券管理 → 发送 (frmVoucherSMS): the voucher from its picker, the member from the member list, an SMS text.
+        Dim strResult As String = ""
+        WhenShown(Of frmVoucherSMS)(
+            Sub(s)
+                WhenShown(Of frmVoucherSelList)(
+                    Sub(p)
+                        p.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strNo).Checked = True
+                        p.Button1.PerformClick()
+                    End Sub)
+                s.ButtonX1.PerformClick()
+                WhenShown(Of frmVoucherVIPList)(
+                    Sub(p)
+                        p.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = "G8" & strTag).Checked = True
+                        ProgramSession.MessageAnswer = DialogResult.Yes
+                        p.Button2.PerformClick()
+                        ProgramSession.MessageAnswer = DialogResult.OK
+                    End Sub)
+                s.ButtonX3.PerformClick()
+                s.CheckBox1.Checked = True
+                s.TextBox1.Text = "##您好,券号**"
+                s.Button2.PerformClick()
+                strResult = s.Label4.Text
+                If s.Visible Then s.Close()
+            End Sub)
+        Dim frmL As frmVoucherList = CType(OpenFromMenu(GetType(frmVoucherList)), frmVoucherList)
+        CallMember(frmL, "ButtonX2_Click", frmL.ButtonX2, EventArgs.Empty)
+        frmL.Close()
+        Assert.Equal("目录:1张,发送1张,短信 1条", strResult)
+        Dim r As DataRowCollection = Rows("SELECT ListNo,Item_State,Sub_No,EndTime FROM TR_Vouchers_Item WHERE Item_No='" & strNo & "'")
+        Assert.Equal(1, CInt(r(0)("Item_State")))
+        Assert.Equal("G8" & strTag, r(0)("Sub_No").ToString)
+        Assert.Equal(GetServerDate().Date.AddDays(7), CDate(r(0)("EndTime")).Date)
+        Assert.Equal("赵八您好,券号" & strNo, Rows("SELECT SMS_Text FROM Web_SMS_Item WHERE VIP_SubNo='G8" & strTag & "'")(0)(0).ToString)
+        ' as frmVoucherPayFor opens it for the number typed at payment: shown as active and accepted
+        Dim v As New frmVoucherView With {.m_strListNo = r(0)("ListNo").ToString}
+        Dim strState As String = ""
+        WhenShown(Of frmVoucherView)(
+            Sub(d)
+                strState = d.LabelT5.Text & "|" & d.LabelT13.Text & "|" & d.LabelT15.Text
+                d.MButton1.PerformClick()
+            End Sub)
+        v.ShowDialog()
+        Assert.Equal("激活|G8" & strTag & "|00:00至23:59", strState)
+        Assert.True(v.m_blnUpdateFlag, String.Join(" | ", Messages))
+        v.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Voucher_PastItsEndIsRefusedInTheViewAndMarkedExpired()
+        ProgramSession.Start()
+        Dim strNo As String = "X" & Now.ToString("mmssfff")
+        Dim datNow As Date = GetServerDate()
+        ' an issued voucher whose last day was yesterday (vouchers are issued by frmVoucherSMS, above)
+        Assert.True(RunCommSql("INSERT INTO TR_Vouchers_Item(Item_No,Item_Type,Item_Value,Item_Days,Item_State,TradeTime,StartTime,EndTime,Chain_No,Time1,Time2) VALUES('" & strNo & "','代金',20,1,1,'" & datNow.AddDays(-3).ToString("yyyy-MM-dd") & "','" & datNow.AddDays(-2).ToString("yyyy-MM-dd") & "','" & datNow.AddDays(-1).ToString("yyyy-MM-dd") & "','','1900-01-01 00:00','1900-01-01 23:59')", True, False, False))
+        Dim strListNo As String = Rows("SELECT ListNo FROM TR_Vouchers_Item WHERE Item_No='" & strNo & "'")(0)(0).ToString
+        Messages.Clear()
+        Dim v As New frmVoucherView With {.m_strListNo = strListNo}
+        WhenShown(Of frmVoucherView)(
+            Sub(d)
+                d.MButton1.PerformClick()
+                d.Close()
+            End Sub)
+        v.ShowDialog()
+        Assert.False(v.m_blnUpdateFlag)
+        v.Dispose()
+        Assert.Contains(Messages, Function(m) m.Contains("已过期"))
+        Assert.Equal(4, CInt(Rows("SELECT Item_State FROM TR_Vouchers_Item WHERE ListNo=" & strListNo)(0)(0)))
+    End Sub
+
+    ''' <summary>A room of a new type in a new building, and a walk-in guest in it; gives the stay's room line.</summary>
+    Private Shared Function G8Stay(ByVal p_prefix As String, ByVal p_guest As String) As String
+        ProgramSession.Start()
+        Dim strType As String = p_prefix & "型"
+        PartFTests.AddRoomType(strType, 300)
+        PartFTests.AddBuilding(p_prefix & "楼")
+        PartFTests.AddRooms(p_prefix & "楼", strType, p_prefix, 1, 1, 1)
+        Assert.True(PartFTests.WalkIn(p_prefix & "101", p_guest, 300), String.Join(" | ", Messages))
+        Return Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & p_prefix & "101'")(0)(0).ToString
+    End Function
+
+    <Fact>
+    Public Sub AgencyCommission_OfAStayIsPaidInFrmAgencyPayForAndListedInThePayments()
+        Dim strPre As String = "GA" & Now.ToString("mmss")
+        Dim strBList As String = G8Stay(strPre, "孙十")
+        Dim strAg As String = "G8A" & Now.ToString("mmss")
+        ' 中介公司信息 → 新增 (frmAgencyEdit) with a commission of 35 a night on the stay's room type
+        Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
+        WhenShown(Of frmAgencyEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = strAg
+                d.TextBoxX2.Text = "近邻旅行社"
+                d.Button1.PerformClick()
+                Pump()
+                d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = strPre & "型").Selected = True
+                WhenShown(Of frmAgencyItemEdit)(
+                    Sub(p)
+                        p.TextBoxX3.Text = "260"
+                        p.TextBoxX4.Text = "35"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                d.Close()
+            End Sub)
+        CallMember(frmA, "ButtonX5_Click", frmA.ButtonX5, EventArgs.Empty)
+        ' the stay put on the agency, as frmCheckInEdit's 中介 button sends it after frmAgencySelList
+        Assert.True(RunCommSql("EXECUTE TR_AgencySetRoomBill '" & Chain() & "'," & strBList & ",'" & strAg & "','admin',0", True, False, False))
+        CallMember(frmA, "ButtonX1_Click", frmA.ButtonX1, EventArgs.Empty)
+        frmA.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim = strAg).Selected = True
+        ' 佣金明细 (frmAgencyRoomList): the night ticked, 返佣金 (frmAgencyPayFor) paid in cash
+        Dim strLine As String = ""
+        Dim strPay As String = ""
+        WhenShown(Of frmAgencyRoomList)(
+            Sub(l)
+                Dim li As ListViewItem = l.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strPre & "101")
+                strLine = li.SubItems(1).Text & "|" & li.SubItems(4).Text & "|" & li.SubItems(6).Text
+                li.Checked = True
+                WhenShown(Of frmAgencyPayFor)(
+                    Sub(p)
+                        strPay = p.TextBox1.Text & "|" & p.TextBox4.Text
+                        p.TextBox2.Text = "李经理"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(l, "Button4_Click", l.Button4, EventArgs.Empty)
+                l.Close()
+            End Sub)
+        CallMember(frmA, "ButtonX7_Click", frmA.ButtonX7, EventArgs.Empty)
+        ' 返佣记录 (frmAgencyPayList): the payment listed
+        Dim lstPaid As New List(Of String)
+        WhenShown(Of frmAgencyPayList)(
+            Sub(l)
+                For Each x As ListViewItem In l.ListView1.Items
+                    If x.Text = strAg Then lstPaid.Add(x.SubItems(2).Text & "|" & x.SubItems(3).Text & "|" & x.SubItems(4).Text)
+                Next
+                l.Close()
+            End Sub)
+        CallMember(frmA, "ButtonX8_Click", frmA.ButtonX8, EventArgs.Empty)
+        frmA.Close()
+        Assert.Equal("孙十|35|未结", strLine)
+        Assert.Equal("35|1", strPay)
+        Assert.Equal(1, CInt(Rows("SELECT AgState FROM TR_Agency_RoomList WHERE BListNo=" & strBList)(0)(0)))
+        Assert.Equal({"现金|35|1"}, lstPaid)
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutRequest_FromTheAppIsListedAndMarkedSeenOnce()
+        Dim strPre As String = "GC" & Now.ToString("mmss")
+        Dim strBList As String = G8Stay(strPre, "周一")
+        Dim strDay As String = GetServerDate().ToString("yyyy-MM-dd")
+        ' the member app's checkout request (the app writes TR_RoomCancelList; nothing in the program does)
+        Assert.True(RunCommSql("INSERT INTO TR_RoomCancelList(RoomNo,BListNo,ViewFlag,SubNo,TradeTime,SendTime,SendCount,ViewTime,ViewUser,SendID) VALUES('" & strPre & "101'," & strBList & ",0,'V" & strPre & "','" & strDay & " 23:00:00','" & strDay & " 23:00:00',2,'1900-01-01','','0')", True, False, False))
+        Dim frmL As frmVIPRoomCancelList = CType(OpenFromMenu(GetType(frmVIPRoomCancelList)), frmVIPRoomCancelList)
+        Pump(Function() frmL.ListView1.Items.Cast(Of ListViewItem)().Any(Function(x) x.Text = strPre & "101"))
+        Dim strShown As String = ""
+        For Each blnSecond As Boolean In {False, True}
+            frmL.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strPre & "101").Selected = True
+            WhenShown(Of frmVIPRoomCancelListEdit)(
+                Sub(d)
+                    strShown &= d.LabelT1.Text & "|" & d.LabelT2.Text & "|" & d.LabelT6.Text & "|" & d.LabelT9.Text & "|" & d.LabelT10.Text & "|" & d.Button2.Enabled & ";"
+                    If d.Button2.Enabled Then d.Button2.PerformClick() Else d.Button1.PerformClick()
+                End Sub)
+            CallMember(frmL, "Button4_Click", frmL, EventArgs.Empty)
+        Next
+        frmL.Close()
+        ' seen once: opened again, it shows who saw it and can no longer be marked
+        Assert.Equal(strPre & "101|周一|入住|2||True;" & strPre & "101|周一|入住|2|" & main_ParamList.m_strUserName & "|False;", strShown)
+        Assert.Equal(1, CInt(Rows("SELECT ViewFlag FROM TR_RoomCancelList WHERE BListNo=" & strBList)(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub WXRefund_RefusedByThePaymentServiceReportsFailureAndNoNewBill()
+        ProgramSession.Start()
+        ' the payment stand-in: a local page that answers the refund as not paid ("2")
+        Dim tcp As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        tcp.Start()
+        Dim intPort As Integer = CType(tcp.LocalEndpoint, Net.IPEndPoint).Port
+        Dim strAsked As String = ""
+        tcp.BeginAcceptTcpClient(Sub(ar)
+                                     Using cli As Net.Sockets.TcpClient = tcp.EndAcceptTcpClient(ar)
+                                         Dim rd As New IO.StreamReader(cli.GetStream())
+                                         strAsked = rd.ReadLine()
+                                         Do While rd.ReadLine() <> ""
+                                         Loop
+                                         Dim b() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 1" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "2")
+                                         cli.GetStream().Write(b, 0, b.Length)
+                                     End Using
+                                 End Sub, Nothing)
+        Dim strOld As String = main_ParamList.m_strWeiXinPayUrl
+        main_ParamList.m_strWeiXinPayUrl = "http://127.0.0.1:" & intPort & "/"
+        Messages.Clear()
+        Dim f As New frmWXRefund With {.m_strMchBillNo = "MCH0001", .m_lngFreeTotle = 30000, .m_lngFreeRet = 10000}
+        Try
+            f.ShowDialog()
+        Finally
+            main_ParamList.m_strWeiXinPayUrl = strOld
+            tcp.Stop()
+        End Try
+        Assert.Equal("POST /wxbooksk/refund.php?mchid=MCH0001&freeT=30000&freeR=10000 HTTP/1.1", strAsked)
+        Assert.False(f.m_blnUpdateFlag)
+        Assert.Equal("", f.m_strMchBillNoNew)
+        Assert.Contains(Messages, Function(m) m.Contains("退款失败！退款失败"))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FlashSaleItem_PriceAndCountAreCheckedAndSaved()
+        ' a campaign saved in frmWXSeckillEdit, with one item (frmGMSItemSelList writes it from the delivery items)
+        ProgramSession.Start()
+        Dim f As New frmWXSeckillEdit With {.m_blnIsNewFlag = True, .m_strMListNo = "0"}
+        Messages.Clear()
+        Dim strMList As String = ""
+        WhenShown(Of frmWXSeckillEdit)(
+            Sub(d)
+                d.TextBox1.Text = "G8秒杀" & Now.ToString("mmssfff")
+                d.Button1.PerformClick()
+                strMList = d.m_strMListNo
+                Assert.True(RunCommSql("INSERT INTO WX_Seckill_Item(MListNo,ItemNo,ItemName,ItemUnite,wximage,wxitemtype,ItemCount,ItemPrice,NowCount) VALUES(" & strMList & ",'G801','果篮','份','','礼品',0,0,0)", True, False, False))
+                CallMember(d, "RefreshItemList")
+                d.ListView1.Items(0).Selected = True
+                WhenShown(Of frmWXSeckillItem)(
+                    Sub(p)
+                        p.TextBoxX4.Text = "9.9"
+                        p.TextBoxX5.Text = "2.5"
+                        p.Button1.PerformClick()
+                        Assert.True(p.Visible)
+                        p.TextBoxX5.Text = "5"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                d.Button2.PerformClick()
+            End Sub)
+        f.ShowDialog()
+        f.Dispose()
+        Assert.Contains(Messages, Function(m) m.Contains("数量必须是大于0的整数"))
+        Dim r As DataRowCollection = Rows("SELECT ItemPrice,ItemCount,NowCount FROM WX_Seckill_Item WHERE MListNo=" & strMList)
+        Assert.Equal(9.9, CDbl(r(0)("ItemPrice")))
+        Assert.Equal(5.0, CDbl(r(0)("ItemCount")))
+        Assert.Equal(5.0, CDbl(r(0)("NowCount")))
+    End Sub
+
+    <Fact>
+    Public Sub MeetingRoomPicker_ShowsTheBookedSessionAndGivesTheChosenRoom()
+        EnsureMeetingRoom("M08", "贵宾厅")
+        Dim datDay As Date = GetServerDate().Date.AddDays(5)
+        BookFromCalendar("M08", datDay, "丁公司")
+        Dim f As New frmMTRoomSel With {.m_datDefDay = datDay}
+        Dim strRow As String = ""
+        WhenShown(Of frmMTRoomSel)(
+            Sub(d)
+                Dim li As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim = "M08")
+                strRow = li.SubItems(1).Text & "|" & li.SubItems(3).Text & "|" & li.SubItems(4).Text
+                li.Selected = True
+                d.ButtonX2.PerformClick()
+            End Sub)
+        f.ShowDialog()
+        Assert.Equal("贵宾厅|预订| ", strRow)
+        Assert.True(f.m_blnUpdateFlag)
+        Assert.Equal("M08", f.m_strSelRoomNo)
+        f.Dispose()
     End Sub
 
 End Class

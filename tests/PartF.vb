@@ -373,7 +373,7 @@ Public Class PartFTests
     End Function
 
     ''' <summary>A walk-in guest in the room through the program's check-in (mdlPublic.ShowCheckInEdit).</summary>
-    Private Shared Function WalkIn(ByVal strRoom As String, ByVal strName As String, ByVal dblPrice As Double) As Boolean
+    Friend Shared Function WalkIn(ByVal strRoom As String, ByVal strName As String, ByVal dblPrice As Double) As Boolean
         WhenShown(Of frmCheckInEdit)(Sub(f)
                                          ProgramSession.Pump(Function() f.LabelR1.Text.Contains(strRoom))
                                          f.TextBoxM1.Text = strName
@@ -411,7 +411,7 @@ Public Class PartFTests
         Dim strRoom As String = "N" & Now.ToString("mmss") & "101"
         AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "夜审客", 188), String.Join(" | ", ProgramSession.Messages))
-        Dim lds As DataSet = GetDateSet("SELECT ListNo,RoomPrice FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'", False, False)
+        Dim lds As DataSet = GetDateSet("SELECT ListNo,RoomPrice,Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'", False, False)
         Assert.Equal(1, lds.Tables(0).Rows.Count)
         Dim intLine As Integer = CInt(lds.Tables(0).Rows(0)("ListNo"))
         Dim dblPrice As Double = CDbl(lds.Tables(0).Rows(0)("RoomPrice"))
@@ -434,8 +434,9 @@ Public Class PartFTests
             ProgramSession.MessageAnswer = DialogResult.OK
             If frm IsNot Nothing Then frm.Close()
         End Try
-        ' one room charge of the day, at the stay's price
-        Dim ldsCharge As DataSet = GetDateSet("SELECT Item_Value,Remarks FROM TR_Consume_List WHERE BListNo=" & intLine & " AND Item_Name='房费'", False, False)
+        ' one room charge of the day, at the stay's price; on the stay's order, as other tests' orders
+        ' carry made-up charges on line 1, which may be this stay's line number
+        Dim ldsCharge As DataSet = GetDateSet("SELECT Item_Value,Remarks FROM TR_Consume_List WHERE BListNo=" & intLine & " AND Order_No='" & CStr(lds.Tables(0).Rows(0)("Order_No")) & "' AND Item_Name='房费'", False, False)
         Assert.Equal(1, ldsCharge.Tables(0).Rows.Count)
         Assert.Equal(dblPrice, CDbl(ldsCharge.Tables(0).Rows(0)("Item_Value")))
         Assert.EndsWith(strDay, CStr(ldsCharge.Tables(0).Rows(0)("Remarks")))
@@ -746,6 +747,132 @@ Public Class PartFTests
         ProgramSession.Pump()
         Assert.True(dlg.m_blnUpdateFlag)
         Assert.Equal("room_it's.png", CStr(Scalar("SELECT Room_Img FROM TR_Room_Type WHERE ListNo=" & intType)))
+    End Sub
+
+    ' ---------------------------------------------------------------- g8: member rates, photos, rights copy, app, about
+
+    <Fact>
+    Public Sub VipRoomTypePrice_gives_a_member_type_one_rate_code_whose_prices_it_lists()
+        ProgramSession.Start()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 300)
+        Dim strRate As String = NewName("R")
+        Dim frmR As frmRoomRateList = Open(Of frmRoomRateList)()
+        WhenShown(Of frmRoomRateEdit)(Sub(dlg)
+                                          For i As Integer = 0 To dlg.ComboTree1.Nodes.Count - 1
+                                              If dlg.ComboTree1.Nodes(i).Cells(0).Text = strType Then dlg.ComboTree1.SelectedIndex = i
+                                          Next
+                                          dlg.TextBox1.Text = strRate
+                                          dlg.TextBox2.Text = "会员价"
+                                          dlg.TextBox3.Text = "218"
+                                          dlg.Button1.PerformClick()
+                                      End Sub)
+        frmR.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        frmR.Close()
+        ' a member type (no form of the program enters one)
+        Dim strVip As String = NewName("卡")
+        Assert.True(RunCommSql("INSERT INTO VIP_Type(Type_Name,PayForCase) VALUES('" & strVip & "','')", True, False, False))
+        ProgramSession.Messages.Clear()
+        Dim frm As frmVipRoomTypePrice = CType(ProgramSession.OpenFromMenu(GetType(frmVipRoomTypePrice)), frmVipRoomTypePrice)
+        ClickItem(frm.ItemPanel4.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().First(Function(i) i.Text = strVip))
+        ' 新增 (frmVIPTypeRateSet) twice for the member type: the second code for the branch is refused
+        Dim lstRows As New List(Of String)
+        For Each blnFirst As Boolean In {True, False}
+            WhenShown(Of frmVIPTypeRateSet)(Sub(dlg)
+                                                ' the rate code as its picker (frmRateNameList) puts it in the locked box
+                                                dlg.TextBoxX2.Text = strRate
+                                                dlg.Button1.PerformClick()
+                                            End Sub)
+            CallMember(frm, "ButtonX5_Click", frm.ButtonX5, EventArgs.Empty)
+            ProgramSession.Pump(Function() Not Application.OpenForms.OfType(Of frmVIPTypeRateSet)().Any(), 6000)
+            If blnFirst Then lstRows = frm.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) frm.LabelT1.Text & "|" & i.Text & "|" & i.SubItems(1).Text).ToList()
+        Next
+        frm.Close()
+        Assert.Equal({strRate & "|" & strType & "|218"}, lstRows)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("已经存在改分店的价格代码信息"))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM VIP_Type_List WHERE Type_Name='" & strVip & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub RoomTypeImgEdit_adds_a_photo_of_the_room_type_edits_it_and_needs_a_file_name()
+        Dim intType As Integer = AddRoomType(NewName("型"), 200)
+        ProgramSession.Messages.Clear()
+        Dim dlg As New frmRoomTypeImgEdit With {.m_blnNewFlag = True, .m_strListNo = "0", .m_strTypeListNo = intType.ToString}
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.Button1.PerformClick()
+        Assert.False(dlg.m_blnUpdateFlag)
+        dlg.TextBoxX1.Text = "front's.jpg"
+        dlg.TextBoxX2.Text = "正面"
+        dlg.Button1.PerformClick()
+        Assert.True(dlg.m_blnUpdateFlag)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("请输入房型照片文件名"))
+        Dim strList As String = CStr(Scalar("SELECT ListNo FROM TR_Room_Type_Image WHERE TypeListNo=" & intType))
+        dlg = New frmRoomTypeImgEdit With {.m_blnNewFlag = False, .m_strListNo = strList, .m_strTypeListNo = intType.ToString}
+        dlg.Show()
+        ProgramSession.Pump()
+        Assert.Equal("front's.jpg|正面", dlg.TextBoxX1.Text & "|" & dlg.TextBoxX2.Text)
+        dlg.TextBoxX2.Text = "侧面"
+        dlg.Button1.PerformClick()
+        Assert.True(dlg.m_blnUpdateFlag)
+        Assert.Equal("侧面", CStr(Scalar("SELECT Remarks FROM TR_Room_Type_Image WHERE ListNo=" & strList)))
+    End Sub
+
+    <Fact>
+    Public Sub LoginLimitCopy_copies_a_groups_rights_to_the_chosen_group_but_not_onto_itself()
+        ProgramSession.Start()
+        Dim strGroup As String = NewName("组")
+        AddGroupAndUser(strGroup, NewName("u"), "复制")
+        Dim strGroupNo As String = CStr(Scalar("SELECT Group_No FROM User_Group WHERE Group_Name='" & strGroup & "'"))
+        Dim strAdminGroup As String = main_ParamList.m_strUsrGroupNo
+        ProgramSession.Messages.Clear()
+        ' 系统权限管理 (frmLoginLimit) → 复制权限 (frmLoginLimitCopy): first the new group onto itself, then the administrators' group onto it
+        WhenShown(Of frmLoginLimit)(Sub(frm)
+                                        ProgramSession.Pump(Function() frm.ComboBox2.Items.Contains(strGroupNo))
+                                        For Each strSource As String In {strGroupNo, strAdminGroup}
+                                            frm.ComboBox1.SelectedIndex = frm.ComboBox2.Items.IndexOf(strSource)
+                                            WhenShown(Of frmLoginLimitCopy)(Sub(dlg)
+                                                                                dlg.TreeView1.SelectedNode = dlg.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().FirstOrDefault(Function(n) CStr(n.Tag) = strGroupNo)
+                                                                                dlg.ButtonX1.PerformClick()
+                                                                            End Sub)
+                                            frm.ButtonX4.PerformClick()
+                                        Next
+                                        frm.ButtonX3.PerformClick()
+                                    End Sub, 20000)
+        ProgramSession.OpenFromMenu(GetType(frmLoginLimit), True)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("导入前后用户组不能相同"))
+        Assert.Equal(1L, CLng(Scalar("SELECT Use_Flag FROM Sys_Group_Quanxian WHERE Group_No='" & strGroupNo & "' AND Modul_Name='men_bar325'")))
+    End Sub
+
+    <Fact>
+    Public Sub AppConfig_saves_the_app_home_page_and_shows_it_again()
+        Dim strBanner As String = NewName("b") & ".png"
+        Dim strShown As String = ""
+        For Each blnSave As Boolean In {True, False}
+            Dim frm As frmAppConfig = CType(ProgramSession.OpenFromMenu(GetType(frmAppConfig)), frmAppConfig)
+            frm.TabControl1.SelectedTabIndex = 3
+            ProgramSession.Pump()
+            If blnSave Then
+                frm.TextBoxX1.Text = strBanner
+                frm.TextBoxX5.Text = "It's 近地铁"
+                frm.CheckBox1.Checked = True
+                CallMember(frm, "ButtonD1_Click", frm.ButtonD1, EventArgs.Empty)
+            Else
+                strShown = frm.TextBoxX1.Text & "|" & frm.TextBoxX5.Text & "|" & frm.CheckBox1.Checked
+            End If
+            frm.Close()
+        Next
+        Assert.Equal(strBanner & "|Its 近地铁|True", strShown)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_MobileParam")))
+    End Sub
+
+    <Fact>
+    Public Sub About_opens_from_the_menu()
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmAbout))
+        Assert.IsType(Of frmAbout)(frm)
+        Assert.False(frm.IsDisposed)
+        frm.Close()
     End Sub
 
 End Class

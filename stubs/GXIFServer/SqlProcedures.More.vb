@@ -562,7 +562,7 @@ Namespace GXIFServer
                 While d <= last
                     c.SetArg("Day", d.ToString("yyyy-MM-dd"))
                     c.Run("INSERT INTO TR_Agency_RoomList(AgencyVal,AListNo,AgState,RoomPrice,RoomDay,PayListNo,Order_No,Room_No,RoomType,ManName,BListNo,TradeMan,TradeTime)" &
-                          " SELECT @AgencyVal,@AListNo,0,@NightPrice,@Day,0,@OrderNo,@RoomNo,@RoomType,@ManName,@BListNo,@TradeMan,datetime('now','localtime')" &
+                          " SELECT @AgencyVal,@AListNo,0,@NightPrice,datetime(@Day),0,@OrderNo,@RoomNo,@RoomType,@ManName,@BListNo,@TradeMan,datetime('now','localtime')" &
                           " WHERE NOT EXISTS(SELECT 1 FROM TR_Agency_RoomList WHERE BListNo=@BListNo AND date(RoomDay)=@Day)")
                     d = d.AddDays(1)
                 End While
