@@ -604,6 +604,8 @@ Public Class PartETests
                         d.TextBox2.Text = "50"
                         d.TextBox3.Text = "30"
                         d.Button1.PerformClick()
+                        ' a refused save leaves the dialog open, and 新增 would wait on it for ever
+                        If d.Visible Then d.Close()
                     End Sub)
                 t.Button1.PerformClick()
                 t.Close()
