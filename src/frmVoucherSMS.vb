@@ -113,7 +113,7 @@ L0:
                     p_vouchcalcount = 1
                     p_columnindex = p_columnindex + 1
                 End If
-                If i < m_vouch_num AndAlso Trim(ListView1.Items(i).Tag) <> "1" Then
+                If i < m_vouch_num AndAlso Trim(ListView1.Items(i).SubItems(1).Tag) <> "1" Then
                     p_tempstrTelNo = Trim(ListView2.Items(p_columnindex).SubItems(2).Text)
                     p_tempstrVIPName = Trim(ListView2.Items(p_columnindex).SubItems(1).Text)
                     p_tempstrVIPCode = Trim(ListView2.Items(p_columnindex).SubItems(1).Tag)
