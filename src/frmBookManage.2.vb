@@ -5,7 +5,7 @@ Partial Public Class frmBookManage
     Friend WithEvents CheckBox2 As DevComponents.DotNetBar.Controls.CheckBoxX
 
     Private m_Val As DataSet
-    Private m_blnHaveRef() As Boolean    '已经刷新过数据
+    Private m_blnHaveRef(5) As Boolean    '已经刷新过数据
 
 #Region "   单据列表相关工作过程"
     '刷新单据
@@ -43,7 +43,7 @@ Partial Public Class frmBookManage
         ' "<所有>" means no filter on customer type; single quotes are doubled so the text can sit
         ' inside a SQL literal.
         If strCustom_Type = "<所有>" Then strCustom_Type = ""
-        strCustom_Type = Replace(strCustom_Type, "'", "''")
+        strCustom_Type = strCustom_Type.Replace("'", "''")
 
         '--------------刷新预订的单子-------------------------------
         If Not m_Val Is Nothing Then
@@ -81,7 +81,7 @@ Partial Public Class frmBookManage
         '根据条件筛选记录
         strT = Trim(TextBox1.Text)
         ' Quotes are doubled, but % and _ typed in the search term still act as LIKE wildcards.
-        strT = Replace(strT, "'", "''")
+        strT = strT.Replace("'", "''")
         If strT.Length > 0 Then
             strSQL = Trim(ComboBox2.Text)
             ' A ComboBox2 value not listed here adds no search condition at all.
@@ -125,7 +125,7 @@ Partial Public Class frmBookManage
         '------------查询“预订中”的单--------------------
         strCustom_Type = Trim(ComboBox1.Text)
         If strCustom_Type = "<所有>" Then strCustom_Type = ""
-        strCustom_Type = Replace(strCustom_Type, "'", "''")
+        strCustom_Type = strCustom_Type.Replace("'", "''")
         sqlstr = "SELECT a.Order_No,a.MadeTime,a.Custom_Name,a.Custom_Type,a.Book_Type,a.CheckInTime,a.CheckOutTime,a.CheckDays,a.WillTime,a.BookCount,a.Book_LinkMan,a.Book_LinkTel,a.SelRoomState,a.Vip_SubNo,a.Custom_No,a.Custom_Company,a.Remarks,a.SelRoomCount,a.SalerName"
         If Trim(ComboBox3.Text) = "<所有>" Then
             If strCustom_Type.Length > 0 Then
@@ -149,7 +149,7 @@ Partial Public Class frmBookManage
         End If
         '根据条件筛选记录
         strT = Trim(TextBox1.Text)
-        strT = Replace(strT, "'", "''")
+        strT = strT.Replace("'", "''")
         If strT.Length > 0 Then
             strSQL = Trim(ComboBox2.Text)
             If strSQL = "<所有>" Then
@@ -388,8 +388,7 @@ Partial Public Class frmBookManage
         End If
 
         UcWaiterFor1.CloseWaitFor()
-        ' Set only on the success path; m_blnHaveRef must hold at least one element before this
-        ' runs.
+        ' Set only on the success path.
         m_blnHaveRef(0) = True
         Return
 

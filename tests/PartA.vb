@@ -597,4 +597,48 @@ Public Class PartATests
 
 #End Region
 
+    ' ---- g1: bookings
+#Region "g1: bookings"
+
+    ''' <summary>From the booking list (新建): p_act runs on the new booking's editor, which is then closed.</summary>
+    Private Shared Sub InNewBookingEditor(ByVal p_act As Action(Of frmBookEdit))
+        Dim frmM As Form = OpenFromMenu(GetType(frmBookManage))
+        WhenShown(Of frmBookEdit)(
+            Sub(f)
+                Pump(Function() f.ListView1.Items.Count > 1, 5000)
+                p_act(f)
+                f.Close()
+            End Sub)
+        CallMember(frmM, "ButtonX6_Click", frmM, EventArgs.Empty)
+        frmM.Close()
+    End Sub
+
+    ''' <summary>The booking's guest and contact entered and saved (保存); returns its order number.</summary>
+    Private Shared Function SaveGuest(ByVal f As frmBookEdit, ByVal p_name As String) As String
+        f.TextBoxMB1.Text = p_name
+        f.TextBoxMB2.Text = p_name
+        f.TextBoxMB3.Text = "13700000000"
+        CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+        Return f.m_strOrderNo
+    End Function
+
+    <Fact>
+    Public Sub Booking_IsListedInTheBookingListsFirstTab()
+        EnsureRooms()
+        Dim strName As String = NewGuest("列")
+        Dim strOrderNo As String = ""
+        InNewBookingEditor(Sub(f) strOrderNo = SaveGuest(f, strName))
+        Dim frmM As frmBookManage = CType(OpenFromMenu(GetType(frmBookManage)), frmBookManage)
+        Dim blnListed As Boolean = frmM.ListView1.Items.Cast(Of ListViewItem).Any(Function(i) i.Text.Trim = strOrderNo)
+        ' searching by the guest's name leaves its booking alone
+        frmM.TextBox1.Text = strName
+        CallMember(frmM, "ButtonX1_Click", frmM.ButtonX1, EventArgs.Empty)
+        Dim lstFound As List(Of String) = frmM.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList
+        frmM.Close()
+        Assert.True(blnListed)
+        Assert.Equal({strOrderNo}, lstFound)
+    End Sub
+
+#End Region
+
 End Class
