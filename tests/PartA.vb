@@ -639,6 +639,147 @@ Public Class PartATests
         Assert.Equal({strOrderNo}, lstFound)
     End Sub
 
+    ''' <summary>The rooms C101-C106 of 标准间 (frmRoomInfromAdd), once, for these bookings alone.</summary>
+    Private Shared Sub EnsureRoomsC()
+        EnsureRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='C101'").Count > 0 Then Exit Sub
+        Dim frmR As New frmRoomInfromAdd
+        frmR.Show()
+        Pump()
+        frmR.ComboBox1.SelectedIndex = 1
+        frmR.ComboBox2.SelectedIndex = frmR.ComboBox2.Items.Cast(Of Object).ToList.FindIndex(Function(o) o.ToString.EndsWith("|标准间"))
+        frmR.TextBox1.Text = "C"
+        frmR.TextBox5.Text = "1"
+        frmR.TextBox6.Text = "6"
+        frmR.TextBox7.Text = "2"
+        CallMember(frmR, "ButtonX1_Click", frmR.ButtonX1, EventArgs.Empty)
+        CallMember(frmR, "ButtonX3_Click", frmR.ButtonX3, EventArgs.Empty)
+        Pump()
+        frmR.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Booking_TentativeRoomsGuestIsEnteredInItsRoomEditor()
+        EnsureRoomsC()
+        Dim strName As String = NewGuest("排")
+        Dim strOrderNo As String = ""
+        Dim blnEditorShown As Boolean = False
+        InNewBookingEditor(
+            Sub(f)
+                strOrderNo = SaveGuest(f, NewGuest("订"))
+                f.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Trim = "标准间").Selected = True
+                WhenShown(Of frmBookSetRoomCount)(
+                    Sub(d)
+                        d.TextBox4.Text = "1"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                CallMember(f, "Button3_Click", f.Button3, EventArgs.Empty)
+                WhenShown(Of frmBookSelRoomList)(
+                    Sub(d)
+                        d.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Trim = "C101").Checked = True
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                ' 预排: a tentative room, listed on the first room tab
+                CallMember(f, "ButtonR1_Click", f.ButtonR1, EventArgs.Empty)
+                f.SuperTabControl1.SelectedTabIndex = 0
+                Pump(Function() f.ListViewA1.Items.Count > 0, 3000)
+                f.ListViewA1.Items(0).Selected = True
+                WhenShown(Of frmBookRoomEdit)(
+                    Sub(d)
+                        blnEditorShown = True
+                        d.TextBoxM1.Text = strName
+                        d.TextBoxM4.Text = "13600000000"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                CallMember(f, "ButtonR2_Click", f.ButtonR2, EventArgs.Empty)
+            End Sub)
+        Assert.True(blnEditorShown)
+        Dim r As DataRowCollection = Rows("SELECT Room_No,Room_BillState,Man_Name,Man_TelNo FROM TR_Order_Room_List WHERE Order_No='" & strOrderNo & "'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("C101", r(0)("Room_No").ToString)
+        Assert.Equal(0, CInt(r(0)("Room_BillState")))
+        Assert.Equal(strName, r(0)("Man_Name").ToString)
+        Assert.Equal("13600000000", r(0)("Man_TelNo").ToString)
+    End Sub
+
+    ''' <summary>An order as the agency's back office shows it, pasted into the OTA input.</summary>
+    Private Shared Function AgencyOrderText(ByVal p_billNo As String, ByVal p_name As String, ByVal p_in As Date) As String
+        Return "飞猪商家工作台 订单详情" & vbCrLf & "当前订单状态:" & vbCrLf & "已确认" & vbCrLf & "订单号:" & vbCrLf & p_billNo & vbCrLf &
+            "订单来源:" & vbCrLf & "飞猪" & vbCrLf & "订单类型:" & vbCrLf & "预付" & vbCrLf & "客人姓名:" & vbCrLf & p_name & vbCrLf &
+            "房型产品:" & vbCrLf & "标准间-含早" & vbCrLf & "入离日期:" & vbCrLf & p_in.ToString("yyyy-MM-dd") & "~" & p_in.AddDays(2).ToString("yyyy-MM-dd") & ",2间" & vbCrLf &
+            "折后底价:180CNY" & vbCrLf
+    End Function
+
+    <Fact>
+    Public Sub Booking_AnAgencyOrderIsReadIntoTheBooking()
+        EnsureRooms()
+        Dim strName As String = NewGuest("网")
+        Dim strBillNo As String = "FZ" & Now.ToString("MMddHHmmss") & "7"
+        Dim strOrderNo As String = ""
+        InNewBookingEditor(
+            Sub(f)
+                WhenShown(Of frmOTAOrderInput)(
+                    Sub(d)
+                        d.TextBox1.Text = AgencyOrderText(strBillNo, strName, Today.AddDays(1))
+                        d.ComboBox1.Text = "标准间"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                CallMember(f, "ButtonX3_Click", f.ButtonX3, EventArgs.Empty)
+                strOrderNo = f.m_strOrderNo
+            End Sub)
+        Dim o As DataRowCollection = Rows("SELECT Custom_Name,CheckInTime,BookCount FROM TR_Order_Inform WHERE Order_No='" & strOrderNo & "'")
+        Assert.Equal(strName, o(0)("Custom_Name").ToString)
+        Assert.Equal(Today.AddDays(1), CDate(o(0)("CheckInTime")).Date)
+        Assert.Equal(2, CInt(o(0)("BookCount")))
+        Dim t As DataRowCollection = Rows("SELECT Room_Count,RoomPrice FROM TR_Book_RoomType WHERE Order_No='" & strOrderNo & "' AND Room_Type='标准间'")
+        Assert.Equal(2, CInt(t(0)("Room_Count")))
+        Assert.Equal(180.0, CDbl(t(0)("RoomPrice")))
+    End Sub
+
+    <Fact>
+    Public Sub Booking_AnAgencyOrderArrivingInThePastIsRefused()
+        EnsureRooms()
+        Dim blnTaken As Boolean = True
+        Dim strBillNo As String = "FZ" & Now.ToString("MMddHHmmss") & "8", strRead As String = ""
+        WhenShown(Of frmOTAOrderInput)(
+            Sub(d)
+                d.TextBox1.Text = AgencyOrderText(strBillNo, NewGuest("旧"), Today.AddDays(-3))
+                strRead = d.TextBoxX0.Text
+                d.ComboBox1.Text = "标准间"
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                blnTaken = d.m_blnUpdateFlag OrElse Not d.Visible
+                d.Close()
+            End Sub)
+        Dim frmO As New frmOTAOrderInput
+        frmO.ShowDialog()
+        Assert.Equal(strBillNo, strRead)
+        Assert.False(blnTaken)
+    End Sub
+
+    <Fact>
+    Public Sub Booking_ItsSlipIsPreviewedAndPrinted()
+        EnsureRooms()
+        Dim strName As String = NewGuest("印")
+        Dim strOrderNo As String = ""
+        Dim lstShown As New List(Of String)
+        Dim blnClosed As Boolean = False
+        InNewBookingEditor(
+            Sub(f)
+                strOrderNo = SaveGuest(f, strName)
+                WhenShown(Of frmRPTBook)(
+                    Sub(p)
+                        ' what the preview shows: the slip's values and its room-type lines
+                        lstShown = p.CrystalReportViewer1.Controls.OfType(Of DataGridView).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) Convert.ToString(c.Value)).ToList
+                        CallMember(p, "Button1_Click", p.Button1, EventArgs.Empty)
+                        blnClosed = Not p.Visible
+                    End Sub)
+                CallMember(f, "Button9_Click", f.Button9, EventArgs.Empty)
+            End Sub)
+        Assert.Contains(strOrderNo, lstShown)
+        Assert.Contains(strName, lstShown)
+        Assert.True(blnClosed, String.Join(" | ", Messages))
+    End Sub
+
 #End Region
 
 End Class
