@@ -739,21 +739,26 @@ Public Class PartATests
     <Fact>
     Public Sub Booking_AnAgencyOrderArrivingInThePastIsRefused()
         EnsureRooms()
-        Dim blnTaken As Boolean = True
         Dim strBillNo As String = "FZ" & Now.ToString("MMddHHmmss") & "8", strRead As String = ""
-        WhenShown(Of frmOTAOrderInput)(
-            Sub(d)
-                d.TextBox1.Text = AgencyOrderText(strBillNo, NewGuest("旧"), Today.AddDays(-3))
-                strRead = d.TextBoxX0.Text
-                d.ComboBox1.Text = "标准间"
-                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
-                blnTaken = d.m_blnUpdateFlag OrElse Not d.Visible
-                d.Close()
+        Dim blnTaken As Boolean = True
+        Dim strOrderNo As String = "?"
+        InNewBookingEditor(
+            Sub(f)
+                WhenShown(Of frmOTAOrderInput)(
+                    Sub(d)
+                        d.TextBox1.Text = AgencyOrderText(strBillNo, NewGuest("旧"), Today.AddDays(-3))
+                        strRead = d.TextBoxX0.Text
+                        d.ComboBox1.Text = "标准间"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        blnTaken = d.m_blnUpdateFlag OrElse Not d.Visible
+                        d.Close()
+                    End Sub)
+                CallMember(f, "ButtonX3_Click", f.ButtonX3, EventArgs.Empty)
+                strOrderNo = f.m_strOrderNo
             End Sub)
-        Dim frmO As New frmOTAOrderInput
-        frmO.ShowDialog()
         Assert.Equal(strBillNo, strRead)
         Assert.False(blnTaken)
+        Assert.Equal("", strOrderNo)
     End Sub
 
     <Fact>
@@ -778,6 +783,42 @@ Public Class PartATests
         Assert.Contains(strOrderNo, lstShown)
         Assert.Contains(strName, lstShown)
         Assert.True(blnClosed, String.Join(" | ", Messages))
+    End Sub
+
+
+    <Fact>
+    Public Sub Booking_AGuestWhoLeftWithoutSettlingIsShownWhenBookedAgain()
+        EnsureRoomsC()
+        Dim strName As String = NewGuest("欠")
+        Assert.True(WalkIn("C102", strName, 1))
+        Dim strStay As String = Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Man_Name='" & strName & "'")(0)(0).ToString
+        ' the guest leaves (全退房) and the bill is kept for later (离店未结)
+        WhenShown(Of frmOrderConsume)(
+            Sub(c)
+                Pump(Function() c.ListView1.Items.Count > 0 AndAlso c.ButtonR2.Enabled, 5000)
+                MessageAnswer = DialogResult.Yes
+                CallMember(c, "ButtonR2_Click", c.ButtonR2, EventArgs.Empty)
+                WhenShown(Of frmOrderReckon)(Sub(r) CallMember(r, "Button3_Click", r.Button3, EventArgs.Empty))
+                CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
+                MessageAnswer = DialogResult.OK
+                c.Close()
+            End Sub)
+        Messages.Clear()
+        ShowOrderConsume(strStay, "0", True)
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("连接错误"))
+        Dim lstListed As New List(Of String)
+        InNewBookingEditor(
+            Sub(f)
+                If Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "'").Count > 0 Then WhenShown(Of frmHisCustomSelOne)(Sub(h) h.Close())
+                WhenShown(Of frmCustomNoReckList)(
+                    Sub(d)
+                        lstListed = d.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList
+                        d.Close()
+                    End Sub)
+                f.TextBoxMB1.Text = strName
+                CallMember(f, "TextBoxMB1_KeyDown", f.TextBoxMB1, New KeyEventArgs(Keys.Enter))
+            End Sub)
+        Assert.Equal({strStay}, lstListed)
     End Sub
 
 #End Region
