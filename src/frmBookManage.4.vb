@@ -96,7 +96,7 @@ Partial Public Class frmBookManage
         sqlstr = String.Concat(aTempStr)
 
         '参数4:关键字模糊查寻()
-        aCustomType = Replace(Trim(Me.TextBox1.Text), "'", "''")
+        aCustomType = Trim(Me.TextBox1.Text).Replace("'", "''")
         If aCustomType.Length > 0 Then
             Dim bkey As String = Trim(ComboBox2.Text)
             '<所有>   : 搜索所有范围
@@ -342,7 +342,7 @@ Partial Public Class frmBookManage
         sqlstr = String.Concat(aTempStr)
 
         '参数4:关键字模糊查寻()
-        aCustomType = Replace(Trim(Me.TextBox1.Text), "'", "''")
+        aCustomType = Trim(Me.TextBox1.Text).Replace("'", "''")
         If aCustomType.Length > 0 Then
             Dim bkey As String = Trim(ComboBox2.Text)
             '<所有>   : 搜索所有范围

@@ -26,7 +26,7 @@ Partial Public Class frmBookManage
 
         Dim tmpStr As String = Trim(ComboBox1.Text)
         If tmpStr = "<所有>" Then tmpStr = ""
-        tmpStr = Replace(tmpStr, "'", "''")
+        tmpStr = tmpStr.Replace("'", "''")
 
         sqlstr = "SELECT a.Order_No,a.MadeTime,a.Custom_Name,a.Custom_Type,a.Book_Type,a.CheckInTime,a.CheckOutTime,a.CheckDays,a.WillTime,a.BookCount,a.Book_LinkMan,a.Book_LinkTel,a.SelRoomState,a.Vip_SubNo,a.Custom_No,a.Custom_Company,a.Remarks,a.SalerName"
 
@@ -48,7 +48,7 @@ Partial Public Class frmBookManage
         sqlstr = sqlstr & " AND a.CheckInTime<GETDATE()"
 
         tmpStr = Trim(TextBox1.Text)
-        tmpStr = Replace(tmpStr, "'", "''")
+        tmpStr = tmpStr.Replace("'", "''")
         If tmpStr.Length > 0 Then
             Dim tmpSrc As String = Trim(ComboBox2.Text)
 

@@ -70,7 +70,7 @@ Partial Public Class frmBookManage
         ' text.
         sqlstr = sqlstr & " AND (c.TradeTime>='" & DateTimeD1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND c.TradeTime<='" & DateTimeD2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "')"
         '--查询数据集相关条件
-        strFindName = Replace(Trim([TextBox1].Text), "'", "''")
+        strFindName = Trim([TextBox1].Text).Replace("'", "''")
         If strFindName.Length > 0 Then
             ' A field name not listed below adds no search condition, so the text box is then
             ' ignored.

@@ -7,6 +7,9 @@ Partial Public Class frmBookManage
     Private Sub frmBookManage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_blnIsFristRef = True
         InitBasic()
+        ' The arrivals tab lists today's arrivals until the range is changed.
+        DateTimeB1.Value = Today
+        DateTimeB2.Value = Today.AddDays(1).AddSeconds(-1)
         m_blnIsFristRef = False
         ButtonX1_Click(ButtonX1, EventArgs.Empty)
     End Sub

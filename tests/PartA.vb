@@ -821,6 +821,31 @@ Public Class PartATests
         Assert.Equal({strStay}, lstListed)
     End Sub
 
+    <Fact>
+    Public Sub Booking_TheListsArrivalAndOverdueTabsShowTheirBookings()
+        EnsureRooms()
+        Dim strComing As String = "", strLate As String = ""
+        InNewBookingEditor(Sub(f) strComing = SaveGuest(f, NewGuest("到")))
+        InNewBookingEditor(
+            Sub(f)
+                f.DateTimeMB1.Value = Now.AddMinutes(-30)
+                strLate = SaveGuest(f, NewGuest("迟"))
+            End Sub)
+        Dim frmM As frmBookManage = CType(OpenFromMenu(GetType(frmBookManage)), frmBookManage)
+        Dim lstTabs As New List(Of List(Of String))
+        For Each t In {Tuple.Create(1, frmM.ListView2), Tuple.Create(2, frmM.ListView3)}
+            frmM.SuperTabControl1.SelectedTabIndex = t.Item1
+            Pump()
+            lstTabs.Add(t.Item2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList)
+        Next
+        frmM.Close()
+        ' arriving today: both; arrival time passed (未到): the late one alone
+        Assert.Contains(strComing, lstTabs(0))
+        Assert.Contains(strLate, lstTabs(0))
+        Assert.Contains(strLate, lstTabs(1))
+        Assert.DoesNotContain(strComing, lstTabs(1))
+    End Sub
+
 #End Region
 
 End Class
