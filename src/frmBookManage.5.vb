@@ -47,7 +47,7 @@ Partial Public Class frmBookManage
 
         Dim strSearchText As String
         ' Quotes are doubled so the text stays inside the SQL string literal.
-        strSearchText = Replace(Trim(TextBox1.Text), "'", "''")
+        strSearchText = Trim(TextBox1.Text).Replace("'", "''")
         If strSearchText.Length > 0 Then
             Select Case Trim(ComboBox2.Text)
                 Case "<所有>"
@@ -98,7 +98,7 @@ Partial Public Class frmBookManage
         End If
         sqlstr = sqlstr & " AND a.CheckInTime>='" & DateTimeB1.Value.ToString("yyyy-MM-dd") & "' AND a.CheckInTime<='" & DateTimeB2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
-        strSearchText = Replace(Trim(TextBox1.Text), "'", "''")
+        strSearchText = Trim(TextBox1.Text).Replace("'", "''")
         If strSearchText.Length > 0 Then
             Select Case Trim(ComboBox2.Text)
                 Case "<所有>"

@@ -823,9 +823,8 @@ Public Class PartATests
 
     <Fact>
     Public Sub Booking_TheListsArrivalAndOverdueTabsShowTheirBookings()
-        EnsureRooms()
-        Dim strComing As String = "", strLate As String = ""
-        InNewBookingEditor(Sub(f) strComing = SaveGuest(f, NewGuest("到")))
+        EnsureRoomsC()
+        Dim strComing As String = NewBooking(NewGuest("到"), "C103"), strLate As String = ""
         InNewBookingEditor(
             Sub(f)
                 f.DateTimeMB1.Value = Now.AddMinutes(-30)
@@ -833,17 +832,21 @@ Public Class PartATests
             End Sub)
         Dim frmM As frmBookManage = CType(OpenFromMenu(GetType(frmBookManage)), frmBookManage)
         Dim lstTabs As New List(Of List(Of String))
+        Dim strRoomsPut As String = ""
         For Each t In {Tuple.Create(1, frmM.ListView2), Tuple.Create(2, frmM.ListView3)}
             frmM.SuperTabControl1.SelectedTabIndex = t.Item1
             Pump()
             lstTabs.Add(t.Item2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList)
         Next
+        ' the arrival's rooms already put on the booking (C103)
+        strRoomsPut = frmM.ListView2.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Trim = strComing).SubItems(6).Text
         frmM.Close()
         ' arriving today: both; arrival time passed (未到): the late one alone
         Assert.Contains(strComing, lstTabs(0))
         Assert.Contains(strLate, lstTabs(0))
         Assert.Contains(strLate, lstTabs(1))
         Assert.DoesNotContain(strComing, lstTabs(1))
+        Assert.Equal("1", strRoomsPut)
     End Sub
 
 #End Region
