@@ -822,18 +822,35 @@ Public Class PartATests
     End Sub
 
     <Fact>
-    Public Sub Booking_TheListsArrivalAndOverdueTabsShowTheirBookings()
+    Public Sub Booking_TheListsOtherTabsShowTheirBookings()
         EnsureRoomsC()
-        Dim strComing As String = NewBooking(NewGuest("到"), "C103"), strLate As String = ""
+        Dim strComing As String = NewBooking(NewGuest("到"), "C103"), strLate As String = "", strCancelled As String = ""
         InNewBookingEditor(
             Sub(f)
                 f.DateTimeMB1.Value = Now.AddMinutes(-30)
                 strLate = SaveGuest(f, NewGuest("迟"))
             End Sub)
+        InNewBookingEditor(
+            Sub(f)
+                strCancelled = SaveGuest(f, NewGuest("消"))
+                MessageAnswer = DialogResult.Yes
+                CallMember(f, "Button5_Click", f.Button5, EventArgs.Empty)
+                MessageAnswer = DialogResult.OK
+            End Sub)
+        Dim strArrived As String = NewBooking(NewGuest("住"), "C104",
+            Sub(f)
+                f.SuperTabControl1.SelectedTabIndex = 1
+                Pump(Function() f.ListViewA2.Items.Count > 0, 3000)
+                f.ListViewA2.Items(0).Checked = True
+                WhenShown(Of frmCheckInEdit)(Sub(c) c.Close())
+                MessageAnswer = DialogResult.Yes
+                CallMember(f, "ButtonR6_Click", f.ButtonR6, EventArgs.Empty)
+                MessageAnswer = DialogResult.OK
+            End Sub)
         Dim frmM As frmBookManage = CType(OpenFromMenu(GetType(frmBookManage)), frmBookManage)
         Dim lstTabs As New List(Of List(Of String))
         Dim strRoomsPut As String = ""
-        For Each t In {Tuple.Create(1, frmM.ListView2), Tuple.Create(2, frmM.ListView3)}
+        For Each t In {Tuple.Create(1, frmM.ListView2), Tuple.Create(2, frmM.ListView3), Tuple.Create(3, frmM.ListView4), Tuple.Create(4, frmM.ListView5)}
             frmM.SuperTabControl1.SelectedTabIndex = t.Item1
             Pump()
             lstTabs.Add(t.Item2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList)
@@ -841,12 +858,14 @@ Public Class PartATests
         ' the arrival's rooms already put on the booking (C103)
         strRoomsPut = frmM.ListView2.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Trim = strComing).SubItems(6).Text
         frmM.Close()
-        ' arriving today: both; arrival time passed (未到): the late one alone
+        ' arriving today: both; arrival time passed (未到): the late one alone; cancelled; checked in
         Assert.Contains(strComing, lstTabs(0))
         Assert.Contains(strLate, lstTabs(0))
         Assert.Contains(strLate, lstTabs(1))
         Assert.DoesNotContain(strComing, lstTabs(1))
         Assert.Equal("1", strRoomsPut)
+        Assert.Contains(strCancelled, lstTabs(2))
+        Assert.Contains(strArrived, lstTabs(3))
     End Sub
 
 #End Region
