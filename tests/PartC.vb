@@ -318,4 +318,72 @@ Public Class PartCTests
             frm.Close()
         End Try
     End Sub
+
+    ' ---- g5
+    ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
+    Private Shared m_strG5Room As String, m_strG5Guest As String, m_strG5Order As String, m_intG5Line As Integer
+
+    Private Shared Sub G5Stay()
+        ProgramSession.Start()
+        If m_strG5Order IsNot Nothing Then Exit Sub
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "报" & strTag
+        Dim strBuild As String = "报楼" & strTag
+        Dim strPrefix As String = "G" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 233)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        m_strG5Room = strPrefix & "101"
+        m_strG5Guest = "报客" & strTag
+        Assert.True(WalkIn(m_strG5Room, m_strG5Guest), String.Join(" | ", ProgramSession.Messages))
+        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5Room & "'").Rows(0)
+        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString,
+            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = "150"
+        dlg.ComboBox1.Text = "现金"
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        m_strG5Order = row("Order_No").ToString
+        m_intG5Line = CInt(row("ListNo"))
+    End Sub
+
+    Private Shared Function G5Row(ByVal p_lv As ListView) As String()
+        For Each lvi As ListViewItem In p_lv.Items
+            Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
+            If s.Contains(m_strG5Room) Then Return s
+        Next
+        Return Nothing
+    End Function
+
+    ' The list reports of the day's check-ins and deposits: each lists the walk-in's room with its figure, and keeps it on a column click.
+    <Theory>
+    <InlineData(GetType(frmReportCheckInList), "Button1_Click", "233")>
+    <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", "233")>
+    <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", "150")>
+    Public Sub ListReports_ShowTheWalkInWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_strFigure As String)
+        G5Stay()
+        Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Messages.Clear()
+            Dim dt1 As DateTimePicker = CType(CallMember(frm, "get_DateTime1"), DateTimePicker)
+            Dim dt2 As DateTimePicker = CType(CallMember(frm, "get_DateTime2"), DateTimePicker)
+            dt1.Value = Now.Date.AddDays(-1) : dt2.Value = Now.Date.AddDays(1)
+            CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
+            CallMember(frm, p_strRefresh, Nothing, EventArgs.Empty)
+            Dim lv As ListView = CType(CallMember(frm, "get_ListView1"), ListView)
+            Dim row As String() = G5Row(lv)
+            Assert.True(row IsNot Nothing, String.Join(" | ", lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text)))))
+            Assert.True(row.Contains(p_strFigure), String.Join(",", row))
+            CallMember(frm, "ListView1_ColumnClick", lv, New ColumnClickEventArgs(1))
+            Assert.NotNull(G5Row(lv))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
