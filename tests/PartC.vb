@@ -321,7 +321,7 @@ Public Class PartCTests
 
     ' ---- g5
     ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
-    Private Shared m_strG5Room As String, m_strG5Guest As String, m_strG5Order As String, m_intG5Line As Integer
+    Private Shared m_strG5Room As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
 
     Private Shared Sub G5Stay()
         ProgramSession.Start()
@@ -335,6 +335,7 @@ Public Class PartCTests
         PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
         m_strG5Room = strPrefix & "101"
         m_strG5Guest = "报客" & strTag
+        m_strG5Item = "报水" & strTag
         Assert.True(WalkIn(m_strG5Room, m_strG5Guest), String.Join(" | ", ProgramSession.Messages))
         Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5Room & "'").Rows(0)
         Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString,
@@ -346,6 +347,32 @@ Public Class PartCTests
         dlg.Button1.PerformClick()
         ProgramSession.Pump()
         Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        ' A charge on the stay, as the guest account's "post a charge" opens the charge dialog.
+        Dim dlgC As New frmConsumeEdit With {.m_blnIsNewFlag = True, .m_blnShowPayFor = False, .m_blnShowSocre = True, .m_strOrderNo = row("Order_No").ToString,
+            .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString, .m_strListNo = "", .m_strItemName = ""}
+        ' the item picker opens with it; the item is typed in instead, so the picker is closed
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is frmConsumeList AndAlso f.Visible Then tmr.Stop() : f.Close() : Exit For
+                                 Next
+                             End Sub
+        tmr.Start()
+        dlgC.Show()
+        ProgramSession.Pump(Function() Not tmr.Enabled, 5000)
+        tmr.Dispose()
+        dlgC.TextBox1.Text = "SP01" : dlgC.TextBox2.Text = m_strG5Item : dlgC.TextBox3.Text = "商品" : dlgC.TextBox4.Text = "瓶"
+        dlgC.TextBox5.Text = "5" : dlgC.TextBox6.Text = "4" : dlgC.TextBox7.Text = "20"
+        ' the slip is not printed after the save (a setting of the program; its print window would wait for a person)
+        Dim blnPrint As Boolean = main_ParamList.m_blnScoreAutoShowPrintFlag
+        main_ParamList.m_blnScoreAutoShowPrintFlag = False
+        Try
+            dlgC.Button1.PerformClick()
+            ProgramSession.Pump()
+        Finally
+            main_ParamList.m_blnScoreAutoShowPrintFlag = blnPrint
+        End Try
+        Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         m_strG5Order = row("Order_No").ToString
         m_intG5Line = CInt(row("ListNo"))
     End Sub
@@ -353,9 +380,13 @@ Public Class PartCTests
     Private Shared Function G5Row(ByVal p_lv As ListView) As String()
         For Each lvi As ListViewItem In p_lv.Items
             Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
-            If s.Contains(m_strG5Room) Then Return s
+            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
         Next
         Return Nothing
+    End Function
+
+    Private Shared Function Has(ByVal p_type As Type, ByVal p_strControl As String) As Boolean
+        Return p_type.GetProperty(p_strControl, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
     End Function
 
     ' The list reports of the day's check-ins and deposits: each lists the walk-in's room with its figure, and keeps it on a column click.
@@ -363,6 +394,10 @@ Public Class PartCTests
     <InlineData(GetType(frmReportCheckInList), "Button1_Click", "233")>
     <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", "233")>
     <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", "150")>
+    <InlineData(GetType(frmReportBillValue), "Button1_Click", "150")>
+    <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", "20")>
+    <InlineData(GetType(frmReportHotelPHB), "Button1_Click", "20")>
+    <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", "20")>
     Public Sub ListReports_ShowTheWalkInWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_strFigure As String)
         G5Stay()
         Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
@@ -370,10 +405,13 @@ Public Class PartCTests
         Try
             If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
             ProgramSession.Messages.Clear()
-            Dim dt1 As DateTimePicker = CType(CallMember(frm, "get_DateTime1"), DateTimePicker)
-            Dim dt2 As DateTimePicker = CType(CallMember(frm, "get_DateTime2"), DateTimePicker)
-            dt1.Value = Now.Date.AddDays(-1) : dt2.Value = Now.Date.AddDays(1)
-            CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
+            ' today from midnight (the reports with a night-audit time take the time of day of the second picker)
+            Dim strFrom As String = If(Has(p_type, "DateTime0"), "DateTime0", "DateTime1")
+            If Has(p_type, "DateTime2") OrElse strFrom = "DateTime0" Then
+                CType(CallMember(frm, "get_" & strFrom), DateTimePicker).Value = Now.Date
+                CType(CallMember(frm, If(strFrom = "DateTime0", "get_DateTime1", "get_DateTime2")), DateTimePicker).Value = Now.Date.AddDays(1)
+            End If
+            If Has(p_type, "TextBox1") Then CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
             CallMember(frm, p_strRefresh, Nothing, EventArgs.Empty)
             Dim lv As ListView = CType(CallMember(frm, "get_ListView1"), ListView)
             Dim row As String() = G5Row(lv)
@@ -385,5 +423,78 @@ Public Class PartCTests
         Finally
             frm.Close()
         End Try
+    End Sub
+
+    Private Shared Function G5Dump(ByVal p_lv As ListView) As String
+        Return String.Join(" | ", p_lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()))))
+    End Function
+
+    ' A guest who came in on the day before the hotel date; the night audit's "make the reports again" saves that day;
+    ' the daily report drills down to the day's stays, and the source report counts the room type's room let.
+    <Fact>
+    Public Sub DayReport_DrillsDownToTheDaysStays_AndSourceReportCountsTheRoomLet()
+        ProgramSession.Start()
+        Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "源" & strTag
+        Dim strBuild As String = "源楼" & strTag
+        Dim strRoom As String = "S" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType(strType, 244)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "源客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE Room_No='" & strRoom & "'", False))
+        Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
+        dlg.Show()
+        ProgramSession.Pump()
+        CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
+        ProgramSession.Pump()
+        Assert.Contains("住房统计OK", dlg.ListView1.Items(0).Text)
+        dlg.Close()
+        dlg.Dispose()
+        Dim frmDay As frmReportHotelDayReport = OpenReport(Of frmReportHotelDayReport)()
+        Dim frmList As frmReportHotelSitedList = Nothing
+        Try
+            ProgramSession.Messages.Clear()
+            CallMember(frmDay, "Button4_Click", frmDay.Button4, EventArgs.Empty)
+            frmList = Application.OpenForms.OfType(Of frmReportHotelSitedList).Concat(frmMain.MdiChildren.OfType(Of frmReportHotelSitedList)).FirstOrDefault()
+            Assert.NotNull(frmList)
+            If Not frmList.IsHandleCreated Then CallMember(frmList, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump(Function() G5RowOf(frmList.ListView1, strRoom) IsNot Nothing, 5000)
+            Assert.Equal(datDay, frmList.DateTime1.Value.Date)
+            Dim row As String() = G5RowOf(frmList.ListView1, strRoom)
+            Assert.True(row IsNot Nothing, G5Dump(frmList.ListView1))
+            Assert.True(row.Contains("244"), String.Join(",", row))
+            CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
+            Assert.NotNull(G5RowOf(frmList.ListView1, strRoom))
+        Finally
+            If frmList IsNot Nothing Then frmList.Close()
+            frmDay.Close()
+        End Try
+        Dim frmSrc As frmReportHotelSource = OpenReport(Of frmReportHotelSource)()
+        Try
+            Assert.Equal(datDay, frmSrc.DateTime1.Value.Date)
+            Dim row As String() = G5RowOf(frmSrc.ListView1, strType)
+            Assert.True(row IsNot Nothing, G5Dump(frmSrc.ListView1))
+            Assert.Equal("1", row(2))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frmSrc.Close()
+        End Try
+    End Sub
+
+    Private Shared Function G5RowOf(ByVal p_lv As ListView, ByVal p_strCell As String) As String()
+        For Each lvi As ListViewItem In p_lv.Items
+            Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
+            If s.Contains(p_strCell) Then Return s
+        Next
+        Return Nothing
+    End Function
+
+    <Fact(Skip:="frmReportHotelMonthReport and frmReportHotelGroupTJ cannot open under Mono: their InitializeComponent calls Chart.BeginInit, which throws NotImplementedException (README, Known limits)")>
+    Public Sub MonthAndGroupReports_OpenWithTheirCharts()
+        ProgramSession.Start()
+        Assert.NotNull(ProgramSession.OpenFromMenu(GetType(frmReportHotelMonthReport)))
+        Assert.NotNull(ProgramSession.OpenFromMenu(GetType(frmReportHotelGroupTJ)))
     End Sub
 End Class
