@@ -321,7 +321,7 @@ Public Class PartCTests
 
     ' ---- g5
     ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
-    Private Shared m_strG5Room As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
+    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
 
     Private Shared Sub G5Stay()
         ProgramSession.Start()
@@ -332,7 +332,7 @@ Public Class PartCTests
         Dim strPrefix As String = "G" & Now.ToString("ssf")
         PartFTests.AddRoomType(strType, 233)
         PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
         m_strG5Room = strPrefix & "101"
         m_strG5Guest = "报客" & strTag
         m_strG5Item = "报水" & strTag
@@ -375,12 +375,18 @@ Public Class PartCTests
         Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         m_strG5Order = row("Order_No").ToString
         m_intG5Line = CInt(row("ListNo"))
+        ' A second guest of the same search name, checked out of room 102 at once (the procedure the guest account's room checkout runs).
+        m_strG5OutRoom = strPrefix & "102"
+        Assert.True(WalkIn(m_strG5OutRoom, m_strG5Guest & "退"), String.Join(" | ", ProgramSession.Messages))
+        Dim strLine As String = Sql("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)(0).ToString
+        Dim strOrder As String = Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)(0).ToString
+        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & strOrder & "'," & strLine & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
     End Sub
 
     Private Shared Function G5Row(ByVal p_lv As ListView) As String()
         For Each lvi As ListViewItem In p_lv.Items
             Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
-            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
+            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5OutRoom) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
         Next
         Return Nothing
     End Function
@@ -395,6 +401,8 @@ Public Class PartCTests
     <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", "233")>
     <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", "150")>
     <InlineData(GetType(frmReportBillValue), "Button1_Click", "150")>
+    <InlineData(GetType(frmReportDayCheckOut), "Button1_Click", "233")>
+    <InlineData(GetType(frmReportDayComeInOut), "Button1_Click", "233")>
     <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", "20")>
     <InlineData(GetType(frmReportHotelPHB), "Button1_Click", "20")>
     <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", "20")>
@@ -457,13 +465,13 @@ Public Class PartCTests
         Try
             ProgramSession.Messages.Clear()
             CallMember(frmDay, "Button4_Click", frmDay.Button4, EventArgs.Empty)
-            frmList = Application.OpenForms.OfType(Of frmReportHotelSitedList).Concat(frmMain.MdiChildren.OfType(Of frmReportHotelSitedList)).FirstOrDefault()
-            Assert.NotNull(frmList)
+            frmList = Application.OpenForms.OfType(Of frmReportHotelSitedList).Concat(HotelRoomT6.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmReportHotelSitedList)).FirstOrDefault()
+            Assert.True(frmList IsNot Nothing, "no stay list")
             If Not frmList.IsHandleCreated Then CallMember(frmList, "OnLoad", EventArgs.Empty)
             ProgramSession.Pump(Function() G5RowOf(frmList.ListView1, strRoom) IsNot Nothing, 5000)
             Assert.Equal(datDay, frmList.DateTime1.Value.Date)
             Dim row As String() = G5RowOf(frmList.ListView1, strRoom)
-            Assert.True(row IsNot Nothing, G5Dump(frmList.ListView1))
+            Assert.True(row IsNot Nothing, "stays: " & G5Dump(frmList.ListView1) & "|" & frmList.IsHandleCreated & "|" & frmList.TimerRF.Enabled & "|" & frmList.DateTime1.Value & "|" & frmList.ComboBox1.Text & "|" & frmList.ComboBox2.Text & "|" & Sql("SELECT COUNT(*) FROM TR_RepHotelDayList WHERE HotelDate='" & datDay.ToString("yyyy-MM-dd") & "'").Rows(0)(0))
             Assert.True(row.Contains("244"), String.Join(",", row))
             CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
             Assert.NotNull(G5RowOf(frmList.ListView1, strRoom))
@@ -475,7 +483,7 @@ Public Class PartCTests
         Try
             Assert.Equal(datDay, frmSrc.DateTime1.Value.Date)
             Dim row As String() = G5RowOf(frmSrc.ListView1, strType)
-            Assert.True(row IsNot Nothing, G5Dump(frmSrc.ListView1))
+            Assert.True(row IsNot Nothing, "source: " & G5Dump(frmSrc.ListView1))
             Assert.Equal("1", row(2))
             Assert.Empty(ProgramSession.Messages)
         Finally
