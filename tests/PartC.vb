@@ -321,7 +321,7 @@ Public Class PartCTests
 
     ' ---- g5
     ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
-    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
+    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5FreeRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
 
     Private Shared Sub G5Stay()
         ProgramSession.Start()
@@ -332,7 +332,7 @@ Public Class PartCTests
         Dim strPrefix As String = "G" & Now.ToString("ssf")
         PartFTests.AddRoomType(strType, 233)
         PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
         m_strG5Room = strPrefix & "101"
         m_strG5Guest = "报客" & strTag
         m_strG5Item = "报水" & strTag
@@ -375,6 +375,19 @@ Public Class PartCTests
         Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         m_strG5Order = row("Order_No").ToString
         m_intG5Line = CInt(row("ListNo"))
+        ' A third guest, in room 103 for two hours with no charge, checked out and settled: a stay "settled with no charge".
+        m_strG5FreeRoom = strPrefix & "103"
+        Assert.True(WalkIn(m_strG5FreeRoom, m_strG5Guest & "零"), String.Join(" | ", ProgramSession.Messages))
+        Dim rowF As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5FreeRoom & "'").Rows(0)
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & GetServerDate().AddHours(-2).ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE ListNo=" & rowF("ListNo").ToString, False))
+        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowF("Order_No").ToString & "'," & rowF("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
+        Dim dlgR As New frmOrderReckon With {.m_strOrderNo = rowF("Order_No").ToString, .m_strRoomNo = m_strG5FreeRoom, .m_strBListNo = rowF("ListNo").ToString, .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
+        dlgR.Show()
+        ProgramSession.Pump()
+        dlgR.ComboBox1.Text = "现金"
+        dlgR.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlgR.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         ' A second guest of the same search name, checked out of room 102 at once (the procedure the guest account's room checkout runs).
         m_strG5OutRoom = strPrefix & "102"
         Assert.True(WalkIn(m_strG5OutRoom, m_strG5Guest & "退"), String.Join(" | ", ProgramSession.Messages))
@@ -386,7 +399,7 @@ Public Class PartCTests
     Private Shared Function G5Row(ByVal p_lv As ListView) As String()
         For Each lvi As ListViewItem In p_lv.Items
             Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
-            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5OutRoom) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
+            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5OutRoom) OrElse s.Contains(m_strG5FreeRoom) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
         Next
         Return Nothing
     End Function
@@ -403,6 +416,7 @@ Public Class PartCTests
     <InlineData(GetType(frmReportBillValue), "Button1_Click", "150")>
     <InlineData(GetType(frmReportDayCheckOut), "Button1_Click", "233")>
     <InlineData(GetType(frmReportDayComeInOut), "Button1_Click", "233")>
+    <InlineData(GetType(frmReportAbnormalList), "Button1_Click", "233")>
     <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", "20")>
     <InlineData(GetType(frmReportHotelPHB), "Button1_Click", "20")>
     <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", "20")>
@@ -471,7 +485,7 @@ Public Class PartCTests
             ProgramSession.Pump(Function() G5RowOf(frmList.ListView1, strRoom) IsNot Nothing, 5000)
             Assert.Equal(datDay, frmList.DateTime1.Value.Date)
             Dim row As String() = G5RowOf(frmList.ListView1, strRoom)
-            Assert.True(row IsNot Nothing, "stays: " & G5Dump(frmList.ListView1) & "|" & frmList.IsHandleCreated & "|" & frmList.TimerRF.Enabled & "|" & frmList.DateTime1.Value & "|" & frmList.ComboBox1.Text & "|" & frmList.ComboBox2.Text & "|" & Sql("SELECT COUNT(*) FROM TR_RepHotelDayList WHERE HotelDate='" & datDay.ToString("yyyy-MM-dd") & "'").Rows(0)(0))
+            Assert.True(row IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
             Assert.True(row.Contains("244"), String.Join(",", row))
             CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
             Assert.NotNull(G5RowOf(frmList.ListView1, strRoom))
@@ -484,7 +498,8 @@ Public Class PartCTests
             Assert.Equal(datDay, frmSrc.DateTime1.Value.Date)
             Dim row As String() = G5RowOf(frmSrc.ListView1, strType)
             Assert.True(row IsNot Nothing, "source: " & G5Dump(frmSrc.ListView1))
-            Assert.Equal("1", row(2))
+            ' the type's one room, let on the day at 244
+            Assert.True(row.Skip(2).Take(3).SequenceEqual({"244", "1", "1"}), String.Join(",", row))
             Assert.Empty(ProgramSession.Messages)
         Finally
             frmSrc.Close()

@@ -339,7 +339,8 @@ Namespace GXIFServer
             Dim sql As String = "INSERT INTO TR_Rephoteldaylist(" & String.Join(",", cols) & ") VALUES(@K_" & String.Join(",@K_", cols) & ")"
             For Each r As DataRow In keep.Rows
                 For Each col As String In cols
-                    c.SetArg("K_" & col, r(col))
+                    ' the day as the audit saved it (text yyyy-MM-dd, as the reports compare it), not the DateTime read back
+                    c.SetArg("K_" & col, If(col = "HotelDate", c.Arg("Day"), r(col)))
                 Next
                 c.Run(sql)
             Next
