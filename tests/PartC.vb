@@ -321,7 +321,7 @@ Public Class PartCTests
 
     ' ---- g5
     ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
-    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5FreeRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String, m_intG5Line As Integer
+    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5FreeRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String
 
     Private Shared Sub G5Stay()
         ProgramSession.Start()
@@ -374,7 +374,6 @@ Public Class PartCTests
         End Try
         Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         m_strG5Order = row("Order_No").ToString
-        m_intG5Line = CInt(row("ListNo"))
         ' A third guest, in room 103 for two hours with no charge, checked out and settled: a stay "settled with no charge".
         m_strG5FreeRoom = strPrefix & "103"
         Assert.True(WalkIn(m_strG5FreeRoom, m_strG5Guest & "零"), String.Join(" | ", ProgramSession.Messages))
@@ -391,36 +390,29 @@ Public Class PartCTests
         ' A second guest of the same search name, checked out of room 102 at once (the procedure the guest account's room checkout runs).
         m_strG5OutRoom = strPrefix & "102"
         Assert.True(WalkIn(m_strG5OutRoom, m_strG5Guest & "退"), String.Join(" | ", ProgramSession.Messages))
-        Dim strLine As String = Sql("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)(0).ToString
-        Dim strOrder As String = Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)(0).ToString
-        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & strOrder & "'," & strLine & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
+        Dim rowO As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)
+        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowO("Order_No").ToString & "'," & rowO("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
     End Sub
 
-    Private Shared Function G5Row(ByVal p_lv As ListView) As String()
-        For Each lvi As ListViewItem In p_lv.Items
-            Dim s As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()).ToArray()
-            If s.Contains(m_strG5Room) OrElse s.Contains(m_strG5OutRoom) OrElse s.Contains(m_strG5FreeRoom) OrElse s.Contains(m_strG5Guest) OrElse s.Contains(m_strG5Item) Then Return s
-        Next
-        Return Nothing
-    End Function
 
     Private Shared Function Has(ByVal p_type As Type, ByVal p_strControl As String) As Boolean
         Return p_type.GetProperty(p_strControl, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
     End Function
 
-    ' The list reports of the day's check-ins and deposits: each lists the walk-in's room with its figure, and keeps it on a column click.
+    ' The reports of the day's stays, deposits and charges: each lists the row of the stay (0 the guest in house, 1 the one
+    ' checked out, 2 the one settled with no charge), of the guest (3) or of the charged item (4) with its figure, and keeps it on a column click.
     <Theory>
-    <InlineData(GetType(frmReportCheckInList), "Button1_Click", "233")>
-    <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", "233")>
-    <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", "150")>
-    <InlineData(GetType(frmReportBillValue), "Button1_Click", "150")>
-    <InlineData(GetType(frmReportDayCheckOut), "Button1_Click", "233")>
-    <InlineData(GetType(frmReportDayComeInOut), "Button1_Click", "233")>
-    <InlineData(GetType(frmReportAbnormalList), "Button1_Click", "233")>
-    <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", "20")>
-    <InlineData(GetType(frmReportHotelPHB), "Button1_Click", "20")>
-    <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", "20")>
-    Public Sub ListReports_ShowTheWalkInWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_strFigure As String)
+    <InlineData(GetType(frmReportCheckInList), "Button1_Click", 0, "233")>
+    <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", 0, "233")>
+    <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", 0, "150")>
+    <InlineData(GetType(frmReportBillValue), "Button1_Click", 0, "150")>
+    <InlineData(GetType(frmReportDayCheckOut), "Button1_Click", 1, "233")>
+    <InlineData(GetType(frmReportDayComeInOut), "Button1_Click", 1, "233")>
+    <InlineData(GetType(frmReportAbnormalList), "Button1_Click", 2, "233")>
+    <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", 3, "20")>
+    <InlineData(GetType(frmReportHotelPHB), "Button1_Click", 4, "20")>
+    <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", 4, "20")>
+    Public Sub ListReports_ShowTheStayWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_intRow As Integer, ByVal p_strFigure As String)
         G5Stay()
         Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
         Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
@@ -436,11 +428,12 @@ Public Class PartCTests
             If Has(p_type, "TextBox1") Then CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
             CallMember(frm, p_strRefresh, Nothing, EventArgs.Empty)
             Dim lv As ListView = CType(CallMember(frm, "get_ListView1"), ListView)
-            Dim row As String() = G5Row(lv)
-            Assert.True(row IsNot Nothing, String.Join(" | ", lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text)))))
+            Dim strKey As String = {m_strG5Room, m_strG5OutRoom, m_strG5FreeRoom, m_strG5Guest, m_strG5Item}(p_intRow)
+            Dim row As String() = G5RowOf(lv, strKey)
+            Assert.True(row IsNot Nothing, G5Dump(lv))
             Assert.True(row.Contains(p_strFigure), String.Join(",", row))
             CallMember(frm, "ListView1_ColumnClick", lv, New ColumnClickEventArgs(1))
-            Assert.NotNull(G5Row(lv))
+            Assert.NotNull(G5RowOf(lv, strKey))
             Assert.Empty(ProgramSession.Messages)
         Finally
             frm.Close()
@@ -517,7 +510,8 @@ Public Class PartCTests
     <Fact(Skip:="frmReportHotelMonthReport and frmReportHotelGroupTJ cannot open under Mono: their InitializeComponent calls Chart.BeginInit, which throws NotImplementedException (README, Known limits)")>
     Public Sub MonthAndGroupReports_OpenWithTheirCharts()
         ProgramSession.Start()
-        Assert.NotNull(ProgramSession.OpenFromMenu(GetType(frmReportHotelMonthReport)))
-        Assert.NotNull(ProgramSession.OpenFromMenu(GetType(frmReportHotelGroupTJ)))
+        For Each t As Type In {GetType(frmReportHotelMonthReport), GetType(frmReportHotelGroupTJ)}
+            Assert.True(ProgramSession.OpenFromMenu(t) IsNot Nothing, t.Name & ": " & String.Join(" | ", ProgramSession.Messages))
+        Next
     End Sub
 End Class
