@@ -347,32 +347,8 @@ Public Class PartCTests
         dlg.Button1.PerformClick()
         ProgramSession.Pump()
         Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
-        ' A charge on the stay, as the guest account's "post a charge" opens the charge dialog.
-        Dim dlgC As New frmConsumeEdit With {.m_blnIsNewFlag = True, .m_blnShowPayFor = False, .m_blnShowSocre = True, .m_strOrderNo = row("Order_No").ToString,
-            .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString, .m_strListNo = "", .m_strItemName = ""}
-        ' the item picker opens with it; the item is typed in instead, so the picker is closed
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is frmConsumeList AndAlso f.Visible Then tmr.Stop() : f.Close() : Exit For
-                                 Next
-                             End Sub
-        tmr.Start()
-        dlgC.Show()
-        ProgramSession.Pump(Function() Not tmr.Enabled, 5000)
-        tmr.Dispose()
-        dlgC.TextBox1.Text = "SP01" : dlgC.TextBox2.Text = m_strG5Item : dlgC.TextBox3.Text = "商品" : dlgC.TextBox4.Text = "瓶"
-        dlgC.TextBox5.Text = "5" : dlgC.TextBox6.Text = "4" : dlgC.TextBox7.Text = "20"
-        ' the slip is not printed after the save (a setting of the program; its print window would wait for a person)
-        Dim blnPrint As Boolean = main_ParamList.m_blnScoreAutoShowPrintFlag
-        main_ParamList.m_blnScoreAutoShowPrintFlag = False
-        Try
-            dlgC.Button1.PerformClick()
-            ProgramSession.Pump()
-        Finally
-            main_ParamList.m_blnScoreAutoShowPrintFlag = blnPrint
-        End Try
-        Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        ' A charge on the stay.
+        G5Charge(row("Order_No").ToString, m_strG5Room, row("ListNo").ToString, m_strG5Item, 20)
         m_strG5Order = row("Order_No").ToString
         ' A third guest, in room 103 for two hours with no charge, checked out and settled: a stay "settled with no charge".
         m_strG5FreeRoom = strPrefix & "103"
@@ -394,6 +370,36 @@ Public Class PartCTests
         Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowO("Order_No").ToString & "'," & rowO("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
     End Sub
 
+
+    ''' <summary>Posts a charge of an item (4 at a quarter of p_dblValue) as the guest account's "post a charge" opens the charge dialog;
+    ''' an empty room and line post it on the order's own account.</summary>
+    Private Shared Sub G5Charge(ByVal p_strOrder As String, ByVal p_strRoom As String, ByVal p_strLine As String, ByVal p_strItem As String, ByVal p_dblValue As Double)
+        Dim dlgC As New frmConsumeEdit With {.m_blnIsNewFlag = True, .m_blnShowPayFor = False, .m_blnShowSocre = True, .m_strOrderNo = p_strOrder,
+            .m_strRoomNo = p_strRoom, .m_strBListNo = p_strLine, .m_strListNo = "", .m_strItemName = ""}
+        ' the item picker opens with it; the item is typed in instead, so the picker is closed
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is frmConsumeList AndAlso f.Visible Then tmr.Stop() : f.Close() : Exit For
+                                 Next
+                             End Sub
+        tmr.Start()
+        dlgC.Show()
+        ProgramSession.Pump(Function() Not tmr.Enabled, 5000)
+        tmr.Dispose()
+        dlgC.TextBox1.Text = "SP01" : dlgC.TextBox2.Text = p_strItem : dlgC.TextBox3.Text = "商品" : dlgC.TextBox4.Text = "份"
+        dlgC.TextBox5.Text = (p_dblValue / 4).ToString : dlgC.TextBox6.Text = "4" : dlgC.TextBox7.Text = p_dblValue.ToString
+        ' the slip is not printed after the save (a setting of the program; its print window would wait for a person)
+        Dim blnPrint As Boolean = main_ParamList.m_blnScoreAutoShowPrintFlag
+        main_ParamList.m_blnScoreAutoShowPrintFlag = False
+        Try
+            dlgC.Button1.PerformClick()
+            ProgramSession.Pump()
+        Finally
+            main_ParamList.m_blnScoreAutoShowPrintFlag = blnPrint
+        End Try
+        Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+    End Sub
 
     Private Shared Function Has(ByVal p_type As Type, ByVal p_strControl As String) As Boolean
         Return p_type.GetProperty(p_strControl, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
@@ -459,6 +465,11 @@ Public Class PartCTests
         PartFTests.AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "源客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE Room_No='" & strRoom & "'", False))
+        ' and a charge on the order's own account, made on that day too
+        Dim strOrder As String = Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0).ToString
+        Dim strItem As String = "主账" & strTag
+        G5Charge(strOrder, "", "", strItem, 36)
+        Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & datDay.ToString("yyyy-MM-dd") & " 15:00:00' WHERE Order_No='" & strOrder & "' AND Item_Name='" & strItem & "'", False))
         Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
         dlg.Show()
         ProgramSession.Pump()
@@ -482,6 +493,24 @@ Public Class PartCTests
             Assert.True(row.Contains("244"), String.Join(",", row))
             CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
             Assert.NotNull(G5RowOf(frmList.ListView1, strRoom))
+            ' The order-account line opens the day's order-account charges.
+            Dim itmTemp As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = "临时帐")
+            Assert.True(itmTemp IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
+            itmTemp.Selected = True
+            Dim rowBill As String() = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim f As frmReportBillItemList = Application.OpenForms.OfType(Of frmReportBillItemList).FirstOrDefault(Function(x) x.Visible)
+                                     If f Is Nothing Then Exit Sub
+                                     tmr.Stop()
+                                     rowBill = G5RowOf(f.ListViewT1, strItem)
+                                     If rowBill Is Nothing Then rowBill = {G5Dump(f.ListViewT1)}
+                                     f.Close()
+                                 End Sub
+            tmr.Start()
+            CallMember(frmList, "Button4_Click", frmList.Button4, EventArgs.Empty)
+            tmr.Dispose()
+            Assert.True(rowBill IsNot Nothing AndAlso rowBill.Contains("36"), If(rowBill Is Nothing, "no bill list", String.Join(",", rowBill)))
         Finally
             If frmList IsNot Nothing Then frmList.Close()
             frmDay.Close()
