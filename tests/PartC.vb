@@ -368,6 +368,217 @@ Public Class PartCTests
     End Function
 
     ''' <summary>The cells of the first row that has a cell p_strCell.</summary>
+
+    ' ---- g5
+    ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
+    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5FreeRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String
+
+    Private Shared Sub G5Stay()
+        ProgramSession.Start()
+        If m_strG5Order IsNot Nothing Then Exit Sub
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "报" & strTag
+        Dim strBuild As String = "报楼" & strTag
+        Dim strPrefix As String = "G" & Now.ToString("ssf")
+        PartFTests.AddRoomType(strType, 233)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
+        m_strG5Room = strPrefix & "101"
+        m_strG5Guest = "报客" & strTag
+        m_strG5Item = "报水" & strTag
+        Assert.True(WalkIn(m_strG5Room, m_strG5Guest), String.Join(" | ", ProgramSession.Messages))
+        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5Room & "'").Rows(0)
+        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString,
+            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = "150"
+        dlg.ComboBox1.Text = "现金"
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        ' A charge on the stay.
+        G5Charge(row("Order_No").ToString, m_strG5Room, row("ListNo").ToString, m_strG5Item, 20)
+        m_strG5Order = row("Order_No").ToString
+        ' A third guest, in room 103 for two hours with no charge, checked out and settled: a stay "settled with no charge".
+        m_strG5FreeRoom = strPrefix & "103"
+        Assert.True(WalkIn(m_strG5FreeRoom, m_strG5Guest & "零"), String.Join(" | ", ProgramSession.Messages))
+        Dim rowF As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5FreeRoom & "'").Rows(0)
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & GetServerDate().AddHours(-2).ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE ListNo=" & rowF("ListNo").ToString, False))
+        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowF("Order_No").ToString & "'," & rowF("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
+        Dim dlgR As New frmOrderReckon With {.m_strOrderNo = rowF("Order_No").ToString, .m_strRoomNo = m_strG5FreeRoom, .m_strBListNo = rowF("ListNo").ToString, .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
+        dlgR.Show()
+        ProgramSession.Pump()
+        dlgR.ComboBox1.Text = "现金"
+        dlgR.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlgR.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        ' A second guest of the same search name, checked out of room 102 at once (the procedure the guest account's room checkout runs).
+        m_strG5OutRoom = strPrefix & "102"
+        Assert.True(WalkIn(m_strG5OutRoom, m_strG5Guest & "退"), String.Join(" | ", ProgramSession.Messages))
+        Dim rowO As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)
+        Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowO("Order_No").ToString & "'," & rowO("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
+    End Sub
+
+
+    ''' <summary>Posts a charge of an item (4 at a quarter of p_dblValue) as the guest account's "post a charge" opens the charge dialog;
+    ''' an empty room and line post it on the order's own account.</summary>
+    Private Shared Sub G5Charge(ByVal p_strOrder As String, ByVal p_strRoom As String, ByVal p_strLine As String, ByVal p_strItem As String, ByVal p_dblValue As Double)
+        Dim dlgC As New frmConsumeEdit With {.m_blnIsNewFlag = True, .m_blnShowPayFor = False, .m_blnShowSocre = True, .m_strOrderNo = p_strOrder,
+            .m_strRoomNo = p_strRoom, .m_strBListNo = p_strLine, .m_strListNo = "", .m_strItemName = ""}
+        ' the item picker opens with it; the item is typed in instead, so the picker is closed
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is frmConsumeList AndAlso f.Visible Then tmr.Stop() : f.Close() : Exit For
+                                 Next
+                             End Sub
+        tmr.Start()
+        dlgC.Show()
+        ProgramSession.Pump(Function() Not tmr.Enabled, 5000)
+        tmr.Dispose()
+        dlgC.TextBox1.Text = "SP01" : dlgC.TextBox2.Text = p_strItem : dlgC.TextBox3.Text = "商品" : dlgC.TextBox4.Text = "份"
+        dlgC.TextBox5.Text = (p_dblValue / 4).ToString : dlgC.TextBox6.Text = "4" : dlgC.TextBox7.Text = p_dblValue.ToString
+        ' the slip is not printed after the save (a setting of the program; its print window would wait for a person)
+        Dim blnPrint As Boolean = main_ParamList.m_blnScoreAutoShowPrintFlag
+        main_ParamList.m_blnScoreAutoShowPrintFlag = False
+        Try
+            dlgC.Button1.PerformClick()
+            ProgramSession.Pump()
+        Finally
+            main_ParamList.m_blnScoreAutoShowPrintFlag = blnPrint
+        End Try
+        Assert.True(dlgC.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+    End Sub
+
+    Private Shared Function Has(ByVal p_type As Type, ByVal p_strControl As String) As Boolean
+        Return p_type.GetProperty(p_strControl, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
+    End Function
+
+    ' The reports of the day's stays, deposits and charges: each lists the row of the stay (0 the guest in house, 1 the one
+    ' checked out, 2 the one settled with no charge), of the guest (3) or of the charged item (4) with its figure, and keeps it on a column click.
+    <Theory>
+    <InlineData(GetType(frmReportCheckInList), "Button1_Click", 0, "233")>
+    <InlineData(GetType(frmReportCheckInPrice), "Button1_Click", 0, "233")>
+    <InlineData(GetType(frmReportDispotList), "ButtonX1_Click", 0, "150")>
+    <InlineData(GetType(frmReportBillValue), "Button1_Click", 0, "150")>
+    <InlineData(GetType(frmReportDayCheckOut), "Button1_Click", 1, "233")>
+    <InlineData(GetType(frmReportDayComeInOut), "Button1_Click", 1, "233")>
+    <InlineData(GetType(frmReportAbnormalList), "Button1_Click", 2, "233")>
+    <InlineData(GetType(frmReportGuestSitedPHB), "ButtonX1_Click", 3, "20")>
+    <InlineData(GetType(frmReportHotelPHB), "Button1_Click", 4, "20")>
+    <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", 4, "20")>
+    Public Sub ListReports_ShowTheStayWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_intRow As Integer, ByVal p_strFigure As String)
+        G5Stay()
+        Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
+        Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        Try
+            If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+            ProgramSession.Messages.Clear()
+            ' today from midnight (the reports with a night-audit time take the time of day of the second picker)
+            Dim strFrom As String = If(Has(p_type, "DateTime0"), "DateTime0", "DateTime1")
+            If Has(p_type, "DateTime2") OrElse strFrom = "DateTime0" Then
+                CType(CallMember(frm, "get_" & strFrom), DateTimePicker).Value = Now.Date
+                CType(CallMember(frm, If(strFrom = "DateTime0", "get_DateTime1", "get_DateTime2")), DateTimePicker).Value = Now.Date.AddDays(1)
+            End If
+            If Has(p_type, "TextBox1") Then CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
+            CallMember(frm, p_strRefresh, Nothing, EventArgs.Empty)
+            Dim lv As ListView = CType(CallMember(frm, "get_ListView1"), ListView)
+            Dim strKey As String = {m_strG5Room, m_strG5OutRoom, m_strG5FreeRoom, m_strG5Guest, m_strG5Item}(p_intRow)
+            Dim row As String() = RowWith(lv, strKey)
+            Assert.True(row IsNot Nothing, G5Dump(lv))
+            Assert.True(row.Contains(p_strFigure), String.Join(",", row))
+            CallMember(frm, "ListView1_ColumnClick", lv, New ColumnClickEventArgs(1))
+            Assert.NotNull(RowWith(lv, strKey))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    Private Shared Function G5Dump(ByVal p_lv As ListView) As String
+        Return String.Join(" | ", p_lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()))))
+    End Function
+
+    ' A guest who came in on the day before the hotel date; the night audit's "make the reports again" saves that day;
+    ' the daily report drills down to the day's stays, and the source report counts the room type's room let.
+    <Fact>
+    Public Sub DayReport_DrillsDownToTheDaysStays_AndSourceReportCountsTheRoomLet()
+        ProgramSession.Start()
+        Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strType As String = "源" & strTag
+        Dim strBuild As String = "源楼" & strTag
+        Dim strRoom As String = "S" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType(strType, 244)
+        PartFTests.AddBuilding(strBuild)
+        PartFTests.AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "源客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE Room_No='" & strRoom & "'", False))
+        ' and a charge on the order's own account, made on that day too
+        Dim strOrder As String = Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0).ToString
+        Dim strItem As String = "主账" & strTag
+        G5Charge(strOrder, "", "", strItem, 36)
+        Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & datDay.ToString("yyyy-MM-dd") & " 15:00:00' WHERE Order_No='" & strOrder & "' AND Item_Name='" & strItem & "'", False))
+        Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
+        dlg.Show()
+        ProgramSession.Pump()
+        CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
+        ProgramSession.Pump()
+        Assert.Contains("住房统计OK", dlg.ListView1.Items(0).Text)
+        dlg.Close()
+        dlg.Dispose()
+        Dim frmDay As frmReportHotelDayReport = OpenReport(Of frmReportHotelDayReport)()
+        Dim frmList As frmReportHotelSitedList = Nothing
+        Try
+            ProgramSession.Messages.Clear()
+            CallMember(frmDay, "Button4_Click", frmDay.Button4, EventArgs.Empty)
+            frmList = Application.OpenForms.OfType(Of frmReportHotelSitedList).Concat(HotelRoomT6.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmReportHotelSitedList)).FirstOrDefault()
+            Assert.True(frmList IsNot Nothing, "no stay list")
+            If Not frmList.IsHandleCreated Then CallMember(frmList, "OnLoad", EventArgs.Empty)
+            ProgramSession.Pump(Function() RowWith(frmList.ListView1, strRoom) IsNot Nothing, 5000)
+            Assert.Equal(datDay, frmList.DateTime1.Value.Date)
+            Dim row As String() = RowWith(frmList.ListView1, strRoom)
+            Assert.True(row IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
+            Assert.True(row.Contains("244"), String.Join(",", row))
+            CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
+            Assert.NotNull(RowWith(frmList.ListView1, strRoom))
+            ' The order-account line opens the day's order-account charges.
+            Dim itmTemp As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = "临时帐")
+            Assert.True(itmTemp IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
+            itmTemp.Selected = True
+            Dim rowBill As String() = Nothing
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim f As frmReportBillItemList = Application.OpenForms.OfType(Of frmReportBillItemList).FirstOrDefault(Function(x) x.Visible)
+                                     If f Is Nothing Then Exit Sub
+                                     tmr.Stop()
+                                     rowBill = RowWith(f.ListViewT1, strItem)
+                                     If rowBill Is Nothing Then rowBill = {G5Dump(f.ListViewT1)}
+                                     f.Close()
+                                 End Sub
+            tmr.Start()
+            CallMember(frmList, "Button4_Click", frmList.Button4, EventArgs.Empty)
+            tmr.Dispose()
+            Assert.True(rowBill IsNot Nothing AndAlso rowBill.Contains("36"), If(rowBill Is Nothing, "no bill list", String.Join(",", rowBill)))
+        Finally
+            If frmList IsNot Nothing Then frmList.Close()
+            frmDay.Close()
+        End Try
+        Dim frmSrc As frmReportHotelSource = OpenReport(Of frmReportHotelSource)()
+        Try
+            Assert.Equal(datDay, frmSrc.DateTime1.Value.Date)
+            Dim row As String() = RowWith(frmSrc.ListView1, strType)
+            Assert.True(row IsNot Nothing, "source: " & G5Dump(frmSrc.ListView1))
+            ' the type's one room, let on the day at 244
+            Assert.True(row.Skip(2).Take(3).SequenceEqual({"244", "1", "1"}), String.Join(",", row))
+            Assert.Empty(ProgramSession.Messages)
+        Finally
+            frmSrc.Close()
+        End Try
+    End Sub
+
+
     Private Shared Function RowWith(ByVal p_lv As ListView, ByVal p_strCell As String) As String()
         For Each lvi As ListViewItem In p_lv.Items
             Dim cells As String() = lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text.Trim()).ToArray()
@@ -596,8 +807,12 @@ Public Class PartCTests
     End Sub
 
     ' The windows with a chart cannot be made under Mono: their Designer's Chart.BeginInit is not implemented.
-    <Theory(Skip:="frmReportHotelYearReport, frmReportRoomTypeTJ and frmReportUserJobTJ hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
+    <Theory(Skip:="these windows (and Part E's frmReportSalerJobTJ and frmReportCustomTypeTJ) hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
     <InlineData(GetType(frmReportHotelYearReport))>
+    <InlineData(GetType(frmReportHotelMonthReport))>
+    <InlineData(GetType(frmReportHotelGroupTJ))>
+    <InlineData(GetType(frmReportSalerJobTJ))>
+    <InlineData(GetType(frmReportCustomTypeTJ))>
     <InlineData(GetType(frmReportRoomTypeTJ))>
     <InlineData(GetType(frmReportUserJobTJ))>
     Public Sub ChartReports_OpenFromTheMenu(ByVal p_type As Type)

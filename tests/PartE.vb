@@ -1137,11 +1137,4 @@ Partial Public Class PartETests
         ' by payment: as billed, then as paid (the second section's heading carries no sum)
         Assert.Equal("微信支付|66,合计:|66,|,∑按实际付款时间统计|0,付款方式|付款金额,微信支付|66,合计:|66", lstSeen(2))
     End Sub
-
-    <Theory(Skip:="the window does not open under Mono: its Chart (System.Windows.Forms.DataVisualization) throws NotImplementedException in BeginInit, a known limit in README")>
-    <InlineData(GetType(frmReportSalerJobTJ))>
-    <InlineData(GetType(frmReportCustomTypeTJ))>
-    Public Sub ChartReports_Open(ByVal p_type As Type)
-        Assert.NotNull(OpenFromMenu(p_type))
-    End Sub
 End Class
