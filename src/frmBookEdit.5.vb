@@ -106,6 +106,7 @@ Partial Public Class frmBookEdit
             ' Public flag that the opening form can read to see that the data changed.
             m_blnUpdateFlag = True
             WriteUsedInform("取消预订单据:" & m_strOrderNo & "," & m_strOldName)
+            Call AddToBookTakeInList(m_strOrderNo, "", Now, "0", 1)
             RefreshButtonEnabled()
         End If
         Exit Sub

@@ -208,6 +208,7 @@ Partial Public Class frmBookEdit
                     If RunCommSql(sqlstr, True, False, False) Then
                         blnFlag = True
                         strRoomNoList = strRoomNoList & strRoomNo & ","
+                        Call AddToBookTakeInList(m_strOrderNo, strRoomNo, Now, longID.ToString, 0)
                     End If
                 End If
             Next i

@@ -104,14 +104,11 @@ Namespace GXIFServer
         End Sub
 
         ' TR_CancelOrderNo order,trademan,remarks: the order is cancelled with all its room lines;
-        ' rooms that it held are free again. The cancellation is logged in TR_Order_Book_TakeIn
-        ' (DoType 1), which the booking list's cancelled tab reads.
+        ' rooms that it held are free again.
         Private Shared Sub CancelOrderNo(ByVal c As ProcCall)
             Dim lines As DataTable = c.Rows("SELECT a.ListNo,a.Room_No,a.Room_BillState,b.Chain_No FROM TR_Order_Room_List a,TR_Order_Inform b WHERE a.Order_No=b.Order_No AND a.Order_No=@OrderNo AND b.Order_State<2")
             Dim remarks As String = c.Str("Remarks")
-            If c.Run("UPDATE TR_Order_Inform SET Order_State=2,ReckonTime=" & c_strNow & ",ReckonMan=@TradeMan WHERE Order_No=@OrderNo AND Order_State<2") > 0 Then
-                c.Run("INSERT INTO TR_Order_Book_TakeIn(Order_No,TradeTime,TradeMan,Room_No,BListNo,DoType,TackInTime) VALUES(@OrderNo," & c_strNow & ",@TradeMan,'',0,1," & c_strNow & ")")
-            End If
+            c.Run("UPDATE TR_Order_Inform SET Order_State=2,ReckonTime=" & c_strNow & ",ReckonMan=@TradeMan WHERE Order_No=@OrderNo AND Order_State<2")
             For Each r As DataRow In lines.Rows
                 c.SetArg("BListNo", r("ListNo"))
                 c.Run("UPDATE TR_Order_Room_List SET Room_BillState=4,Cancel_Date=" & c_strNow & " WHERE ListNo=@BListNo")
@@ -153,13 +150,11 @@ Namespace GXIFServer
         End Sub
 
         ' TR_BookRoomToCheckIn room,blistno,trademan,outtime: the booked line's guest arrives; the
-        ' order is in house, the room occupied. The arrival is logged in TR_Order_Book_TakeIn
-        ' (DoType 0), which the booking list's checked-in tab reads.
+        ' order is in house, the room occupied.
         Private Shared Sub BookRoomToCheckIn(ByVal c As ProcCall)
             If Not LoadLine(c) Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
             c.Run("UPDATE TR_Order_Room_List SET Room_No=@RoomNo,Room_BillState=2,Into_Date=" & c_strNow & ",SelectRoomTime=" & c_strNow & ",Cancel_Date=@OutTime,DefCancel_Time=@OutTime,TradeMan=@TradeMan," &
                   "Room_OldState=(SELECT a.Room_State FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND a.Room_No=@RoomNo AND b.Chain_No=@ChainNo) WHERE ListNo=@BListNo")
-            c.Run("INSERT INTO TR_Order_Book_TakeIn(Order_No,TradeTime,TradeMan,Room_No,BListNo,DoType,TackInTime) VALUES(@Line_Order_No," & c_strNow & ",@TradeMan,@RoomNo,@BListNo,0," & c_strNow & ")")
             c.Run("UPDATE TR_Order_Inform SET Order_State=1,SelRoomState=1,CheckInTime=" & c_strNow & " WHERE Order_No=@Line_Order_No AND Order_State=0")
             RoomTo(c, c.Arg("RoomNo"), InHouseState(c), "预订入住")
         End Sub
