@@ -64,7 +64,7 @@ Partial Public Class frmBillDoc
     ''' 0-未刷新;1-已刷新.
     ''' </summary>
     ''' <remarks></remarks>
-    Private m_blnHaveRef() As Boolean
+    Private m_blnHaveRef(3) As Boolean
     ''' <summary>
     ''' 服务器时间
     ''' </summary>

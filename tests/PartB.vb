@@ -143,7 +143,7 @@ Public Class PartBTests
         Return lv.Items.Cast(Of ListViewItem).Where(Function(x) x.SubItems.Count > 4 AndAlso x.SubItems(2).Text.Trim() = strItem).ToList()
     End Function
 
-    <Fact(Skip:="stops at the delete (step 8): frmOrderConsume.ButtonB6 reads the row's time back with CDate(""yy-MM-dd HH:mm:ss""), which fails under the invariant culture and ends the handler silently; under LANG=zh_CN.UTF-8 it still stopped there, not yet traced")>
+    <Fact>
     Public Sub Guest_account_posts_splits_strikes_deletes_settles_and_reopens()
         Dim strNo As String = NewInHouseOrder(200)
         Dim lstSeen As New List(Of String)
@@ -154,6 +154,7 @@ Public Class PartBTests
                                           SelectRow(f.ListView1, Function(x) x.Text = "8101")
                                           f.ButtonB1.PerformClick()
                                       End Sub, Function(f) f.ListView1.Items.Count > 0 AndAlso f.ListViewT1.Items.Count > 0),
+            OnTop(Of frmConsumeList)(Sub(f) f.Button2.PerformClick()),
             OnTop(Of frmConsumeEdit)(Sub(f)
                                          f.TextBox1.Text = "SP01" : f.TextBox2.Text = "矿泉水" : f.TextBox3.Text = "商品" : f.TextBox4.Text = "瓶"
                                          f.TextBox5.Text = "5" : f.TextBox6.Text = "4" : f.TextBox7.Text = "20"
@@ -189,12 +190,14 @@ Public Class PartBTests
                                           SelectRow(f.ListView1, Function(x) x.Text = "8101")
                                           f.ButtonR1.PerformClick()
                                       End Sub, Function(f) Rows(f.ListViewT1, "矿泉水").Count = 2),
-            OnTop(Of frmOrderConsume)(Sub(f) f.Button2.PerformClick(), Function(f) f.Button2.Enabled AndAlso CInt(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'")) = 3),
             OnTop(Of frmOrderReckon)(Sub(f)
+                                         lstSeen.Add("room " & CInt(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'")))
                                          lstSeen.Add("balance " & f.LabelT5.Text)
                                          f.ComboBox1.Text = "现金"
                                          f.Button1.PerformClick()
-                                     End Sub),
+                                     End Sub)}
+        ' The checkout closes the account; it is opened again to undo the checkout.
+        Dim lstUndo As New List(Of Func(Of Boolean)) From {
             OnTop(Of frmOrderConsume)(Sub(f) f.ButtonF1.PerformClick(), Function(f) f.LabelA2.Text.Trim() = "完成" AndAlso f.ButtonF1.Enabled),
             OnTop(Of frmOrderReckonBack)(Sub(f)
                                              f.TextBox1.Text = "客人续住"
@@ -203,15 +206,22 @@ Public Class PartBTests
             OnTop(Of frmOrderConsume)(Sub(f)
                                           lstSeen.Add("state " & f.LabelA2.Text.Trim())
                                           f.Button1.PerformClick()
-                                      End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成")}
+                                      End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成"),
+            OnTop(Of frmOrderConsumeClose)(Sub(f) f.Button2.PerformClick())}
         Dim blnChanged As Boolean
+        ' The account's rows show their time as yy-MM-dd HH:mm:ss and the delete reads it back with
+        ' CDate, which takes the year first only under the Chinese culture the program runs under.
+        Dim objCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("zh-CN")
         Try
             RunWhileModal(lstSteps, Sub() blnChanged = ShowOrderConsume(strNo, "0", True, False, Nothing, False))
+            RunWhileModal(lstUndo, Sub() ShowOrderConsume(strNo, "0", True, False, Nothing, False))
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = objCulture
             ProgramSession.MessageAnswer = DialogResult.OK
         End Try
         Assert.True(blnChanged)
-        Assert.Equal({"posted 1", "split 2", "balance 200", "state 入住"}, lstSeen.ToArray())
+        Assert.Equal({"posted 1", "split 2", "room 3", "balance 200", "state 入住"}, lstSeen.ToArray())
         ' 20 posted, split into 5 and 15, the 5 struck (with its -5), the 15 deleted: nothing of it is owed.
         Assert.Equal(0.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='矿泉水'")))
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='矿泉水' AND StrikeListNo<>0 AND Item_Value=-5")))
@@ -420,7 +430,7 @@ Public Class PartBTests
         Return lv.Items.Cast(Of ListViewItem).Any(Function(x) x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(t) t.Text.Trim() = strText))
     End Function
 
-    <Fact(Skip:="the in-house order is not found in frmBillDoc's second tab (ListView2) after the search; not yet traced")>
+    <Fact>
     Public Sub Open_documents_list_the_order_in_house_and_after_checkout()
         Dim strIn As String = NewOrder(90)
         Dim strOut As String = NewOrder(60)
@@ -434,14 +444,14 @@ Public Class PartBTests
         Handler(frm, "ButtonX1_Click")
         Assert.True(Listed(frm.ListView2, strIn))
         frm.TextBox1.Text = strOut
-        frm.SuperTabControl1.SelectedTabIndex = 2
+        frm.SuperTabControl1.SelectedTabIndex = 3          ' settled orders (tab 2 lists cancelled ones)
         Handler(frm, "ButtonX1_Click")
-        Assert.True(Listed(frm.ListView3, strOut))
-        Assert.False(Listed(frm.ListView3, strIn))
+        Assert.True(Listed(frm.ListView4, strOut))
+        Assert.False(Listed(frm.ListView4, strIn))
         frm.Close()
     End Sub
 
-    <Fact(Skip:="hangs (the runner spins) once frmCashOutList's add button opens frmCashOutEdit; not yet traced")>
+    <Fact>
     Public Sub Petty_cash_entered_through_the_list_is_stored_and_listed()
         ProgramSession.Start()
         Dim strType As String = NewNo("支出")
@@ -532,5 +542,170 @@ Public Class PartBTests
         Assert.Equal("现金", frm.ListView1.Columns(1).Text)
         Assert.Equal(fltBefore + 77, main_ParamList.StringToDouble(CStr(frm.ListView1.Columns(1).Tag)))
         frm.Close()
+    End Sub
+
+    ' ---- g3
+    ''' <summary>An item of a new type, entered through frmItemList as a person sets one up.</summary>
+    Private Shared Sub AddItem(ByVal strType As String, ByVal strItem As String, ByVal fltPrice As Double)
+        Dim frm As frmItemList = CType(ProgramSession.OpenFromMenu(GetType(frmItemList)), frmItemList)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmItemTypeEdit)(Sub(f)
+                                          f.TextBox1.Text = strType
+                                          f.Button1.PerformClick()
+                                      End Sub)}, Sub() Handler(frm, "ButtonX1_Click"), 30)
+        SelectRow(frm.ListView2, Function(x) x.Text = strType)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmItemListEdit)(Sub(f)
+                                          f.TextBoxX1.Text = strItem.Substring(2) : f.TextBoxX2.Text = strItem
+                                          f.ComboBoxEx2.Text = "瓶" : f.TextBoxX6.Text = fltPrice.ToString
+                                          f.Button1.PerformClick()
+                                      End Sub)}, Sub() Handler(frm, "ButtonT1_Click"), 30)
+        frm.Close()
+    End Sub
+
+    ''' <summary>Runs the account window of the order through the steps, then closes it (where it asks
+    ''' about rooms not checked out, "close only").</summary>
+    Private Shared Sub OnAccount(ByVal strNo As String, ByVal lstSteps As List(Of Func(Of Boolean)))
+        lstSteps.Add(OnTop(Of frmOrderConsume)(Sub(f) f.Button1.PerformClick()))
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As frmOrderConsumeClose = Application.OpenForms.OfType(Of frmOrderConsumeClose)().FirstOrDefault(Function(f) f.Visible AndAlso f.Tag Is Nothing)
+                                 If frm Is Nothing Then Exit Sub
+                                 frm.Tag = "closed"
+                                 frm.BeginInvoke(Sub() frm.Button2.PerformClick())
+                             End Sub
+        tmr.Start()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(lstSteps, Sub() ShowOrderConsume(strNo, "0", True, False, Nothing, False))
+        Finally
+            tmr.Dispose()
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Group_posting_puts_each_picked_item_on_the_room_with_its_count()
+        Dim strItem As String = NewNo("果盘")
+        AddItem(NewNo("类"), strItem, 12.5)
+        Dim strNo As String = NewInHouseOrder(100)
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.ButtonB0.PerformClick()
+                                      End Sub, Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmConsumeEditGroup)(Sub(f)
+                                              SelectRow(f.ListView1, Function(x) x.Text = strItem)
+                                              f.ButtonX3.PerformClick()
+                                          End Sub, Function(f) f.ListView1.Items.Cast(Of ListViewItem).Any(Function(x) x.Text = strItem)),
+            OnTop(Of frmConsumeEditGroupEdit)(Sub(f)
+                                                  f.TextBox2.Text = "3"
+                                                  f.Button1.PerformClick()
+                                              End Sub),
+            OnTop(Of frmConsumeEditGroup)(Sub(f) f.Button1.PerformClick(), Function(f) f.ListView2.Items.Count = 1)})
+        Assert.Equal(37.5, CDbl(Scalar("SELECT Item_Value FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='" & strItem & "' AND Item_Count=3 AND Room_No='8101'")))
+    End Sub
+
+    <Fact>
+    Public Sub Splitting_moves_the_checked_room_and_its_charges_to_a_new_order()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strTime As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Room_Type,RoomPrice,Room_BillState,SelectRoomTime,Into_Date,Sited_Days,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Man_Name,IsMainRoom) VALUES('" &
+            strNo & "','8102','标准间',80,2,'" & strTime & "','" & strTime & "',1,0,0,0,'客人乙',0)", False))
+        Dim strLine As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "' AND Room_No='8102'").ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Credit_Flag,CheckOk,StrikeListNo,PayOtherListNo,PayUpListNo) VALUES('" & strNo & "'," & strLine & "," & strLine & ",'8102','" & strTime & "','admin','FF','房费','房费',80,1,80,'',0,0,0,0,0,0)", False))
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          f.ListView1.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "8102").Checked = True
+                                          f.ButtonR4.PerformClick()
+                                      End Sub, Function(f) f.ListView1.Items.Count > 2),
+            OnTop(Of frmOrderSplit)(Sub(f) f.Button1.PerformClick())})
+        Dim strNew As String = Scalar("SELECT Order_No FROM TR_Order_Room_List WHERE ListNo=" & strLine).ToString
+        Assert.NotEqual(strNo, strNew)
+        Assert.Equal(80.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNew & "'")))
+        Assert.Equal(100.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Preauthorisation_list_from_the_menu_and_the_accounts_display_show_the_open_amount()
+        Dim strNo As String = NewOrder(0)
+        Dim frmEdit As New frmRoomCreditEdit With {.m_blnIsNewFlag = True, .m_fltDefValue = 300, .m_strBListNo = "1", .m_strListNo = "0", .m_strOrderNo = strNo, .m_strRoomNo = "8101"}
+        ShowDialogOf(frmEdit)
+        frmEdit.TextBox1.Text = NewNo("MCH")
+        frmEdit.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(frmEdit.m_blnUpdateFlag)
+        HotelRoomT6.My.MyProject.Forms.frmMain.RPS_MenuReckoneportSO9(Nothing, EventArgs.Empty)
+        ProgramSession.Pump()
+        Dim frm As frmRoomCreditPreList = Application.OpenForms.OfType(Of frmRoomCreditPreList)().First()
+        frm.TextBox1.Text = strNo
+        Handler(frm, "Button1_Click")
+        Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).Single(Function(x) x.SubItems.Count > 7 AndAlso x.SubItems(2).Text = strNo)
+        Assert.Equal({"300", "预授"}, {itm.SubItems(5).Text, itm.SubItems(7).Text})
+        frm.Close()
+        Dim frmShow As frmRoomCreditDisplay = ShowDialogOf(New frmRoomCreditDisplay With {.m_strOrderNo = strNo})
+        Assert.True(Listed(frmShow.ListView1, "300"))
+        frmShow.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Refund_through_the_payment_interface_is_refused_when_the_service_does_not_confirm()
+        Dim strNo As String = NewOrder(0)
+        Dim strBill As String = "MCH" & Now.ToString("yyyyMMddHHmmss") & "01"
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Remarks,Credit_Flag,CheckOk,StrikeListNo,PayOtherListNo,PayUpListNo) VALUES('" & strNo & "',1,1,'8101','" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "','admin','','预付款','付款',0,0,0,'扫码支付',88," &
+            "'扫码付款,商户单号:[/" & strBill & "/]',0,0,0,0,0)", False))
+        Dim strList As String = Scalar("SELECT ListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=88").ToString
+        Dim frm As New frmConsumeEdit With {.m_blnIsNewFlag = False, .m_blnShowPayFor = False, .m_blnShowSocre = False, .m_strBListNo = "1",
+                                            .m_strItemName = "预付款", .m_strListNo = strList, .m_strOrderNo = strNo, .m_strRoomNo = "8101"}
+        Dim lstSeen As New List(Of String)
+        ProgramSession.Messages.Clear()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmConsumeEdit)(Sub(f) f.Button9.PerformClick(), Function(f) f.Button9.Visible),
+                OnTop(Of frmPayForIFRetrun)(Sub(f)
+                                                lstSeen.Add(f.LabelT1.Text & " " & f.TextBox1.Text)
+                                                f.Button1.PerformClick()
+                                            End Sub),
+                OnTop(Of frmPayForIFRetrun)(Sub(f) f.Button2.PerformClick(), Function(f) f.Button1.Enabled AndAlso ProgramSession.Messages.Count > 0),
+                OnTop(Of frmConsumeEdit)(Sub(f) f.Close())}, Sub() frm.ShowDialog(), 60)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        Assert.Equal({strBill & " 88"}, lstSeen.ToArray())
+        Assert.Contains(ProgramSession.Messages, Function(x) x.Contains("退款失败"))
+        Assert.Equal(88.0, CDbl(Scalar("SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Payment_adjustment_of_a_settled_account_moves_the_amount_within_what_was_paid()
+        ProgramSession.Start()
+        Dim strWay As String = NewNo("转账")
+        Dim frmType As New frmBasicTypeEdit With {.m_blnNewFlag = True, .m_strItemType = "付款方式", .m_strChainNo = main_ParamList.m_strCurrentChainNo,
+                                                  .m_strItemName = "", .m_strItemText = "", .m_strListNo = "", .m_blnReadOnly = False}
+        ShowDialogOf(frmType)
+        frmType.TextBoxX3.Text = strWay
+        frmType.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim strNo As String = NewOrder(100)
+        PayDeposit(strNo, 100)
+        Checkout(strNo).Button1.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.Messages.Clear()
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f) f.ButtonF2.PerformClick(), Function(f) f.LabelA2.Text.Trim() = "完成" AndAlso f.ButtonF2.Enabled),
+            OnTop(Of frmConsumePayForSet)(Sub(f)
+                                              f.ComboBox1.Text = "现金" : f.ComboBox2.Text = strWay
+                                              f.TextBox2.Text = "付错方式"
+                                              f.TextBox1.Text = "150"       ' more than the 100 paid in cash
+                                              f.Button1.PerformClick()
+                                              f.TextBox1.Text = "60"
+                                              f.Button1.PerformClick()
+                                          End Sub, Function(f) f.ListView1.Items.Count > 0)})
+        Assert.Contains(ProgramSession.Messages, Function(x) x.Contains("不足"))
+        Dim strSum As String = "SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'"
+        Assert.Equal({100.0, 40.0, 60.0}, {CDbl(Scalar(strSum)), CDbl(Scalar(strSum & " AND PayFor_Type='现金'")), CDbl(Scalar(strSum & " AND PayFor_Type='" & strWay & "'"))})
     End Sub
 End Class

@@ -200,10 +200,15 @@ Namespace GXIFServer
             Return c
         End Function
 
+        ''' <summary>A procedure of this name (called without EXEC as a batch's first statement).</summary>
+        Public Function IsProc(ByVal p_name As String) As Boolean
+            Return m_procs.ContainsKey(p_name)
+        End Function
+
         ''' <summary>EXEC[UTE] [@ret =] name args: runs the procedure; the result sets it returns go to p_result.</summary>
-        Public Sub Execute(ByVal p_stmt As List(Of SqlNode), ByVal p_tr As SqliteTransaction, ByVal p_result As DataSet)
+        Public Sub Execute(ByVal p_stmt As List(Of SqlNode), ByVal p_tr As SqliteTransaction, ByVal p_result As DataSet, Optional ByVal p_bare As Boolean = False)
             Dim items As List(Of SqlNode) = Trimmed(p_stmt)
-            items.RemoveAt(0)
+            If Not p_bare Then items.RemoveAt(0)
             items = Trimmed(items)
             ' EXEC @ret = name ...
             If items.Count > 2 AndAlso items(0).Text IsNot Nothing AndAlso items(0).Text.StartsWith("@") Then
@@ -302,6 +307,7 @@ Namespace GXIFServer
             RegisterFrontDesk()
             RegisterStock()
             RegisterTables()
+            RegisterG3()
         End Sub
 
     End Class

@@ -148,6 +148,10 @@ Namespace GXIFServer
                         m_procs.Execute(stmt, p_tr, p_result)
                         Return
                     End If
+                    If r_k = 1 AndAlso m_procs.IsProc(FirstWord(stmt)) Then
+                        m_procs.Execute(stmt, p_tr, p_result, True)
+                        Return
+                    End If
                     m_procs.CurrentTr = p_tr
                     m_procs.ExpandTableFunctions(stmt, p_tr)
                     Dim sql As String = m_rewriter.RewriteStatement(stmt)
