@@ -708,4 +708,31 @@ Public Class PartBTests
         Dim strSum As String = "SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'"
         Assert.Equal({100.0, 40.0, 60.0}, {CDbl(Scalar(strSum)), CDbl(Scalar(strSum & " AND PayFor_Type='现金'")), CDbl(Scalar(strSum & " AND PayFor_Type='" & strWay & "'"))})
     End Sub
+
+    <Fact>
+    Public Sub Member_top_up_takes_the_amount_of_the_tier_picked_in_the_pay_type_dialog()
+        ProgramSession.Start()
+        Dim strVIP As String = NewNo("V")
+        Assert.True(RunCommSql("INSERT INTO VIP_Type(Type_Name,PayForCase) VALUES('类" & strVIP & "','案" & strVIP & "')", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_PayForCase(CaseType,CaseName) VALUES('2','案" & strVIP & "')", False))
+        Dim strCase As String = Scalar("SELECT ListNo FROM VIP_PayForCase WHERE CaseName='案" & strVIP & "'").ToString
+        Assert.True(RunCommSql("INSERT INTO VIP_PayForCaseItem(ItemPayVal,ItemFreeVal,Send_IntegVal,Chain_No,CListNo) VALUES(500,50,0,''," & strCase & ")", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_PayForCaseItem(ItemPayVal,ItemFreeVal,Send_IntegVal,Chain_No,CListNo) VALUES(1000,150,0,''," & strCase & ")", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Name,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strVIP & "','会员乙','类" & strVIP & "',0,0,0,'" & main_ParamList.m_strCurrentChainNo & "')", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_Pswd,Sub_State) VALUES('" & strVIP & "','S" & strVIP & "','会员乙','123','0')", False))
+        Dim frm As New frmVIPInputCash With {.m_strVIPNo = "", .m_strVIPSubNo = "S" & strVIP, .m_strVIPName = "", .m_strVIPSubName = "会员乙", .m_strVIPChainNo = main_ParamList.m_strCurrentChainNo}
+        Dim lstSeen As New List(Of String)
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmVIPInputCash)(Sub(f) f.ButtonX2.PerformClick(), Function(f) f.ButtonX2.Enabled),
+            OnTop(Of frmSelectPayForCase)(Sub(f)
+                                              lstSeen.Add(String.Join(",", f.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.Text)))
+                                              SelectRow(f.ListView1, Function(x) x.Text = "1000")
+                                              f.Button1.PerformClick()
+                                          End Sub, Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmVIPInputCash)(Sub(f)
+                                          lstSeen.Add(f.TextBox1.Text)
+                                          f.Close()
+                                      End Sub, Function(f) f.TextBox1.Text <> "")}, Sub() frm.ShowDialog(), 60)
+        Assert.Equal({"500,1000", "1000"}, lstSeen.ToArray())
+    End Sub
 End Class
