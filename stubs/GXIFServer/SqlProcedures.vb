@@ -320,7 +320,7 @@ Namespace GXIFServer
             RegisterFrontDesk()
             RegisterStock()
             RegisterTables()
-            RegisterG3()
+            RegisterPayForSet()
         End Sub
 
     End Class

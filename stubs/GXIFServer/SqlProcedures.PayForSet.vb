@@ -8,7 +8,7 @@ Namespace GXIFServer
 
     Partial Friend Class SqlProcedures
 
-        Private Sub RegisterG3()
+        Private Sub RegisterPayForSet()
             Proc("TR_ConsumePayForSet", "OrderNo,BListNo,PayVal,TradeMan,LastType,LastVIPSubNo,LastCustomNo,NowType,NowVIPSubNo,NowCustomNo,Remarks", AddressOf ConsumePayForSet)
         End Sub
 
