@@ -797,8 +797,12 @@ Public Class PartATests
             Sub(c)
                 Pump(Function() c.ListView1.Items.Count > 0 AndAlso c.ButtonR2.Enabled, 5000)
                 MessageAnswer = DialogResult.Yes
+                WhenShown(Of frmOrderReckon)(Sub(r)
+                                                 MessageAnswer = DialogResult.Yes
+                                                 CallMember(r, "Button3_Click", r.Button3, EventArgs.Empty)
+                                                 If r.Visible Then Messages.Add("test: frmOrderReckon stayed open") : r.Close()
+                                             End Sub)
                 CallMember(c, "ButtonR2_Click", c.ButtonR2, EventArgs.Empty)
-                WhenShown(Of frmOrderReckon)(Sub(r) CallMember(r, "Button3_Click", r.Button3, EventArgs.Empty))
                 CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
                 MessageAnswer = DialogResult.OK
                 c.Close()

@@ -209,15 +209,10 @@ Public Class PartBTests
                                       End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成"),
             OnTop(Of frmOrderConsumeClose)(Sub(f) f.Button2.PerformClick())}
         Dim blnChanged As Boolean
-        ' The account's rows show their time as yy-MM-dd HH:mm:ss and the delete reads it back with
-        ' CDate, which takes the year first only under the Chinese culture the program runs under.
-        Dim objCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("zh-CN")
         Try
             RunWhileModal(lstSteps, Sub() blnChanged = ShowOrderConsume(strNo, "0", True, False, Nothing, False))
             RunWhileModal(lstUndo, Sub() ShowOrderConsume(strNo, "0", True, False, Nothing, False))
         Finally
-            Threading.Thread.CurrentThread.CurrentCulture = objCulture
             ProgramSession.MessageAnswer = DialogResult.OK
         End Try
         Assert.True(blnChanged)
