@@ -876,3 +876,361 @@ Public Class PartFTests
     End Sub
 
 End Class
+
+' ---- g10
+' The windows that Part F's jobs open on the way: the night audit's report scan, the hotel date,
+' the system version, the clear-data code, the operation log, the lock-card log, the SQL window,
+' the chain app settings, the branch picker, the second user's password check and the guest ID
+' photo and police-room dialogs; each opened from the button that opens it in the program.
+Partial Public Class PartFTests
+
+    <Fact>
+    Public Sub NightCheckScanReport_flags_the_day_whose_year_total_is_not_the_running_sum()
+        ProgramSession.Start()
+        Dim strChain As String = main_ParamList.m_strCurrentChainNo
+        ' the day report's total rows (TypeID 9): the year restarts on 2003-01-01; 01-02 is wrong
+        For Each strRow As String In {"2002-12-31',500,500", "2003-01-01',10,10", "2003-01-02',20,35", "2003-01-03',5,35"}
+            Assert.True(RunCommSql("INSERT INTO TR_RepHotelDayReport(HotelDate,DayVal,YearVal,TypeID,SubID,Chain_No) VALUES('" & strRow & ",9,0,'" & strChain & "')", True, False, False))
+        Next
+        Dim lstShown As New List(Of String), strLabel As String = ""
+        WhenShown(Of frmNightCheckScanReport)(Sub(dlg)
+                                                   dlg.DateTimeA1.Value = #1/1/2003#
+                                                   dlg.DateTimeA2.Value = #1/3/2003#
+                                                   CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
+                                                   lstShown.AddRange(dlg.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                                                   strLabel = dlg.LabelA.Text
+                                                   dlg.Close()
+                                               End Sub)
+        Dim frm As frmNightCheck = CType(ProgramSession.OpenFromMenu(GetType(frmNightCheck)), frmNightCheck)
+        CallMember(frm, "ButtonX2_Click", frm.ButtonX2, EventArgs.Empty)
+        ProgramSession.Pump(Function() strLabel <> "")
+        frm.Close()
+        Assert.Equal({"2003-01-02 上日年累计:10,本日营业:20,本日年累计:30"}, lstShown.ToArray())
+        Assert.Equal("扫描完成 3条,发现 1", strLabel)
+    End Sub
+
+    <Fact>
+    Public Sub SystemDate_saves_the_audit_time_and_logs_it_and_a_move_back_answered_No_writes_nothing()
+        Dim strChain As String = main_ParamList.m_strCurrentChainNo
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim datKeepTime As Date = main_ParamList.m_datNightCheckTime
+        Dim blnKeepAuto As Boolean = main_ParamList.m_blnNightCheckAutoFlag
+        Dim datDay As Date
+        Try
+            WhenShown(Of frmSystemDate)(Sub(dlg)
+                                            datDay = dlg.DateTime1.Value.Date
+                                            dlg.DateTime2.Value = Today.AddHours(3).AddMinutes(17)
+                                            dlg.CheckBox1.Checked = True
+                                            CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                        End Sub)
+            CallMember(frm, "ButtonT1_Click", frm.ButtonT1, EventArgs.Empty)
+            Assert.Equal("03:17:00", frm.DateTime9.Value.ToString("HH:mm:ss"))
+            Assert.Equal("03:17:00", CDate(Scalar("SELECT NightCheckTime FROM Chain_Infor WHERE Chain_No='" & strChain & "'")).ToString("HH:mm:ss"))
+            Assert.Equal(1L, CLng(Scalar("SELECT NightCheckFlag FROM Chain_Infor WHERE Chain_No='" & strChain & "'")))
+            Assert.Equal(datDay, CDate(Scalar("SELECT SystemDate FROM TR_Night_Date WHERE Chain_No='" & strChain & "'")).Date)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Used_Record WHERE Remarks='修改夜审参数:酒店日期" & datDay.ToString("yyyy-MM-dd") & ",夜审时间03:17:00'")))
+            ' a day back, answered No: the date stays and nothing is logged
+            ProgramSession.MessageAnswer = DialogResult.No
+            Dim blnFlag As Boolean = True
+            WhenShown(Of frmSystemDate)(Sub(dlg)
+                                            dlg.DateTime1.Value = datDay.AddDays(-1)
+                                            dlg.DateTime2.Value = Today.AddHours(4)
+                                            CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                            blnFlag = dlg.m_blnUpdateFlag
+                                            dlg.Close()
+                                        End Sub)
+            CallMember(frm, "ButtonT1_Click", frm.ButtonT1, EventArgs.Empty)
+            Assert.False(blnFlag)
+            Assert.Equal(datDay, CDate(Scalar("SELECT SystemDate FROM TR_Night_Date WHERE Chain_No='" & strChain & "'")).Date)
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Used_Record WHERE Remarks LIKE '修改夜审参数:酒店日期" & datDay.AddDays(-1).ToString("yyyy-MM-dd") & "%'")))
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+            main_ParamList.m_datNightCheckTime = datKeepTime
+            main_ParamList.m_blnNightCheckAutoFlag = blnKeepAuto
+            RunCommSql("UPDATE Chain_Infor SET NightCheckFlag=" & If(blnKeepAuto, 1, 0) & " WHERE Chain_No='" & strChain & "'", True, False, False)
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SysVerNo_saves_the_version_and_update_address_and_shows_them_again()
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim strUrl As String = "http://127.0.0.1/" & NewName("up") & "/"
+        Dim strShown As String = ""
+        For Each blnSave As Boolean In {True, False}
+            WhenShown(Of frmSysVerNo)(Sub(dlg)
+                                          If blnSave Then
+                                              dlg.TextBox1.Text = "321"
+                                              dlg.TextBox0.Text = "7"
+                                              dlg.TextBox2.Text = strUrl
+                                              dlg.CheckBox1.Checked = True
+                                              CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                          Else
+                                              strShown = dlg.TextBox1.Text & "|" & dlg.TextBox0.Text & "|" & dlg.TextBox2.Text
+                                              dlg.Close()
+                                          End If
+                                      End Sub)
+            CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+        Next
+        frm.Close()
+        Assert.Equal("321|7|" & strUrl, strShown)
+        Assert.Equal(321L, CLng(Scalar("SELECT HotelRoomVerNo FROM VIP_Config WHERE ListNo=1")))
+    End Sub
+
+    <Fact>
+    Public Sub ChainClearPswd_refuses_a_wrong_code_and_stays_open()
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim blnFlag As Boolean = True, blnOpen As Boolean = False
+        WhenShown(Of frmChainClearPswd)(Sub(dlg)
+                                            dlg.TextBox1.Text = "wrong"
+                                            CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                            blnFlag = dlg.m_blnUpdateFlag
+                                            blnOpen = Not dlg.IsDisposed AndAlso dlg.Visible
+                                            dlg.Close()
+                                        End Sub)
+        CallMember(frm, "ButtonX10_Click", frm.ButtonX10, EventArgs.Empty)
+        frm.Close()
+        Assert.False(blnFlag)
+        Assert.True(blnOpen)
+    End Sub
+
+    <Fact>
+    Public Sub UsedList_opened_from_the_board_finds_the_logged_entry_and_shows_it_whole()
+        ProgramSession.Start()
+        Dim strText As String = NewName("g10日志")
+        Assert.True(WriteUsedInform("测试操作 " & strText & " 完成"))
+        For Each frmOld As Form In main_Form.MdiChildren.Where(Function(f) TypeOf f Is frmRoomStateView OrElse TypeOf f Is frmUsedList).ToList()
+            frmOld.Close()
+        Next
+        Dim frmBoard As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        CallMember(frmBoard, "frmRoomStateView_Deactivate", frmBoard, EventArgs.Empty)
+        CallMember(frmBoard, "操作日志查询MenuItem_Click", frmBoard, EventArgs.Empty)
+        ProgramSession.Pump()
+        Dim frm As frmUsedList = main_Form.MdiChildren.OfType(Of frmUsedList)().First()
+        frm.TextBoxX1.Text = strText
+        CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+        Assert.Equal(1, frm.ListView1.Items.Count)
+        Assert.Equal(main_ParamList.m_strUserName, frm.ListView1.Items(0).Text)
+        Dim strShown As String = ""
+        WhenShown(Of frmUsedListView)(Sub(dlg)
+                                          strShown = dlg.TextBoxX1.Text
+                                          dlg.Close()
+                                      End Sub)
+        frm.ListView1.Items(0).Selected = True
+        CallMember(frm, "ListView1_DoubleClick", frm.ListView1, EventArgs.Empty)
+        frm.Close()
+        frmBoard.Close()
+        Assert.Equal("测试操作 " & strText & " 完成", strShown)
+    End Sub
+
+    <Fact>
+    Public Sub LockMadeList_from_the_card_window_lists_the_rooms_cards_by_kind()
+        ProgramSession.Start()
+        Dim strRoom As String = "M" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        m_intSeq += 1
+        Dim dlg As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlg.Show()
+        ProgramSession.Pump(Function() Not dlg.Timer1.Enabled)
+        dlg.TextBox1.Text = strRoom
+        CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+        CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
+        ProgramSession.Pump()
+        Dim lstAll As New List(Of String), lstMade As New List(Of String)
+        WhenShown(Of frmLockMadeList)(Sub(f)
+                                          lstAll.AddRange(f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text & "|" & i.SubItems(3).Text))
+                                          f.ComboBoxX1.Text = "制卡"
+                                          CallMember(f, "RefreshReport")
+                                          lstMade.AddRange(f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
+                                          f.Close()
+                                      End Sub)
+        dlg.TextBox1.Text = strRoom
+        CallMember(dlg, "Button5_Click", dlg.Button5, EventArgs.Empty)
+        dlg.Close()
+        Assert.Equal(2, lstAll.Count)
+        Assert.Contains(lstAll, Function(s) s.StartsWith("制卡") AndAlso s.EndsWith("|" & strRoom))
+        Assert.Contains(lstAll, Function(s) s.StartsWith("注销"))
+        Assert.Equal(1, lstMade.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AppConfig_branch_offer_and_its_room_type_are_set_through_ChainAppSetA_B_B1_and_RoomTypeList()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 260)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        AddRooms(strBuild, strType, "P" & Now.ToString("mmss") & m_intSeq.ToString("00"), 1, 1, 2)
+        Dim strTitle As String = NewName("优惠")
+        Dim strAddress As String = NewName("某路") & " It's"
+        Dim frm As frmAppConfig = CType(ProgramSession.OpenFromMenu(GetType(frmAppConfig)), frmAppConfig)
+        Try
+            ' the branch's address (tab A)
+            frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = main_ParamList.m_strCurrentChainNo).Selected = True
+            WhenShown(Of frmChainAppSetA)(Sub(dlg)
+                                              dlg.TextBoxX3.Text = strAddress
+                                              CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                          End Sub)
+            CallMember(frm, "ButtonA1_Click", frm.ButtonA1, EventArgs.Empty)
+            Assert.Equal(strAddress, CStr(Scalar("SELECT Chain_Address FROM Chain_Infor WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "'")))
+            ' a new offer (tab B), then its room type picked from the branch's room types
+            WhenShown(Of frmChainAppSetB)(Sub(dlg)
+                                              dlg.TextBoxX1.Text = strTitle
+                                              dlg.TextBoxX6.Text = "周末八折"
+                                              CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                          End Sub)
+            CallMember(frm, "ButtonB1_Click", frm.ButtonB1, EventArgs.Empty)
+            Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_AppNews_List WHERE News_Title='" & strTitle & "'"))
+            frm.ListView2.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strListNo).Selected = True
+            Dim strListed As String = ""
+            Dim lstTrace As New List(Of String)
+            WhenShown(Of frmChainAppRoomTypeList)(Sub(dlg)
+                                                      lstTrace.Add("RTL " & dlg.ListView1.Items.Count)
+                                                      ProgramSession.Pump(Function() dlg.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = strType))
+                                                      Dim itm As ListViewItem = dlg.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strType)
+                                                      itm.Selected = True
+                                                      strListed = String.Join("|", itm.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(x) x.Text))
+                                                      CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                  End Sub, 8000)
+            WhenShown(Of frmChainAppSetB)(Sub(dlg)
+                                              lstTrace.Add("B " & dlg.m_strListNo)
+                                              WhenShown(Of frmChainAppSetB1)(Sub(dlgB1)
+                                                                                 lstTrace.Add("B1 " & dlgB1.TextBox1.Text)
+                                                                                 ProgramSession.Pump(Function() dlgB1.TextBox1.Text = strType)
+                                                                                 CallMember(dlgB1, "Button1_Click", dlgB1.Button1, EventArgs.Empty)
+                                                                             End Sub, 8000)
+                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                              ProgramSession.Pump(Function() dlg.ListView1.Items.Count > 0)
+                                              Assert.Equal(strType, dlg.ListView1.Items(0).Text)
+                                              dlg.Close()
+                                          End Sub, 15000)
+            CallMember(frm, "ButtonB2_Click", frm.ButtonB2, EventArgs.Empty)
+            Assert.True(strType & "|260|260|2" = strListed, String.Join(";", lstTrace))
+            Dim lds As DataSet = GetDateSet("SELECT RoomPrice,RoomCount FROM TR_AppNews_RoomType WHERE AListNo=" & strListNo & " AND Room_Type='" & strType & "'", False, False)
+            Assert.Equal(1, lds.Tables(0).Rows.Count)
+            Assert.Equal(2, CInt(lds.Tables(0).Rows(0)("RoomCount")))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChainListSel_gives_the_new_group_its_branch_or_all_branches()
+        ProgramSession.Start()
+        Dim dlg As New frmLoginGroupAdd With {.m_blnNewFlag = True, .m_strChainNo = "", .m_strChainName = ""}
+        dlg.Show()
+        ProgramSession.Pump()
+        For Each blnAll As Boolean In {True, False}
+            WhenShown(Of frmChainListSel)(Sub(f)
+                                              If blnAll Then
+                                                  CallMember(f, "ButtonX3_Click", f.ButtonX3, EventArgs.Empty)
+                                              Else
+                                                  f.TextBoxX1.Text = "本店"
+                                                  CallMember(f, "RefreshChain")
+                                                  f.ListView1.Items(0).Selected = True
+                                                  CallMember(f, "ButtonX1_Click", f.ButtonX1, EventArgs.Empty)
+                                              End If
+                                          End Sub)
+            CallMember(dlg, "Button3_Click", dlg.Button3, EventArgs.Empty)
+            Assert.Equal(If(blnAll, "<所有>", main_ParamList.m_strCurrentChainNo & "|本店"), dlg.TextBox1.Text)
+        Next
+        Dim strGroup As String = NewName("组")
+        dlg.TextBox2.Text = strGroup
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        If Not dlg.IsDisposed Then dlg.Close()
+        Assert.Equal(main_ParamList.m_strCurrentChainNo, CStr(Scalar("SELECT Chain_No FROM User_Group WHERE Group_Name='" & strGroup & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub UserPswdCheck_lets_a_user_without_the_right_clear_a_card_on_a_second_users_password()
+        ProgramSession.Start()
+        Dim strUser As String = NewName("u")
+        AddGroupAndUser(NewName("组"), strUser, "员工" & strUser)
+        Dim strRoom As String = "U" & Now.ToString("mmss") & m_intSeq.ToString("00")
+        Dim strAdminName As String = CStr(Scalar("SELECT Use_Name FROM User_QuanXian WHERE Use_No='" & ProgramSession.AdminUser & "'")).Trim()
+        Dim blnWrong As Boolean = True
+        Try
+            Assert.True(ProgramSession.Login(strUser, ""))
+            Assert.False(GetUserLimits("men_bar358"))
+            Dim frm As New frmLockClearOut With {.m_strOrderNo = "", .m_strRoomNo = strRoom, .m_strBListNo = ""}
+            frm.Show()
+            ProgramSession.Pump(Function() Not frm.Timer1.Enabled)
+            ProgramSession.Messages.Clear()
+            WhenShown(Of frmUserPswdCheck)(Sub(dlg)
+                                               dlg.ComboBox2.Text = ProgramSession.AdminUser
+                                               dlg.TextBox1.Text = "wrong"
+                                               CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                               blnWrong = dlg.m_blnUpdateFlag
+                                               dlg.TextBox1.Text = ProgramSession.AdminPassword
+                                               CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                           End Sub, 10000)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            Assert.True(frm.m_blnUpdateFlag)
+            Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("密码错误"))
+        Finally
+            BackToAdmin()
+        End Try
+        Assert.False(blnWrong)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Used_Record WHERE Remarks='无卡注销:,房号:" & strRoom & ",操作:" & ProgramSession.AdminUser & "|" & strAdminName & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub ManIDGARoom_fills_the_guests_the_police_system_has_for_the_room_and_ManIDPhoto_shows_the_first()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "G" & Now.ToString("mmss") & m_intSeq.ToString("00")
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        Dim strRoom As String = strPrefix & "101"
+        Dim strChain As String = main_ParamList.m_strCurrentChainNo
+        ' the police system's rows for the room: one an hour old (not read), then the two guests
+        For Each objRow In {New With {.Name = "旧客", .ID = "110101197001010011", .Min = -60}, New With {.Name = "王五", .ID = "110101198001010012", .Min = -10}, New With {.Name = "赵六", .ID = "110101199001010013", .Min = -5}}
+            Assert.True(RunCommSql("INSERT INTO TR_Room_GASited(xm,xb,mz,sfzh,zz,rzsj,fh,csrq,Chain_No) VALUES('" & objRow.Name & "','男','汉','" & objRow.ID & "','某市某路3号','" & Now.AddMinutes(objRow.Min).ToString("yyyy-MM-dd HH:mm:ss") & "','" & strRoom & "','" & objRow.ID.Substring(6, 4) & "-01-01','" & strChain & "')", True, False, False))
+        Next
+        Dim strGuests As String = "", strPhoto As String = ""
+        WhenShown(Of frmCheckInEdit)(Sub(f)
+                                         ProgramSession.Pump(Function() f.LabelR1.Text.Contains(strRoom))
+                                         WhenShown(Of frmManIDGARoom)(Sub(dlg) CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty))
+                                         CallMember(f, "ButtonX3_Click", f.ButtonX3, EventArgs.Empty)
+                                         strGuests = f.TextBoxM1.Text & "|" & f.TextBoxM2.Text & "|" & f.DateTime1.Value.ToString("yyyy-MM-dd") & "|" & f.TextBoxA1.Text & "|" & f.TextBoxA2.Text
+                                         WhenShown(Of frmManIDPhoto)(Sub(dlg)
+                                                                         strPhoto = dlg.LabelT1.Text & "|" & dlg.LabelT4.Text & "|" & dlg.LabelT6.Text
+                                                                         dlg.Close()
+                                                                     End Sub)
+                                         CallMember(f, "ButtonP1_Click", f.ButtonP1, EventArgs.Empty)
+                                         f.Close()
+                                     End Sub, 15000)
+        ShowCheckInEdit("", "", strRoom, True, "", False)
+        Assert.Equal("王五|110101198001010012|1980-01-01|赵六|110101199001010013", strGuests)
+        Dim blnMask As Boolean = main_ParamList.m_blnGuestDesensitize(0)
+        Assert.Equal(If(blnMask, "王*王", "王五") & "|" & If(main_ParamList.m_blnGuestDesensitize(1), "1101********012", "110101198001010012") & "|" & If(main_ParamList.m_blnGuestDesensitize(3), "某市某路3号*********", "某市某路3号"), strPhoto)
+    End Sub
+
+    <Fact>
+    Public Sub SqlFind_opens_from_the_version_window_with_its_code_and_runs_a_query()
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim intRows As Integer = -1
+        Dim strName As String = ""
+        ProgramSession.Messages.Clear()
+        WhenShown(Of frmSysVerNo)(Sub(dlg)
+                                      dlg.TextBox3.Text = "0000"
+                                      CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
+                                      WhenShown(Of frmSqlFind)(Sub(f)
+                                                                   f.TextBox1.Text = "SELECT Chain_Name FROM Chain_Infor WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "'"
+                                                                   CallMember(f, "Button1B_Click", f.Button1B, EventArgs.Empty)
+                                                                   intRows = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+                                                                   If intRows > 0 Then strName = CStr(f.DataGridView1.Rows(0).Cells(0).Value)
+                                                                   f.Close()
+                                                               End Sub)
+                                      dlg.TextBox3.Text = "<SQL_CONSOLE_CODE>"
+                                      CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
+                                      dlg.Close()
+                                  End Sub, 10000)
+        CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+        frm.Close()
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("验证码错误"))
+        Assert.Equal(1, intRows)
+        Assert.Equal("本店", strName)
+    End Sub
+
+End Class

@@ -1826,7 +1826,7 @@ CREATE TABLE VIP_Config (
     ListNo INTEGER PRIMARY KEY,
     HotelRoomVerNo int,
     AutoUpdateAppID int,
-    AutoUpdateWebUrl datetime,
+    AutoUpdateWebUrl nvarchar(200),
     IsOwnerMode int
 );
 
@@ -2044,6 +2044,9 @@ CREATE TABLE WX_Seckill_Main (
 
 -- The hotel (branch 001); frmLogin lists it from Chain_Infor.
 INSERT INTO Chain_Infor (Chain_No, Chain_Name, NoShowUser) VALUES ('001', '本店', 0);
+
+-- The system's one version row (frmSysVerNo and GetSystemVerNoAndUpdateURL read and update ListNo 1).
+INSERT INTO VIP_Config (ListNo, HotelRoomVerNo, AutoUpdateAppID, AutoUpdateWebUrl, IsOwnerMode) VALUES (1, 0, 0, '', 0);
 
 -- the kinds of basic code that the program names (frmBasicType lists them; their codes are entered there)
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('客源类型', '01', 0);
