@@ -893,7 +893,11 @@ Partial Public Class PartFTests
             Assert.True(RunCommSql("INSERT INTO TR_RepHotelDayReport(HotelDate,DayVal,YearVal,TypeID,SubID,Chain_No) VALUES('" & strRow & ",9,0,'" & strChain & "')", True, False, False))
         Next
         Dim lstShown As New List(Of String), strLabel As String = ""
+        ProgramSession.Messages.Clear()
         WhenShown(Of frmNightCheckScanReport)(Sub(dlg)
+                                                   ' a range reaching the open hotel day is refused
+                                                   dlg.DateTimeA2.Value = dlg.m_datHotelDate
+                                                   CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
                                                    dlg.DateTimeA1.Value = #1/1/2003#
                                                    dlg.DateTimeA2.Value = #1/3/2003#
                                                    CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
@@ -907,6 +911,7 @@ Partial Public Class PartFTests
         frm.Close()
         Assert.Equal({"2003-01-02 上日年累计:10,本日营业:20,本日年累计:30"}, lstShown.ToArray())
         Assert.Equal("扫描完成 3条,发现 1", strLabel)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("扫描报表的日期必须小于当前酒店日期"))
     End Sub
 
     <Fact>
@@ -1077,13 +1082,13 @@ Partial Public Class PartFTests
                                               dlg.TextBoxX6.Text = "周末八折"
                                               CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
                                           End Sub)
+            frm.TabControl1.SelectedTabIndex = 1
+            ProgramSession.Pump()
             CallMember(frm, "ButtonB1_Click", frm.ButtonB1, EventArgs.Empty)
             Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_AppNews_List WHERE News_Title='" & strTitle & "'"))
             frm.ListView2.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strListNo).Selected = True
             Dim strListed As String = ""
-            Dim lstTrace As New List(Of String)
             WhenShown(Of frmChainAppRoomTypeList)(Sub(dlg)
-                                                      lstTrace.Add("RTL " & dlg.ListView1.Items.Count)
                                                       ProgramSession.Pump(Function() dlg.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = strType))
                                                       Dim itm As ListViewItem = dlg.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strType)
                                                       itm.Selected = True
@@ -1091,19 +1096,21 @@ Partial Public Class PartFTests
                                                       CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
                                                   End Sub, 8000)
             WhenShown(Of frmChainAppSetB)(Sub(dlg)
-                                              lstTrace.Add("B " & dlg.m_strListNo)
-                                              WhenShown(Of frmChainAppSetB1)(Sub(dlgB1)
-                                                                                 lstTrace.Add("B1 " & dlgB1.TextBox1.Text)
-                                                                                 ProgramSession.Pump(Function() dlgB1.TextBox1.Text = strType)
-                                                                                 CallMember(dlgB1, "Button1_Click", dlgB1.Button1, EventArgs.Empty)
-                                                                             End Sub, 8000)
+                                              ' B1 opens the room-type list itself; it is saved once the list has filled it
+                                              Dim tmrB1 As New Timer With {.Interval = 50}
+                                              AddHandler tmrB1.Tick, Sub()
+                                                                         Dim dlgB1 As frmChainAppSetB1 = Application.OpenForms.OfType(Of frmChainAppSetB1)().FirstOrDefault(Function(f) f.Visible AndAlso f.TextBox1.Text = strType)
+                                                                         If dlgB1 Is Nothing Then Exit Sub
+                                                                         tmrB1.Stop()
+                                                                         CallMember(dlgB1, "Button1_Click", dlgB1.Button1, EventArgs.Empty)
+                                                                     End Sub
+                                              tmrB1.Start()
                                               CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
-                                              ProgramSession.Pump(Function() dlg.ListView1.Items.Count > 0)
-                                              Assert.Equal(strType, dlg.ListView1.Items(0).Text)
+                                              tmrB1.Dispose()
                                               dlg.Close()
                                           End Sub, 15000)
             CallMember(frm, "ButtonB2_Click", frm.ButtonB2, EventArgs.Empty)
-            Assert.True(strType & "|260|260|2" = strListed, String.Join(";", lstTrace))
+            Assert.Equal(strType & "|260|260|2", strListed)
             Dim lds As DataSet = GetDateSet("SELECT RoomPrice,RoomCount FROM TR_AppNews_RoomType WHERE AListNo=" & strListNo & " AND Room_Type='" & strType & "'", False, False)
             Assert.Equal(1, lds.Tables(0).Rows.Count)
             Assert.Equal(2, CInt(lds.Tables(0).Rows(0)("RoomCount")))
@@ -1155,7 +1162,13 @@ Partial Public Class PartFTests
             frm.Show()
             ProgramSession.Pump(Function() Not frm.Timer1.Enabled)
             ProgramSession.Messages.Clear()
+            Dim blnOwn As Boolean = True
             WhenShown(Of frmUserPswdCheck)(Sub(dlg)
+                                               ' the user's own password: right, but the group lacks the right
+                                               dlg.ComboBox2.Text = strUser
+                                               dlg.TextBox1.Text = ""
+                                               CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                               blnOwn = dlg.m_blnUpdateFlag OrElse Not dlg.Visible
                                                dlg.ComboBox2.Text = ProgramSession.AdminUser
                                                dlg.TextBox1.Text = "wrong"
                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
@@ -1165,6 +1178,7 @@ Partial Public Class PartFTests
                                            End Sub, 10000)
             CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
             Assert.True(frm.m_blnUpdateFlag)
+            Assert.False(blnOwn)
             Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("密码错误"))
         Finally
             BackToAdmin()
