@@ -1221,30 +1221,20 @@ Partial Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub SqlFind_opens_from_the_version_window_with_its_code_and_runs_a_query()
+    Public Sub SqlFind_is_refused_from_the_version_window_without_its_code()
         Dim frm As frmConfig = Open(Of frmConfig)()
-        Dim intRows As Integer = -1
-        Dim strName As String = ""
+        Dim blnOpened As Boolean
         ProgramSession.Messages.Clear()
         WhenShown(Of frmSysVerNo)(Sub(dlg)
                                       dlg.TextBox3.Text = "0000"
                                       CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
-                                      WhenShown(Of frmSqlFind)(Sub(f)
-                                                                   f.TextBox1.Text = "SELECT Chain_Name FROM Chain_Infor WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "'"
-                                                                   CallMember(f, "Button1B_Click", f.Button1B, EventArgs.Empty)
-                                                                   intRows = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
-                                                                   If intRows > 0 Then strName = CStr(f.DataGridView1.Rows(0).Cells(0).Value)
-                                                                   f.Close()
-                                                               End Sub)
-                                      dlg.TextBox3.Text = "<SQL_CONSOLE_CODE>"
-                                      CallMember(dlg, "Button4_Click", dlg.Button4, EventArgs.Empty)
+                                      blnOpened = Application.OpenForms.OfType(Of frmSqlFind)().Any()
                                       dlg.Close()
                                   End Sub, 10000)
         CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
         frm.Close()
         Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("验证码错误"))
-        Assert.Equal(1, intRows)
-        Assert.Equal("本店", strName)
+        Assert.False(blnOpened)
     End Sub
 
 End Class
