@@ -390,157 +390,22 @@ errProc:
         Err.Clear()
     End Sub
     ''' <summary>
-    ''' Fills ListView1 with the period's payments by payment method (deposit, prepayment and
-    ''' checkout, each taken and refunded, and the total due), then the END row and the item
-    ''' statistics, and sums each method into the per-method totals.
+    ''' Fills ListView1 with the period's payments by payment method and the item statistics
+    ''' (frmReportPayUpA.FillPayForHZ), keeps the per-method totals and shows them as this
+    ''' shift's takings.
     ''' </summary>
     Private Sub RefreshPayForHZ()
         On Error GoTo ErrorHandle
-        Dim strCondition As String
-        Dim strTeller As String
-        Dim lds As DataSet
-        Dim lv As ListViewItem
         Dim intRow As Integer
-        Dim intCol As Integer
-        Dim fltVal As Double
-        Dim fltSum(7) As Double
-        Dim strType As String
-        Dim strName As String
-        Dim colTypes As New Collection
-
-        m_fltCashVal = 0 : m_fltCreditVal = 0 : m_fltVIPVal = 0 : m_fltHangVal = 0 : m_fltTicketVal = 0
-        m_fltWXVal = 0 : m_fltALIVal = 0 : m_fltSMVal = 0 : m_fltOtherVal = 0
-        ListView1.Items.Clear()
-
-        strTeller = Replace(Trim(ComboBox1.Text), "'", "''")
-        If strTeller = "<所有>" Then strTeller = ""
-        strCondition = " WHERE a.Order_No=b.Order_No AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND (a.Credit_Flag=0 OR a.Credit_Flag=2)"
-        If m_blnIsNewFlag Then
-            strCondition = strCondition & " AND a.PayOtherListNo=0 AND a.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
-            If strTeller.Length > 0 Then strCondition = strCondition & " AND a.TradeUser='" & strTeller & "'"
-        Else
-            strCondition = strCondition & " AND a.PayOtherListNo=" & CLng(Val(Trim(m_strDefListNo)))
-        End If
-
-        sqlstr = "SELECT a.PayFor_Type,a.Item_Name,SUM(CASE WHEN a.PayFor_Value>0 THEN a.PayFor_Value ELSE 0 END) AS InVal,SUM(CASE WHEN a.PayFor_Value<0 THEN a.PayFor_Value ELSE 0 END) AS OutVal"
-        sqlstr = sqlstr & " FROM TR_Consume_List a,TR_Order_Inform b" & strCondition & " AND a.PayFor_Value<>0 GROUP BY a.PayFor_Type,a.Item_Name ORDER BY a.PayFor_Type"
-        lds = GetDateSet(sqlstr, True, False)
-        If lds IsNot Nothing AndAlso lds.Tables.Count > 0 Then
-            For Each row As DataRow In lds.Tables(0).Rows
-                strType = IIf(IsDBNull(row("PayFor_Type")), "", Trim(row("PayFor_Type").ToString))
-                If strType = "" Then strType = "其他"
-                strName = IIf(IsDBNull(row("Item_Name")), "", Trim(row("Item_Name").ToString))
-                If Not colTypes.Contains(strType) Then
-                    lv = New ListViewItem(strType)
-                    For intCol = 1 To 7
-                        lv.SubItems.Add(" ")
-                    Next
-                    ListView1.Items.Add(lv)
-                    colTypes.Add(ListView1.Items.Count - 1, strType)
-                End If
-                intRow = colTypes(strType)
-                ' Columns 1/2 booking deposit, 3/4 prepayment, 5/6 checkout and other payments.
-                If strName = "预订金" Then
-                    intCol = 1
-                ElseIf strName = "预付款" Then
-                    intCol = 3
-                Else
-                    intCol = 5
-                End If
-                For k As Integer = 0 To 1
-                    fltVal = IIf(IsDBNull(row(IIf(k = 0, "InVal", "OutVal"))), 0, CDbl(row(IIf(k = 0, "InVal", "OutVal"))))
-                    If fltVal <> 0 Then
-                        fltVal = Math.Round(main_ParamList.StringToDouble(ListView1.Items(intRow).SubItems(intCol + k).Text) + fltVal, 2)
-                        ListView1.Items(intRow).SubItems(intCol + k).Text = Trim(fltVal.ToString)
-                    End If
-                Next
-            Next
-        End If
-
-        For intRow = 0 To ListView1.Items.Count - 1
-            fltVal = 0
-            For intCol = 1 To 6
-                fltVal = fltVal + main_ParamList.StringToDouble(ListView1.Items(intRow).SubItems(intCol).Text)
-                fltSum(intCol) = fltSum(intCol) + main_ParamList.StringToDouble(ListView1.Items(intRow).SubItems(intCol).Text)
-            Next
-            fltVal = Math.Round(fltVal, 2)
-            fltSum(7) = fltSum(7) + fltVal
-            ListView1.Items(intRow).SubItems(7).Text = Trim(fltVal.ToString)
-            Select Case Trim(ListView1.Items(intRow).Text)
-                Case "现金"
-                    m_fltCashVal = m_fltCashVal + fltVal
-                Case "信用卡"
-                    m_fltCreditVal = m_fltCreditVal + fltVal
-                Case "会员卡"
-                    m_fltVIPVal = m_fltVIPVal + fltVal
-                Case "挂账"
-                    m_fltHangVal = m_fltHangVal + fltVal
-                Case "抵用券"
-                    m_fltTicketVal = m_fltTicketVal + fltVal
-                Case "微信"
-                    m_fltWXVal = m_fltWXVal + fltVal
-                Case "支付宝"
-                    m_fltALIVal = m_fltALIVal + fltVal
-                Case "扫码支付"
-                    m_fltSMVal = m_fltSMVal + fltVal
-                Case Else
-                    m_fltOtherVal = m_fltOtherVal + fltVal
-            End Select
-        Next
-        lv = New ListViewItem("合计:")
-        For intCol = 1 To 7
-            lv.SubItems.Add(IIf(fltSum(intCol) = 0, " ", Trim(Math.Round(fltSum(intCol), 2).ToString)))
-        Next
-        lv.BackColor = Color.Cyan
-        ListView1.Items.Add(lv)
-
-        ' The END row separates the payment totals from the item statistics below it.
-        lv = New ListViewItem(" ")
-        For intCol = 1 To 7
-            lv.SubItems.Add(" ")
-        Next
-        lv.SubItems(1).Tag = "END"
-        ListView1.Items.Add(lv)
-
-        lv = New ListViewItem("Σ营业项目统计")
-        For intCol = 1 To 7
-            lv.SubItems.Add(" ")
-        Next
-        lv.BackColor = Color.OldLace
-        ListView1.Items.Add(lv)
-        fltSum(1) = 0 : fltSum(2) = 0
-        sqlstr = "SELECT a.Item_Name,SUM(a.Item_Value) AS SumValue,SUM(a.Item_Count) AS SumCount FROM TR_Consume_List a,TR_Order_Inform b" & strCondition & " AND a.Item_Value<>0 GROUP BY a.Item_Name ORDER BY a.Item_Name"
-        lds = GetDateSet(sqlstr, True, False)
-        If lds IsNot Nothing AndAlso lds.Tables.Count > 0 Then
-            For Each row As DataRow In lds.Tables(0).Rows
-                strName = IIf(IsDBNull(row("Item_Name")), "其他", Trim(row("Item_Name").ToString))
-                fltVal = IIf(IsDBNull(row("SumValue")), 0, CDbl(row("SumValue")))
-                lv = New ListViewItem(strName)
-                lv.SubItems.Add(Trim(Math.Round(fltVal, 2).ToString))
-                lv.SubItems.Add(Trim(IIf(IsDBNull(row("SumCount")), 0, CDbl(row("SumCount"))).ToString))
-                For intCol = 3 To 7
-                    lv.SubItems.Add(" ")
-                Next
-                ListView1.Items.Add(lv)
-                fltSum(1) = fltSum(1) + fltVal
-                fltSum(2) = fltSum(2) + main_ParamList.StringToDouble(lv.SubItems(2).Text)
-            Next
-        End If
-        lv = New ListViewItem("合计:")
-        lv.SubItems.Add(Trim(Math.Round(fltSum(1), 2).ToString))
-        lv.SubItems.Add(Trim(fltSum(2).ToString))
-        For intCol = 3 To 7
-            lv.SubItems.Add(" ")
-        Next
-        lv.BackColor = Color.OldLace
-        ListView1.Items.Add(lv)
+        Dim fltVals() As Double = frmReportPayUpA.FillPayForHZ(ListView1, "PayOtherListNo", ComboBox1.Text, DateTime2.Value, m_blnIsNewFlag, m_strDefListNo)
+        m_fltCashVal = fltVals(0) : m_fltCreditVal = fltVals(1) : m_fltVIPVal = fltVals(2) : m_fltHangVal = fltVals(3) : m_fltTicketVal = fltVals(4)
+        m_fltWXVal = fltVals(5) : m_fltALIVal = fltVals(6) : m_fltSMVal = fltVals(7) : m_fltOtherVal = fltVals(8)
 
         ' Column 5 of the hand-over rows is this shift's takings per method, in ListView0's fixed
         ' order.
-        Dim fltShift() As Double = {m_fltCashVal, m_fltCreditVal, m_fltVIPVal, m_fltHangVal, m_fltTicketVal, m_fltWXVal, m_fltALIVal, m_fltSMVal, m_fltOtherVal}
         For intRow = 0 To 8
             If intRow < ListView0.Items.Count Then
-                ListView0.Items(intRow).SubItems(5).Text = IIf(Math.Round(fltShift(intRow), 2) = 0, " ", Trim(Math.Round(fltShift(intRow), 2).ToString))
+                ListView0.Items(intRow).SubItems(5).Text = IIf(Math.Round(fltVals(intRow), 2) = 0, " ", Trim(Math.Round(fltVals(intRow), 2).ToString))
             End If
         Next
         Exit Sub

@@ -315,12 +315,28 @@ ErrorHandle:
         Resume Exit_Handle
     End Sub
     ''' <summary>
-    ''' Fills ListView1 with the period's payments by payment method (deposit, prepayment and
-    ''' checkout, each taken and refunded, and the total due), then the END row and the item
-    ''' statistics, and sums each method into the per-method totals.
+    ''' Fills ListView1 with the period's payments by payment method and the item statistics
+    ''' (FillPayForHZ) and keeps the per-method totals.
     ''' </summary>
     Private Sub RefreshPayForHZ()
         On Error GoTo ErrorHandle
+        Dim fltVals() As Double = FillPayForHZ(ListView1, "PayUpListNo", ComboBox1.Text, DateTime2.Value, m_blnIsNewFlag, m_strDefListNo)
+        m_fltCashVal = fltVals(0) : m_fltCreditVal = fltVals(1) : m_fltVIPVal = fltVals(2) : m_fltHangVal = fltVals(3) : m_fltTicketVal = fltVals(4)
+        m_fltWXVal = fltVals(5) : m_fltALIVal = fltVals(6) : m_fltSMVal = fltVals(7) : m_fltOtherVal = fltVals(8)
+        Exit Sub
+ErrorHandle:
+        Err.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Fills ListView1 with the payments not yet in a list (p_blnIsNew: up to p_datTo, of the
+    ''' teller chosen) or of list p_strListNo, strListCol naming the list column (PayUpListNo for
+    ''' a hand-in, PayOtherListNo for a hand-over): by payment method (deposit, prepayment and
+    ''' checkout, each taken and refunded, and the total due), then the END row and the item
+    ''' statistics. Returns each method's total in ListView0's fixed order (cash, credit card,
+    ''' member card, on account, voucher, WeChat, Alipay, scan pay, other).
+    ''' </summary>
+    Friend Shared Function FillPayForHZ(ByVal ListView1 As ListView, ByVal strListCol As String, ByVal p_strTeller As String, ByVal p_datTo As Date, ByVal p_blnIsNew As Boolean, ByVal p_strListNo As String) As Double()
         Dim strCondition As String
         Dim strTeller As String
         Dim lds As DataSet
@@ -329,22 +345,21 @@ ErrorHandle:
         Dim intCol As Integer
         Dim fltVal As Double
         Dim fltSum(7) As Double
+        Dim fltVals(8) As Double
         Dim strType As String
         Dim strName As String
         Dim colTypes As New Collection
 
-        m_fltCashVal = 0 : m_fltCreditVal = 0 : m_fltVIPVal = 0 : m_fltHangVal = 0 : m_fltTicketVal = 0
-        m_fltWXVal = 0 : m_fltALIVal = 0 : m_fltSMVal = 0 : m_fltOtherVal = 0
         ListView1.Items.Clear()
 
-        strTeller = Replace(Trim(ComboBox1.Text), "'", "''")
+        strTeller = Trim(p_strTeller).Replace("'", "''")
         If strTeller = "<所有>" Then strTeller = ""
         strCondition = " WHERE a.Order_No=b.Order_No AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND (a.Credit_Flag=0 OR a.Credit_Flag=2)"
-        If m_blnIsNewFlag Then
-            strCondition = strCondition & " AND a.PayUpListNo=0 AND a.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        If p_blnIsNew Then
+            strCondition = strCondition & " AND a." & strListCol & "=0 AND a.TradeTime<='" & p_datTo.ToString("yyyy-MM-dd HH:mm:ss") & "'"
             If strTeller.Length > 0 Then strCondition = strCondition & " AND a.TradeUser='" & strTeller & "'"
         Else
-            strCondition = strCondition & " AND a.PayUpListNo=" & CLng(Val(Trim(m_strDefListNo)))
+            strCondition = strCondition & " AND a." & strListCol & "=" & CLng(Val(Trim(p_strListNo)))
         End If
 
         sqlstr = "SELECT a.PayFor_Type,a.Item_Name,SUM(CASE WHEN a.PayFor_Value>0 THEN a.PayFor_Value ELSE 0 END) AS InVal,SUM(CASE WHEN a.PayFor_Value<0 THEN a.PayFor_Value ELSE 0 END) AS OutVal"
@@ -391,26 +406,9 @@ ErrorHandle:
             fltVal = Math.Round(fltVal, 2)
             fltSum(7) = fltSum(7) + fltVal
             ListView1.Items(intRow).SubItems(7).Text = Trim(fltVal.ToString)
-            Select Case Trim(ListView1.Items(intRow).Text)
-                Case "现金"
-                    m_fltCashVal = m_fltCashVal + fltVal
-                Case "信用卡"
-                    m_fltCreditVal = m_fltCreditVal + fltVal
-                Case "会员卡"
-                    m_fltVIPVal = m_fltVIPVal + fltVal
-                Case "挂账"
-                    m_fltHangVal = m_fltHangVal + fltVal
-                Case "抵用券"
-                    m_fltTicketVal = m_fltTicketVal + fltVal
-                Case "微信"
-                    m_fltWXVal = m_fltWXVal + fltVal
-                Case "支付宝"
-                    m_fltALIVal = m_fltALIVal + fltVal
-                Case "扫码支付"
-                    m_fltSMVal = m_fltSMVal + fltVal
-                Case Else
-                    m_fltOtherVal = m_fltOtherVal + fltVal
-            End Select
+            intCol = Array.IndexOf(New String() {"现金", "信用卡", "会员卡", "挂账", "抵用券", "微信", "支付宝", "扫码支付"}, Trim(ListView1.Items(intRow).Text))
+            If intCol < 0 Then intCol = 8
+            fltVals(intCol) = fltVals(intCol) + fltVal
         Next
         lv = New ListViewItem("合计:")
         For intCol = 1 To 7
@@ -459,10 +457,7 @@ ErrorHandle:
         Next
         lv.BackColor = Color.OldLace
         ListView1.Items.Add(lv)
-
-        Exit Sub
-ErrorHandle:
-        Err.Clear()
-    End Sub
+        Return fltVals
+    End Function
 
 End Class
