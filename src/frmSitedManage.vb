@@ -55,7 +55,7 @@ errHand:
     End Sub
 
     '低刷新标志数组
-    Private m_blnHaveRef() As Boolean
+    Private m_blnHaveRef(4) As Boolean
 
     Private Sub frmSitedManage_KeyDown(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -597,4 +597,362 @@ Public Class PartATests
 
 #End Region
 
+    ' ---- g2: stays
+#Region "Stay jobs in the check-in: rooms, rates, nights, slip, continued stay, room change, in-house orders"
+
+    ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through the setup forms (Part F's helpers).</summary>
+    Private Shared Sub EnsureStayRooms()
+        EnsureRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='G501'").Count > 0 Then Exit Sub
+        PartFTests.AddRooms("一号楼", "标准间", "G", 5, 5, 14)
+        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Chain_No='" & Chain() & "' AND Room_Type='豪华间'").Count = 0 Then PartFTests.AddRoomType("豪华间", 300)
+        PartFTests.AddRooms("一号楼", "豪华间", "H", 5, 5, 4)
+    End Sub
+
+    ''' <summary>
+    ''' The walk-in check-in of p_room for p_name (frmCheckInEdit through ShowCheckInEdit): p_before
+    ''' runs on the filled form, then it is saved (F1) and p_after runs on the saved stay.
+    ''' </summary>
+    Private Shared Sub InStay(ByVal p_room As String, ByVal p_name As String, ByVal p_before As Action(Of frmCheckInEdit), ByVal p_after As Action(Of frmCheckInEdit))
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains(p_room), 5000)
+                f.TextBoxM1.Text = p_name
+                f.TextBoxM4.Text = "13800000000"
+                f.TextBox1.Text = "1"
+                If p_before IsNot Nothing Then p_before(f)
+                CallMember(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                Pump()
+                If p_after IsNot Nothing Then p_after(f)
+                f.Close()
+            End Sub)
+        Messages.Clear()
+        ShowCheckInEdit("", "", p_room, True, "", False)
+    End Sub
+
+    Private Shared Function StayRow(ByVal p_room As String) As DataRow
+        Dim r As DataRowCollection = Rows("SELECT ListNo,Order_No,RoomPrice,Sited_Days,Cancel_Date,AddNextFlag,Room_Type FROM TR_Order_Room_List WHERE Room_No='" & p_room & "' AND Room_BillState=2")
+        Assert.Equal(1, r.Count)
+        Return r(0)
+    End Function
+
+    ''' <summary>Selects p_rooms in the open room picker (frmSelRoomView) and presses OK.</summary>
+    Private Shared Sub PickRooms(ByVal d As frmSelRoomView, ByVal ParamArray p_rooms() As String)
+        For Each s As RoomSuit In d.RoomView.Controls.OfType(Of RoomSuit)()
+            If p_rooms.Contains(Trim(s.m_strRoomNo)) Then s.m_blnIsSelected = True
+        Next
+        CallMember(d, "RefreshSelRoomCount")
+        CallMember(d, "Button2_Click", d.Button2, EventArgs.Empty)
+        If d.Visible Then d.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Stay_MoreRoomsArePickedIntoTheStay()
+        EnsureStayRooms()
+        InStay("G501", NewGuest("排"), Nothing,
+            Sub(f)
+                WhenShown(Of frmSelRoomView)(Sub(d) PickRooms(d, "G502"))
+                CallMember(f, "ButtonR1_Click", f.ButtonR1, EventArgs.Empty)
+            End Sub)
+        Assert.Equal(StayRow("G501")("Order_No").ToString, Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='G502' AND Room_BillState IN (1,2)")(0)("Order_No").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Stay_RateCodeChosenFromTheRateList()
+        EnsureStayRooms()
+        Dim strRate As String = NewGuest("R")
+        Dim frmL As Form = OpenFromMenu(GetType(frmRoomRateList))
+        WhenShown(Of frmRoomRateEdit)(
+            Sub(d)
+                For i As Integer = 0 To d.ComboTree1.Nodes.Count - 1
+                    If d.ComboTree1.Nodes(i).Cells(0).Text = "标准间" Then d.ComboTree1.SelectedIndex = i
+                Next
+                d.TextBox1.Text = strRate
+                d.TextBox2.Text = "协议价"
+                d.TextBox3.Text = "210"
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmL, "ButtonX1_Click", frmL, EventArgs.Empty)
+        frmL.Close()
+        Dim strShown As String = ""
+        InStay("G503", NewGuest("价"),
+            Sub(f)
+                WhenShown(Of frmRoomRateSelList)(
+                    Sub(d)
+                        d.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Trim = strRate).Selected = True
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                CallMember(f, "ButtonX2_Click", f.ButtonX2, EventArgs.Empty)
+                strShown = f.LabelR5.Text & "|" & f.TextBox2.Text
+            End Sub, Nothing)
+        Assert.Equal(strRate & "|210", strShown)
+        Assert.Equal(210.0, CDbl(StayRow("G503")("RoomPrice")))
+    End Sub
+
+    <Fact>
+    Public Sub Stay_PriceChangedWithAManagersPasswordWithinHisGroupsRange()
+        EnsureStayRooms()
+        Dim strShown As String = ""
+        Dim blnRefused As Boolean = False
+        InStay("G504", NewGuest("改"),
+            Sub(f)
+                WhenShown(Of frmRoomPriceSet)(
+                    Sub(d)
+                        d.ComboBox2.Text = AdminUser
+                        d.TextBox1.Text = AdminPassword
+                        d.TextBox2.Text = "190"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        blnRefused = d.Visible AndAlso Not d.m_blnUpdateFlag
+                        d.TextBox2.Text = "220"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        If d.Visible Then d.Close()
+                    End Sub)
+                CallMember(f, "Button13_Click", f.Button13, EventArgs.Empty)
+                strShown = f.TextBox2.Text
+            End Sub, Nothing)
+        ' the administrators' group may go from 100% to 100% of the rack price (220)
+        Assert.True(blnRefused)
+        Assert.Equal("220", strShown)
+        Assert.Equal(220.0, CDbl(StayRow("G504")("RoomPrice")))
+    End Sub
+
+    <Fact>
+    Public Sub Stay_NightsSetInTheDaysDialogMoveTheDeparture()
+        EnsureStayRooms()
+        Dim datBefore, datAfter As Date
+        InStay("G505", NewGuest("天"),
+            Sub(f)
+                datBefore = f.DateTime4.Value
+                WhenShown(Of frmCheckInEditDays)(
+                    Sub(d)
+                        d.IntegerInput1.Value = 3
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                    End Sub)
+                CallMember(f, "LabelX5_Click", f.LabelX5, EventArgs.Empty)
+                datAfter = f.DateTime4.Value
+            End Sub, Nothing)
+        Assert.Equal(datBefore.AddDays(2), datAfter)
+        Dim r As DataRow = StayRow("G505")
+        Assert.Equal(3, CInt(r("Sited_Days")))
+        Assert.Equal(datAfter.Date, CDate(r("Cancel_Date")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub Stay_DayPriceAndLongStayInThePricePlan()
+        EnsureStayRooms()
+        Dim datDay As Date
+        Dim dblDay As Double
+        Dim strTotal As String = ""
+        InStay("G506", NewGuest("长"), Nothing,
+            Sub(f)
+                WhenShown(Of frmCheckInEditPriceList)(
+                    Sub(d)
+                        WhenShown(Of frmCheckInEditPriceEdit)(
+                            Sub(e)
+                                e.DateTime1.Value = e.DateTime1.Value.AddDays(1)
+                                e.TextBox2.Text = "150"
+                                datDay = e.DateTime1.Value.Date
+                                CallMember(e, "Button1_Click", e.Button1, EventArgs.Empty)
+                                If e.Visible Then e.Close()
+                            End Sub)
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        dblDay = CDbl(Rows("SELECT RoomPrice FROM TR_Order_RoomPrice_List WHERE BListNo=" & d.m_strBListNo & " AND HotelDay='" & datDay.ToString("yyyy-MM-dd") & "'")(0)("RoomPrice"))
+                        WhenShown(Of frmCheckInEditRoomLong)(
+                            Sub(e)
+                                e.DateTime2.Value = e.DateTime1.Value.AddDays(5)
+                                e.TextBox4.Text = "1000"
+                                strTotal = e.LabelT2.Text
+                                MessageAnswer = DialogResult.Yes
+                                CallMember(e, "Button1_Click", e.Button1, EventArgs.Empty)
+                                MessageAnswer = DialogResult.OK
+                                If e.Visible Then e.Close()
+                            End Sub)
+                        CallMember(d, "ButtonX11_Click", d.ButtonX11, EventArgs.Empty)
+                        If d.Visible Then d.Close()
+                    End Sub)
+                CallMember(f, "ButtonX9_Click", f.ButtonX9, EventArgs.Empty)
+            End Sub)
+        Dim r As DataRow = StayRow("G506")
+        Assert.Equal(150.0, dblDay)
+        ' 1000 over 5 nights: 200 a night, the first night takes the remainder
+        Assert.Equal("首日房租：200 以后 200/天", strTotal)
+        Assert.Equal(200.0, CDbl(r("RoomPrice")))
+        Assert.Equal(Now.Date.AddDays(5), CDate(r("Cancel_Date")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub Stay_RegistrationSlipShowsTheGuestAndRoom()
+        EnsureStayRooms()
+        Dim strName As String = NewGuest("单")
+        Dim strText As String = ""
+        InStay("G507", strName, Nothing,
+            Sub(f)
+                WhenShown(Of frmRPTCheckIn)(
+                    Sub(d)
+                        Pump(Function() d.CrystalReportViewer1.ReportSource IsNot Nothing, 3000)
+                        strText = String.Join(vbLf, CType(CallMember(d.CrystalReportViewer1.ReportSource, "GetTextLines"), IEnumerable(Of String)))
+                        d.Close()
+                    End Sub)
+                CallMember(f, "Button11_Click", f.Button11, EventArgs.Empty)
+            End Sub)
+        Assert.Contains(strName, strText)
+        Assert.Contains("G507", strText)
+    End Sub
+
+    <Fact>
+    Public Sub Stay_ContinuedFromTheCheckInByTwoNights()
+        EnsureStayRooms()
+        Dim datOld As Date
+        InStay("G508", NewGuest("续"), Nothing,
+            Sub(f)
+                datOld = CDate(StayRow("G508")("Cancel_Date"))
+                WhenShown(Of frmOrderRoomNext)(
+                    Sub(d)
+                        d.IntegerInput1.Value = 2
+                        MessageAnswer = DialogResult.Yes
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        MessageAnswer = DialogResult.OK
+                        If d.Visible Then d.Close()
+                    End Sub)
+                CallMember(f, "Button10_Click", f.Button10, EventArgs.Empty)
+            End Sub)
+        Dim r As DataRow = StayRow("G508")
+        Assert.True(3 = CInt(r("Sited_Days")), String.Join(" | ", Messages))
+        Assert.Equal(1, CInt(r("AddNextFlag")))
+        Assert.Equal(datOld.Date.AddDays(2), CDate(r("Cancel_Date")).Date)
+    End Sub
+
+    ''' <summary>On the board, selects p_from's stay and changes it to p_to through frmRoomChange (宾客换房).</summary>
+    Private Shared Sub ChangeRoomOnBoard(ByVal p_from As String, ByVal p_to As String)
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, p_from))
+        WhenShown(Of frmRoomChange)(
+            Sub(d)
+                d.TextBox1.Text = p_to
+                d.ComboBox1.Text = "客人要求"
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                If d.Visible Then d.Close()
+            End Sub)
+        CallMember(frm, "宾客换房MenuItem_Click", frm, EventArgs.Empty)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RoomChange_FromTheBoardMovesTheStay()
+        EnsureStayRooms()
+        InStay("G509", NewGuest("换"), Nothing, Nothing)
+        Dim strListNo As String = StayRow("G509")("ListNo").ToString
+        ChangeRoomOnBoard("G509", "G510")
+        Assert.Equal(strListNo, StayRow("G510")("ListNo").ToString)
+        Assert.Equal(5, RoomState("G509"))
+        Assert.Equal(2, RoomState("G510"))
+        Assert.Equal(1, Rows("SELECT ListNo FROM TR_RoomChange_List WHERE BListNo=" & strListNo & " AND OldRoomNo='G509' AND NewRoomNo='G510'").Count)
+    End Sub
+
+    <Fact>
+    Public Sub RoomChange_ToAnOccupiedRoomIsRefused()
+        EnsureStayRooms()
+        InStay("G511", NewGuest("甲"), Nothing, Nothing)
+        InStay("G512", NewGuest("乙"), Nothing, Nothing)
+        Dim strListNo As String = StayRow("G511")("ListNo").ToString
+        Messages.Clear()
+        ChangeRoomOnBoard("G511", "G512")
+        Assert.Contains(Messages, Function(s) s.Contains("在住房 不能换房"))
+        Assert.Equal(strListNo, StayRow("G511")("ListNo").ToString)
+        Assert.Equal(0, Rows("SELECT ListNo FROM TR_RoomChange_List WHERE BListNo=" & strListNo).Count)
+    End Sub
+
+    <Fact>
+    Public Sub RoomChange_ToAnotherTypeTakesTheNewPriceAndPrintsTheSlip()
+        EnsureStayRooms()
+        Dim blnSlip As Boolean = False
+        Dim blnAutoShow As Boolean = main_ParamList.m_blnChangeRoomAutoShowFlag
+        main_ParamList.m_blnChangeRoomAutoShowFlag = True
+        Try
+            InStay("G513", NewGuest("升"), Nothing,
+                Sub(f)
+                    WhenShown(Of frmRoomChange)(
+                        Sub(d)
+                            d.TextBox1.Text = "H502"
+                            WhenShown(Of frmRoomChangeEdit)(
+                                Sub(e)
+                                    e.TextBox1.Text = "280"
+                                    WhenShown(Of frmRPTChangeRoom)(
+                                        Sub(p)
+                                            blnSlip = True
+                                            p.Close()
+                                        End Sub)
+                                    CallMember(e, "Button1_Click", e.Button1, EventArgs.Empty)
+                                    If e.Visible Then e.Close()
+                                End Sub)
+                            CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                            If d.Visible Then d.Close()
+                        End Sub)
+                    CallMember(f, "ButtonR4_Click", f.ButtonR4, EventArgs.Empty)
+                End Sub)
+        Finally
+            main_ParamList.m_blnChangeRoomAutoShowFlag = blnAutoShow
+        End Try
+        Dim r As DataRow = StayRow("H502")
+        Assert.Equal("豪华间", r("Room_Type").ToString.Trim)
+        Assert.Equal(280.0, CDbl(r("RoomPrice")))
+        Assert.True(blnSlip)
+    End Sub
+
+    <Fact>
+    Public Sub RoomUsePopup_ShowsTheBookingAndItsCancelKeepsTheRoomOff()
+        EnsureStayRooms()
+        Dim strOrderNo As String = NewBooking(NewGuest("订"), "G514")
+        Dim blnListed As Boolean = False
+        MessageAnswer = DialogResult.Yes
+        Try
+            InStay("H501", NewGuest("丙"), Nothing,
+                Sub(f)
+                    WhenShown(Of frmSelRoomView)(
+                        Sub(d)
+                            WhenShown(Of frmRoomDisplayUsed)(
+                                Sub(u)
+                                    blnListed = u.ListView1.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text.Trim = strOrderNo))
+                                    CallMember(u, "Button1_Click", u.Button1, EventArgs.Empty)
+                                End Sub)
+                            PickRooms(d, "G514")
+                        End Sub)
+                    CallMember(f, "ButtonR1_Click", f.ButtonR1, EventArgs.Empty)
+                End Sub)
+        Finally
+            MessageAnswer = DialogResult.OK
+        End Try
+        Assert.True(blnListed)
+        Assert.Equal(0, Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='G514' AND Order_No='" & StayRow("H501")("Order_No").ToString & "'").Count)
+    End Sub
+
+    <Fact>
+    Public Sub InHouseOrders_ListTheStayAndOpenIt()
+        EnsureStayRooms()
+        InStay("H504", NewGuest("住"), Nothing, Nothing)
+        Dim strOrderNo As String = StayRow("H504")("Order_No").ToString.Trim
+        Dim frm As frmSitedManage = CType(OpenFromMenu(GetType(frmSitedManage)), frmSitedManage)
+        Assert.NotNull(frm)
+        frm.SuperTabControl1.SelectedTabIndex = 1
+        CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+        Pump()
+        Dim itm As ListViewItem = frm.ListView2.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text.Trim = strOrderNo)
+        Assert.NotNull(itm)
+        For Each i As ListViewItem In frm.ListView2.Items
+            i.Selected = (i Is itm)
+        Next
+        Dim strShown As String = ""
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("H504"), 5000)
+                strShown = f.LabelR1.Text
+                f.Close()
+            End Sub)
+        CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+        frm.Close()
+        Assert.Contains("H504", strShown)
+    End Sub
+
+#End Region
+
 End Class

@@ -1157,7 +1157,7 @@ CREATE TABLE TR_Order_Room_List (
     Comp_No varchar(50),
     RZDelayHour nvarchar(100),
     ZDDelayHour nvarchar(100),
-    TimeID datetime,
+    TimeID int,
     TradeMan nvarchar(100),
     Room_BedCount int,
     Room_PriceT float,
