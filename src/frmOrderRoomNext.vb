@@ -9,7 +9,7 @@ Public Class frmOrderRoomNext
     Public m_strBListNo As String
 
     Private m_datCancelOld As Date
-    Private m_blnLoading As Boolean
+    Private m_blnLoading As Boolean = True  ' until Load: the designer's MinValue raises ValueChanged
 
     Private Sub frmOrderRoomNext_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then

@@ -817,7 +817,7 @@ Public Class PartATests
                 CallMember(f, "Button10_Click", f.Button10, EventArgs.Empty)
             End Sub)
         Dim r As DataRow = StayRow("G508")
-        Assert.True(3 = CInt(r("Sited_Days")), String.Join(" | ", Messages))
+        Assert.Equal(3, CInt(r("Sited_Days")))
         Assert.Equal(1, CInt(r("AddNextFlag")))
         Assert.Equal(datOld.Date.AddDays(2), CDate(r("Cancel_Date")).Date)
     End Sub
