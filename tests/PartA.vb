@@ -1123,6 +1123,7 @@ Public Class PartATests
         WhenShown(Of frmRoomChange)(
             Sub(d)
                 d.TextBox1.Text = p_to
+                CallMember(d, "TextBox1_KeyDown", d.TextBox1, New KeyEventArgs(Keys.Enter))
                 d.ComboBox1.Text = "客人要求"
                 CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
                 If d.Visible Then d.Close()
@@ -1131,7 +1132,7 @@ Public Class PartATests
         frm.Close()
     End Sub
 
-    <Fact(Skip:="run alone, the run hangs in the board's room change (frmRoomStateView 宾客换房 -> frmRoomChange); passed inside the Part A stay tests; not yet traced")>
+    <Fact>
     Public Sub RoomChange_FromTheBoardMovesTheStay()
         EnsureStayRooms()
         InStay("G509", NewGuest("换"), Nothing, Nothing)
@@ -1143,7 +1144,7 @@ Public Class PartATests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_RoomChange_List WHERE BListNo=" & strListNo & " AND OldRoomNo='G509' AND NewRoomNo='G510'").Count)
     End Sub
 
-    <Fact(Skip:="run alone, the run hangs in the board's room change (frmRoomStateView 宾客换房 -> frmRoomChange); passed inside the Part A stay tests; not yet traced")>
+    <Fact>
     Public Sub RoomChange_ToAnOccupiedRoomIsRefused()
         EnsureStayRooms()
         InStay("G511", NewGuest("甲"), Nothing, Nothing)
