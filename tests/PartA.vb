@@ -803,7 +803,8 @@ Public Class PartATests
                                                  If r.Visible Then Messages.Add("test: frmOrderReckon stayed open") : r.Close()
                                              End Sub)
                 CallMember(c, "ButtonR2_Click", c.ButtonR2, EventArgs.Empty)
-                CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
+                ' where checking out the last room did not open the settlement itself, the account's button does
+                If CInt(Rows("SELECT SelRoomState FROM TR_Order_Inform WHERE Order_No='" & strStay & "'")(0)(0)) <> 2 Then CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
                 MessageAnswer = DialogResult.OK
                 c.Close()
             End Sub)
