@@ -301,6 +301,7 @@ Public Class PartBTests
         Dim frm As frmOrderReckon = Checkout(strNo)
         Assert.True(frm.m_blnOtherHaveReckon)
         Assert.False(frm.Button1.Enabled)
+        frm.Close()
         Assert.False(PayDeposit(strNo, 50).m_blnUpdateFlag)
         Assert.Equal(80.0, CDbl(Scalar("SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'")))
     End Sub
