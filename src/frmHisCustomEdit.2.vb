@@ -448,7 +448,7 @@ Error_Control:
     End Sub
 
     '添加意向回访
-    Private Sub ButtonM1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonM1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonM1.Click
         Dim objFrm As frmHisCustomItemEdit
         On Error GoTo Error_Control
 
@@ -479,7 +479,7 @@ Error_Control:
     End Sub
 
     '修改意向回访
-    Private Sub ButtonM2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonM2_Click(sender As System.Object, e As System.EventArgs) Handles ButtonM2.Click
         Dim objFrm As frmHisCustomItemEdit
         Dim rStr As String
         On Error GoTo Error_Control
@@ -522,7 +522,7 @@ Error_Control:
     End Sub
 
     '删除意向回访
-    Private Sub ButtonM3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonM3_Click(sender As System.Object, e As System.EventArgs) Handles ButtonM3.Click
         Dim rStr As String
         On Error GoTo Error_Control
         rStr = ""
@@ -561,7 +561,7 @@ Error_Control:
         Err.Clear()
     End Sub
 
-    Private Sub ListView2_DoubleClick(sender As Object, e As System.EventArgs)
+    Private Sub ListView2_DoubleClick(sender As Object, e As System.EventArgs) Handles ListView2.DoubleClick
         On Error GoTo Error_Control
         ' A double-click edits only while the edit button is enabled, so it follows the same rule
         ' as the button.

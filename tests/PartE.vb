@@ -1137,4 +1137,258 @@ Partial Public Class PartETests
         ' by payment: as billed, then as paid (the second section's heading carries no sum)
         Assert.Equal("微信支付|66,合计:|66,|,∑按实际付款时间统计|0,付款方式|付款金额,微信支付|66,合计:|66", lstSeen(2))
     End Sub
+' ---- g11
+
+    ''' <summary>An account customer through 协议客户管理 → 新增 (frmCustomInformEdit); gives its ListNo.</summary>
+    Private Shared Function G11Custom(ByVal p_no As String, ByVal p_pswd As String, ByVal p_limit As String) As String
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        WhenShown(Of frmCustomInformEdit)(
+            Sub(d)
+                d.TextBoxA1.Text = p_no
+                d.TextBoxA2.Text = p_no & "公司"
+                d.CheckBox1.Checked = True
+                d.TextBoxD1.Text = p_pswd
+                d.TextBoxD2.Text = p_limit
+                d.Button1.PerformClick()
+                d.Button2.PerformClick()
+            End Sub)
+        CallMember(frmC, "ButtonA1_Click", frmC.ButtonA1, EventArgs.Empty)
+        frmC.Close()
+        Return Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='" & p_no & "'")(0)(0).ToString
+    End Function
+
+    <Fact>
+    Public Sub CustomPrice_RoomTypePriceOfACustomerIsChangedInItsDialog()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strType As String = "G11型" & strTag
+        PartFTests.AddRoomType(strType, 320)
+        Dim strC As String = G11Custom("P" & strTag, "", "0")
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        frmC.TextBoxX1.Text = "P" & strTag
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strC).Selected = True
+        Dim strShown As String = ""
+        ' 编辑 → 重新生成 (the room types at their rack price), then 修改 on the type: frmCustomInformPrice
+        WhenShown(Of frmCustomInformEdit)(
+            Sub(d)
+                ProgramSession.MessageAnswer = DialogResult.Yes
+                CallMember(d, "Button3_Click", d.Button3, EventArgs.Empty)
+                ProgramSession.MessageAnswer = DialogResult.OK
+                d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = strType).Selected = True
+                WhenShown(Of frmCustomInformPrice)(
+                    Sub(p)
+                        strShown = p.TextBoxX1.Text & "|" & p.TextBoxX2.Text & "|" & p.TextBoxX3.Text
+                        p.TextBoxX3.Text = "288"
+                        p.Button1.PerformClick()
+                    End Sub)
+                CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                strShown &= "|" & d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text = strType).SubItems(2).Text
+                d.Close()
+            End Sub)
+        CallMember(frmC, "ButtonA2_Click", frmC.ButtonA2, EventArgs.Empty)
+        frmC.Close()
+        Assert.Equal(strType & "|320|320|288", strShown)
+        Assert.Equal(288.0, CDbl(Rows("SELECT RoomPrice FROM TR_Custom_RoomType_List WHERE CustomListNo=" & strC & " AND RoomType='" & strType & "'")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub WXBill_PaidBillOpenedFromTheMallReportIsMarkedShipped()
+        ProgramSession.Start()
+        Dim strBill As String = "G11W" & Now.ToString("yyMMddHHmmssfff")
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Inform(Bill_No,Sub_No,BillState,ItemCount,ItemValue,DListNo,TradeTime,PayForTime,PayForType,ReceiveMan) VALUES('" & strBill & "','S2',1,2,40,0,'" & strT & "','" & strT & "','微信支付','王')", False))
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Item(Item_No,Item_Name,wxitemtype,Item_Unite,Item_Price,Item_Count,Bill_No) VALUES('W02','茶叶','食品','盒',20,2,'" & strBill & "')", False))
+        Dim frm As frmWXReportItemTJ = CType(OpenFromMenu(GetType(frmWXReportItemTJ)), frmWXReportItemTJ)
+        Pump(Function() Not frm.TimerRF.Enabled)
+        frm.DateTime1.Value = Today
+        frm.DateTime2.Value = Today.AddHours(23.9999)
+        frm.CheckBox2.Checked = True
+        frm.TextBox1.Text = strBill
+        frm.TabControl1.SelectedTabIndex = 0
+        CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+        frm.ListView5.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim() = strBill).Selected = True
+        Dim strShown As String = ""
+        ' 单据信息 (frmWXBillEdit) → 已发货
+        WhenShown(Of frmWXBillEdit)(
+            Sub(d)
+                strShown = d.LabelT2.Text & "|" & d.LabelT3.Text & "|" & d.LabelT4.Text & "|" & d.ListView1.Items.Count
+                ProgramSession.MessageAnswer = DialogResult.Yes
+                d.Button3.PerformClick()
+                ProgramSession.MessageAnswer = DialogResult.OK
+                If Not d.IsDisposed AndAlso d.Visible Then d.Close()
+            End Sub)
+        CallMember(frm, "Button2_Click", frm.Button2, EventArgs.Empty)
+        frm.Close()
+        Assert.Equal("已支付|S2|2|1", strShown)
+        Assert.Equal(2, CInt(Rows("SELECT BillState FROM WX_Bill_Inform WHERE Bill_No='" & strBill & "'")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub VoucherEdit_ARegisteredVoucherIsActivatedForItsDays()
+        ProgramSession.Start()
+        Dim strNo As String = "V" & Now.ToString("mmssfff")
+        Dim strT As String = GetServerDate().ToString("yyyy-MM-dd HH:mm:ss")
+        ' a registered voucher (state 0) of 5 days, as 批量添加 writes it
+        Assert.True(RunCommSql("INSERT INTO TR_Vouchers_Item(Item_No,Item_Type,Item_Value,Item_Days,Item_State,TradeTime,Chain_No,Time1,Time2) VALUES('" & strNo & "','代金',30,5,0,'" & strT & "','','1900-01-01 00:00','1900-01-01 23:59')", True, False, False))
+        Dim strListNo As String = Rows("SELECT ListNo FROM TR_Vouchers_Item WHERE Item_No='" & strNo & "'")(0)(0).ToString
+        Dim frmL As frmVoucherList = CType(OpenFromMenu(GetType(frmVoucherList)), frmVoucherList)
+        frmL.TextBox1.Text = strNo
+        CallMember(frmL, "Button1_Click", frmL.Button1, EventArgs.Empty)
+        frmL.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strListNo).Selected = True
+        Dim strShown As String = ""
+        WhenShown(Of frmVoucherEdit)(
+            Sub(d)
+                strShown = d.LabelT5.Text & "|" & d.Button1.Enabled & "|" & d.Button2.Enabled
+                d.TextBox1.Text = "前台赠送"
+                d.Button1.PerformClick()
+            End Sub)
+        CallMember(frmL, "Button4_Click", frmL.Button4, EventArgs.Empty)
+        frmL.Close()
+        Assert.Equal("登记|True|False", strShown)
+        Dim r As DataRow = Rows("SELECT Item_State,EndTime,Remarks FROM TR_Vouchers_Item WHERE ListNo=" & strListNo)(0)
+        Assert.Equal(1, CInt(r("Item_State")))
+        Assert.Equal(GetServerDate().Date.AddDays(5), CDate(r("EndTime")).Date)
+        Assert.Equal("前台赠送", r("Remarks").ToString)
+    End Sub
+    <Fact>
+    Public Sub GuestHistory_FeedbackAddedInTheGuestsRecordIsSavedAndListed()
+        ProgramSession.Start()
+        Dim strName As String = "馈" & Now.ToString("HHmmssfff")
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmHisCustom))
+        WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                           f.TextBoxX1.Text = strName
+                                           f.TextBoxX2.Text = "11010119800101" & Now.ToString("ssff")
+                                           f.Button1.PerformClick()
+                                           If f.Visible Then f.Close()
+                                       End Sub)
+        CallMember(frm, "ButtonX5_Click", frm, EventArgs.Empty)
+        Dim strH As String = Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "'")(0)(0).ToString
+        CType(frm, frmHisCustom).ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strH).Selected = True
+        Dim intListed As Integer = -1
+        ' 修改 → the 客户反馈 page → 添加 (frmHisCustomItemEdit)
+        WhenShown(Of frmHisCustomEdit)(
+            Sub(f)
+                f.SuperTabControl1.SelectedTabIndex = 3
+                WhenShown(Of frmHisCustomItemEdit)(
+                    Sub(d)
+                        d.TextBox0.Text = "8808"
+                        d.TextBox1.Text = "空调噪音大"
+                        d.TextBox2.Text = "已换房"
+                        d.Button1.PerformClick()
+                    End Sub)
+                f.ButtonM1.PerformClick()
+                intListed = f.ListView2.Items.Cast(Of ListViewItem)().Count(Function(x) x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(s) s.Text.Trim() = "空调噪音大"))
+                f.Close()
+            End Sub)
+        CallMember(frm, "ButtonX4_Click", frm, EventArgs.Empty)
+        frm.Close()
+        Dim r As DataRowCollection = Rows("SELECT TypeID,RoomNo,Text2 FROM TR_His_Custom_Temp WHERE HListNo=" & strH & " AND Text1='空调噪音大'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("0|8808|已换房", r(0)("TypeID").ToString & "|" & r(0)("RoomNo").ToString & "|" & r(0)("Text2").ToString)
+        Assert.Equal(1, intListed)
+    End Sub
+    <Fact>
+    Public Sub CustomPick_AtCheckInAsksTheCustomersPasswordAndFillsTheForm()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strPre As String = "K" & Now.ToString("mmss")
+        G11Custom("K" & strTag, "6688", "5000")
+        PartFTests.AddRoomType(strPre & "型", 260)
+        PartFTests.AddBuilding(strPre & "楼")
+        PartFTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
+        Dim blnOld As Boolean = main_ParamList.m_blnCustomCheckInPswd
+        main_ParamList.m_blnCustomCheckInPswd = True     ' 协议客户入住需密码验证
+        Dim strShown As String = ""
+        Messages.Clear()
+        ' the check-in form's 协议 button: the picker (frmCustomSelList), then the password (frmCustomPswdCheck)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains(strPre & "101"))
+                WhenShown(Of frmCustomSelList)(
+                    Sub(s)
+                        s.TextBoxX1.Text = "K" & strTag
+                        s.Button3.PerformClick()
+                        s.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim() = "K" & strTag).Selected = True
+                        WhenShown(Of frmCustomPswdCheck)(
+                            Sub(p)
+                                strShown = p.LabelT1.Text & "|" & p.LabelT7.Text & "|"
+                                p.TextBox2.Text = "1234"
+                                p.Button1.PerformClick()
+                                strShown &= p.Visible & "|"
+                                p.TextBox2.Text = "6688"
+                                p.Button1.PerformClick()
+                            End Sub)
+                        s.Button1.PerformClick()
+                    End Sub)
+                CallMember(f, "Button8_Click", f.Button8, EventArgs.Empty)
+                strShown &= f.LabelX1.Text & "|" & f.LabelX2.Text
+                f.Close()
+            End Sub)
+        Try
+            ShowCheckInEdit("", "", strPre & "101", True, "", False)
+        Finally
+            main_ParamList.m_blnCustomCheckInPswd = blnOld
+        End Try
+        Assert.Equal("K" & strTag & "|5000|True|K" & strTag & "|K" & strTag & "公司", strShown)
+    End Sub
+
+    <Fact>
+    Public Sub CustomCharge_AboveWhatTheLimitLeavesIsRefused()
+        ProgramSession.Start()
+        ' as the bill's 挂账 opens it: limit 1000 of which 800 is owed, a charge of 300
+        Messages.Clear()
+        Dim p As New frmCustomPswdCheck With {.m_blnIsCheckInFlag = False, .m_fltDoWithValue = 300, .m_blnSelCanHangFlag = True,
+            .m_fltSelLimitValue = 1000, .m_fltSelSumHangVal = 800, .m_strSelCustomNo = "C1", .m_strSelCustomName = "甲", .m_strSelCustomPswd = ""}
+        Dim blnOld As Boolean = main_ParamList.m_blnCustomReckonPswd
+        main_ParamList.m_blnCustomReckonPswd = False
+        Dim strLeft As String = ""
+        WhenShown(Of frmCustomPswdCheck)(
+            Sub(d)
+                strLeft = d.LabelT7.Text
+                d.Button1.PerformClick()
+                d.m_fltDoWithValue = 200
+                d.Button1.PerformClick()
+            End Sub)
+        Try
+            p.ShowDialog()
+        Finally
+            main_ParamList.m_blnCustomReckonPswd = blnOld
+        End Try
+        Assert.Equal("200", strLeft)
+        Assert.Contains(Messages, Function(m) m.Contains("信用额度不足"))
+        Assert.True(p.m_blnUpdateFlag)
+        p.Dispose()
+    End Sub
+    <Fact>
+    Public Sub GuestStays_RoomHistoryListsASettledStayAndTheGuestsOtherStays()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strOrder As String = "G11O" & Now.ToString("yyMMddHHmmssfff")
+        Dim strRoom As String = "H" & strTag
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        ' a guest's history record and a settled stay of it, as check-in and checkout leave them
+        Assert.True(RunCommSql("INSERT INTO TR_His_Custom_Inform(His_Name,His_IDNo,Chain_No) VALUES('客" & strTag & "','3301" & strTag & "','" & Chain() & "')", False))
+        Dim strH As String = Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='客" & strTag & "'")(0)(0).ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,Custom_Type,MadeTime,CheckInTime,TempFlag) VALUES('" &
+            strOrder & "',3,1,'" & Chain() & "','客" & strTag & "','散客','" & strT & "','" & strT & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Room_Type,RoomPrice,Room_BillState,SelectRoomTime,Into_Date,Cancel_Date,Sited_Days,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Man_Name,IsMainRoom,HisListNo) VALUES('" &
+            strOrder & "','" & strRoom & "','标准间',218,3,'" & strT & "','" & strT & "','" & strT & "',1,0,0,0,'客" & strTag & "',1," & strH & ")", False))
+        ' 客史记录查询 on the room in the room-state view: frmCustomHisList of that room, then 住店记录
+        Dim frm As New frmCustomHisList(strRoom)
+        frm.Show()
+        Pump()
+        Dim lstRows As List(Of ListViewItem) = frm.ListView1.Items.Cast(Of ListViewItem)().Where(Function(x) x.Text.Trim() = strOrder).ToList()
+        Assert.Single(lstRows)
+        lstRows(0).Selected = True
+        Dim strSited As String = ""
+        WhenShown(Of frmHisCustomSitedList)(
+            Sub(d)
+                strSited = String.Join(",", d.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(s) s.Text.Trim()))))
+                d.Close()
+            End Sub)
+        CallMember(frm, "Button7_Click", frm.Button7, EventArgs.Empty)
+        frm.Close()
+        Assert.Equal(strOrder & "|" & strRoom & "|标准间|218", strSited)
+    End Sub
 End Class
