@@ -1391,4 +1391,148 @@ Partial Public Class PartETests
         frm.Close()
         Assert.Equal(strOrder & "|" & strRoom & "|标准间|218", strSited)
     End Sub
+    ''' <summary>A room of its own (Part F's setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
+    Private Shared Sub G11CheckIn(ByVal p_act As Action(Of frmCheckInEdit))
+        ProgramSession.Start()
+        Dim strPre As String = "J" & Now.ToString("mmssf")
+        PartFTests.AddRoomType(strPre & "型", 260)
+        PartFTests.AddBuilding(strPre & "楼")
+        PartFTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains(strPre & "101"))
+                Try
+                    p_act(f)
+                Finally
+                    f.Close()
+                End Try
+            End Sub)
+        ShowCheckInEdit("", "", strPre & "101", True, "", False)
+    End Sub
+
+    ''' <summary>A member card through frmVIPNewEdit (as 会员登记 opens it), with an ID number.</summary>
+    Private Shared Sub G11Card(ByVal p_no As String, ByVal p_name As String, ByVal p_idNo As String)
+        NewMemberCard(p_no, p_name)
+        Assert.True(RunCommSql("UPDATE VIP_Item SET Sub_IDNo='" & p_idNo & "' WHERE Sub_No='" & p_no & "'", True, False, False))
+    End Sub
+
+    <Fact>
+    Public Sub HistoryPick_AtCheckInFillsTheGuestFromTheChosenRecord()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strName As String = "选" & strTag
+        ' two guests of one name in the history (客史档案 → 添加档案)
+        Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmHisCustom))
+        For Each strID As String In {"3201" & strTag & "01", "3201" & strTag & "02"}
+            WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                               f.TextBoxX1.Text = strName
+                                               f.TextBoxX2.Text = strID
+                                               f.Button1.PerformClick()
+                                               If f.Visible Then f.Close()
+                                           End Sub)
+            CallMember(frm, "ButtonX5_Click", frm, EventArgs.Empty)
+        Next
+        frm.Close()
+        Dim strShown As String = ""
+        ' the check-in form's 客史 button: the picker (frmHisCustomSelList), then the record (frmHisCustomSelOne)
+        G11CheckIn(
+            Sub(f)
+                f.TextBoxM1.Text = strName
+                WhenShown(Of frmHisCustomSelList)(
+                    Sub(s)
+                        strShown = s.ListView1.Items.Count & "|"
+                        s.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(3).Text.Trim() = "3201" & strTag & "02").Selected = True
+                        WhenShown(Of frmHisCustomSelOne)(Sub(o) o.Button1.PerformClick())
+                        s.Button1.PerformClick()
+                    End Sub)
+                CallMember(f, "ButtonX5_Click", f.ButtonX5, EventArgs.Empty)
+                strShown &= f.TextBoxM1.Text & "|" & f.TextBoxM2.Text
+            End Sub)
+        Assert.Equal("2|" & strName & "|3201" & strTag & "02", strShown)
+    End Sub
+
+    <Fact>
+    Public Sub MemberCard_FoundByNameThroughTheCardReaderFillsTheCheckIn()
+        Dim strTag As String = Now.ToString("mmssfff")
+        NewMemberCard("R" & strTag, "读" & strTag)
+        Dim strShown As String = ""
+        Dim blnOld As Boolean = main_ParamList.m_blnVIPCheckInNoCard
+        main_ParamList.m_blnVIPCheckInNoCard = True     ' 会员无卡入住: the reader's manual entry is open
+        ' 读会员卡 (frmVIPReadCard) → 其它查找 (frmVIPOtherFind) by name → the member (frmVIPReadInform)
+        Try
+            G11CheckIn(
+                Sub(f)
+                    WhenShown(Of frmVIPReadCard)(
+                        Sub(r)
+                            WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+                            WhenShown(Of frmVIPOtherFind)(
+                                Sub(o)
+                                    o.TextBox1.Text = "读" & strTag
+                                    o.Button6.PerformClick()
+                                    o.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text.Trim() = "R" & strTag).Selected = True
+                                    o.Button2.PerformClick()
+                                End Sub)
+                            CallMember(r, "Button5_Click", r.Button5, EventArgs.Empty)
+                            If r.Visible Then r.Close()
+                        End Sub)
+                    CallMember(f, "Button6_Click", f.Button6, EventArgs.Empty)
+                    strShown = f.LabelV1.Text & "|" & f.LabelV2.Text
+                End Sub)
+        Finally
+            main_ParamList.m_blnVIPCheckInNoCard = blnOld
+        End Try
+        Assert.Equal("R" & strTag & "|读" & strTag, strShown)
+    End Sub
+
+    <Fact>
+    Public Sub MemberCard_OfTwoOnOneIDNumberIsChosenAtCheckIn()
+        Dim strTag As String = Now.ToString("mmssfff")
+        G11Card("A" & strTag, "甲" & strTag, "5101" & strTag)
+        G11Card("B" & strTag, "乙" & strTag, "5101" & strTag)
+        Dim strShown As String = ""
+        ' the ID number typed at check-in (Enter) finds two cards: frmVIPSelManIDList
+        G11CheckIn(
+            Sub(f)
+                WhenShown(Of frmVIPSelManIDList)(
+                    Sub(s)
+                        strShown = s.ListView2.Items.Count & "|"
+                        WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+                        s.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.SubItems(1).Text.Trim() = "B" & strTag).Selected = True
+                        s.ButtonX2.PerformClick()
+                    End Sub)
+                f.TextBoxM2.Text = "5101" & strTag
+                CallMember(f, "TextBoxM2_KeyDown", f.TextBoxM2, New KeyEventArgs(Keys.Enter))
+                strShown &= f.LabelV1.Text
+            End Sub)
+        Assert.Equal("2|B" & strTag, strShown)
+    End Sub
+    <Fact>
+    Public Sub VoucherPay_TheMembersVoucherIsPickedAndAnExpiredOneRefused()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strCard As String = "Q" & strTag
+        NewMemberCard(strCard, "券" & strTag)
+        Dim datNow As Date = GetServerDate()
+        ' two vouchers issued to the member (frmVoucherSMS issues them): one good for 3 more days, one ended yesterday
+        For Each p As KeyValuePair(Of String, Integer) In {New KeyValuePair(Of String, Integer)("Y" & strTag, 3), New KeyValuePair(Of String, Integer)("Z" & strTag, -1)}
+            Assert.True(RunCommSql("INSERT INTO TR_Vouchers_Item(Item_No,Item_Type,Item_Value,Item_Days,Item_State,Sub_No,TradeTime,StartTime,EndTime,Chain_No,Time1,Time2) VALUES('" & p.Key & "','代金',50,5,1,'" & strCard & "','" &
+                datNow.AddDays(-2).ToString("yyyy-MM-dd") & "','" & datNow.AddDays(-2).ToString("yyyy-MM-dd") & "','" & datNow.AddDays(p.Value).ToString("yyyy-MM-dd") & "','','1900-01-01 00:00','1900-01-01 23:59')", True, False, False))
+        Next
+        Messages.Clear()
+        ' 电子券 at the member's payment (frmConsumeEdit opens frmVoucherPayFor with the card, which opens the member's vouchers)
+        WhenShown(Of frmVoucherVIPSel)(
+            Sub(s)
+                For Each li As ListViewItem In s.ListView1.Items
+                    li.Checked = True
+                Next
+                s.MButton1.PerformClick()
+                WhenShown(Of frmVoucherPayFor)(Sub(p) p.MButton1.PerformClick())
+            End Sub)
+        Dim frm As New frmVoucherPayFor With {.m_strDefSubNo = strCard}
+        frm.ShowDialog()
+        Assert.Contains(Messages, Function(m) m.Contains("Z" & strTag & " 电子券已过期"))
+        Assert.True(frm.m_blnUpdateFlag)
+        Assert.Equal(50.0, frm.m_fltSumVal)
+        Assert.Equal(Rows("SELECT ListNo FROM TR_Vouchers_Item WHERE Item_No='Y" & strTag & "'")(0)(0).ToString, frm.m_strVListNo)
+        frm.Dispose()
+    End Sub
 End Class
