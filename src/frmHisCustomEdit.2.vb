@@ -305,7 +305,7 @@ Error_Control:
         Return rd
     End Function
 
-    Private Sub Timer1_Tick(sender As Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As System.EventArgs) Handles Timer1.Tick
         On Error GoTo Error_Control
         ' Disabling the timer first makes this a one-shot load. The lists are not refreshed again
         ' by the timer.

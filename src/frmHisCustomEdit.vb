@@ -320,6 +320,7 @@ L0:
     Private Sub frmHisCustomEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         m_blnUpdateFlag = False
         InitHisCustomInform()
+        Timer1.Enabled = True
     End Sub
 
     '保存
