@@ -215,7 +215,7 @@ L0:
             strOrderNo = Replace(strOrderNo, ",", " OR ListNo=")
             ' A string shorter than three characters exits before any query is run, and the list
             ' stays empty.
-            If strOrderNo.Length < 3 Then Exit Sub
+            If strOrderNo.Length < 1 Then Exit Sub
             sqlstr = "SELECT ListNo,TradeTime,TradeUser,Item_Name,Item_Count,Item_Value,PayFor_Value,PayFor_Type,Item_State,Order_No,Room_No,Remarks,VIP_Flag,CheckOk,Item_Type"
             sqlstr = sqlstr & ",StrikeListNo FROM TR_Consume_List WHERE (ListNo =" & strOrderNo & ")"
         Else

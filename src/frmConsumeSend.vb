@@ -301,7 +301,7 @@ ErrHandle:
             m_strCBListNos = Trim(Me.m_strCBListNos)
             If Mid(m_strCBListNos, 1, 1) = "," Then m_strCBListNos = Mid(m_strCBListNos, 2)
             m_strCBListNos = Replace(m_strCBListNos, ",", " OR ListNo=")
-            If m_strCBListNos.Length < 3 Then
+            If m_strCBListNos.Length < 1 Then
                 Button2.Enabled = True
                 Exit Sub
             End If

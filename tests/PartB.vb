@@ -836,3 +836,265 @@ Partial Public Class PartBTests
         Assert.Equal({"frmReportPayUpB 总结账100,预付款200", "cash True", "frmReportPayUpC 总结账100,预付款200", "checkout 300/300"}, lstSeen.ToArray())
     End Sub
 End Class
+
+' ---- g12
+' The account's further windows: moving charges to another account and the list of what was moved,
+' settling or splitting off single items, the temporary account, the room charge asked at a room's
+' checkout, the charge flags, the invoice display, the receipt and slip prints and the receipt printers.
+Partial Public Class PartBTests
+
+    ''' <summary>A charge (or, with fltPaid, a payment) on the order's room line; returns its ListNo.</summary>
+    Private Shared Function AddCharge(ByVal strNo As String, ByVal strItem As String, ByVal fltValue As Double, Optional ByVal fltPaid As Double = 0) As String
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Assert.True(RunCommSql("INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Type,Item_Price,Item_Count,Item_Value,PayFor_Type,PayFor_Value," &
+            "Remarks,Credit_Flag,CheckOk,StrikeListNo,PayOtherListNo,PayUpListNo,RoomBar,Stock_Flag,HavePrintTimes) VALUES('" & strNo & "'," & strBList & "," & strBList & ",'8101','" & Now.ToString("yyyy-MM-dd HH:mm:ss") &
+            "','admin','SP','" & strItem & "','商品'," & fltValue & ",1," & fltValue & ",'" & If(fltPaid = 0, "", "现金") & "'," & fltPaid & ",'',0,0,0,0,0,0,0,0)", False))
+        Return Scalar("SELECT MAX(ListNo) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='" & strItem & "'").ToString
+    End Function
+
+    <Fact>
+    Public Sub Transfer_moves_the_checked_charge_to_the_picked_account_and_lists_it_as_moved()
+        Dim strFrom As String = NewInHouseOrder(100)
+        Dim strTo As String = NewInHouseOrder(80)
+        Dim strList As String = AddCharge(strFrom, "洗衣", 30)
+        Dim lstSeen As New List(Of String)
+        OnAccount(strFrom, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.CheckBox1.Checked = True
+                                      End Sub, Function(f) f.ListView1.Items.Count > 0 AndAlso Rows(f.ListViewT1, "洗衣").Count = 1),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          Rows(f.ListViewT1, "洗衣")(0).Checked = True
+                                          f.ButtonB7.PerformClick()
+                                      End Sub, Function(f) Rows(f.ListViewT1, "洗衣").Count = 1),
+            OnTop(Of frmOrderRoomSelList)(Sub(f)
+                                              f.TextBox1.Text = strTo
+                                              Handler(f, "Button3_Click")
+                                              SelectRow(f.ListView1, Function(x) x.Text = strTo)
+                                              f.Button2.PerformClick()
+                                          End Sub),
+            OnTop(Of frmConsumeSend)(Sub(f)
+                                         lstSeen.Add(f.LabelT4.Text & " " & f.LabelT5.Text)
+                                         f.Button2.PerformClick()
+                                     End Sub, Function(f) f.LabelT4.Text <> ""),
+            OnTop(Of frmOrderConsume)(Sub(f) Handler(f, "ButtonItemZZ_Click")),
+            OnTop(Of frmConsumeBillItemList)(Sub(f)
+                                                 lstSeen.Add(f.Label2.Text)
+                                                 lstSeen.Add(String.Join(",", f.ListViewT1.Items.Cast(Of ListViewItem).Where(Function(x) x.SubItems(3).Text = "洗衣").Select(Function(x) x.SubItems(1).Text)))
+                                                 f.Close()
+                                             End Sub)})
+        Assert.Equal({strTo & " 8101", "说明:转账明细,目标单号:" & strTo, strTo}, lstSeen.ToArray())
+        Assert.Equal(strTo, Scalar("SELECT Order_No FROM TR_Consume_List WHERE ListNo=" & strList).ToString)
+        Assert.StartsWith("★", Scalar("SELECT Remarks FROM TR_Consume_List WHERE ListNo=" & strList).ToString)
+    End Sub
+
+    Private Shared Function ItemReckon(ByVal strNo As String, ByVal strList As String, ByVal lstSteps As List(Of Func(Of Boolean))) As frmOrderItemReckon
+        Dim frm As New frmOrderItemReckon With {.m_strCBListNos = strList, .m_strOrderNo = strNo, .m_strVIPSubNo = "", .m_strVIPSubName = "", .m_strCustomNo = "", .m_strCustomName = ""}
+        Dim tmr As New Timer With {.Interval = 200}      ' the bill print that follows a settlement
+        AddHandler tmr.Tick, Sub()
+                                 Dim frmPrint As frmConsumePrint = Application.OpenForms.OfType(Of frmConsumePrint)().FirstOrDefault(Function(f) f.Visible)
+                                 If frmPrint IsNot Nothing Then frmPrint.BeginInvoke(Sub() frmPrint.Close())
+                             End Sub
+        tmr.Start()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(lstSteps, Sub() frm.ShowDialog(), 60)
+        Finally
+            tmr.Dispose()
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub Settling_a_checked_item_takes_its_amount_in_cash_and_marks_it_settled()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strList As String = AddCharge(strNo, "早餐", 25)
+        Dim strWay As String = NewNo("现付")       ' a pay type, set up as frmBasicTypeList does
+        Dim frmType As New frmBasicTypeEdit With {.m_blnNewFlag = True, .m_strItemType = "付款方式", .m_strChainNo = main_ParamList.m_strCurrentChainNo,
+                                                  .m_strItemName = "", .m_strItemText = "", .m_strListNo = "", .m_blnReadOnly = False}
+        ShowDialogOf(frmType)
+        frmType.TextBoxX3.Text = strWay
+        frmType.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim strDue As String = ""
+        Dim frm As frmOrderItemReckon = ItemReckon(strNo, strList, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderItemReckon)(Sub(f)
+                                             strDue = f.LabelT5.Text
+                                             f.ComboBox1.Text = strWay
+                                             f.Button4.PerformClick()
+                                         End Sub, Function(f) f.ListView1.Items.Count > 0)})
+        Assert.True(frm.m_blnUpdateFlag AndAlso frm.m_blnOnlyReckon)
+        Assert.Equal("25", strDue)
+        Assert.Equal(1, CInt(Scalar("SELECT CheckOk FROM TR_Consume_List WHERE ListNo=" & strList)))
+        Assert.Equal(25.0, CDbl(Scalar("SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Type='" & strWay & "' AND CheckOk=1")))
+    End Sub
+
+    <Fact>
+    Public Sub Items_split_to_a_temporary_account_stay_there_and_the_account_is_renamed_but_not_cancelled()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strList As String = AddCharge(strNo, "午餐", 40)
+        Dim frm As frmOrderItemReckon = ItemReckon(strNo, strList, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderItemReckon)(Sub(f) f.Button2.PerformClick(), Function(f) f.ListView1.Items.Count > 0)})
+        Dim strTemp As String = frm.m_strNewOrderNo
+        Assert.True(frm.m_blnUpdateFlag)
+        Assert.Equal(1, CInt(Scalar("SELECT TempFlag FROM TR_Order_Inform WHERE Order_No='" & strTemp & "'")))
+        Assert.Equal(strTemp, Scalar("SELECT Order_No FROM TR_Consume_List WHERE ListNo=" & strList).ToString)
+        ' The temporary account as the open-documents list opens it: cancelling is refused (it has
+        ' charges); saving a new name goes on into its account window.
+        Dim frmTemp As New frmOrderTemp With {.m_blnNewFlag = False, .m_strOrderNo = strTemp}
+        ProgramSession.Messages.Clear()
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderTemp)(Sub(f)
+                                       f.Button3.PerformClick()
+                                       f.TextBoxMB1.Text = "团队午餐"
+                                       f.Button1.PerformClick()
+                                   End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f) f.Close())}, Sub() frmTemp.ShowDialog(), 60)
+        Assert.Contains(ProgramSession.Messages, Function(x) x.Contains("已有账目产生"))
+        Assert.Equal({"团队午餐", "1"}, {Scalar("SELECT Custom_Name FROM TR_Order_Inform WHERE Order_No='" & strTemp & "'").ToString, Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Order_No='" & strTemp & "'").ToString})
+    End Sub
+
+    <Fact>
+    Public Sub Checking_out_a_room_without_room_charge_posts_the_amount_given_in_the_room_charge_dialog()
+        Dim strNo As String = NewInHouseOrder(100)
+        Assert.True(RunCommSql("DELETE FROM TR_Consume_List WHERE Order_No='" & strNo & "'", False))
+        Dim blnOld() As Boolean = {main_ParamList.m_blnCheckOutNoScoreAutoAdd, main_ParamList.m_blnCheckOutNoScoreShowMsg, main_ParamList.m_blnCheckOutNoScoreCanInput, main_ParamList.m_blnHalfDayAutoFlag}
+        Dim strShown As String = ""
+        main_ParamList.m_blnCheckOutNoScoreAutoAdd = True : main_ParamList.m_blnCheckOutNoScoreShowMsg = True
+        main_ParamList.m_blnCheckOutNoScoreCanInput = True : main_ParamList.m_blnHalfDayAutoFlag = False
+        Try
+            OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmOrderConsume)(Sub(f)
+                                              SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                              f.ButtonR1.PerformClick()
+                                          End Sub, Function(f) f.ListView1.Items.Count > 0),
+                OnTop(Of frmConsumeAddRoomScore)(Sub(f)
+                                                     strShown = f.TextBox1.Text
+                                                     f.TextBox1.Text = "66"
+                                                     f.Button1.PerformClick()
+                                                 End Sub),
+                OnTop(Of frmOrderReckon)(Sub(f) f.Close())})
+        Finally
+            main_ParamList.m_blnCheckOutNoScoreAutoAdd = blnOld(0) : main_ParamList.m_blnCheckOutNoScoreShowMsg = blnOld(1)
+            main_ParamList.m_blnCheckOutNoScoreCanInput = blnOld(2) : main_ParamList.m_blnHalfDayAutoFlag = blnOld(3)
+        End Try
+        Assert.Equal("100", strShown)
+        Assert.Equal(66.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='房费'")))
+    End Sub
+
+    <Fact>
+    Public Sub Marking_a_charge_as_room_bar_stores_the_flag_and_a_second_same_mark_is_refused()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strList As String = AddCharge(strNo, "可乐", 8)
+        Dim frm As New frmConsumeEdit With {.m_blnIsNewFlag = False, .m_blnShowPayFor = False, .m_blnShowSocre = False, .m_strBListNo = "0",
+                                            .m_strItemName = "可乐", .m_strListNo = strList, .m_strOrderNo = strNo, .m_strRoomNo = "8101"}
+        Dim objMark As Action(Of frmConsumeEditSub) = Sub(f)
+                                                          f.ComboBox1.Text = "房吧标识" : f.ComboBox2.Text = "参与"
+                                                          f.Button1.PerformClick()
+                                                      End Sub
+        ProgramSession.Messages.Clear()
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmConsumeEdit)(Sub(f) Handler(f, "ButtonC_Click")),
+                OnTop(objMark),
+                OnTop(Of frmConsumeEdit)(Sub(f) Handler(f, "ButtonC_Click"), Function(f) f.CheckBox0.Checked),
+                OnTop(Of frmConsumeEditSub)(Sub(f)
+                                                objMark(f)
+                                                f.Close()
+                                            End Sub),
+                OnTop(Of frmConsumeEdit)(Sub(f) f.Close())}, Sub() frm.ShowDialog(), 60)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        Assert.Equal(1, CInt(Scalar("SELECT RoomBar FROM TR_Consume_List WHERE ListNo=" & strList)))
+        Assert.Contains(ProgramSession.Messages, Function(x) x.Contains("无需更改"))
+    End Sub
+
+    <Fact>
+    Public Sub Invoice_display_totals_the_accounts_invoices_and_deletes_the_one_picked()
+        Dim strNo As String = NewInHouseOrder(300)
+        For Each fltVal As Double In {120, 80}
+            Dim frmEdit As New frmInvoiceEdit With {.m_blnCanShowOrder = False, .m_blnIsNewFlag = True, .m_strListNo = "0", .m_strOrderNo = strNo,
+                                                    .m_strBListNo = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString}
+            ShowDialogOf(frmEdit)
+            frmEdit.TextBoxX1.Text = "某某公司" : frmEdit.TextBoxX2.Text = NewNo("FP")
+            frmEdit.TextBoxX3.Text = fltVal.ToString : frmEdit.TextBoxX4.Text = fltVal.ToString
+            frmEdit.Button1.PerformClick()
+            ProgramSession.Pump()
+        Next
+        Dim frm As frmInvoiceDisplay = ShowDialogOf(New frmInvoiceDisplay With {.m_strOrderNo = strNo})
+        Assert.Equal({"120", "80", "200"}, frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.SubItems(9).Text).ToArray())
+        SelectRow(frm.ListView1, Function(x) x.SubItems(9).Text = "80")
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            Handler(frm, "Button5_Click")
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        Assert.True(frm.m_blnUpdateFlag)
+        Assert.Equal(120.0, frm.m_fltNewSumVal)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_RoomInvoice_List WHERE OrderNo='" & strNo & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Prepayment_receipt_and_charge_slip_show_the_posted_line_with_its_figures()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Dim strPay As String = AddCharge(strNo, "预付款", 0, 200)
+        Dim strItem As String = AddCharge(strNo, "水果", 18)
+        Dim lstSeen As New List(Of String)
+        For Each frm As Form In New Form() {New frmPrepayPrint With {.m_strOrderNo = strNo, .m_fltPayForValue = 200, .m_strItemListNo = strPay, .m_strBListNo = strBList},
+                                            New frmRPTConsumePrint With {.m_strBillNo = "NO1", .m_strItemListNo = strItem, .m_strOrderNo = strNo, .m_strRoomNo = "8101"}}
+            ShowDialogOf(frm)
+            Dim viewer As Control = frm.Controls.Find("CrystalReportViewer1", True)(0)
+            Dim grids As List(Of DataGridView) = viewer.Controls.OfType(Of DataGridView)().ToList()
+            Dim grdParams As DataGridView = grids.First(Function(g) Not g.ColumnHeadersVisible)
+            Dim grdRows As DataGridView = grids.First(Function(g) g.ColumnHeadersVisible)
+            Dim objParam As Func(Of String, String) = Function(n) grdParams.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = n).Cells(1).Value.ToString
+            Dim objRow As DataGridViewRow = grdRows.Rows.Cast(Of DataGridViewRow).Single(Function(r) Not r.IsNewRow)
+            If TypeOf frm Is frmPrepayPrint Then
+                lstSeen.Add(objParam("mpRoomNos") & " " & objParam("mpPayValDX") & " " & CDbl(objRow.Cells("PayFor_Value").Value) & " " & CStr(objRow.Cells("Room_No").Value).Trim())
+            Else
+                lstSeen.Add(objParam("strOrderNo") & " " & objParam("strBillNo") & " " & CStr(objRow.Cells("Item_Name").Value).Trim() & " " & CDbl(objRow.Cells("Item_Value").Value))
+            End If
+            frm.Close()
+        Next
+        Assert.Equal({"8101 " & NumToDaXie(200) & " 200 8101", strNo & " NO1 水果 18"}, lstSeen.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_printers_lay_out_the_report_lines_on_one_page_under_its_title()
+        ProgramSession.Start()
+        Dim lstSeen As New List(Of String)
+        Dim objCheck As Action(Of Form) = Sub(f)
+                                              ' The page as PrintPage draws it (no printer here): the title, then a line for each row.
+                                              Dim bmp As New Drawing.Bitmap(320, 2000)
+                                              Dim g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                                              g.Clear(Drawing.Color.White)
+                                              Dim e As New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(0, 0, 320, 2000), New Drawing.Rectangle(0, 0, 320, 2000), Nothing)
+                                              e.HasMorePages = True
+                                              f.GetType().GetMethod("PrintDocument1_PrintPage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, e})
+                                              Dim intLast As Integer = Enumerable.Range(0, 2000).Where(Function(y) Enumerable.Range(0, 320).Any(Function(x) bmp.GetPixel(x, y).R < 128)).DefaultIfEmpty(-1).Max()
+                                              Dim lv As ListView = CType(f.GetType().GetField("m_objListView").GetValue(f), ListView)
+                                              lstSeen.Add(f.GetType().Name & " " & f.Controls.Find("LabelReport1", True)(0).Text & " " & e.HasMorePages & " " & (intLast > 40 + 10 * lv.Items.Count))
+                                              g.Dispose() : bmp.Dispose()
+                                              f.Close()
+                                          End Sub
+        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
+        ShowDialogOf(frmA)
+        frmA.CheckBox2.Checked = True
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmPOSPrinter)(objCheck, Function(f) f.LabelReport1.Text.StartsWith("["))}, Sub() Handler(frmA, "Button2_Click"), 30)
+        Assert.True(frmA.ListViewP.Items.Count > 0)
+        frmA.Close()
+        Dim frmV As frmReportVIPPayForList = CType(ProgramSession.OpenFromMenu(GetType(frmReportVIPPayForList)), frmReportVIPPayForList)
+        Dim frmP As New frmPOSPrinter2 With {.m_objListView = frmV.ListViewT, .m_strReportTitle = frmV.Text}
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmPOSPrinter2)(objCheck, Function(f) f.LabelReport1.Text.StartsWith("["))}, Sub() frmP.ShowDialog(), 30)
+        frmV.Close()
+        Assert.Equal({"frmPOSPrinter [总台交款报表]打印选项... False True", "frmPOSPrinter2 [" & frmV.Text & "]打印选项... False True"}, lstSeen.ToArray())
+    End Sub
+End Class
