@@ -213,8 +213,7 @@ L0:
             ' The id list becomes an OR chain. "12,15" turns into "12 OR ListNo=15", which gives
             ' WHERE (ListNo =12 OR ListNo=15).
             strOrderNo = Replace(strOrderNo, ",", " OR ListNo=")
-            ' A string shorter than three characters exits before any query is run, and the list
-            ' stays empty.
+            ' An empty string exits before any query is run, and the list stays empty.
             If strOrderNo.Length < 1 Then Exit Sub
             sqlstr = "SELECT ListNo,TradeTime,TradeUser,Item_Name,Item_Count,Item_Value,PayFor_Value,PayFor_Type,Item_State,Order_No,Room_No,Remarks,VIP_Flag,CheckOk,Item_Type"
             sqlstr = sqlstr & ",StrikeListNo FROM TR_Consume_List WHERE (ListNo =" & strOrderNo & ")"

@@ -910,7 +910,7 @@ Partial Public Class PartBTests
     Public Sub Settling_a_checked_item_takes_its_amount_in_cash_and_marks_it_settled()
         Dim strNo As String = NewInHouseOrder(100)
         Dim strList As String = AddCharge(strNo, "早餐", 25)
-        Dim strWay As String = NewNo("现付")       ' a pay type, set up as frmBasicTypeList does
+        Dim strWay As String = NewNo("转账")       ' a pay type (sorting after 现金, the checkout default)
         Dim frmType As New frmBasicTypeEdit With {.m_blnNewFlag = True, .m_strItemType = "付款方式", .m_strChainNo = main_ParamList.m_strCurrentChainNo,
                                                   .m_strItemName = "", .m_strItemText = "", .m_strListNo = "", .m_blnReadOnly = False}
         ShowDialogOf(frmType)
