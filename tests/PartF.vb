@@ -876,3 +876,308 @@ Public Class PartFTests
     End Sub
 
 End Class
+
+' ---- g9
+' The kiosk (frmSelfRoomView with its big picture frmSelfRoomViewBig, the guest screen
+' frmSelfRoomPhoto), the rooms' batch setting dialog (frmRoomInformSet), a rate line's day prices
+' (frmRoomRatePriceSet), a rate code for every room type (frmRateRoomTypeAuto, frmRateNameList),
+' a room type's hourly schemes (frmRoomTimeEdit), the room board's display settings
+' (frmRoomStateViewSet) and the item type picker (frmItemTypeSel), each opened where the program
+' opens it.
+Partial Public Class PartFTests
+
+    ''' <summary>A room type whose name sorts first, a building and rooms prefix101.. of floor 1; returns the type.</summary>
+    Private Shared Function KioskRooms(ByVal strPrefix As String, ByVal intRooms As Integer) As String
+        Dim strType As String = "0" & NewName("自")
+        AddRoomType(strType, 268)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        AddRooms(strBuild, strType, strPrefix, 1, 1, intRooms)
+        Return strType
+    End Function
+
+    ''' <summary>Answers the kiosk's exit password dialog (frmSelfPswd) that the next call opens.</summary>
+    Private Shared Sub WhenExitAsked()
+        WhenShown(Of frmSelfPswd)(Sub(dlg)
+                                      dlg.TextBoxX1.Text = ProgramSession.AdminPassword
+                                      dlg.ButtonX1.PerformClick()
+                                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelfRoomView_shows_a_guest_the_vacant_rooms_of_a_type_with_price_and_photos()
+        Dim strPrefix As String = "K" & NewName("")
+        Dim strType As String = KioskRooms(strPrefix, 3)
+        Dim strPrice As String = CDbl(Scalar("SELECT Room_PriceS FROM TR_Room_Type WHERE Room_Type='" & strType & "'")).ToString
+        ' a photo of the type where the kiosk looks for them (RoomImages\<type>\)
+        Dim strDir As String = IO.Path.Combine(main_ParamList.m_strAppPath, "RoomImages", strType)
+        IO.Directory.CreateDirectory(strDir)
+        Using bmp As New Drawing.Bitmap(4, 4)
+            bmp.Save(IO.Path.Combine(strDir, "01.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim strShown As String = "", strBig As String = ""
+        WhenShown(Of frmSelfRoomView)(Sub(frm)
+                                          ' the type's button, on the page of the type panel where it is
+                                          Dim objType As DevComponents.DotNetBar.BaseItem = Nothing
+                                          For i As Integer = 0 To 50
+                                              objType = frm.ItemPanel2.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().FirstOrDefault(Function(it) it.Visible AndAlso Trim(it.Text) = strType)
+                                              If objType IsNot Nothing Then Exit For
+                                              CallMember(frm, "ButtonT2_Click", frm.ButtonT2, EventArgs.Empty)
+                                          Next
+                                          CallMember(frm.ItemPanel2, "OnItemClicked", objType)
+                                          strShown = frm.RoomView1.GetCurrentRoomCount & "|" & frm.LabelR1.Text & "|" & frm.LabelR2.Text & "|" & frm.LabelR3.Text
+                                          WhenShown(Of frmSelfRoomViewBig)(Sub(big)
+                                                                               strBig = big.m_strRoomNo & "|" & big.m_strRoomType & "|" & big.ListBox1.Items.Count
+                                                                               big.ButtonX1.PerformClick()
+                                                                           End Sub)
+                                          CallMember(frm, "ButtonX2_Click", frm.ButtonX2, EventArgs.Empty)
+                                          WhenExitAsked()
+                                          CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+                                      End Sub, 30000)
+        ProgramSession.OpenFromMenu(GetType(frmSelfRoomView), True)
+        Assert.Equal("3|" & strPrefix & "101|房型：" & strType & "|当日房价：" & strPrice, strShown)
+        Assert.Equal(strPrefix & "101|" & strType & "|1", strBig)
+    End Sub
+
+    <Fact>
+    Public Sub SelfRoomPhoto_shows_the_room_the_desk_picks_on_the_guest_screen()
+        Dim strPrefix As String = "P" & NewName("")
+        Dim strType As String = KioskRooms(strPrefix, 1)
+        Dim blnOld As Boolean = main_ParamList.m_blnSelfRoomViewRoomNoDoWith
+        main_ParamList.m_blnSelfRoomViewRoomNoDoWith = True
+        Dim strShown As String = ""
+        Dim blnOpen As Boolean = False
+        WhenShown(Of frmSelfRoomPhoto)(Sub(frm)
+                                           ProgramSession.Pump(Function() SelfRoomViewIsOpen())
+                                           blnOpen = SelfRoomViewIsOpen()
+                                           ' the room board's click on a room (frmRoomStateView) sends its number to the guest screen
+                                           SelfRoomViewSendCommd(strPrefix & "101")
+                                           ProgramSession.Pump(Function() frm.LabelRoom.Text.Length > 0)
+                                           strShown = frm.LabelRoom.Text
+                                           WhenExitAsked()
+                                           CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+                                       End Sub, 20000)
+        ProgramSession.OpenFromMenu(GetType(frmSelfRoomPhoto), True)
+        main_ParamList.m_blnSelfRoomViewRoomNoDoWith = blnOld
+        Assert.True(blnOpen)
+        Assert.StartsWith("房号: " & strPrefix & "101", strShown)
+        Assert.Contains("房型: " & strType, strShown)
+        Assert.False(SelfRoomViewIsOpen())
+    End Sub
+
+    <Fact>
+    Public Sub RoomInformSet_hands_back_a_room_type_or_a_row_number_and_refuses_a_missing_one()
+        ' nothing in the program opens it: it is shown as a rooms list opens its batch changes
+        Dim strType As String = NewName("型")
+        Dim intType As Integer = AddRoomType(strType, 160)
+        ProgramSession.Messages.Clear()
+        Dim dlg As New frmRoomInformSet
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.Button1.PerformClick()
+        Assert.False(dlg.m_blnUpdateFlag)
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("请选择客房类型"))
+        Assert.Contains(intType & "|" & strType, dlg.ComboBox2.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
+        dlg.ComboBox2.Text = intType & "|" & strType
+        dlg.Button1.PerformClick()
+        Assert.Equal("True|0|" & intType, dlg.m_blnUpdateFlag & "|" & dlg.m_intDoWithType & "|" & dlg.m_strDoWithVal)
+        ' the row number: not a number keeps the dialog open, a number comes back as a number
+        dlg = New frmRoomInformSet
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.ComboBox1.SelectedIndex = 1
+        dlg.TextBoxItem1.Text = "abc"
+        dlg.Button1.PerformClick()
+        Assert.False(dlg.m_blnUpdateFlag)
+        dlg.TextBoxItem1.Text = " 007"
+        dlg.Button1.PerformClick()
+        Assert.Equal("True|1|7", dlg.m_blnUpdateFlag & "|" & dlg.m_intDoWithType & "|" & dlg.m_strDoWithVal)
+    End Sub
+
+    ''' <summary>Adds a rate line through frmRoomRateList's add button (frmRoomRateEdit) and selects it in the open list.</summary>
+    Private Shared Function AddRateLine(ByVal frm As frmRoomRateList, ByVal strType As String, ByVal strRate As String, ByVal dblPrice As Double) As ListViewItem
+        WhenShown(Of frmRoomRateEdit)(Sub(dlg)
+                                          For i As Integer = 0 To dlg.ComboTree1.Nodes.Count - 1
+                                              If dlg.ComboTree1.Nodes(i).Cells(0).Text = strType Then dlg.ComboTree1.SelectedIndex = i
+                                          Next
+                                          dlg.TextBox1.Text = strRate
+                                          dlg.TextBox3.Text = dblPrice.ToString
+                                          dlg.Button1.PerformClick()
+                                      End Sub)
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        ' the tab of the rates by room type, and the type's button
+        frm.SuperTab1.SelectedTabIndex = 0
+        CallMember(frm.ItemPanel1, "OnItemClicked", frm.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().First(Function(i) Trim(i.Text) = strType))
+        ProgramSession.Pump()
+        AddRateLine = frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strRate AndAlso i.SubItems(1).Text = strType)
+        AddRateLine.Selected = True
+        ProgramSession.Pump()
+    End Function
+
+    <Fact>
+    Public Sub RoomRatePriceSet_sets_the_day_price_of_a_rate_line_on_the_chosen_weekday_only()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 300)
+        Dim strRate As String = NewName("R")
+        Dim frm As frmRoomRateList = Open(Of frmRoomRateList)()
+        Dim strLine As String = CStr(AddRateLine(frm, strType, strRate, 250).Tag)
+        ' a double-click on the first day of the price preview
+        Dim itm As RateItem = frm.PanelRate.Controls.OfType(Of RateItem)().First(Function(r) r.Visible AndAlso r.m_datDate.Year > 1900)
+        Dim blnRefused As Boolean = False
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        WhenShown(Of frmRoomRatePriceSet)(Sub(dlg)
+                                              Assert.Equal(itm.m_datDate.Date, dlg.DateTime1.Value.Date)
+                                              ' an end before the start is refused
+                                              dlg.DateTime2.Value = dlg.DateTime1.Value.AddDays(-1)
+                                              dlg.Button1.PerformClick()
+                                              blnRefused = Not dlg.m_blnUpdateFlag AndAlso dlg.Visible
+                                              ' two weeks, Sundays only
+                                              dlg.DateTime2.Value = dlg.DateTime1.Value.AddDays(13)
+                                              dlg.ComboBox1.SelectedIndex = 1
+                                              dlg.TextBox1.Text = "199"
+                                              dlg.Button1.PerformClick()
+                                          End Sub, 10000)
+        CallMember(frm, "RateItem1_MyDoubleClick", itm, EventArgs.Empty)
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frm.Close()
+        Assert.True(blnRefused)
+        Dim lds As DataSet = GetDateSet("SELECT RateDay,RatePrice FROM TR_Room_Rate_Day WHERE RateListNo=" & strLine, False, False)
+        Assert.Equal(2, lds.Tables(0).Rows.Count)
+        Assert.All(lds.Tables(0).Rows.Cast(Of DataRow)(), Sub(r)
+                                                             Assert.Equal(DayOfWeek.Sunday, CDate(r("RateDay")).DayOfWeek)
+                                                             Assert.Equal(199.0, CDbl(r("RatePrice")))
+                                                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RateRoomTypeAuto_replaces_the_picked_rate_codes_prices_by_the_rack_price_at_the_percentage()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 400)
+        Dim dblRack As Double = CDbl(Scalar("SELECT Room_Price FROM TR_Room_Type WHERE Room_Type='" & strType & "'"))
+        ' a rate code (no form of the program enters one)
+        Dim strRate As String = NewName("A")
+        Assert.True(RunCommSql("INSERT INTO TR_Basic_Item(Item_Type,Item_Name,Item_Text,Chain_No) VALUES('房价代码','" & strRate & "','周末价','" & main_ParamList.m_strCurrentChainNo & "')", True, False, False))
+        Dim frm As frmRoomRateList = Open(Of frmRoomRateList)()
+        ' the code's earlier price of the type, which the dialog says it replaces
+        AddRateLine(frm, strType, strRate, 111)
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        WhenShown(Of frmRateRoomTypeAuto)(Sub(dlg)
+                                              WhenShown(Of frmRateNameList)(Sub(lst)
+                                                                                lst.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strRate).Selected = True
+                                                                                lst.Button1.PerformClick()
+                                                                            End Sub)
+                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                              dlg.ComboBox2.Text = "80"
+                                              dlg.Button1.PerformClick()
+                                          End Sub, 15000)
+        CallMember(frm, "ButtonX7_Click", frm.ButtonX7, EventArgs.Empty)
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frm.Close()
+        Dim lds As DataSet = GetDateSet("SELECT RatePrice,Remarks FROM TR_Room_Rate_List WHERE RateName='" & strRate & "' AND Room_Type='" & strType & "'", False, False)
+        Assert.Equal(1, lds.Tables(0).Rows.Count)
+        Assert.Equal(Math.Round(dblRack * 0.8, 2), CDbl(lds.Tables(0).Rows(0)("RatePrice")))
+        Assert.Equal("周末价", CStr(lds.Tables(0).Rows(0)("Remarks")))
+    End Sub
+
+    <Fact>
+    Public Sub RoomTimeEdit_adds_an_hourly_scheme_to_the_room_type_being_edited()
+        Dim strType As String = NewName("型")
+        Dim intType As Integer = AddRoomType(strType, 180)
+        Dim frm As frmRoomType = Open(Of frmRoomType)()
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strType).Selected = True
+        Dim strShownType As String = "", strListed As String = ""
+        WhenShown(Of frmRoomTypeEdit)(Sub(dlg)
+                                          WhenShown(Of frmRoomTimeEdit)(Sub(t)
+                                                                            strShownType = t.TextBoxX1.Text
+                                                                            t.TextBoxX2.Text = "午休's"
+                                                                            t.TextBoxX3.Text = "68"
+                                                                            t.TextBoxX4.Text = "3"
+                                                                            t.TextBoxX5.Text = "20"
+                                                                            t.Button1.PerformClick()
+                                                                        End Sub)
+                                          CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                          strListed = String.Join(",", dlg.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                                          dlg.Close()
+                                      End Sub, 15000)
+        frm.ButtonX2.PerformClick()
+        frm.Close()
+        Assert.Equal(strType, strShownType)
+        Assert.Equal("午休's", strListed)
+        Dim lds As DataSet = GetDateSet("SELECT Time_HourPrice,Time_HourNum,Time_HourAdd FROM TR_Room_Type_Time WHERE TypeListNo=" & intType, False, False)
+        Assert.Equal("68|3|20", String.Join("|", lds.Tables(0).Rows(0).ItemArray.Select(Function(v) CDbl(v).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub RoomStateViewSet_keeps_the_room_size_within_its_bounds_and_saves_it_for_the_hotel()
+        Dim frm As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
+        Dim strNames() As String = {"房态图中单元格高度", "房态图中单元格宽度", "房态图中单元格列间距", "房态图中单元格行间距"}
+        Dim intOld() As Integer = {main_ParamList.m_intRoomSuitHeight, main_ParamList.m_intRoomSuitWidth, main_ParamList.m_intRoomSuitColSpace, main_ParamList.m_intRoomSuitRowSpace}
+        WhenShown(Of frmRoomStateViewSet)(Sub(dlg)
+                                              dlg.CheckBoxItem17.Checked = False
+                                              dlg.TextBoxItem1.Text = "5"
+                                              dlg.TextBoxItem2.Text = "1500"
+                                              dlg.TextBoxItem3.Text = "-3"
+                                              dlg.TextBoxItem4.Text = "7"
+                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                          End Sub, 10000)
+        CallMember(frm, "ButtonT4_Click", Nothing, EventArgs.Empty)
+        Dim strSaved As String = String.Join("|", strNames.Select(Function(n) CStr(Scalar("SELECT Item_Value FROM TR_Config WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "' AND Item_Name='" & n & "'"))))
+        Dim strInUse As String = main_ParamList.m_intRoomSuitHeight & "|" & main_ParamList.m_intRoomSuitWidth & "|" & main_ParamList.m_intRoomSuitColSpace & "|" & main_ParamList.m_intRoomSuitRowSpace
+        frm.Close()
+        ' the board's sizes as they were, for the other tests
+        main_ParamList.m_intRoomSuitHeight = intOld(0)
+        main_ParamList.m_intRoomSuitWidth = intOld(1)
+        main_ParamList.m_intRoomSuitColSpace = intOld(2)
+        main_ParamList.m_intRoomSuitRowSpace = intOld(3)
+        For i As Integer = 0 To 3
+            main_ParamList.SaveTRConfigItemToDB(strNames(i), intOld(i).ToString)
+        Next
+        Assert.Equal("10|1000|0|7", strSaved)
+        Assert.Equal(strSaved, strInUse)
+    End Sub
+
+    <Fact>
+    Public Sub ItemTypeSel_moves_an_item_to_the_type_picked_from_the_item_editor()
+        Dim strType1 As String = NewName("类"), strType2 As String = NewName("类"), strItem As String = NewName("茶")
+        Dim frm As frmItemList = Open(Of frmItemList)()
+        For Each strType As String In {strType1, strType2}
+            WhenShown(Of frmItemTypeEdit)(Sub(dlg)
+                                              dlg.TextBox1.Text = strType
+                                              dlg.Button1.PerformClick()
+                                          End Sub)
+            frm.ButtonX1.PerformClick()
+            ProgramSession.Pump()
+        Next
+        frm.ListView2.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strType1).Selected = True
+        WhenShown(Of frmItemListEdit)(Sub(dlg)
+                                          dlg.TextBoxX1.Text = strItem.Substring(2)
+                                          dlg.TextBoxX2.Text = strItem
+                                          dlg.ComboBoxEx2.Text = "壶"
+                                          dlg.TextBoxX6.Text = "30"
+                                          dlg.Button1.PerformClick()
+                                      End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Any(Function(s) s.Text = strItem)).Selected = True
+        Dim strListed As String = ""
+        WhenShown(Of frmItemListEdit)(Sub(dlg)
+                                          WhenShown(Of frmItemTypeSel)(Sub(sel)
+                                                                           sel.TextBox1.Text = strType2
+                                                                           CallMember(sel, "Button0_Click", sel.Button0, EventArgs.Empty)
+                                                                           strListed = String.Join(",", sel.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+                                                                           CallMember(sel, "Button2_Click", sel.Button2, EventArgs.Empty)
+                                                                       End Sub)
+                                          CallMember(dlg, "ButtonX2_Click", dlg.ButtonX2, EventArgs.Empty)
+                                          ' the editor is cancelled: the type was written when it was picked
+                                          dlg.Close()
+                                      End Sub, 15000)
+        frm.ButtonT2.PerformClick()
+        frm.Close()
+        Assert.Equal(strType2, strListed)
+        Assert.Equal(CLng(Scalar("SELECT ListNo FROM TR_Item_Type WHERE Item_Type='" & strType2 & "'")), CLng(Scalar("SELECT TypeListNo FROM TR_Item_List WHERE Item_Name='" & strItem & "'")))
+    End Sub
+
+End Class

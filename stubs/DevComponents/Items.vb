@@ -717,12 +717,14 @@ Namespace DevComponents.DotNetBar
             PerformLayout()
         End Sub
 
+        ' The clicked item is selected before ItemClick, whose handlers read SelectedItems
+        ' (frmRoomRateList, frmBasicType).
         Friend Sub OnItemClicked(ByVal item As BaseItem)
-            RaiseEvent ItemClick(item, EventArgs.Empty)
-            If m_Selected.Count = 1 AndAlso m_Selected(0) Is item Then Exit Sub
+            Dim blnChanged As Boolean = Not (m_Selected.Count = 1 AndAlso m_Selected(0) Is item)
             m_Selected.Clear()
             m_Selected.Add(item)
-            RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+            RaiseEvent ItemClick(item, EventArgs.Empty)
+            If blnChanged Then RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)

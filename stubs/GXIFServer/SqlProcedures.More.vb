@@ -745,16 +745,17 @@ Namespace GXIFServer
         End Sub
 
         ' TR_RateAutoRoomType chain,rate,customtype,delayrz,delayzd,noshow,remarks,ratio: the rate
-        ' plan gets a line for each room type of the hotel it has none for, at the type's rack
-        ' price times the ratio.
+        ' plan's earlier lines (and their day prices) give way to a line for each room type of the
+        ' hotel, at the type's rack price times the ratio, a percentage (frmRateRoomTypeAuto's 折扣率 %).
         Private Shared Sub RateAutoRoomType(ByVal c As ProcCall)
             If c.Str("RateName") = "" Then Throw New InvalidOperationException("no rate name")
-            Dim ratio As Double = c.Num("RateValue")
+            Dim ratio As Double = c.Num("RateValue") / 100
             If ratio <= 0 Then ratio = 1
             c.SetArg("Ratio", ratio)
+            c.Run("DELETE FROM TR_Room_Rate_Day WHERE RateListNo IN(SELECT ListNo FROM TR_Room_Rate_List WHERE Chain_No=@ChainNo AND RateName=@RateName)")
+            c.Run("DELETE FROM TR_Room_Rate_List WHERE Chain_No=@ChainNo AND RateName=@RateName")
             c.Run("INSERT INTO TR_Room_Rate_List(Room_Type,RatePrice,Chain_No,RateName,NoShow,Remarks,CustomType,DelayRZ,DelayZD,RateValue)" &
-                  " SELECT t.Room_Type,round(MAX(ifnull(t.Room_Price,0))*@Ratio,2),@ChainNo,@RateName,@NoShow,@Remarks,@CustomType,@DelayRZ,@DelayZD,@Ratio FROM TR_Room_Type t WHERE t.Chain_No=@ChainNo" &
-                  " AND NOT EXISTS(SELECT 1 FROM TR_Room_Rate_List r WHERE r.Chain_No=@ChainNo AND r.RateName=@RateName AND r.Room_Type=t.Room_Type) GROUP BY t.Room_Type ORDER BY MIN(t.ListNo)")
+                  " SELECT t.Room_Type,round(MAX(ifnull(t.Room_Price,0))*@Ratio,2),@ChainNo,@RateName,@NoShow,@Remarks,@CustomType,@DelayRZ,@DelayZD,@RateValue FROM TR_Room_Type t WHERE t.Chain_No=@ChainNo GROUP BY t.Room_Type ORDER BY MIN(t.ListNo)")
         End Sub
 
         ' TR_OrderRoomSplit order,chain,'1,2,..': the room lines listed leave the order for a new
