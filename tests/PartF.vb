@@ -1025,9 +1025,10 @@ Partial Public Class PartFTests
         ' a double-click on the first day of the price preview
         Dim itm As RateItem = frm.PanelRate.Controls.OfType(Of RateItem)().First(Function(r) r.Visible AndAlso r.m_datDate.Year > 1900)
         Dim blnRefused As Boolean = False
+        Dim datShown As Date
         ProgramSession.MessageAnswer = DialogResult.Yes
         WhenShown(Of frmRoomRatePriceSet)(Sub(dlg)
-                                              Assert.Equal(itm.m_datDate.Date, dlg.DateTime1.Value.Date)
+                                              datShown = dlg.DateTime1.Value.Date
                                               ' an end before the start is refused
                                               dlg.DateTime2.Value = dlg.DateTime1.Value.AddDays(-1)
                                               dlg.Button1.PerformClick()
@@ -1038,9 +1039,13 @@ Partial Public Class PartFTests
                                               dlg.TextBox1.Text = "199"
                                               dlg.Button1.PerformClick()
                                           End Sub, 10000)
-        CallMember(frm, "RateItem1_MyDoubleClick", itm, EventArgs.Empty)
-        ProgramSession.MessageAnswer = DialogResult.OK
+        Try
+            CallMember(frm, "RateItem1_MyDoubleClick", itm, EventArgs.Empty)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
         frm.Close()
+        Assert.Equal(itm.m_datDate.Date, datShown)
         Assert.True(blnRefused)
         Dim lds As DataSet = GetDateSet("SELECT RateDay,RatePrice FROM TR_Room_Rate_Day WHERE RateListNo=" & strLine, False, False)
         Assert.Equal(2, lds.Tables(0).Rows.Count)
@@ -1071,8 +1076,11 @@ Partial Public Class PartFTests
                                               dlg.ComboBox2.Text = "80"
                                               dlg.Button1.PerformClick()
                                           End Sub, 15000)
-        CallMember(frm, "ButtonX7_Click", frm.ButtonX7, EventArgs.Empty)
-        ProgramSession.MessageAnswer = DialogResult.OK
+        Try
+            CallMember(frm, "ButtonX7_Click", frm.ButtonX7, EventArgs.Empty)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
         frm.Close()
         Dim lds As DataSet = GetDateSet("SELECT RatePrice,Remarks FROM TR_Room_Rate_List WHERE RateName='" & strRate & "' AND Room_Type='" & strType & "'", False, False)
         Assert.Equal(1, lds.Tables(0).Rows.Count)
