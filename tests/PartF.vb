@@ -935,6 +935,7 @@ Partial Public Class PartFTests
                                           CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
                                       End Sub, 30000)
         ProgramSession.OpenFromMenu(GetType(frmSelfRoomView), True)
+        IO.Directory.Delete(strDir, True)
         Assert.Equal("3|" & strPrefix & "101|房型：" & strType & "|当日房价：" & strPrice, strShown)
         Assert.Equal(strPrefix & "101|" & strType & "|1", strBig)
     End Sub
