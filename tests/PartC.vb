@@ -806,19 +806,23 @@ Public Class PartCTests
         End Try
     End Sub
 
-    ' The windows with a chart cannot be made under Mono: their Designer's Chart.BeginInit is not implemented.
-    <Theory(Skip:="these windows (and Part E's frmReportSalerJobTJ and frmReportCustomTypeTJ) hold a DataVisualization Chart; Mono's Chart.BeginInit throws NotImplementedException in InitializeComponent, so the window is never made (README, Known limits)")>
-    <InlineData(GetType(frmReportHotelYearReport))>
-    <InlineData(GetType(frmReportHotelMonthReport))>
-    <InlineData(GetType(frmReportHotelGroupTJ))>
-    <InlineData(GetType(frmReportSalerJobTJ))>
-    <InlineData(GetType(frmReportCustomTypeTJ))>
-    <InlineData(GetType(frmReportRoomTypeTJ))>
-    <InlineData(GetType(frmReportUserJobTJ))>
-    Public Sub ChartReports_OpenFromTheMenu(ByVal p_type As Type)
+    ' The windows with a chart open from the menu and run their query (their Chart is the stand-in in stubs/DataVisualization).
+    <Theory>
+    <InlineData(GetType(frmReportHotelYearReport), "ButtonX1_Click")>
+    <InlineData(GetType(frmReportHotelMonthReport), "ButtonX1_Click")>
+    <InlineData(GetType(frmReportHotelGroupTJ), "ButtonX1_Click")>
+    <InlineData(GetType(frmReportSalerJobTJ), "Button1_Click")>
+    <InlineData(GetType(frmReportCustomTypeTJ), "ButtonX1_Click")>
+    <InlineData(GetType(frmReportRoomTypeTJ), "ButtonX1_Click")>
+    <InlineData(GetType(frmReportUserJobTJ), "Button1_Click")>
+    Public Sub ChartReports_OpenFromTheMenuAndRunTheirQuery(ByVal p_type As Type, ByVal p_strQuery As String)
         ProgramSession.Start()
+        ProgramSession.Messages.Clear()
         Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
         Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
+        CallMember(frm, p_strQuery, frm, EventArgs.Empty)
+        ProgramSession.Pump()
         frm.Close()
+        Assert.DoesNotContain(ProgramSession.Messages, Function(m) m.Contains("错误"))
     End Sub
 End Class
