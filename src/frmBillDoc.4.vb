@@ -549,8 +549,10 @@ PROC_ERR:
                     End If
                 End If
         End Select
-        ' Called even when nothing is selected, in which case the order number is empty.
-        ShowOrderConsume(strOrderNo, "0", False, True, Nothing, False)
+        ' Called even when nothing is selected, in which case the order number is empty. A settled
+        ' order (tab 3) opens with the handling rights (结账返单, 付款调整, 结账补单), which the
+        ' account checks against the user's own rights; the other tabs open read-only.
+        ShowOrderConsume(strOrderNo, "0", SuperTabControl1.SelectedTabIndex = 3, SuperTabControl1.SelectedTabIndex <> 3, Nothing, False)
         Exit Sub
 PROC_ERR:
         Err.Clear()

@@ -448,6 +448,40 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Settled_order_opened_from_the_settled_tab_has_its_checkout_undone()
+        Dim strNo As String = NewOrder(70)
+        Checkout(strNo).Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
+        ProgramSession.Pump(Function() Not frm.TimerRF.Enabled)
+        frm.ComboBox2.Text = "单号"
+        frm.TextBox1.Text = strNo
+        frm.SuperTabControl1.SelectedTabIndex = 3
+        Handler(frm, "ButtonX1_Click")
+        SelectRow(frm.ListView4, Function(x) x.Text.Trim() = strNo)
+        Dim strState As String = ""
+        ' 账务处理 → 结账返单 with its reason → the account shows the order in house again
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmOrderConsume)(Sub(f) f.ButtonF1.PerformClick(), Function(f) f.LabelA2.Text.Trim() = "完成" AndAlso f.ButtonF1.Visible AndAlso f.ButtonF1.Enabled),
+                OnTop(Of frmOrderReckonBack)(Sub(f)
+                                                 f.TextBox1.Text = "客人续住"
+                                                 f.Button1.PerformClick()
+                                             End Sub),
+                OnTop(Of frmOrderConsume)(Sub(f)
+                                              strState = f.LabelA2.Text.Trim()
+                                              f.Button1.PerformClick()
+                                          End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成")}, Sub() Handler(frm, "ButtonX5_Click"), 40)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        frm.Close()
+        Assert.Equal("入住", strState)
+        Assert.Equal(1, CInt(Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Order_No='" & strNo & "'")))
+    End Sub
+
+    <Fact>
     Public Sub Petty_cash_entered_through_the_list_is_stored_and_listed()
         ProgramSession.Start()
         Dim strType As String = NewNo("支出")
