@@ -1075,6 +1075,23 @@ Partial Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Invoice_display_query_lists_an_invoice_written_while_it_is_open()
+        Dim strNo As String = NewInHouseOrder(300)
+        Dim frm As frmInvoiceDisplay = ShowDialogOf(New frmInvoiceDisplay With {.m_strOrderNo = strNo})
+        Dim strInv As String = NewNo("FP")
+        Dim frmEdit As New frmInvoiceEdit With {.m_blnCanShowOrder = False, .m_blnIsNewFlag = True, .m_strListNo = "0", .m_strOrderNo = strNo,
+                                                .m_strBListNo = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString}
+        ShowDialogOf(frmEdit)
+        frmEdit.TextBoxX1.Text = "某某公司" : frmEdit.TextBoxX2.Text = strInv
+        frmEdit.TextBoxX3.Text = "150" : frmEdit.TextBoxX4.Text = "150"
+        frmEdit.Button1.PerformClick()
+        ProgramSession.Pump()
+        frm.Button1.PerformClick()          ' 查 询
+        Assert.Equal({strInv & " 150", "合计: 150"}, frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) If(x.Text = "合计:", x.Text, x.SubItems(7).Text) & " " & x.SubItems(9).Text).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Prepayment_receipt_and_charge_slip_show_the_posted_line_with_its_figures()
         Dim strNo As String = NewInHouseOrder(100)
         Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
