@@ -746,10 +746,13 @@ ButtonX3_ClickErr:
     End Sub
 
     ''' <summary>
-    ''' Tab switches stay quiet until the form is up; TimerRF then fills the selected tab once.
+    ''' The range opens on today, as the other report windows open. Tab switches stay quiet until
+    ''' the form is up; TimerRF then fills the selected tab once.
     ''' </summary>
     Private Sub frmWXReportItemTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_blnIsFristRefresh = True
+        DateTime1.Value = Date.Today
+        DateTime2.Value = DateTime1.Value.AddHours(23.9999)
         TimerRF.Enabled = True
     End Sub
 

@@ -1137,6 +1137,21 @@ Partial Public Class PartETests
         ' by payment: as billed, then as paid (the second section's heading carries no sum)
         Assert.Equal("微信支付|66,合计:|66,|,∑按实际付款时间统计|0,付款方式|付款金额,微信支付|66,合计:|66", lstSeen(2))
     End Sub
+
+    <Fact>
+    Public Sub WXMallReport_OpensOnTodayWithTodaysBillsListed()
+        ProgramSession.Start()
+        Dim strBill As String = G4No("G23W")
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Inform(Bill_No,Sub_No,BillState,ItemCount,ItemValue,DListNo,TradeTime,PayForTime,PayForType,ReceiveMan) VALUES('" & strBill & "','S3',1,1,18,0,'" & strT & "','" & strT & "','微信支付','赵')", False))
+        Assert.True(RunCommSql("INSERT INTO WX_Bill_Item(Item_No,Item_Name,wxitemtype,Item_Unite,Item_Price,Item_Count,Bill_No) VALUES('W03','咖啡','饮品','杯',18,1,'" & strBill & "')", False))
+        ' opened from the menu, with nothing set by hand: the first tab lists the bills of today
+        Dim frm As frmWXReportItemTJ = CType(OpenFromMenu(GetType(frmWXReportItemTJ)), frmWXReportItemTJ)
+        Pump(Function() Not frm.TimerRF.Enabled)
+        Dim blnListed As Boolean = frm.ListView5.Items.Cast(Of ListViewItem)().Any(Function(x) x.Text.Trim() = strBill)
+        frm.Close()
+        Assert.True(blnListed)
+    End Sub
 ' ---- g11
 
     ''' <summary>An account customer through 协议客户管理 → 新增 (frmCustomInformEdit); gives its ListNo.</summary>
