@@ -43,6 +43,8 @@ Public Class frmMain
         AddMenuItem(objMenu, "发票开票记录", GetType(frmInvoiceList), False)
         AddMenuItem(objMenu, "现金收入统计表", GetType(frmReportCashTJ), False)
         AddMenuItem(objMenu, "收款记录表", GetType(frmReportPayMentList), False)
+        objMenu.DropDownItems.Add("总台交班", Nothing, AddressOf RPS_MenuPayOther)
+        objMenu.DropDownItems.Add("总台交款", Nothing, AddressOf RPS_MenuPayUp)
         AddMenuItem(objMenu, "总台交班记录表", GetType(frmReportPayOtherList), False)
         AddMenuItem(objMenu, "总台交款记录表", GetType(frmReportPayUpList), False)
         AddMenuItem(objMenu, "前台结账项目明细表", GetType(frmReportReckonList), False)
@@ -192,6 +194,31 @@ ErrorHandler:
     '预授权操作记录
     Public Sub RPS_MenuReckoneportSO9(ByVal sender As Object, ByVal e As System.EventArgs)
         Call OpenRootForm(GetType(frmRoomCreditPreList), False)
+    End Sub
+
+    '总台交款:新的交款,报表按总台交款报表交款方式选择,如交款记录表
+    Public Sub RPS_MenuPayUp(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim objFrm As Object
+        If main_ParamList.m_intReportPayUpTypeID = 0 Then
+            objFrm = New frmReportPayUpA
+        ElseIf main_ParamList.m_intReportPayUpTypeID = 1 Then
+            objFrm = New frmReportPayUpB
+        ElseIf main_ParamList.m_intReportPayUpTypeID = 2 Or main_ParamList.m_intReportPayUpTypeID = 3 Then
+            objFrm = New frmReportPayUpC
+        Else
+            Exit Sub
+        End If
+        objFrm.m_blnIsNewFlag = True
+        objFrm.ShowDialog()
+        objFrm.Dispose()
+    End Sub
+
+    '总台交班:新的交班
+    Public Sub RPS_MenuPayOther(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim objFrm As New frmReportPayOther
+        objFrm.m_blnIsNewFlag = True
+        objFrm.ShowDialog()
+        objFrm.Dispose()
     End Sub
 
 End Class

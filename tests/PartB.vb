@@ -422,6 +422,15 @@ Public Class PartBTests
         ProgramSession.Pump()
     End Sub
 
+    ''' <summary>Picks an entry of the main window's menu (built as its Load builds it; the session skips that Load with the login).</summary>
+    Private Shared Sub ClickMenu(ByVal strMenu As String, ByVal strItem As String)
+        ProgramSession.Start()
+        Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        If frmM.MenuStrip1.Items.Count = 0 Then GetType(frmMain).GetMethod("CreateMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frmM, Nothing)
+        Dim mnu As ToolStripMenuItem = frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strMenu)
+        mnu.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strItem).PerformClick()
+    End Sub
+
     Private Shared Function Listed(ByVal lv As ListView, ByVal strText As String) As Boolean
         Return lv.Items.Cast(Of ListViewItem).Any(Function(x) x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(t) t.Text.Trim() = strText))
     End Function
@@ -534,10 +543,11 @@ Public Class PartBTests
     Public Sub Hand_in_saved_marks_the_takings_and_shows_in_the_hand_in_list()
         Dim strNo As String = NewOrder(45)
         PayDeposit(strNo, 45)
-        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
-        ShowDialogOf(frmA)
+        ' 收银账务 → 总台交款: a new hand-in (report kind 0, frmReportPayUpA) saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
-            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmA, "Button0_Click"), 30)
+            OnTop(Of frmReportPayUpA)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick()),
+            OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() ClickMenu("收银账务", "总台交款"), 30)
         Dim lngList As Long = CLng(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=45"))
         Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
         Dim frm As frmReportPayUpList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayUpList)), frmReportPayUpList)
@@ -551,10 +561,11 @@ Public Class PartBTests
     Public Sub Hand_over_saved_marks_the_takings_and_shows_in_the_hand_over_list()
         Dim strNo As String = NewOrder(35)
         PayDeposit(strNo, 35)
-        Dim frmO As New frmReportPayOther With {.m_blnIsNewFlag = True}
-        ShowDialogOf(frmO)
+        ' 收银账务 → 总台交班: a new hand-over saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
-            OnTop(Of frmReportPayOtherEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmO, "Button0_Click"), 30)
+            OnTop(Of frmReportPayOther)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView0.Items.Count > 0),
+            OnTop(Of frmReportPayOtherEdit)(Sub(f) f.Button1.PerformClick()),
+            OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() ClickMenu("收银账务", "总台交班"), 30)
         Dim lngList As Long = CLng(Scalar("SELECT PayOtherListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=35"))
         Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
         Dim frm As frmReportPayOtherList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayOtherList)), frmReportPayOtherList)
