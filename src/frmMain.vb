@@ -51,6 +51,7 @@ Public Class frmMain
         AddMenuItem(objMenu, "前台结账记录表", GetType(frmReportReckonTJ), False)
         AddMenuItem(objMenu, "总台收款明细表", GetType(frmReportScoreTJList), False)
         AddMenuItem(objMenu, "预授权操作记录表", GetType(frmRoomCreditPreList), False)
+        objMenu.DropDownItems.Add("临时账户", Nothing, AddressOf RPS_MenuOrderTemp)
         objMenu = AddMenu("营业报表")
         AddMenuItem(objMenu, "部门营业报表V56", GetType(frmGPCommPosReport), False)
         AddMenuItem(objMenu, "部门营业报表T6", GetType(frmGPDepartReport), False)
@@ -217,6 +218,14 @@ ErrorHandler:
     Public Sub RPS_MenuPayOther(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objFrm As New frmReportPayOther
         objFrm.m_blnIsNewFlag = True
+        objFrm.ShowDialog()
+        objFrm.Dispose()
+    End Sub
+
+    '临时账户:新的临时账号
+    Public Sub RPS_MenuOrderTemp(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim objFrm As New frmOrderTemp
+        objFrm.m_blnNewFlag = True
         objFrm.ShowDialog()
         objFrm.Dispose()
     End Sub

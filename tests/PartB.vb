@@ -1002,6 +1002,24 @@ Partial Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub New_temporary_account_from_the_cashier_menu_is_saved_and_opens_its_account()
+        Dim strName As String = NewNo("会议临时账")
+        Dim strShown As String = ""
+        ' 收银账务 → 临时账户: a new account saved under a name goes on into its account window
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderTemp)(Sub(f)
+                                       f.TextBoxMB1.Text = strName
+                                       f.Button1.PerformClick()
+                                   End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          strShown = f.LabelA2.Text.Trim()
+                                          f.Button1.PerformClick()
+                                      End Sub, Function(f) f.LabelA2.Text.Trim().Length > 0)}, Sub() ClickMenu("收银账务", "临时账户"), 40)
+        Assert.Equal("入住", strShown)
+        Assert.Equal({"1", "1"}, {Scalar("SELECT TempFlag FROM TR_Order_Inform WHERE Custom_Name='" & strName & "'").ToString, Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Custom_Name='" & strName & "'").ToString})
+    End Sub
+
+    <Fact>
     Public Sub Checking_out_a_room_without_room_charge_posts_the_amount_given_in_the_room_charge_dialog()
         Dim strNo As String = NewInHouseOrder(100)
         Assert.True(RunCommSql("DELETE FROM TR_Consume_List WHERE Order_No='" & strNo & "'", False))
