@@ -422,6 +422,15 @@ Public Class PartBTests
         ProgramSession.Pump()
     End Sub
 
+    ''' <summary>Picks an entry of the main window's menu (built as its Load builds it; the session skips that Load with the login).</summary>
+    Private Shared Sub ClickMenu(ByVal strMenu As String, ByVal strItem As String)
+        ProgramSession.Start()
+        Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        If frmM.MenuStrip1.Items.Count = 0 Then GetType(frmMain).GetMethod("CreateMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frmM, Nothing)
+        Dim mnu As ToolStripMenuItem = frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strMenu)
+        mnu.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strItem).PerformClick()
+    End Sub
+
     Private Shared Function Listed(ByVal lv As ListView, ByVal strText As String) As Boolean
         Return lv.Items.Cast(Of ListViewItem).Any(Function(x) x.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(t) t.Text.Trim() = strText))
     End Function
@@ -445,6 +454,40 @@ Public Class PartBTests
         Assert.True(Listed(frm.ListView4, strOut))
         Assert.False(Listed(frm.ListView4, strIn))
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Settled_order_opened_from_the_settled_tab_has_its_checkout_undone()
+        Dim strNo As String = NewOrder(70)
+        Checkout(strNo).Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
+        ProgramSession.Pump(Function() Not frm.TimerRF.Enabled)
+        frm.ComboBox2.Text = "单号"
+        frm.TextBox1.Text = strNo
+        frm.SuperTabControl1.SelectedTabIndex = 3
+        Handler(frm, "ButtonX1_Click")
+        SelectRow(frm.ListView4, Function(x) x.Text.Trim() = strNo)
+        Dim strState As String = ""
+        ' 账务处理 → 结账返单 with its reason → the account shows the order in house again
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmOrderConsume)(Sub(f) f.ButtonF1.PerformClick(), Function(f) f.LabelA2.Text.Trim() = "完成" AndAlso f.ButtonF1.Visible AndAlso f.ButtonF1.Enabled),
+                OnTop(Of frmOrderReckonBack)(Sub(f)
+                                                 f.TextBox1.Text = "客人续住"
+                                                 f.Button1.PerformClick()
+                                             End Sub),
+                OnTop(Of frmOrderConsume)(Sub(f)
+                                              strState = f.LabelA2.Text.Trim()
+                                              f.Button1.PerformClick()
+                                          End Sub, Function(f) f.LabelA2.Text.Trim() <> "完成")}, Sub() Handler(frm, "ButtonX5_Click"), 40)
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        frm.Close()
+        Assert.Equal("入住", strState)
+        Assert.Equal(1, CInt(Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Order_No='" & strNo & "'")))
     End Sub
 
     <Fact>
@@ -500,10 +543,11 @@ Public Class PartBTests
     Public Sub Hand_in_saved_marks_the_takings_and_shows_in_the_hand_in_list()
         Dim strNo As String = NewOrder(45)
         PayDeposit(strNo, 45)
-        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
-        ShowDialogOf(frmA)
+        ' 收银账务 → 总台交款: a new hand-in (report kind 0, frmReportPayUpA) saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
-            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmA, "Button0_Click"), 30)
+            OnTop(Of frmReportPayUpA)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick()),
+            OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() ClickMenu("收银账务", "总台交款"), 30)
         Dim lngList As Long = CLng(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=45"))
         Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
         Dim frm As frmReportPayUpList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayUpList)), frmReportPayUpList)
@@ -517,10 +561,11 @@ Public Class PartBTests
     Public Sub Hand_over_saved_marks_the_takings_and_shows_in_the_hand_over_list()
         Dim strNo As String = NewOrder(35)
         PayDeposit(strNo, 35)
-        Dim frmO As New frmReportPayOther With {.m_blnIsNewFlag = True}
-        ShowDialogOf(frmO)
+        ' 收银账务 → 总台交班: a new hand-over saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
-            OnTop(Of frmReportPayOtherEdit)(Sub(f) f.Button1.PerformClick())}, Sub() Handler(frmO, "Button0_Click"), 30)
+            OnTop(Of frmReportPayOther)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView0.Items.Count > 0),
+            OnTop(Of frmReportPayOtherEdit)(Sub(f) f.Button1.PerformClick()),
+            OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() ClickMenu("收银账务", "总台交班"), 30)
         Dim lngList As Long = CLng(Scalar("SELECT PayOtherListNo FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value=35"))
         Assert.True(lngList > 0, String.Join(" | ", ProgramSession.Messages))
         Dim frm As frmReportPayOtherList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayOtherList)), frmReportPayOtherList)
@@ -957,6 +1002,24 @@ Partial Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub New_temporary_account_from_the_cashier_menu_is_saved_and_opens_its_account()
+        Dim strName As String = NewNo("会议临时账")
+        Dim strShown As String = ""
+        ' 收银账务 → 临时账户: a new account saved under a name goes on into its account window
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderTemp)(Sub(f)
+                                       f.TextBoxMB1.Text = strName
+                                       f.Button1.PerformClick()
+                                   End Sub),
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          strShown = f.LabelA2.Text.Trim()
+                                          f.Button1.PerformClick()
+                                      End Sub, Function(f) f.LabelA2.Text.Trim().Length > 0)}, Sub() ClickMenu("收银账务", "临时账户"), 40)
+        Assert.Equal("入住", strShown)
+        Assert.Equal({"1", "1"}, {Scalar("SELECT TempFlag FROM TR_Order_Inform WHERE Custom_Name='" & strName & "'").ToString, Scalar("SELECT Order_State FROM TR_Order_Inform WHERE Custom_Name='" & strName & "'").ToString})
+    End Sub
+
+    <Fact>
     Public Sub Checking_out_a_room_without_room_charge_posts_the_amount_given_in_the_room_charge_dialog()
         Dim strNo As String = NewInHouseOrder(100)
         Assert.True(RunCommSql("DELETE FROM TR_Consume_List WHERE Order_No='" & strNo & "'", False))
@@ -1037,6 +1100,23 @@ Partial Public Class PartBTests
         Assert.True(frm.m_blnUpdateFlag)
         Assert.Equal(120.0, frm.m_fltNewSumVal)
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_RoomInvoice_List WHERE OrderNo='" & strNo & "'")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Invoice_display_query_lists_an_invoice_written_while_it_is_open()
+        Dim strNo As String = NewInHouseOrder(300)
+        Dim frm As frmInvoiceDisplay = ShowDialogOf(New frmInvoiceDisplay With {.m_strOrderNo = strNo})
+        Dim strInv As String = NewNo("FP")
+        Dim frmEdit As New frmInvoiceEdit With {.m_blnCanShowOrder = False, .m_blnIsNewFlag = True, .m_strListNo = "0", .m_strOrderNo = strNo,
+                                                .m_strBListNo = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString}
+        ShowDialogOf(frmEdit)
+        frmEdit.TextBoxX1.Text = "某某公司" : frmEdit.TextBoxX2.Text = strInv
+        frmEdit.TextBoxX3.Text = "150" : frmEdit.TextBoxX4.Text = "150"
+        frmEdit.Button1.PerformClick()
+        ProgramSession.Pump()
+        frm.Button1.PerformClick()          ' 查 询
+        Assert.Equal({strInv & " 150", "合计: 150"}, frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) If(x.Text = "合计:", x.Text, x.SubItems(7).Text) & " " & x.SubItems(9).Text).ToArray())
         frm.Close()
     End Sub
 
