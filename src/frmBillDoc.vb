@@ -114,8 +114,6 @@ UpdateErr:
         Call SetFormIcon(Me)
         '初始时所有标签页的数据都没有刷新
         m_blnHaveRef(0) = False
-        ' The array must already hold at least four entries before Load runs, because Load has no
-        ' error handler and an index past the end raises here.
         m_blnHaveRef(1) = False
         m_blnHaveRef(2) = False
         m_blnHaveRef(3) = False

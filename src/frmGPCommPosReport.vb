@@ -57,8 +57,6 @@ Error_lngProc:
         SetFormIcon(Me)
         ReDim m_blnHaveRef(9)
         m_strSelChainNo = Trim(main_ParamList.m_strCurrentChainNo)
-        ' Indexes 0 through 9 are written, so the array must already hold at least ten elements
-        ' when the form loads.
         m_blnHaveRef(0) = False
         m_blnHaveRef(1) = False
         m_blnHaveRef(2) = False

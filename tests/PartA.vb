@@ -333,11 +333,9 @@ Public Class PartATests
         Next
         Dim frm As frmRoomStateView = CType(OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
         Assert.NotNull(frm)
-        ' frmMain stays hidden here (showing it runs the licence check), so its MDI child gets no
-        ' handle and no Load: run the board's own Load, then its Deactivate, which stops its timers
-        ' (their background refresh) as the program does whenever the board is not the active window.
-        ' Each test closes its board at the end.
-        CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        ' The board has loaded as it opened; its Deactivate stops its timers (their background
+        ' refresh) as the program does whenever the board is not the active window. Each test
+        ' closes its board at the end.
         CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
         CallMember(frm, "刷新房态MenuItem_Click", frm, EventArgs.Empty)
         Return frm
