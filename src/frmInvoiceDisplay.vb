@@ -223,7 +223,7 @@ errHandle:
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Close()
     End Sub
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If Button4.Enabled = True Then Call Button4_Click(sender, e)
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
