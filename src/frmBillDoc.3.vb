@@ -42,12 +42,12 @@ Partial Public Class frmBillDoc
         ' The start date compares from midnight, and the end date is widened to 23:59:59 so orders
         ' made on the last day are included.
         sqlstr = sqlstr & " AND MadeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND MadeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
-        If strValue.Length > 0 Then
+        If Len(strValue) > 0 Then
             sqlstr = sqlstr & " AND Custom_Type='" & strValue & "'"
         End If
         strValue = Trim(TextBox1.Text)
         strValue = Replace(strValue, "'", "''")
-        If strValue.Length > 0 Then
+        If Len(strValue) > 0 Then
             Select Case Trim(ComboBox2.Text)
                 Case "<所有>"
                     ' For "<所有>", the numbers must match exactly while the names, phone, company

@@ -57,7 +57,7 @@ Partial Public Class frmBillDoc
         ' Single quotes are doubled so the text can sit inside the quoted literals below. A % or _
         ' typed by staff is not escaped and acts as a LIKE wildcard.
         strSelectText = Replace(strSelectText, "'", "''")
-        If strSelectText.Length > 0 Then
+        If Len(strSelectText) > 0 Then
             ' strSelectType is reused here for the search-field choice. The guest-type condition
             ' has already been appended, so overwriting it is harmless.
             strSelectType = Trim(ComboBox2.Text)

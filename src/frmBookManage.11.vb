@@ -58,7 +58,7 @@ Partial Public Class frmBookManage
 
         '检查查询条件状况
         m_strCustomType = Replace(Trim$(TextBox1.Text), "'", "''")
-        If m_strCustomType.Length > 0 Then
+        If Len(m_strCustomType) > 0 Then
             m_strDay0 = Trim$(ComboBox2.Text)
 
             If m_strDay0 = "<所有>" Then

@@ -221,7 +221,7 @@ ErrHandler:
         End If
 
         l_strOrderNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strOrderNo.Length > 0 Then
+        If Len(l_strOrderNo) > 0 Then
             l_strTemp = Trim(ComboBoxF.Text)
             ' With no field chosen, the text is matched against many guest columns at once. Names,
             ' address, area, company and remarks use a partial LIKE match; the other columns need
@@ -282,7 +282,7 @@ ErrHandler:
         End If
 
         l_strOrderNo = Replace(Trim(TextBox1.Text), "'", "''")
-        If l_strOrderNo.Length > 0 Then
+        If Len(l_strOrderNo) > 0 Then
             l_strTemp = Trim(ComboBoxF.Text)
             If l_strTemp = "<所有>" Then
                 l_strOrderNo = Replace(Trim(TextBox1.Text), "'", "''")

@@ -237,7 +237,7 @@ L0:
             sqlstr = sqlstr & " And CGS_Runs='" & Replace(Trim(ComboBox3.Text), "'", "''") & "'"
         End If
 
-        If mstrSearch.Length > 0 Then
+        If Len(mstrSearch) > 0 Then
             sqlstr = sqlstr & " And (Bill_No Like '%" & mstrSearch & "%'" & _
                               " Or Remarks Like '%" & mstrSearch & "%'" & _
                               " Or Send_Remarks Like '%" & mstrSearch & "%'" & _

@@ -100,7 +100,7 @@ On Error GoTo ErrorHand
             sqlstr = "SELECT 1 AS MRID,a.Order_No AS OrderNo,a.Room_No AS RoomNo,a.ListNo,a.Man_Name,b.Custom_Type,a.SelectRoomTime,a.Room_BillState,b.SelRoomState"
             sqlstr = sqlstr & " FROM TR_Order_Room_List a,TR_Order_Inform b WHERE a.Order_No=b.Order_No AND b.TempFlag=0 AND (b.Order_State=0 OR b.Order_State=1)"
             sqlstr = sqlstr & " AND (a.Room_BillState=2) AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
-            If strSelect.Length > 0 Then
+            If Len(strSelect) > 0 Then
                 sqlstr = sqlstr & " AND (a.Order_No='" & strSelect & "' OR a.Room_No='" & strSelect & "' OR a.Man_Name LIKE '%" & strSelect & "%' OR b.Custom_Type='" & strSelect & "')"
             End If
 
@@ -108,13 +108,13 @@ On Error GoTo ErrorHand
             sqlstr = "SELECT 1 AS MRID,a.Order_No AS OrderNo,a.Room_No AS RoomNo,a.ListNo,a.Man_Name,b.Custom_Type,a.SelectRoomTime,a.Room_BillState,b.SelRoomState"
             sqlstr = sqlstr & " FROM TR_Order_Room_List a,TR_Order_Inform b WHERE a.Order_No=b.Order_No AND b.TempFlag=0 AND (b.Order_State=0 OR b.Order_State=1)"
             sqlstr = sqlstr & " AND (a.Room_BillState=2 OR a.Room_BillState=3) AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
-            If strSelect.Length > 0 Then
+            If Len(strSelect) > 0 Then
                 sqlstr = sqlstr & " AND (a.Order_No='" & strSelect & "' OR a.Room_No='" & strSelect & "' OR a.Man_Name LIKE '%" & strSelect & "%' OR b.Custom_Type='" & strSelect & "')"
             End If
 
             sqlstr = sqlstr & " UNION SELECT 2 AS MRID,Order_No AS OrderNo,'主单' AS RoomNo,0 AS ListNo,Custom_Name AS Man_Name,Custom_Type,CheckInTime AS SelectRoomTime,0 AS Room_BillState,SelRoomState"
             sqlstr = sqlstr & " FROM TR_Order_Inform b WHERE TempFlag=1 AND (Order_State=0 OR Order_State=1)"
-            If strSelect.Length > 0 Then
+            If Len(strSelect) > 0 Then
                 sqlstr = sqlstr & " AND (Order_No='" & strSelect & "' OR Custom_Name LIKE '%" & strSelect & "%' OR Custom_Type='" & strSelect & "')"
             End If
 

@@ -62,7 +62,7 @@ Partial Public Class frmReportPayOther
                 ' Open mode bounds rows only by the end time. Settled mode below uses the list
                 ' number alone, with no time bound.
                 sqlstr = sqlstr & " AND b.VIP_No=c.VIP_No AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND (a.PayOtherListNo=0 OR a.PayOtherListNo IS NULL) AND a.Trade_Date<='" & strTime_E & "' AND (a.PayFor_Val<>0 OR a.Score_Val<>0)"
-                If strUserName.Length > 0 Then
+                If Len(strUserName) > 0 Then
                     ' With a cashier filter there is no ORDER BY, so row order is whatever the
                     ' database returns.
                     sqlstr = sqlstr & " AND a.User_Name='" & strUserName & "' GROUP BY a.Sub_No,b.Sub_Name,c.VIP_Type,c.Chain_No"
@@ -159,7 +159,7 @@ Partial Public Class frmReportPayOther
                 If Me.m_blnIsNewFlag = True Then                                        '检查指定的单号是否是最新的，以分情况查询账目
                     sqlstr = "SELECT 1 AS MRID,a.PayMent_Type,SUM(a.PayFor_Val)AS SumPayFor FROM VIP_Consume_List a,VIP_Item b,VIP_Main c WHERE a.Sub_No=b.Sub_No AND a.VIP_No=c.VIP_No"
                     sqlstr = sqlstr & " AND b.VIP_No=c.VIP_No AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND (a.PayOtherListNo=0 OR a.PayOtherListNo IS NULL) AND a.Trade_Date<='" & strTime_E & "' AND a.PayFor_Val<>0"
-                    If strUserName.Length > 0 Then
+                    If Len(strUserName) > 0 Then
                         ' With a cashier filter the grouping also uses c.Chain_No, the member's
                         ' own chain. One payment method can then appear on several rows, one per
                         ' member chain.
@@ -253,7 +253,7 @@ Partial Public Class frmReportPayOther
                 ' below reads both sections the same way. MRID is 2 here and 1 for members.
                 sqlstr = "SELECT 2 AS MRID,b.CustomNo AS Sub_No,b.CustomName AS Sub_Name,b.CustomType AS VIP_Type,b.Chain_No,SUM(a.PayForValue)AS SumPayFor,SUM(a.ScoreValue)AS SumScoreVal"
                 sqlstr = sqlstr & " FROM TR_Custom_Dubt_List a,TR_Custom_Inform b WHERE a.CustomListNo=b.ListNo AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND (a.PayOtherListNo=0 OR a.PayOtherListNo IS NULL) And a.DepartName='客房' AND a.TradeTime<='" & strTime_E & "'"
-                If strUserName.Length > 0 Then
+                If Len(strUserName) > 0 Then
                     ' Unlike the member query, the cashier-filtered form here orders by MRID
                     ' first. Every row has MRID 2, so that key does not change the order.
                     sqlstr = sqlstr & " AND a.TradeMan='" & strUserName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY MRID,a.Sub_No ASC"

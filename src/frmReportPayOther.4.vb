@@ -63,11 +63,11 @@ Partial Public Class frmReportPayOther
             End If
             ' 其他选项
 
-            If Not m_strEndvalue.Length <= 0 Then
+            If Not Len(m_strEndvalue) <= 0 Then
                 sqlstr = sqlstr & " AND (a.Order_No='" & m_strEndvalue & "' OR a.Room_No='" & m_strEndvalue & "' OR a.Item_State='" & m_strEndvalue & "' OR a.Remarks LIKE '%" & m_strEndvalue & "%')"
             End If
             ' 付款状态
-            If Not user_name.Length <= 0 Then
+            If Not Len(user_name) <= 0 Then
                 sqlstr = sqlstr & " AND a.TradeUser=" & "'" & user_name & "' AND a.PayOtherListNo=0 AND a.PayFor_Value<>0"
             Else
                 sqlstr = sqlstr & " AND a.PayOtherListNo=0 AND a.PayFor_Value<>0"
@@ -88,7 +88,7 @@ Partial Public Class frmReportPayOther
             End If
             ' 其他选项
 
-            If Not m_strEndvalue.Length <= 0 Then
+            If Not Len(m_strEndvalue) <= 0 Then
                 sqlstr = sqlstr & " AND (a.Order_No='" & m_strEndvalue & "' OR a.Room_No='" & m_strEndvalue & "' OR a.Item_State='" & m_strEndvalue & "' OR a.Remarks LIKE '%" & m_strEndvalue & "%')"
             End If
 

@@ -60,7 +60,7 @@ Partial Public Class frmReportPayUpA
                 ' dated at or before the end time is included.
                 sqlstr = sqlstr & " AND (a.PayUpListNo=0 OR a.PayUpListNo IS NULL) AND a.Trade_Date<='" & strEndTime & "'"
                 sqlstr = sqlstr & " AND (a.PayFor_Val<>0 OR a.Score_Val<>0 OR a.PayFree_Val<>0)"
-                If strTradeManName.Length > 0 Then
+                If Len(strTradeManName) > 0 Then
                     sqlstr = sqlstr & " AND a.User_Name='" & strTradeManName & "' GROUP BY a.Sub_No,b.Sub_Name,c.VIP_Type,c.Chain_No"
                 Else
                     sqlstr = sqlstr & " GROUP BY a.Sub_No,b.Sub_Name,c.VIP_Type,c.Chain_No ORDER BY a.Sub_No ASC"
@@ -197,7 +197,7 @@ Partial Public Class frmReportPayUpA
                     ' the section above, Σ充值合计 equals the sum of the 充值金额 column. Spending
                     ' (Score_Val) and bonus (PayFree_Val) never enter it.
                     sqlstr = sqlstr & " AND a.PayFor_Val<>0"
-                    If strTradeManName.Length > 0 Then
+                    If Len(strTradeManName) > 0 Then
                         sqlstr = sqlstr & " AND a.User_Name='" & strTradeManName & "' GROUP BY a.PayMent_Type ORDER BY a.PayMent_Type ASC"
                     Else
                         sqlstr = sqlstr & " GROUP BY a.PayMent_Type ORDER BY a.PayMent_Type ASC"
@@ -298,7 +298,7 @@ Partial Public Class frmReportPayUpA
                 ' Only rows for the 客房 department count here. The handover-list branch below
                 ' relies on the list number alone.
                 sqlstr = sqlstr & " AND (a.PayUpListNo=0 OR a.PayUpListNo IS NULL) And a.DepartName='" & "客房" & "' AND a.TradeTime<='" & strEndTime & "'"
-                If strTradeManName.Length > 0 Then
+                If Len(strTradeManName) > 0 Then
                     sqlstr = sqlstr & " And a.FreeFlag=0 AND a.TradeMan='" & strTradeManName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No"
                 Else
                     sqlstr = sqlstr & " And a.FreeFlag=0 GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No"
@@ -308,7 +308,7 @@ Partial Public Class frmReportPayUpA
                 sqlstr = sqlstr & " FROM TR_Custom_Dubt_List a,TR_Custom_Inform b"
                 sqlstr = sqlstr & " WHERE a.CustomListNo=b.ListNo AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
                 sqlstr = sqlstr & " AND (a.PayUpListNo=0 OR a.PayUpListNo IS NULL) And a.DepartName='" & "客房" & "' AND a.TradeTime<='" & strEndTime & "'"
-                If strTradeManName.Length > 0 Then
+                If Len(strTradeManName) > 0 Then
                     sqlstr = sqlstr & " And a.FreeFlag=1 AND a.TradeMan='" & strTradeManName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No"
                 Else
                     sqlstr = sqlstr & " And a.FreeFlag=1 GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No"
@@ -439,7 +439,7 @@ Partial Public Class frmReportPayUpA
                     sqlstr = "SELECT 2 AS MRID,a.PayForType,SUM(a.PayForValue)AS SumPayFor FROM TR_Custom_Dubt_List a,TR_Custom_Inform b "
                     sqlstr = sqlstr & " WHERE a.CustomListNo=b.ListNo AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
                     sqlstr = sqlstr & " AND (a.PayUpListNo=0 OR a.PayUpListNo IS NULL) And a.DepartName='" & "客房" & "' AND a.TradeTime<='" & strEndTime & "'"
-                    If strTradeManName.Length > 0 Then
+                    If Len(strTradeManName) > 0 Then
                         sqlstr = sqlstr & " And a.FreeFlag=0 AND a.TradeMan='" & strTradeManName & "' GROUP BY a.PayForType Order By a.PayForType ASC"
                     Else
                         sqlstr = sqlstr & " And a.FreeFlag=0 GROUP BY a.PayForType Order By a.PayForType ASC"
@@ -532,12 +532,12 @@ Partial Public Class frmReportPayUpA
                 ' Order_State=3 selects settled bills. In this branch only PayUpListNo=0 counts as
                 ' not handed over, and no time bound applies to the count.
                 sqlstr = "SELECT COUNT(Order_No)AS BillCount FROM TR_Order_Inform WHERE Order_State=3 AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND PayUpListNo=0"
-                If strTradeManName.Length > 0 Then
+                If Len(strTradeManName) > 0 Then
                     sqlstr = sqlstr & " AND ReckonMan='" & strTradeManName & "'"
                 End If
             Else
                 sqlstr = "SELECT COUNT(Order_No)AS BillCount FROM TR_Order_Inform WHERE Order_State=3 AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND PayUpListNo=" & Trim(m_strDefListNo.ToString)
-                If strTradeManName.Length > 0 Then
+                If Len(strTradeManName) > 0 Then
                     sqlstr = sqlstr & " AND ReckonMan='" & strTradeManName & "'"
                 End If
             End If

@@ -60,13 +60,13 @@ Partial Public Class frmSitedManage
         End If
         ' Single quotes are doubled so the text can sit inside a SQL string literal.
         TextValue = Replace(TextValue, "'", "''")
-        If TextValue.Length > 0 Then
+        If Len(TextValue) > 0 Then
             sqlstr = sqlstr & " AND b.Custom_Type='" & TextValue & "'"
         End If
 
         TextValue = Trim(Me.TextBox1.Text)
         TextValue = Replace(TextValue, "'", "''")
-        If TextValue.Length > 0 Then
+        If Len(TextValue) > 0 Then
 
             ' The search box combo picks which column the text is matched against. "<所有>" ORs
             ' exact matches on the numbers with substring matches on the text columns.
@@ -140,7 +140,7 @@ Partial Public Class frmSitedManage
         sqlstr = "SELECT Order_No,MadeTime,Custom_Name,Custom_Type,CheckInTime,CheckOutTime,SelRoomState,Book_LinkMan,Book_LinkTel,SalerName,"
         sqlstr = sqlstr & "Vip_SubNo,Custom_No,Custom_Company,Remarks "
         sqlstr = sqlstr & " FROM TR_Order_Inform WHERE Order_State=1 AND TempFlag=1 AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
-        If TextValue.Length > 0 Then
+        If Len(TextValue) > 0 Then
             sqlstr = sqlstr & " AND Custom_Type='" & TextValue & "'"
         End If
 
@@ -152,7 +152,7 @@ Partial Public Class frmSitedManage
 
         TextValue = Trim(Me.TextBox1.Text)
         TextValue = Replace(TextValue, "'", "''")
-        If TextValue.Length > 0 Then
+        If Len(TextValue) > 0 Then
 
             Select Case Trim(CStr(ComboBox2.Text))
 

@@ -448,6 +448,20 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Settled_documents_tab_lists_a_checked_out_order_with_the_search_box_empty()
+        Dim strOut As String = NewOrder(55)
+        Checkout(strOut).Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
+        ProgramSession.Pump(Function() Not frm.TimerRF.Enabled)
+        Assert.Equal("", frm.TextBox1.Text)
+        frm.SuperTabControl1.SelectedTabIndex = 3          ' 已结信息: loads when first shown
+        ProgramSession.Pump()
+        Assert.True(Listed(frm.ListView4, strOut))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Petty_cash_entered_through_the_list_is_stored_and_listed()
         ProgramSession.Start()
         Dim strType As String = NewNo("支出")

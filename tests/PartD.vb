@@ -1122,6 +1122,27 @@ Partial Public Class PartDTests
         frmList.Close()
     End Sub
 
+    <Fact>
+    Public Sub SupplyRequestListShowsANewRequestWithTheSearchBoxEmpty()
+        Dim strRuns As String = NewNo("班")
+        BasicItem("配送营业班次", strRuns)
+        Dim frmList As frmGMSOrderInform = DirectCast(ProgramSession.OpenFromMenu(GetType(frmGMSOrderInform)), frmGMSOrderInform)
+        Dim strBill As String = ""
+        OnDialog(Of frmGMSOrderEdit)(Sub(d)
+                                          d.ComboBox2.Text = strRuns
+                                          d.MButton1.PerformClick()
+                                          strBill = d.m_strBillNo
+                                          d.Close()
+                                      End Sub)
+        frmList.Button4.PerformClick()
+        ProgramSession.Pump()
+        Assert.NotEqual("", strBill)
+        Assert.Equal("", frmList.TextBox1.Text)
+        Dim itm As ListViewItem = Items(frmList.ListView1).Single(Function(i) i.Text = strBill)
+        Assert.Equal(strRuns, itm.SubItems(5).Text)
+        frmList.Close()
+    End Sub
+
     ''' <summary>A new loan from frmLendOutList: the room picker opens by itself, then the item and the count.</summary>
     Private Shared Sub Lend(ByVal frmList As frmLendOutList, ByVal strRoom As String, ByVal strItem As String, ByVal intCount As Integer)
         OnDialog(Of frmOrderRoomSelList)(Sub(r)
@@ -1189,6 +1210,31 @@ Partial Public Class PartDTests
         ProgramSession.Pump()
         Assert.Equal("未归还", strState)
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RentalRoomPickerListsTheInHouseRoomsBeforeAnythingIsTyped()
+        Dim strRoom As String = NewNo("L")
+        Dim strBListNo As String = NewStay(strRoom, "韩五")
+        Dim frm As frmLendOutList = DirectCast(ProgramSession.OpenFromMenu(GetType(frmLendOutList)), frmLendOutList)
+        Dim strPicked As String = ""
+        OnDialog(Of frmOrderRoomSelList)(Sub(r)
+                                              Dim itm As ListViewItem = r.ListView1.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.SubItems(1).Text = strRoom)
+                                              If itm Is Nothing Then
+                                                  r.Close()
+                                              Else
+                                                  itm.Selected = True
+                                                  r.Button2.PerformClick()
+                                              End If
+                                              OnDialog(Of frmLendOutEdit)(Sub(d)
+                                                                               strPicked = d.LabelT1.Text & "|" & CStr(d.LabelT1.Tag)
+                                                                               d.Close()
+                                                                           End Sub)
+                                          End Sub)
+        frm.ButtonX5.PerformClick()
+        ProgramSession.Pump()
+        frm.Close()
+        Assert.Equal(strRoom & "|" & strBListNo, strPicked)
     End Sub
 
     <Fact>
