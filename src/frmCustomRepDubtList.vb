@@ -140,7 +140,7 @@ L0:
             sqlstr = sqlstr & " AND InvoiceFlag=1"
         End If
         strFind = Replace(Trim(TextBox1.Text), "'", "''")
-        If strFind.Length > 0 Then
+        If Len(strFind) > 0 Then
             sqlstr = sqlstr & " AND (PayForType='" & strFind & "' OR OrderNo='" & strFind & "' OR Remarks LIKE '%" & strFind & "%' Or DepartName='" & strFind & "' OR OTAOrderNo ='" & strFind & "')"
         End If
 
@@ -206,7 +206,7 @@ L0:
             sqlstr = sqlstr & " AND InvoiceFlag=1"
         End If
         strFind = Replace(Trim(TextBox1.Text), "'", "''")
-        If strFind.Length > 0 Then
+        If Len(strFind) > 0 Then
             sqlstr = sqlstr & " AND (PayForType='" & strFind & "' OR OrderNo LIKE '%" & strFind & "' OR Remarks LIKE '%" & strFind & "%' Or DepartName='" & strFind & "' OR OTAOrderNo ='" & strFind & "')"
         End If
 
@@ -661,7 +661,7 @@ L0:
                     strList = strList & "," & Trim(ListView1.Items(intLoop).Tag)
                 End If
             Next
-            If strList.Length > 2 Then
+            If strList.Length > 0 Then
                 Dim wfrmMod As New frmCustomDubtEdit
                 wfrmMod.m_intDoTypeID = 2
                 wfrmMod.m_strCListNo = Me.m_strBListNo
@@ -752,14 +752,14 @@ L0:
                     intSel = intSel + 1
                 End If
             Next
-            If strList.Length > 2 Then
+            If strList.Length > 0 Then
                 strList = Mid(strList, 2)
             End If
             If intSel > 50 Then
                 MsgBox("每次只能转账50条项目！您选择转账项目" & Trim(intSel.ToString) & "条", MsgBoxStyle.Exclamation, "提示")
                 Exit Sub
             End If
-            If strList.Length > 2 Then
+            If strList.Length > 0 Then
                 Dim strTargetListNo, strTargetCustomNo, strTargetCustomName As String
                 Dim strFromListNo, strFromCustomNo, strFromCustomName As String
                 Dim blnSelOK As Boolean

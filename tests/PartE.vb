@@ -442,6 +442,55 @@ Public Class PartETests
     End Sub
 
     <Fact>
+    Public Sub CustomAccount_StatementListsItsLineAndTransfersThatOneLine()
+        ProgramSession.Start()
+        Dim strFrom As String = G4No("G19F")
+        Dim strTo As String = G4No("G19T")
+        For Each strC As String In {strFrom, strTo}
+            Assert.True(RunCommSql("INSERT INTO TR_Custom_Inform(CustomNo,CustomName,CustomType,CustomState,HangFlag,HangLimit,HangSumAll,ScoreSumAll,Chain_No) VALUES('" & strC & "','公司" & strC & "','协议单位','正常',1,5000,0,0,'" & Chain() & "')", True, False, False))
+        Next
+        Dim strFromList As String = Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='" & strFrom & "'")(0)(0).ToString
+        Dim strToList As String = Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='" & strTo & "'")(0)(0).ToString
+        ' One charge of 120 owed by the first customer.
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks,InvoiceFlag) VALUES(GETDATE(),'" &
+            Chain() & "'," & strFromList & ",0,120,'挂账','admin',0,0,0,'房费',0)", True, False, False))
+        Assert.True(RunCommSql("UPDATE TR_Custom_Inform SET HangSumAll=120 WHERE ListNo=" & strFromList, True, False, False))
+        Dim strLine As String = Rows("SELECT ListNo FROM TR_Custom_Dubt_List WHERE CustomListNo=" & strFromList)(0)(0).ToString
+        ' 协议客户管理 › 相关报表 › 往来对账单 of the first customer, its search box empty: the line is
+        ' listed; ticked alone and moved by 转账 to the second customer.
+        Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
+        frmC.TextBoxX1.Text = strFrom
+        CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
+        frmC.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strFromList).Selected = True
+        Dim blnListed As Boolean = False
+        WhenShown(Of frmCustomRepDubtList)(
+            Sub(l)
+                Dim li As ListViewItem = l.ListView1.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(x) Trim(CStr(x.Tag)) = strLine)
+                blnListed = li IsNot Nothing AndAlso l.TextBox1.Text = ""
+                If blnListed Then
+                    li.Checked = True
+                    WhenShown(Of frmCustomSelList)(
+                        Sub(s)
+                            s.TextBoxX1.Text = strTo
+                            s.Button3.PerformClick()
+                            s.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strToList).Selected = True
+                            s.Button1.PerformClick()
+                        End Sub)
+                    MessageAnswer = DialogResult.Yes
+                    l.ButtonX8.PerformClick()
+                    MessageAnswer = DialogResult.OK
+                End If
+                l.Close()
+            End Sub)
+        CallMember(frmC.ButReport1, "DoClick")
+        frmC.Close()
+        Assert.True(blnListed, String.Join(" | ", Messages))
+        Assert.Equal(strToList, Rows("SELECT CustomListNo FROM TR_Custom_Dubt_List WHERE ListNo=" & strLine)(0)(0).ToString)
+        Assert.Equal(0.0, CDbl(Rows("SELECT HangSumAll FROM TR_Custom_Inform WHERE ListNo=" & strFromList)(0)(0)))
+        Assert.Equal(120.0, CDbl(Rows("SELECT HangSumAll FROM TR_Custom_Inform WHERE ListNo=" & strToList)(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub CustomAccount_DuplicateNumberIsRefused()
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
         Messages.Clear()
