@@ -85,7 +85,7 @@ Partial Public Class frmReportHotelDayReport
     ''' InitializeComponent.
     ''' </summary>
     Private m_mds As DataSet = New DataSet
-    Private m_blnHadRefColumnsFlag As Boolean = True
+    Private m_blnHadRefColumnsFlag As Boolean = False
 
     ''' <summary>
     ''' Every WithEvents control field below is Nothing until InitializeComponent runs, so no

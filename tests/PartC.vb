@@ -238,6 +238,34 @@ Public Class PartCTests
     End Sub
 
     <Fact>
+    Public Sub HotelDayReport_OnANewSetupEachFigureStandsUnderItsHeading()
+        ProgramSession.Start()
+        ' The night audit's "make the reports again" saves the rows of the day before the hotel date.
+        Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
+        dlg.Show()
+        ProgramSession.Pump()
+        CallMember(dlg, "ButtonA1_Click", dlg.ButtonA1, EventArgs.Empty)
+        ProgramSession.Pump()
+        dlg.Close()
+        dlg.Dispose()
+        ' A new setup: no choice of sections saved yet.
+        Dim strKeep As String = main_ParamList.m_strHotelDayReportItem
+        main_ParamList.m_strHotelDayReportItem = ""
+        Dim frm As frmReportHotelDayReport = OpenReport(Of frmReportHotelDayReport)()
+        Try
+            ProgramSession.Pump(Function() frm.ListView1.Items.Count > 0, 10000)
+            Assert.True(frm.ListView1.Items.Count > 0)
+            ' The plan columns are on as designed: their headings stand over the rows' plan cells.
+            Assert.True(frm.CheckBoxX25.Checked)
+            Assert.Equal("本月计划", Headers(frm.ListView1)(3))
+            Assert.All(frm.ListView1.Items.Cast(Of ListViewItem), Sub(i) Assert.Equal(frm.ListView1.Columns.Count, i.SubItems.Count))
+        Finally
+            frm.Close()
+            main_ParamList.m_strHotelDayReportItem = strKeep
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RoomStateTJ_CountsTheRoomsOfABuildingByState()
         ProgramSession.Start()
         ' A building of three rooms entered through the setup forms; one is put under repair.
