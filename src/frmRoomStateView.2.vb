@@ -275,12 +275,12 @@ err_:
         InitRoomType()
         '初始化楼层
         InitRoomFloor()
+        '初始化标签
+        InituctLableA()
         '刷新客房信息
         RefreshRoomViewData(False)
         ' Progress1.Maximum is set here, after the first refresh and before Timer1 starts.
         InitControl()
-        '初始化标签
-        InituctLableA()
 
         ' Permissions are applied before the timers start, so no automatic refresh runs with stale
         ' rights.

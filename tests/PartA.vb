@@ -396,6 +396,23 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_CountsTheOccupiedRoomsOnOpening()
+        EnsureBoardRooms()
+        EnsureInHouse("C304", "孙五")
+        For Each frmOld As frmRoomStateView In main_Form.MdiChildren.OfType(Of frmRoomStateView)().ToList()
+            frmOld.Close()
+        Next
+        ' opened from the menu, with no refresh after its Load
+        Dim frm As frmRoomStateView = CType(OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        If Not frm.IsHandleCreated Then CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
+        Dim intIn As Integer = Rows("SELECT a.ListNo FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Chain() & "' AND (a.Room_State=2 OR a.Room_State=3)").Count
+        Assert.True(intIn > 0)
+        Assert.Equal(intIn.ToString, frm.UctLableA3.m_strNumText)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Board_SetDirtyThenCleanWritesTheRoomState()
         EnsureBoardRooms()
         Dim frm As frmRoomStateView = Board()
