@@ -304,7 +304,7 @@ L0:
         If Not mds Is Nothing Then
             If mds.Tables.Count > 0 Then
                 If mds.Tables(0).Rows.Count > 0 Then
-                    If Not IsDBNull(mds.Tables(0).Rows(0).Item("Room_LockNo")) Then
+                    If Not IsDBNull(mds.Tables(0).Rows(0).Item("Room_LockNo")) AndAlso Len(Trim(mds.Tables(0).Rows(0).Item("Room_LockNo"))) > 0 Then
                         GetLockNoFromRoom = Trim(mds.Tables(0).Rows(0).Item("Room_LockNo"))
                         Exit Function
                     End If

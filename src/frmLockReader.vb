@@ -525,7 +525,7 @@ err_:
         If mds IsNot Nothing Then
             If mds.Tables.Count > 0 _
                 AndAlso mds.Tables(0).Rows.Count > 0 Then
-                If IsDBNull(mds.Tables(0).Rows(0).Item("Room_LockNo")) = False Then
+                If IsDBNull(mds.Tables(0).Rows(0).Item("Room_LockNo")) = False AndAlso Len(Trim(mds.Tables(0).Rows(0).Item("Room_LockNo"))) > 0 Then
                     Return Trim(mds.Tables(0).Rows(0).Item("Room_LockNo"))
                 End If
             End If

@@ -591,6 +591,54 @@ Public Class PartFTests
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '注销%'")))
     End Sub
 
+    <Fact>
+    Public Sub LockReader_card_of_a_room_added_in_batch_opens_its_room_and_is_erased_at_its_check_out()
+        ' a room of the batch add (frmRoomInfromAdd leaves its lock number blank) with a guest in it
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "K" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        Dim strRoom As String = strPrefix & "101"
+        Assert.True(WalkIn(strRoom, "卡客", 200), String.Join(" | ", ProgramSession.Messages))
+        Dim strOrder As String = CStr(Scalar("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "' AND Room_BillState=2")).Trim()
+        ' the guest's card, made as the board's card button opens the encoder (tied to no room)
+        Dim dlgMake As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlgMake.Show()
+        ProgramSession.Pump(Function() Not dlgMake.Timer1.Enabled)
+        dlgMake.TextBox1.Text = strRoom
+        dlgMake.Button1.PerformClick()
+        ProgramSession.Pump()
+        dlgMake.Close()
+        Dim strCard As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LockCard.txt")
+        Assert.Contains("LockNo=" & strRoom, IO.File.ReadAllLines(strCard))
+        ' the room's check-out (退房) in its account window asks for the card back
+        Dim blnKeep As Boolean = main_ParamList.m_blnLockClearDo
+        main_ParamList.m_blnLockClearDo = True
+        Try
+            WhenShown(Of frmOrderConsume)(Sub(frm)
+                                              ProgramSession.Pump(Function() frm.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text.Trim() = strRoom))
+                                              frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.Trim() = strRoom).Selected = True
+                                              WhenShown(Of frmLockClearOut)(Sub(dlg)
+                                                                                ProgramSession.Pump(Function() Not dlg.Timer1.Enabled)
+                                                                                dlg.Button4.PerformClick()
+                                                                            End Sub, 8000)
+                                              WhenShown(Of frmOrderReckon)(Sub(dlg) dlg.Close(), 15000)
+                                              frm.ButtonR1.PerformClick()
+                                              ProgramSession.Pump()
+                                              ' the account is left unsettled: closed without going back to it
+                                              WhenShown(Of frmOrderConsumeClose)(Sub(dlg) dlg.Button2.PerformClick())
+                                              frm.Close()
+                                          End Sub, 30000)
+            ShowOrderConsume(strOrder, "0", True)
+        Finally
+            main_ParamList.m_blnLockClearDo = blnKeep
+        End Try
+        Assert.False(IO.File.Exists(strCard))
+        Assert.NotEqual(2L, CLng(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")))
+    End Sub
+
     ' ---------------------------------------------------------------- devices
 
     <Fact>
