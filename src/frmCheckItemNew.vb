@@ -190,7 +190,7 @@ subLoadError:
         sqlstr = sqlstr & " VALUES('" & Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''") & "','" & Replace(Trim(main_ParamList.m_strSelChainName), "'", "''") & "',GETDATE(),"
         ' ItemText is the summary followed by ",描述:" and the reason. Single quotes are doubled in
         ' every text value.
-        sqlstr = sqlstr & "'" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "'," & Trim(m_intCheckTypeID.ToString) & ",'" & Replace(m_strTempText, "'", "''") & ",描述:" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
+        sqlstr = sqlstr & "'" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "'," & Trim(m_intTempNo.ToString) & ",'" & Replace(m_strTempText, "'", "''") & ",描述:" & Replace(Trim(TextBox1.Text), "'", "''") & "'"
         ' The request starts with state 0, a 1900-01-01 check time and blank checker fields. The
         ' lookup below depends on state 0.
         sqlstr = sqlstr & ",0,'1900-01-01','','')"
@@ -201,7 +201,7 @@ subLoadError:
             ' and a TradeTime in the last 50 seconds. Row 0 is taken unordered, so two such
             ' requests in that window cannot be told apart.
             sqlstr = "SELECT ListNo FROM TR_CheckItem_List Where Chain_No='" & Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''") & "' And TradeTime>DateAdd(second,-50,GetDate()) And TradeMan='"
-            sqlstr = sqlstr & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "' And ItemID=" & Trim(m_intCheckTypeID.ToString) & " And ItemState=0"
+            sqlstr = sqlstr & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "' And ItemID=" & Trim(m_intTempNo.ToString) & " And ItemState=0"
             If mds IsNot Nothing Then mds.Clear()
             mds = GetDateSet(sqlstr, True, False)
             If mds IsNot Nothing Then

@@ -565,6 +565,38 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub CheckItem_price_request_is_listed_under_its_type()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strRoom As String = "Q" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString & "101"
+        AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "改价客", 200), String.Join(" | ", ProgramSession.Messages))
+        ' a price change asked for from the rate dialog, for a guest who came in today
+        Dim dlgPrice As New frmRoomPriceSet With {.m_strBListNo = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")), .m_blnIsBookFlag = False, .m_strRoomType = strType}
+        dlgPrice.Show()
+        ProgramSession.Pump()
+        dlgPrice.TextBox2.Text = "150"
+        WhenShown(Of frmCheckItemNew)(Sub(dlg)
+                                          dlg.TextBox1.Text = "熟客"
+                                          dlg.ButtonX2.PerformClick()
+                                      End Sub)
+        WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
+        dlgPrice.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        dlgPrice.Close()
+        ' the approvals list, filtered by that type
+        Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
+        frm.ComboBox2.Text = "更改房价当天"
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim strListed As String = String.Join(",", frm.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(3).Text.Contains("房号:" & strRoom)).Select(Function(i) i.SubItems(2).Text))
+        frm.Close()
+        Assert.Equal("更改房价当天", strListed)
+    End Sub
+
+    <Fact>
     Public Sub LockClearOut_erases_the_room_card_at_check_out_and_logs_it()
         ProgramSession.Start()
         Dim strRoom As String = "C" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
