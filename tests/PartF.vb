@@ -1591,6 +1591,41 @@ Partial Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub RoomStateViewSet_a_small_room_size_is_taken_by_the_board()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "V" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        Dim frm As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        If Not frm.IsHandleCreated Then CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
+        Dim strNames() As String = {"房态图中单元格高度", "房态图中单元格宽度", "房态图中单元格列间距", "房态图中单元格行间距"}
+        Dim intOld() As Integer = {main_ParamList.m_intRoomSuitHeight, main_ParamList.m_intRoomSuitWidth, main_ParamList.m_intRoomSuitColSpace, main_ParamList.m_intRoomSuitRowSpace}
+        WhenShown(Of frmRoomStateViewSet)(Sub(dlg)
+                                              dlg.CheckBoxItem17.Checked = False
+                                              dlg.TextBoxItem1.Text = "15"
+                                              dlg.TextBoxItem2.Text = "60"
+                                              dlg.TextBoxItem3.Text = "4"
+                                              dlg.TextBoxItem4.Text = "4"
+                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                          End Sub, 10000)
+        CallMember(frm, "ButtonT4_Click", Nothing, EventArgs.Empty)
+        Dim objTile As RoomSuit = frm.RoomView1.Controls.OfType(Of RoomSuit)().First(Function(s) s.Visible AndAlso s.m_strRoomNo = strPrefix & "101")
+        Dim strTile As String = objTile.Width & "x" & objTile.Height
+        frm.Close()
+        main_ParamList.m_intRoomSuitHeight = intOld(0)
+        main_ParamList.m_intRoomSuitWidth = intOld(1)
+        main_ParamList.m_intRoomSuitColSpace = intOld(2)
+        main_ParamList.m_intRoomSuitRowSpace = intOld(3)
+        For i As Integer = 0 To 3
+            main_ParamList.SaveTRConfigItemToDB(strNames(i), intOld(i).ToString)
+        Next
+        Assert.Equal("60x15", strTile)
+    End Sub
+
+    <Fact>
     Public Sub ItemTypeSel_moves_an_item_to_the_type_picked_from_the_item_editor()
         Dim strType1 As String = NewName("类"), strType2 As String = NewName("类"), strItem As String = NewName("茶")
         Dim frm As frmItemList = Open(Of frmItemList)()

@@ -90,8 +90,8 @@ Namespace Global.TRoomView
             m_blnShowRoomState = p_blnShowRoomState
             m_blnShowCustomName = p_blnShowCustomName
             m_blnShowCustomType = p_blnShowCustomType
-            If p_intSuitWidth > 20 Then m_intSuitWidth = p_intSuitWidth
-            If p_intSuitHeight > 20 Then m_intSuitHeight = p_intSuitHeight
+            If p_intSuitWidth >= 10 Then m_intSuitWidth = p_intSuitWidth
+            If p_intSuitHeight >= 10 Then m_intSuitHeight = p_intSuitHeight
             If p_intColSpace >= 0 Then m_intColSpace = p_intColSpace
             If p_intRowSpace >= 0 Then m_intRowSpace = p_intRowSpace
             m_fltLowPayForLine = p_fltLowPayForLine
