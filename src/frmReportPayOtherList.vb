@@ -634,7 +634,7 @@ PROC_ERR:
             m_frmReportPayOtherEdit.m_fltSMVal = main_ParamList.StringToDouble(ListView1.SelectedItems.Item(0).SubItems(22).Text)
             m_frmReportPayOtherEdit.m_fltOtherVal = main_ParamList.StringToDouble(ListView1.SelectedItems.Item(0).SubItems(23).Text)
 
-            m_frmReportPayOtherEdit.m_strRunName = Trim(ListView1.SelectedItems.Item(0).SubItems(12).Text)
+            m_frmReportPayOtherEdit.m_strRunName = ""
             m_frmReportPayOtherEdit.m_strListNo = Trim(CStr(ListView1.SelectedItems.Item(0).Tag))
             m_frmReportPayOtherEdit.m_strUserName = Trim(ListView1.SelectedItems.Item(0).SubItems(1).Text)
 

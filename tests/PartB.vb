@@ -526,7 +526,16 @@ Public Class PartBTests
         Dim frm As frmReportPayOtherList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayOtherList)), frmReportPayOtherList)
         Handler(frm, "ButtonX1_Click")
         Assert.Contains(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) CStr(x.Tag) = lngList.ToString)
+        ' its review (记录审核) shows no shift: the record keeps none
+        SelectRow(frm.ListView1, Function(x) CStr(x.Tag) = lngList.ToString)
+        Dim strShift As String = Nothing
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmReportPayOtherEdit)(Sub(f)
+                                                strShift = f.LabelT5.Text
+                                                f.Close()
+                                            End Sub)}, Sub() Handler(frm, "ButtonX4_Click"), 30)
         frm.Close()
+        Assert.Equal("", strShift)
     End Sub
 
     <Fact>
