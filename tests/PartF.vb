@@ -565,6 +565,38 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub CheckItem_price_request_is_listed_under_its_type()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strRoom As String = "Q" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString & "101"
+        AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "改价客", 200), String.Join(" | ", ProgramSession.Messages))
+        ' a price change asked for from the rate dialog, for a guest who came in today
+        Dim dlgPrice As New frmRoomPriceSet With {.m_strBListNo = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")), .m_blnIsBookFlag = False, .m_strRoomType = strType}
+        dlgPrice.Show()
+        ProgramSession.Pump()
+        dlgPrice.TextBox2.Text = "150"
+        WhenShown(Of frmCheckItemNew)(Sub(dlg)
+                                          dlg.TextBox1.Text = "熟客"
+                                          dlg.ButtonX2.PerformClick()
+                                      End Sub)
+        WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
+        dlgPrice.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        dlgPrice.Close()
+        ' the approvals list, filtered by that type
+        Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
+        frm.ComboBox2.Text = "更改房价当天"
+        frm.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim strListed As String = String.Join(",", frm.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(3).Text.Contains("房号:" & strRoom)).Select(Function(i) i.SubItems(2).Text))
+        frm.Close()
+        Assert.Equal("更改房价当天", strListed)
+    End Sub
+
+    <Fact>
     Public Sub LockClearOut_erases_the_room_card_at_check_out_and_logs_it()
         ProgramSession.Start()
         Dim strRoom As String = "C" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
@@ -589,6 +621,54 @@ Public Class PartFTests
             main_ParamList.m_blnLockClearDo = blnKeep
         End Try
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '注销%'")))
+    End Sub
+
+    <Fact>
+    Public Sub LockReader_card_of_a_room_added_in_batch_opens_its_room_and_is_erased_at_its_check_out()
+        ' a room of the batch add (frmRoomInfromAdd leaves its lock number blank) with a guest in it
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "K" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        Dim strRoom As String = strPrefix & "101"
+        Assert.True(WalkIn(strRoom, "卡客", 200), String.Join(" | ", ProgramSession.Messages))
+        Dim strOrder As String = CStr(Scalar("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "' AND Room_BillState=2")).Trim()
+        ' the guest's card, made as the board's card button opens the encoder (tied to no room)
+        Dim dlgMake As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlgMake.Show()
+        ProgramSession.Pump(Function() Not dlgMake.Timer1.Enabled)
+        dlgMake.TextBox1.Text = strRoom
+        dlgMake.Button1.PerformClick()
+        ProgramSession.Pump()
+        dlgMake.Close()
+        Dim strCard As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LockCard.txt")
+        Assert.Contains("LockNo=" & strRoom, IO.File.ReadAllLines(strCard))
+        ' the room's check-out (退房) in its account window asks for the card back
+        Dim blnKeep As Boolean = main_ParamList.m_blnLockClearDo
+        main_ParamList.m_blnLockClearDo = True
+        Try
+            WhenShown(Of frmOrderConsume)(Sub(frm)
+                                              ProgramSession.Pump(Function() frm.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text.Trim() = strRoom))
+                                              frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.Trim() = strRoom).Selected = True
+                                              WhenShown(Of frmLockClearOut)(Sub(dlg)
+                                                                                ProgramSession.Pump(Function() Not dlg.Timer1.Enabled)
+                                                                                dlg.Button4.PerformClick()
+                                                                            End Sub, 8000)
+                                              WhenShown(Of frmOrderReckon)(Sub(dlg) dlg.Close(), 15000)
+                                              frm.ButtonR1.PerformClick()
+                                              ProgramSession.Pump()
+                                              ' the account is left unsettled: closed without going back to it
+                                              WhenShown(Of frmOrderConsumeClose)(Sub(dlg) dlg.Button2.PerformClick())
+                                              frm.Close()
+                                          End Sub, 30000)
+            ShowOrderConsume(strOrder, "0", True)
+        Finally
+            main_ParamList.m_blnLockClearDo = blnKeep
+        End Try
+        Assert.False(IO.File.Exists(strCard))
+        Assert.NotEqual(2L, CLng(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")))
     End Sub
 
     ' ---------------------------------------------------------------- devices
@@ -1508,6 +1588,41 @@ Partial Public Class PartFTests
         Next
         Assert.Equal("10|1000|0|7", strSaved)
         Assert.Equal(strSaved, strInUse)
+    End Sub
+
+    <Fact>
+    Public Sub RoomStateViewSet_a_small_room_size_is_taken_by_the_board()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "V" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        Dim frm As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        If Not frm.IsHandleCreated Then CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
+        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
+        Dim strNames() As String = {"房态图中单元格高度", "房态图中单元格宽度", "房态图中单元格列间距", "房态图中单元格行间距"}
+        Dim intOld() As Integer = {main_ParamList.m_intRoomSuitHeight, main_ParamList.m_intRoomSuitWidth, main_ParamList.m_intRoomSuitColSpace, main_ParamList.m_intRoomSuitRowSpace}
+        WhenShown(Of frmRoomStateViewSet)(Sub(dlg)
+                                              dlg.CheckBoxItem17.Checked = False
+                                              dlg.TextBoxItem1.Text = "15"
+                                              dlg.TextBoxItem2.Text = "60"
+                                              dlg.TextBoxItem3.Text = "4"
+                                              dlg.TextBoxItem4.Text = "4"
+                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
+                                          End Sub, 10000)
+        CallMember(frm, "ButtonT4_Click", Nothing, EventArgs.Empty)
+        Dim objTile As RoomSuit = frm.RoomView1.Controls.OfType(Of RoomSuit)().First(Function(s) s.Visible AndAlso s.m_strRoomNo = strPrefix & "101")
+        Dim strTile As String = objTile.Width & "x" & objTile.Height
+        frm.Close()
+        main_ParamList.m_intRoomSuitHeight = intOld(0)
+        main_ParamList.m_intRoomSuitWidth = intOld(1)
+        main_ParamList.m_intRoomSuitColSpace = intOld(2)
+        main_ParamList.m_intRoomSuitRowSpace = intOld(3)
+        For i As Integer = 0 To 3
+            main_ParamList.SaveTRConfigItemToDB(strNames(i), intOld(i).ToString)
+        Next
+        Assert.Equal("60x15", strTile)
     End Sub
 
     <Fact>
