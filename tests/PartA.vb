@@ -904,6 +904,15 @@ Public Class PartATests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='H504'").Count)
     End Sub
 
+    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (Part F's helper).</summary>
+    Private Shared Sub EnsureMoreStayRooms()
+        EnsureStayRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='K801'").Count > 0 Then Exit Sub
+        Dim strBuild As String = Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim
+        PartFTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
+        PartFTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
+    End Sub
+
     ''' <summary>
     ''' The walk-in check-in of p_room for p_name (frmCheckInEdit through ShowCheckInEdit): p_before
     ''' runs on the filled form, then it is saved (F1) and p_after runs on the saved stay.
@@ -1115,6 +1124,34 @@ Public Class PartATests
         Assert.Equal(3, CInt(r("Sited_Days")))
         Assert.Equal(1, CInt(r("AddNextFlag")))
         Assert.Equal(datOld.Date.AddDays(2), CDate(r("Cancel_Date")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub Stay_GuestChangedInItsDocumentFromTheBoardIsSaved()
+        EnsureMoreStayRooms()
+        InStay("K801", NewGuest("档"), Nothing, Nothing)
+        Dim strName As String = NewGuest("改")
+        Dim strTitle As String = ""
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, "K801"))
+        ' 单据资料: the stay's registration, the guest's name and phone changed and saved (F1)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K801"), 5000)
+                strTitle = f.Text
+                f.TextBoxM1.Text = strName
+                f.TextBoxM4.Text = "13700000001"
+                f.Button1.PerformClick()
+                Pump()
+                f.Close()
+            End Sub)
+        Messages.Clear()
+        CallMember(frm, "单据资料MenuItem_Click", frm, EventArgs.Empty)
+        frm.Close()
+        Assert.Equal("单据资料", strTitle)
+        Assert.DoesNotContain(Messages, Function(s) s.Contains("保存数据失败"))
+        Dim r As DataRowCollection = Rows("SELECT Man_Name,Man_TelNo FROM TR_Order_Room_List WHERE Room_No='K801' AND Room_BillState=2")
+        Assert.Equal(strName & "|13700000001", r(0)("Man_Name").ToString & "|" & r(0)("Man_TelNo").ToString)
     End Sub
 
     ''' <summary>On the board, selects p_from's stay and changes it to p_to through frmRoomChange (宾客换房).</summary>

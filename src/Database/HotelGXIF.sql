@@ -1171,6 +1171,7 @@ CREATE TABLE TR_Order_Room_List (
     Room_SetOkUser nvarchar(100),
     WebVipFlag int,
     wxid varchar(50),
+    UpdateID int,
     HisListNo float
 );
 
