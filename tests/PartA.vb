@@ -1233,6 +1233,32 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub RoomChange_AtAnotherPriceIsInThePriceChangeReportAndTheStayTakesTheTypesRackPrice()
+        EnsureMoreStayRooms()
+        InStay("K802", NewGuest("调"), Nothing, Nothing)
+        Dim strOrderNo As String = StayRow("K802")("Order_No").ToString.Trim
+        ' 豪华间 (rack price 300) at 280 instead of the 标准间's 200
+        WhenShown(Of frmRoomChangeEdit)(
+            Sub(e)
+                e.TextBox1.Text = "280"
+                CallMember(e, "Button1_Click", e.Button1, EventArgs.Empty)
+                If e.Visible Then e.Close()
+            End Sub)
+        ChangeRoomOnBoard("K802", "L801")
+        ' 房价更改记录表 from the menu, for the new room
+        Dim frm As Form = OpenFromMenu(GetType(frmReportRoomPriceList))
+        If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+        CType(frm, frmReportRoomPriceList).TextBox1.Text = "L801"
+        CallMember(frm, "Button1_Click", frm, EventArgs.Empty)
+        Dim lstRows As List(Of String) = CType(frm, frmReportRoomPriceList).ListView1.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(2).Text.Trim = strOrderNo).Select(Function(i) i.SubItems(4).Text & "->" & i.SubItems(5).Text).ToList
+        frm.Close()
+        Assert.Equal({"200->280"}, lstRows.ToArray)
+        Dim r As DataRow = StayRow("L801")
+        Assert.Equal(strOrderNo, r("Order_No").ToString.Trim)
+        Assert.Equal(300.0, CDbl(Rows("SELECT Room_Price FROM TR_Order_Room_List WHERE ListNo=" & r("ListNo").ToString)(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub RoomUsePopup_ShowsTheBookingAndItsCancelKeepsTheRoomOff()
         EnsureStayRooms()
         Dim strOrderNo As String = NewBooking(NewGuest("订"), "G514")

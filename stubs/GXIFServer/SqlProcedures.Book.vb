@@ -59,8 +59,8 @@ Namespace GXIFServer
 
         Private Sub RegisterBook()
             ' TR_AddNewRoomOrderBook order,room,trademan,price,start,end,bookok: the room is put on
-            ' the booking as a room line, tentative (0) or confirmed (1); a confirmed one books
-            ' the room when it is vacant.
+            ' the booking as a room line at the price, with its type's rack price (Room_Price),
+            ' tentative (0) or confirmed (1); a confirmed one books the room when it is vacant.
             Proc("TR_AddNewRoomOrderBook", "OrderNo,RoomNo,TradeMan,Price,StartTime,EndTime,BookOk", AddressOf AddNewRoomOrderBook)
             ' TR_GetRateDayRoomTypePrice(chain,rate,day): Room_Type, RatePrice of each type the plan has.
             TableFunction("TR_GetRateDayRoomTypePrice", "ChainNo,RateName,Day", AddressOf GetRateDayRoomTypePrice)
@@ -71,7 +71,7 @@ Namespace GXIFServer
             If o.Rows.Count = 0 Then Throw New InvalidOperationException("order " & c.Str("OrderNo") & " not found")
             c.SetArg("ChainNo", o.Rows(0)("Chain_No"))
             c.SetArg("RateName", o.Rows(0)("RateName"))
-            Dim t As DataTable = c.Rows("SELECT b.Room_Type,b.Room_PriceT,b.Room_PriceS,ifnull(b.Room_Service,0) AS Room_Service,b.Bed_Count,a.Room_State FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND a.Room_No=@RoomNo AND b.Chain_No=@ChainNo")
+            Dim t As DataTable = c.Rows("SELECT b.Room_Type,b.Room_Price,b.Room_PriceT,b.Room_PriceS,ifnull(b.Room_Service,0) AS Room_Service,b.Bed_Count,a.Room_State FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND a.Room_No=@RoomNo AND b.Chain_No=@ChainNo")
             If t.Rows.Count = 0 Then Throw New InvalidOperationException("room " & c.Str("RoomNo") & " not found")
             For Each col As DataColumn In t.Columns
                 c.SetArg("T_" & col.ColumnName, t.Rows(0)(col))
@@ -86,7 +86,7 @@ Namespace GXIFServer
                   "Room_Price,RoomPrice,Room_PriceT,Room_PriceS,Room_Service,Room_BedCount,Room_OldState,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Sited_FazeFlag,Sited_AddBedFlag," &
                   "HadNightCheck,IsMainRoom,Room_SetOkFlag,AddNextFlag,WebVipFlag,SecrecyFlag,Man_Count,TradeMan,Man_Name)" &
                   " VALUES(@OrderNo,@RoomNo,@T_Room_Type,@Bill,@StartTime,@StartTime,@EndTime,@EndTime,@Days,@RateName," &
-                  "@Price,@Price,@T_Room_PriceT,@T_Room_PriceS,@T_Room_Service,@T_Bed_Count,@T_Room_State,0,0,0,0,0," &
+                  "@T_Room_Price,@Price,@T_Room_PriceT,@T_Room_PriceS,@T_Room_Service,@T_Bed_Count,@T_Room_State,0,0,0,0,0," &
                   "0,CASE WHEN EXISTS(SELECT 1 FROM TR_Order_Room_List WHERE Order_No=@OrderNo AND IsMainRoom=1) THEN 0 ELSE 1 END,0,0,0,0,1,@TradeMan,'')")
             c.Run("UPDATE TR_Order_Inform SET SelRoomCount=(SELECT COUNT(*) FROM TR_Order_Room_List WHERE Order_No=@OrderNo AND Room_BillState<2)" &
                   ",SelRoomState=CASE WHEN @Bill=1 THEN 1 ELSE ifnull(SelRoomState,0) END WHERE Order_No=@OrderNo")

@@ -160,20 +160,24 @@ Namespace GXIFServer
         End Sub
 
         ' TR_ChangeRoomSave chain,blistno,trademan,newroom,newprice,remarks: the guest moves to
-        ' the new room at the new price; the change is logged (TR_RoomChange_List, which the
-        ' caller reads back); the old room is to be cleaned.
+        ' the new room at the new price, with the new room type's rack price (Room_Price); the
+        ' change is logged (TR_RoomChange_List, which the caller reads back, with the old sale
+        ' price), a changed price also in TR_RoomPrice_List; the old room is to be cleaned.
         Private Shared Sub ChangeRoomSave(ByVal c As ProcCall)
             If Not LoadLine(c) Then Throw New InvalidOperationException("room line " & c.Str("BListNo") & " not found")
             Dim newType As Object = c.Scalar("SELECT b.Room_Type FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND a.Room_No=@NewRoomNo AND b.Chain_No=@ChainNo")
             If newType Is DBNull.Value Then Throw New InvalidOperationException("room " & c.Str("NewRoomNo") & " not found")
             c.SetArg("NewRoomType", newType)
+            Dim oldPrice As Object = c.Scalar("SELECT RoomPrice FROM TR_Order_Room_List WHERE ListNo=@BListNo")
             c.Run("INSERT INTO TR_RoomChange_List(TradeTime,TradeMan,Order_No,CustomName,OldRoomNo,OldRoomPrice,OldRoomType,NewRoomNo,NewRoomPrice,NewRoomType,Remarks,BListNo,Chain_No)" &
-                  " SELECT " & c_strNow & ",@TradeMan,Order_No,Man_Name,Room_No,Room_Price,Room_Type,@NewRoomNo,@NewPrice,@NewRoomType,@Remarks,ListNo,@ChainNo FROM TR_Order_Room_List WHERE ListNo=@BListNo")
-            c.Run("UPDATE TR_Order_Room_List SET Room_No=@NewRoomNo,Room_Type=@NewRoomType,Room_Price=@NewPrice,RoomPrice=@NewPrice," &
+                  " SELECT " & c_strNow & ",@TradeMan,Order_No,Man_Name,Room_No,RoomPrice,Room_Type,@NewRoomNo,@NewPrice,@NewRoomType,@Remarks,ListNo,@ChainNo FROM TR_Order_Room_List WHERE ListNo=@BListNo")
+            c.Run("UPDATE TR_Order_Room_List SET Room_No=@NewRoomNo,Room_Type=@NewRoomType,RoomPrice=@NewPrice," &
+                  "Room_Price=(SELECT Room_Price FROM TR_Room_Type WHERE Room_Type=@NewRoomType AND Chain_No=@ChainNo)," &
                   "Room_PriceT=(SELECT Room_PriceT FROM TR_Room_Type WHERE Room_Type=@NewRoomType AND Chain_No=@ChainNo)," &
                   "Room_PriceS=(SELECT Room_PriceS FROM TR_Room_Type WHERE Room_Type=@NewRoomType AND Chain_No=@ChainNo) WHERE ListNo=@BListNo")
             c.Run("UPDATE TR_Consume_List SET Room_No=@NewRoomNo WHERE BListNo=@BListNo AND ifnull(CheckOk,0)=0")
             Dim remarks As String = "换房:" & c.Str("Line_Room_No") & "->" & c.Str("NewRoomNo")
+            If Number(oldPrice) <> c.Num("NewPrice") Then LogPriceChange(c, oldPrice, c.Num("NewPrice"), remarks)
             If c.Num("Line_Room_BillState") = 2 Then
                 Dim newState As Integer = InHouseState(c)
                 Dim oldRoom As Object = c.Arg("Line_Room_No")
