@@ -100,10 +100,6 @@ Namespace GXIFServer
                     Case "GXIFConnect"
                         ' the time token that the client builds its auth ID from
                         WriteResult(p_ctx, name, Now.ToString("yyyyMMddHHmmss"))
-                    Case "GXIFGetConfig"
-                        WriteResult(p_ctx, name, "")
-                    Case "GXIFGetLeaveCount"
-                        WriteResult(p_ctx, name, "false")
                     Case "GXIFGetDateFromWeb"
                         Dim sql As String = ParamText(op, "p_strSql")
                         Dim ds As New DataSet("NewDataSet")
@@ -121,9 +117,6 @@ Namespace GXIFServer
                         Dim bufText As String = ParamText(op, "p_bytBuf")
                         Dim buf() As Byte = If(String.IsNullOrEmpty(bufText), New Byte() {}, Convert.FromBase64String(bufText))
                         WriteResult(p_ctx, name, If(RunUpdate(ParamText(op, "p_strSql"), buf), "true", "false"))
-                    Case "GXIFUpdateRoomStateToWeb", "GXIFUpdateRoomUsedViewToWeb", "GXIFUpdateRoomTypeUsedViewToWeb"
-                        ' the chain's own room view; nothing in this program reads it back
-                        WriteResult(p_ctx, name, "true")
                     Case Else
                         WriteFault(p_ctx, "unknown operation " & name)
                 End Select
