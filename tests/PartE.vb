@@ -1391,6 +1391,50 @@ Partial Public Class PartETests
         frm.Close()
         Assert.Equal(strOrder & "|" & strRoom & "|标准间|218", strSited)
     End Sub
+
+    <Fact>
+    Public Sub GuestHistory_StaysOfTheGuestAreListedOnceItsRecordIsRefreshed()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim strOrder As String = "G20O" & Now.ToString("yyMMddHHmmssfff")
+        Dim strName As String = "档" & strTag
+        Dim strID As String = "3302" & strTag
+        Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        ' a settled stay of the guest, as check-in and checkout leave it
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,Custom_Type,MadeTime,CheckInTime,TempFlag) VALUES('" &
+            strOrder & "',3,1,'" & Chain() & "','" & strName & "','散客','" & strT & "','" & strT & "',0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Order_Room_List(Order_No,Room_No,Room_Type,RoomPrice,Room_BillState,SelectRoomTime,Into_Date,Cancel_Date,Sited_Days,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,Man_Name,Man_IDNo,IsMainRoom) VALUES('" &
+            strOrder & "','R" & strTag & "','标准间',228,3,'" & strT & "','" & strT & "','" & strT & "',1,0,0,0,'" & strName & "','" & strID & "',1)", False))
+        ' 客史档案管理: the guest's record added (添加档案), then opened (编辑查看) and its 刷新统计 pressed
+        Dim frm As frmHisCustom = CType(ProgramSession.OpenFromMenu(GetType(frmHisCustom)), frmHisCustom)
+        WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                           f.TextBoxX1.Text = strName
+                                           f.TextBoxX2.Text = strID
+                                           f.Button1.PerformClick()
+                                           If f.Visible Then f.Close()
+                                       End Sub)
+        frm.ButtonX5.PerformClick()
+        Dim strH As String = Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "'")(0)(0).ToString
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strH).Selected = True
+        Dim strCount As String = ""
+        WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                           f.Button3.PerformClick()
+                                           strCount = f.LabelT3.Text
+                                           f.Close()
+                                       End Sub)
+        frm.ButtonX4.PerformClick()
+        ' 住店记录 of the record
+        Dim strSited As String = ""
+        WhenShown(Of frmHisCustomSitedList)(
+            Sub(d)
+                strSited = String.Join(",", d.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(c) c.Text.Trim()))))
+                d.Close()
+            End Sub)
+        frm.ButtonX7.PerformClick()
+        frm.Close()
+        Assert.Equal("1", strCount)
+        Assert.Equal(strOrder & "|R" & strTag & "|标准间|228", strSited)
+    End Sub
     ''' <summary>A room of its own (Part F's setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
     Private Shared Sub G11CheckIn(ByVal p_act As Action(Of frmCheckInEdit))
         ProgramSession.Start()

@@ -793,9 +793,9 @@ Namespace GXIFServer
             RoomTo(c, c.Arg("Line_Room_No"), InHouseState(c), "恢复入住")
         End Sub
 
-        ' TR_RefreshHisCustomValue listno: the guest history's totals again from the stays of the
-        ' guest (by ID number, else by name): orders (His_SumCount), nights (His_SumRooms) and
-        ' charges (His_SumValue).
+        ' TR_RefreshHisCustomValue listno: the stays of the guest (by ID number, else by name) are
+        ' linked to the guest history (HisListNo, which its stay lists read) and its totals worked
+        ' out again from them: orders (His_SumCount), nights (His_SumRooms) and charges (His_SumValue).
         Private Shared Sub RefreshHisCustomValue(ByVal c As ProcCall)
             Dim h As DataTable = c.Rows("SELECT ifnull(His_IDNo,'') AS IDNo,ifnull(His_Name,'') AS Name,Chain_No FROM TR_His_Custom_Inform WHERE ListNo=@ListNo")
             If h.Rows.Count = 0 Then Throw New InvalidOperationException("guest " & c.Str("ListNo") & " not found")
@@ -803,6 +803,7 @@ Namespace GXIFServer
             c.SetArg("Name", h.Rows(0)("Name"))
             Dim guest As String = If(Convert.ToString(h.Rows(0)("IDNo")).Trim() <> "", "b.Man_IDNo=@IDNo", "b.Man_Name=@Name")
             Const stays As String = " FROM TR_Order_Room_List b,TR_Order_Inform a WHERE a.Order_No=b.Order_No AND b.Room_BillState IN (2,3) AND "
+            c.Run("UPDATE TR_Order_Room_List SET HisListNo=@ListNo WHERE ListNo IN (SELECT b.ListNo" & stays & guest & ")")
             c.Run("UPDATE TR_His_Custom_Inform SET His_SumCount=(SELECT COUNT(DISTINCT b.Order_No)" & stays & guest & ")," &
                   "His_SumRooms=(SELECT ifnull(SUM(ifnull(b.Sited_Days,0)),0)" & stays & guest & ")," &
                   "His_SumValue=(SELECT ifnull(SUM(k.Item_Value),0) FROM TR_Consume_List k WHERE k.BListNo IN (SELECT b.ListNo" & stays & guest & ")) WHERE ListNo=@ListNo")
