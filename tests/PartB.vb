@@ -731,6 +731,31 @@ Public Class PartBTests
                                       End Sub, Function(f) f.TextBox1.Text <> "")}, Sub() frm.ShowDialog(), 60)
         Assert.Equal({"500,1000", "1000"}, lstSeen.ToArray())
     End Sub
+
+    <Fact>
+    Public Sub Member_top_up_from_the_guest_account_shows_the_new_balance_on_its_receipt()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strVIP As String = NewNo("W")
+        Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Name,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strVIP & "','会员丙','普通卡',80,0,0,'" & main_ParamList.m_strCurrentChainNo & "')", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_Pswd,Sub_State) VALUES('" & strVIP & "','S" & strVIP & "','会员丙','123','0')", False))
+        Assert.True(RunCommSql("UPDATE TR_Order_Inform SET Vip_SubNo='S" & strVIP & "' WHERE Order_No='" & strNo & "'", False))
+        Dim strLeave As String = ""
+        ProgramSession.Messages.Clear()
+        ' 会员充值 in the account window: 500 in cash, then the receipt
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f) f.ButtonV1.PerformClick(), Function(f) f.ButtonV1.Visible),
+            OnTop(Of frmVIPInputCash)(Sub(f)
+                                          f.ComboBox1.Text = "现金"
+                                          f.TextBox1.Text = "500"
+                                          f.Button1.PerformClick()
+                                      End Sub, Function(f) f.Button1.Enabled),
+            OnTop(Of frmVIPPayForPrint)(Sub(f)
+                                            strLeave = f.m_strVIPLeave
+                                            f.Close()
+                                        End Sub)})
+        Assert.DoesNotContain(ProgramSession.Messages, Function(x) x.Contains("网络配置错误"))
+        Assert.Equal("580", strLeave)
+    End Sub
 End Class
 
 ' ---- g4: reports

@@ -666,7 +666,7 @@ Namespace GXIFServer
             Dim balance As Double = Number(card("LiftSum")) + c.Num("PayFor") + c.Num("PayFree")
             c.SetArg("LiftSum", balance)
             c.Run("UPDATE VIP_Main SET VIP_LiftSum=@LiftSum WHERE VIP_No=@VIPNo")
-            c.SetArg("ScoreItem", "充值")
+            c.SetArg("ScoreItem", "账户充值")
             VipLogDefaults(c)
             c.Run(c_strVipLog)
         End Sub
