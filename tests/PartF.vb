@@ -310,6 +310,25 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub New_groups_rights_show_their_captions_in_frmLoginLimit()
+        ProgramSession.Start()
+        Dim strGroup As String = NewName("组")
+        AddGroupAndUser(strGroup, NewName("c"), "员工")
+        Dim lstCaptions As New List(Of String)
+        WhenShown(Of frmLoginLimit)(Sub(dlg)
+                                        ProgramSession.Pump(Function() dlg.ComboBox1.Items.Contains(strGroup))
+                                        dlg.ComboBox1.SelectedIndex = dlg.ComboBox1.Items.IndexOf(strGroup)
+                                        ProgramSession.Pump(Function() dlg.TreeView1.Nodes.Count > 0 AndAlso dlg.TreeView1.Nodes(0).Nodes.Count > 0)
+                                        lstCaptions = dlg.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) CStr(n.Tag) & "=" & n.Text).ToList()
+                                        dlg.ButtonX3.PerformClick()
+                                    End Sub, 20000)
+        ProgramSession.OpenFromMenu(GetType(frmLoginLimit), True)
+        ' as the administrators' group has them (its rights rows carry the module's name as caption)
+        Assert.Contains("men_bar324=men_bar324", lstCaptions)
+        Assert.DoesNotContain(lstCaptions, Function(s) s.EndsWith("="))
+    End Sub
+
+    <Fact>
     Public Sub Login_locks_the_account_after_more_than_five_wrong_passwords()
         ProgramSession.Start()
         Dim strUser As String = NewName("k")

@@ -721,8 +721,10 @@ Namespace GXIFServer
             c.Run("INSERT INTO Sys_Group_Quanxian(Modul_Name,Modul_Caption,Use_Flag,Group_No) SELECT Modul_Name,Modul_Caption,Use_Flag,@TargetNo FROM Sys_Group_Quanxian WHERE Group_No=@SourceNo")
         End Sub
 
-        ' the rights rows (Use_Flag 0) a group lacks for the modules of Sys_Menu_List
-        Private Const c_strAddMissingRights As String = "INSERT INTO Sys_Group_Quanxian(Modul_Name,Modul_Caption,Use_Flag,Group_No) SELECT m.Modul_Name,MAX(m.Parent_Modul),0,@GroupNo FROM Sys_Menu_List m" &
+        ' the rights rows (Use_Flag 0) a group lacks for the modules of Sys_Menu_List, captioned as
+        ' the module's rights rows of the other groups are (else by the module's name)
+        Private Const c_strAddMissingRights As String = "INSERT INTO Sys_Group_Quanxian(Modul_Name,Modul_Caption,Use_Flag,Group_No) SELECT m.Modul_Name," &
+            "ifnull((SELECT MAX(q.Modul_Caption) FROM Sys_Group_Quanxian q WHERE q.Modul_Name=m.Modul_Name AND ifnull(q.Modul_Caption,'')<>''),m.Modul_Name),0,@GroupNo FROM Sys_Menu_List m" &
             " WHERE NOT EXISTS(SELECT 1 FROM Sys_Group_Quanxian q WHERE q.Group_No=@GroupNo AND q.Modul_Name=m.Modul_Name) GROUP BY m.Modul_Name"
 
         ' TR_GroupQuanXianUpdate group: the group gets a right (off) for each module it has none
