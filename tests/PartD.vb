@@ -108,6 +108,34 @@ Public Class PartDTests
     End Sub
 
     <Fact>
+    Public Sub DeletedStockBillTakesItsLinesAndTheNextBillStartsWithOnlyItsOwn()
+        Dim strItem As String = NewNo("I")
+        Dim strStock As String = StockIn(strItem, 10, 2)
+        Dim frm As frmStockBillEditOut = NewOutBill(strStock, strItem, 4)
+        Dim strBill As String = frm.m_strBillNo
+        frm.Close()
+        ' 库存单据管理: the bill, not yet approved, deleted from the list
+        Dim frmList As frmStockBill = CType(ProgramSession.OpenFromMenu(GetType(frmStockBill)), frmStockBill)
+        Dim itm As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem).First(Function(x) x.Text.Trim() = strBill)
+        frmList.ListView1.SelectedItems.Clear()
+        itm.Selected = True
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        Try
+            frmList.Button8.PerformClick()
+        Finally
+            ProgramSession.MessageAnswer = DialogResult.OK
+        End Try
+        frmList.Close()
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill WHERE Bill_No='" & strBill & "'")))
+        ' the next goods-out bill takes the number again, with its own line only
+        Dim frm2 As frmStockBillEditOut = NewOutBill(strStock, strItem, 3)
+        frm2.Close()
+        Assert.Equal(strBill, frm2.m_strBillNo)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill_Item WHERE Bill_No='" & strBill & "'")))
+        Assert.Equal(3.0, CDbl(Scalar("SELECT SUM(Item_CountOut) FROM TR_Stock_Bill_Item WHERE Bill_No='" & strBill & "'")))
+    End Sub
+
+    <Fact>
     Public Sub ConsumablesAreCarriedOverIntoAGoodsOutBill()
         ' shown on its own: as an MDI child of the hidden main window it is never loaded under Mono
         ProgramSession.Start()

@@ -52,7 +52,7 @@ CREATE TABLE CGS_Bill_Item (
 CREATE TABLE CGS_Item_List (
     ListNo INTEGER PRIMARY KEY,
     ItemNo varchar(50),
-    TypeListNo int,
+    TypeListNo int REFERENCES CGS_Item_Type (ListNo) ON DELETE CASCADE,
     wximage2 nvarchar(1000),
     Enabled int,
     wxRemarks nvarchar(1000),
@@ -997,7 +997,7 @@ CREATE TABLE TR_MoveTo_Bill (
 
 CREATE TABLE TR_MoveTo_Bill_Item (
     List_No INTEGER PRIMARY KEY,
-    Bill_No varchar(50),
+    Bill_No varchar(50) REFERENCES TR_MoveTo_Bill (Bill_No) ON DELETE CASCADE,
     Item_Price float,
     Item_Speci nvarchar(100),
     Item_Value float,
@@ -1684,7 +1684,7 @@ CREATE TABLE TR_Stock_Bill (
 
 CREATE TABLE TR_Stock_Bill_Item (
     ListNo INTEGER PRIMARY KEY,
-    Bill_No varchar(50),
+    Bill_No varchar(50) REFERENCES TR_Stock_Bill (Bill_No) ON DELETE CASCADE,
     Item_No varchar(50),
     Item_Name nvarchar(100),
     Item_Type nvarchar(100),
@@ -2038,6 +2038,13 @@ CREATE TABLE WX_Seckill_Main (
     StartTime datetime,
     StateID int
 );
+
+-- Cascades: a stock bill's lines and a transfer bill's lines go with their header (frmStockBill
+-- and frmStockMoveBill delete the header only), a central-supply type's items with the type
+-- (frmCGSItemList): the REFERENCES ... ON DELETE CASCADE of the lines' and items' columns, whose
+-- headers' bill numbers are keys.
+CREATE UNIQUE INDEX UX_TR_Stock_Bill_Bill_No ON TR_Stock_Bill (Bill_No);
+CREATE UNIQUE INDEX UX_TR_MoveTo_Bill_Bill_No ON TR_MoveTo_Bill (Bill_No);
 
 -- ---------------------------------------------------------------------------------------
 -- Rows of a new installation: what the login (frmLogin RefreshChain / RefreshUser /

@@ -62,11 +62,12 @@ Namespace GXIFServer
             c.SetArg("ChainNo", t.Rows(0)("Chain_No"))
             c.SetArg("StockName", t.Rows(0)("StockName"))
             NewStockBill(c, 1)
+            ' the header before its lines, which name it (the schema's cascade)
+            c.Run("INSERT INTO TR_Stock_Bill(Bill_No,OrderNo,Chain_No,TradeTime,TradeMan,TradeType,BillDate,StockName,Remarks,ItemCount,ItemValue,CheckFlag,CheckMan,CheckTime,InCompNo,InCompName,InBuyer,OutDepartName,OutReciveMan,OutTypeID)" &
+                  " SELECT @NewBillNo,@BillNo,@ChainNo," & c_strNow & ",@TradeMan,1," & c_strNow & ",@StockName,'',ifnull(SUM(Item_CountIn),0),ifnull(SUM(Item_ValueIn),0),0,''," & c_strNow & ",'','','',@DepartName,@ReciveMan,3" &
+                  " FROM TR_Stock_Bill_Item WHERE Bill_No=@BillNo")
             c.Run("INSERT INTO TR_Stock_Bill_Item(Bill_No,Item_No,Item_Name,Item_Type,Item_Unite,Item_Spell,Item_CountIn,Item_Price,Item_ValueIn,Item_CountOut,Item_ValueOut,Item_Spec,TradeTime,Remarks)" &
                   " SELECT @NewBillNo,Item_No,Item_Name,Item_Type,Item_Unite,Item_Spell,0,Item_Price,0,Item_CountIn,Item_ValueIn,Item_Spec," & c_strNow & ",Remarks FROM TR_Stock_Bill_Item WHERE Bill_No=@BillNo ORDER BY ListNo")
-            c.Run("INSERT INTO TR_Stock_Bill(Bill_No,OrderNo,Chain_No,TradeTime,TradeMan,TradeType,BillDate,StockName,Remarks,ItemCount,ItemValue,CheckFlag,CheckMan,CheckTime,InCompNo,InCompName,InBuyer,OutDepartName,OutReciveMan,OutTypeID)" &
-                  " SELECT @NewBillNo,@BillNo,@ChainNo," & c_strNow & ",@TradeMan,1," & c_strNow & ",@StockName,'',ifnull(SUM(Item_CountOut),0),ifnull(SUM(Item_ValueOut),0),0,''," & c_strNow & ",'','','',@DepartName,@ReciveMan,3" &
-                  " FROM TR_Stock_Bill_Item WHERE Bill_No=@NewBillNo")
         End Sub
 
         Private Shared Sub StockMoveToBillCheck(ByVal c As ProcCall)
@@ -79,12 +80,13 @@ Namespace GXIFServer
             c.SetArg("ChainNo", r("Chain_No"))
             Const strLines As String = "INSERT INTO TR_Stock_Bill_Item(Bill_No,Item_No,Item_Name,Item_Type,Item_Unite,Item_Spell,Item_CountIn,Item_Price,Item_ValueIn,Item_CountOut,Item_ValueOut,Item_Spec,TradeTime,Remarks) SELECT @NewBillNo,Item_No,Item_Name,Item_Type,Item_Unite,Item_Spell,{0},Item_Price,{1},{2},{3},Item_Speci," & c_strNow & ",Remarks FROM TR_MoveTo_Bill_Item WHERE Bill_No=@BillNo ORDER BY List_No"
             Const strBill As String = "INSERT INTO TR_Stock_Bill(Bill_No,OrderNo,Chain_No,TradeTime,TradeMan,TradeType,BillDate,StockName,Remarks,ItemCount,ItemValue,CheckFlag,CheckMan,CheckTime,InCompNo,InCompName,InBuyer,OutDepartName,OutReciveMan,OutTypeID) SELECT @NewBillNo,@BillNo,@Chain_No," & c_strNow & ",@Check_Man,{0},@Trade_Date,{1},'',ifnull(SUM(Item_Count),0),ifnull(SUM(Item_Value),0),1,@Check_Man," & c_strNow & ",{2},0 FROM TR_MoveTo_Bill_Item WHERE Bill_No=@BillNo"
+            ' each header before its lines, which name it (the schema's cascade)
             c.SetArg("OutNo", NewStockBill(c, 1))
-            c.Run(String.Format(strLines, "0", "0", "Item_Count", "Item_Value"))
             c.Run(String.Format(strBill, "1", "@OutStock_Name", "'','','',@OutDepart_Name,@OutReci_Man"))
+            c.Run(String.Format(strLines, "0", "0", "Item_Count", "Item_Value"))
             c.SetArg("InNo", NewStockBill(c, 0))
-            c.Run(String.Format(strLines, "Item_Count", "Item_Value", "0", "0"))
             c.Run(String.Format(strBill, "0", "@InStock_Name", "@InComp_No,@InComp_Name,@OutReci_Man,'',''"))
+            c.Run(String.Format(strLines, "Item_Count", "Item_Value", "0", "0"))
             c.Run("UPDATE TR_MoveTo_Bill SET OutBill_No=@OutNo,InBill_No=@InNo,Check_Flag=1 WHERE Bill_No=@BillNo")
         End Sub
 

@@ -24,6 +24,10 @@ Namespace GXIFServer
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
             SqliteFunction.RegisterFunction(GetType(TR_GetNewSTOrderNo))
             m_conn.Open()
+            ' the schema's cascades (REFERENCES ... ON DELETE CASCADE), which SQLite keeps only when asked
+            Using cmd As New SqliteCommand("PRAGMA foreign_keys=ON", m_conn)
+                cmd.ExecuteNonQuery()
+            End Using
             m_procs = New SqlProcedures(m_conn, m_rewriter)
             TR_GetNewSTOrderNo.Connection = m_conn
             If isNew Then
