@@ -58,6 +58,7 @@ Partial Class frmVIPNewEdit
         '
         'ComboBoxEx1
         '
+        Me.ComboBoxEx1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBoxEx1.Location = New System.Drawing.Point(80, 42)
         Me.ComboBoxEx1.Name = "ComboBoxEx1"
         Me.ComboBoxEx1.Size = New System.Drawing.Size(200, 21)

@@ -1,7 +1,8 @@
 ' Written for this build: the new-member-card dialog that frmRoomStateView (登记会员卡) opens; the
 ' first commit calls it but has no such form. It takes the guest of the booked room line
-' m_strBListNo (TR_Order_Room_List), lets the clerk give a card number and member type, and writes
-' the card to VIP_Main and VIP_Item, the member tables the other member forms read.
+' m_strBListNo (TR_Order_Room_List), lets the clerk give a card number and pick one of the listed
+' member types (VIP_Type), and writes the card to VIP_Main and VIP_Item, the member tables the
+' other member forms read.
 Public Class frmVIPNewEdit
 
     Public m_blnIsNewFlag As Boolean = True

@@ -572,6 +572,52 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_MemberCheckInFindsACardRegisteredOnTheBoard()
+        EnsureMoreStayRooms()
+        InStay("K803", NewGuest("员"), Nothing, Nothing)
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, "K803"))
+        ' 登记会员卡 for the guest, of the member type the installation lists
+        Dim strCard As String = "N" & Now.ToString("HHmmssfff")
+        Dim strType As String = ""
+        WhenShown(Of frmVIPNewEdit)(
+            Sub(f)
+                f.TextBoxX1.Text = strCard
+                f.ComboBoxEx1.Text = "普通卡"
+                strType = f.ComboBoxEx1.Text
+                f.Button1.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "登记会员卡ToolStripMenuItem_Click", frm, EventArgs.Empty)
+        ' 会员入住 on a free room: the card is read by its number (the reader's manual entry)
+        Assert.Equal("空房", BoardState(frm, "K804"))
+        Dim strShown As String = ""
+        Dim blnOld As Boolean = main_ParamList.m_blnVIPCheckInNoCard
+        main_ParamList.m_blnVIPCheckInNoCard = True
+        WhenShown(Of frmVIPReadCard)(
+            Sub(d)
+                WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+                d.TextBox1.Text = strCard
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                If d.Visible Then d.Close()
+            End Sub)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K804"), 5000)
+                strShown = f.LabelV1.Text
+                f.Close()
+            End Sub)
+        Try
+            CallMember(frm, "会员入住MenuItem_Click", frm, EventArgs.Empty)
+        Finally
+            main_ParamList.m_blnVIPCheckInNoCard = blnOld
+        End Try
+        frm.Close()
+        Assert.Equal("普通卡", strType)
+        Assert.Equal(strCard, strShown.Trim)
+    End Sub
+
+    <Fact>
     Public Sub Board_DoubleClickOnAFreeRoomStartsItsCheckIn()
         EnsureBoardRooms()
         Dim frm As frmRoomStateView = Board()

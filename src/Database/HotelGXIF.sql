@@ -2075,6 +2075,11 @@ INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('微信商城类
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('客房属性', '16', 0);
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('仓库领用人', '17', 0);
 
+-- One member type (the chain's member system defines them; no form of the program adds one): the
+-- new-card dialog (frmVIPNewEdit) offers the listed types, and the member lookups
+-- (TR_GetVIPTypeOfChain) find the cards of listed types only.
+INSERT INTO VIP_Type (Type_Name, PayForCase) VALUES ('普通卡', '');
+
 -- The administrator group, its branch, and its user.
 INSERT INTO User_Group (Group_No, Group_Name, App_ID, Chain_No, Chain_Name, RoomRate1, RoomRate2, ReportDays, CashCheckMax, ReSitedDays)
     VALUES (1, '系统管理员', 0, '001', '本店', 100, 100, 5, 0, 0);
