@@ -1106,7 +1106,7 @@ Partial Public Class PartETests
         CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
         Dim li As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().Single(Function(x) x.SubItems(2).Text = strV)
         frm.Close()
-        Assert.Equal("充值 500/50/550", li.SubItems(6).Text & " " & String.Join("/", {8, 9, 14}.Select(Function(i) Num(li, i))))
+        Assert.Equal("账户充值 500/50/550", li.SubItems(6).Text & " " & String.Join("/", {8, 9, 14}.Select(Function(i) Num(li, i))))
     End Sub
 
     <Fact>
