@@ -116,6 +116,7 @@ Public Class PartDTests
         frm.Close()
         ' 库存单据管理: the bill, not yet approved, deleted from the list
         Dim frmList As frmStockBill = CType(ProgramSession.OpenFromMenu(GetType(frmStockBill)), frmStockBill)
+        frmList.Button1.PerformClick()
         Dim itm As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem).First(Function(x) x.Text.Trim() = strBill)
         frmList.ListView1.SelectedItems.Clear()
         itm.Selected = True
