@@ -587,6 +587,52 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_MemberCheckInFindsACardRegisteredOnTheBoard()
+        EnsureMoreStayRooms()
+        InStay("K803", NewGuest("员"), Nothing, Nothing)
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, "K803"))
+        ' 登记会员卡 for the guest, of the member type the installation lists
+        Dim strCard As String = "N" & Now.ToString("HHmmssfff")
+        Dim strType As String = ""
+        WhenShown(Of frmVIPNewEdit)(
+            Sub(f)
+                f.TextBoxX1.Text = strCard
+                f.ComboBoxEx1.Text = "普通卡"
+                strType = f.ComboBoxEx1.Text
+                f.Button1.PerformClick()
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "登记会员卡ToolStripMenuItem_Click", frm, EventArgs.Empty)
+        ' 会员入住 on a free room: the card is read by its number (the reader's manual entry)
+        Assert.Equal("空房", BoardState(frm, "K804"))
+        Dim strShown As String = ""
+        Dim blnOld As Boolean = main_ParamList.m_blnVIPCheckInNoCard
+        main_ParamList.m_blnVIPCheckInNoCard = True
+        WhenShown(Of frmVIPReadCard)(
+            Sub(d)
+                WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+                d.TextBox1.Text = strCard
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                If d.Visible Then d.Close()
+            End Sub)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K804"), 5000)
+                strShown = f.LabelV1.Text
+                f.Close()
+            End Sub)
+        Try
+            CallMember(frm, "会员入住MenuItem_Click", frm, EventArgs.Empty)
+        Finally
+            main_ParamList.m_blnVIPCheckInNoCard = blnOld
+        End Try
+        frm.Close()
+        Assert.Equal("普通卡", strType)
+        Assert.Equal(strCard, strShown.Trim)
+    End Sub
+
+    <Fact>
     Public Sub Board_DoubleClickOnAFreeRoomStartsItsCheckIn()
         EnsureBoardRooms()
         Dim frm As frmRoomStateView = Board()
@@ -919,6 +965,15 @@ Public Class PartATests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='H504'").Count)
     End Sub
 
+    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (Part F's helper).</summary>
+    Private Shared Sub EnsureMoreStayRooms()
+        EnsureStayRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='K801'").Count > 0 Then Exit Sub
+        Dim strBuild As String = Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim
+        PartFTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
+        PartFTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
+    End Sub
+
     ''' <summary>
     ''' The walk-in check-in of p_room for p_name (frmCheckInEdit through ShowCheckInEdit): p_before
     ''' runs on the filled form, then it is saved (F1) and p_after runs on the saved stay.
@@ -1132,6 +1187,34 @@ Public Class PartATests
         Assert.Equal(datOld.Date.AddDays(2), CDate(r("Cancel_Date")).Date)
     End Sub
 
+    <Fact>
+    Public Sub Stay_GuestChangedInItsDocumentFromTheBoardIsSaved()
+        EnsureMoreStayRooms()
+        InStay("K801", NewGuest("档"), Nothing, Nothing)
+        Dim strName As String = NewGuest("改")
+        Dim strTitle As String = ""
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("在住房", BoardState(frm, "K801"))
+        ' 单据资料: the stay's registration, the guest's name and phone changed and saved (F1)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K801"), 5000)
+                strTitle = f.Text
+                f.TextBoxM1.Text = strName
+                f.TextBoxM4.Text = "13700000001"
+                f.Button1.PerformClick()
+                Pump()
+                f.Close()
+            End Sub)
+        Messages.Clear()
+        CallMember(frm, "单据资料MenuItem_Click", frm, EventArgs.Empty)
+        frm.Close()
+        Assert.Equal("单据资料", strTitle)
+        Assert.DoesNotContain(Messages, Function(s) s.Contains("保存数据失败"))
+        Dim r As DataRowCollection = Rows("SELECT Man_Name,Man_TelNo FROM TR_Order_Room_List WHERE Room_No='K801' AND Room_BillState=2")
+        Assert.Equal(strName & "|13700000001", r(0)("Man_Name").ToString & "|" & r(0)("Man_TelNo").ToString)
+    End Sub
+
     ''' <summary>On the board, selects p_from's stay and changes it to p_to through frmRoomChange (宾客换房).</summary>
     Private Shared Sub ChangeRoomOnBoard(ByVal p_from As String, ByVal p_to As String)
         Dim frm As frmRoomStateView = Board()
@@ -1208,6 +1291,32 @@ Public Class PartATests
         Assert.Equal("豪华间", r("Room_Type").ToString.Trim)
         Assert.Equal(280.0, CDbl(r("RoomPrice")))
         Assert.True(blnSlip)
+    End Sub
+
+    <Fact>
+    Public Sub RoomChange_AtAnotherPriceIsInThePriceChangeReportAndTheStayTakesTheTypesRackPrice()
+        EnsureMoreStayRooms()
+        InStay("K802", NewGuest("调"), Nothing, Nothing)
+        Dim strOrderNo As String = StayRow("K802")("Order_No").ToString.Trim
+        ' 豪华间 (rack price 300) at 280 instead of the 标准间's 200
+        WhenShown(Of frmRoomChangeEdit)(
+            Sub(e)
+                e.TextBox1.Text = "280"
+                CallMember(e, "Button1_Click", e.Button1, EventArgs.Empty)
+                If e.Visible Then e.Close()
+            End Sub)
+        ChangeRoomOnBoard("K802", "L801")
+        ' 房价更改记录表 from the menu, for the new room
+        Dim frm As Form = OpenFromMenu(GetType(frmReportRoomPriceList))
+        If Not frm.IsHandleCreated Then CallMember(frm, "OnLoad", EventArgs.Empty)
+        CType(frm, frmReportRoomPriceList).TextBox1.Text = "L801"
+        CallMember(frm, "Button1_Click", frm, EventArgs.Empty)
+        Dim lstRows As List(Of String) = CType(frm, frmReportRoomPriceList).ListView1.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(2).Text.Trim = strOrderNo).Select(Function(i) i.SubItems(4).Text & "->" & i.SubItems(5).Text).ToList
+        frm.Close()
+        Assert.Equal({"200->280"}, lstRows.ToArray)
+        Dim r As DataRow = StayRow("L801")
+        Assert.Equal(strOrderNo, r("Order_No").ToString.Trim)
+        Assert.Equal(300.0, CDbl(Rows("SELECT Room_Price FROM TR_Order_Room_List WHERE ListNo=" & r("ListNo").ToString)(0)(0)))
     End Sub
 
     <Fact>

@@ -52,7 +52,7 @@ CREATE TABLE CGS_Bill_Item (
 CREATE TABLE CGS_Item_List (
     ListNo INTEGER PRIMARY KEY,
     ItemNo varchar(50),
-    TypeListNo int,
+    TypeListNo int REFERENCES CGS_Item_Type (ListNo) ON DELETE CASCADE,
     wximage2 nvarchar(1000),
     Enabled int,
     wxRemarks nvarchar(1000),
@@ -997,7 +997,7 @@ CREATE TABLE TR_MoveTo_Bill (
 
 CREATE TABLE TR_MoveTo_Bill_Item (
     List_No INTEGER PRIMARY KEY,
-    Bill_No varchar(50),
+    Bill_No varchar(50) REFERENCES TR_MoveTo_Bill (Bill_No) ON DELETE CASCADE,
     Item_Price float,
     Item_Speci nvarchar(100),
     Item_Value float,
@@ -1171,6 +1171,7 @@ CREATE TABLE TR_Order_Room_List (
     Room_SetOkUser nvarchar(100),
     WebVipFlag int,
     wxid varchar(50),
+    UpdateID int,
     HisListNo float
 );
 
@@ -1683,7 +1684,7 @@ CREATE TABLE TR_Stock_Bill (
 
 CREATE TABLE TR_Stock_Bill_Item (
     ListNo INTEGER PRIMARY KEY,
-    Bill_No varchar(50),
+    Bill_No varchar(50) REFERENCES TR_Stock_Bill (Bill_No) ON DELETE CASCADE,
     Item_No varchar(50),
     Item_Name nvarchar(100),
     Item_Type nvarchar(100),
@@ -2038,6 +2039,13 @@ CREATE TABLE WX_Seckill_Main (
     StateID int
 );
 
+-- Cascades: a stock bill's lines and a transfer bill's lines go with their header (frmStockBill
+-- and frmStockMoveBill delete the header only), a central-supply type's items with the type
+-- (frmCGSItemList): the REFERENCES ... ON DELETE CASCADE of the lines' and items' columns, whose
+-- headers' bill numbers are keys.
+CREATE UNIQUE INDEX UX_TR_Stock_Bill_Bill_No ON TR_Stock_Bill (Bill_No);
+CREATE UNIQUE INDEX UX_TR_MoveTo_Bill_Bill_No ON TR_MoveTo_Bill (Bill_No);
+
 -- ---------------------------------------------------------------------------------------
 -- Rows of a new installation: what the login (frmLogin RefreshChain / RefreshUser /
 -- JudgeByUser) needs, and the administrator group's rights.
@@ -2066,6 +2074,11 @@ INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('换房原因', 
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('微信商城类型', '15', 0);
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('客房属性', '16', 0);
 INSERT INTO TR_Basic_Type (Item_Type, Order_No, TypeID) VALUES ('仓库领用人', '17', 0);
+
+-- One member type (the chain's member system defines them; no form of the program adds one): the
+-- new-card dialog (frmVIPNewEdit) offers the listed types, and the member lookups
+-- (TR_GetVIPTypeOfChain) find the cards of listed types only.
+INSERT INTO VIP_Type (Type_Name, PayForCase) VALUES ('普通卡', '');
 
 -- The administrator group, its branch, and its user.
 INSERT INTO User_Group (Group_No, Group_Name, App_ID, Chain_No, Chain_Name, RoomRate1, RoomRate2, ReportDays, CashCheckMax, ReSitedDays)
