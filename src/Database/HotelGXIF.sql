@@ -7,7 +7,9 @@
 -- on SQLite when it creates its database file.
 -- Auto-number keys: a ListNo/List_No column (and User_Group.Group_No) that the code never
 -- inserts but reads back is declared INTEGER PRIMARY KEY, so that SQLite numbers it.
--- Rows: only what a new installation needs to log in (at the end of this file).
+-- Rows: only what a new installation needs (at the end of this file): the hotel, its
+-- administrator with group and rights, the version row, the kinds of basic codes, one member
+-- type and the room states.
 -- The stored licence tables (syscolumnperties, ModulePerties, ModuleTempPerties) get no rows.
 
 CREATE TABLE CGS_Bill_Inform (
