@@ -2,6 +2,9 @@
 ' an MDI container that runs the startup licence check, shows the login, and opens each job's
 ' root form from its menu (a window as an MDI child, a dialog with ShowDialog).
 Public Class frmMain
+    ' A start that ends (refused, or the login cancelled) closes the window once it is shown: a
+    ' close during Load disposes it while Mono's application framework still goes on to show it.
+    Private m_blnEndOnShown As Boolean
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         main_Form = Me
@@ -9,7 +12,7 @@ Public Class frmMain
         If Not GetKeyFromServer() Then
             main_blnHaveLinkToSystem = True
             MsgBox("系统授权验证失败，无法启动系统，请与软件提供商联系！", MsgBoxStyle.Exclamation, "授权提示")
-            Me.Close()
+            m_blnEndOnShown = True
             Exit Sub
         End If
         Dim objFrm As New frmLogin
@@ -17,13 +20,17 @@ Public Class frmMain
         main_blnHaveLinkToSystem = True
         If Not objFrm.m_blnUpdateFlag Then
             objFrm.Dispose()
-            Me.Close()
+            m_blnEndOnShown = True
             Exit Sub
         End If
         objFrm.Dispose()
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         Me.Text = Me.Text + " - " + main_ParamList.m_strSelChainName + " - " + main_ParamList.m_strUserName
         Call CreateMainMenu()
+    End Sub
+
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If m_blnEndOnShown Then Me.Close()
     End Sub
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -32,6 +32,7 @@ Public Class StartTests
                 Assert.DoesNotContain("""用户登录...""", Windows())
                 Process.Start("xdotool", "key --window " & strBox.Trim().Split(" "c)(0) & " Return").WaitForExit()
                 Assert.True(objApp.WaitForExit(30000), "the program did not end after its refusal")
+                Assert.Equal(0, objApp.ExitCode)
             Finally
                 If Not objApp.HasExited Then objApp.Kill()
             End Try
