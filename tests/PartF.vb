@@ -518,6 +518,48 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub BasicType_and_RoomRateList_open_listing_their_first_category()
+        ' a rate line of a rate code that sorts first
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 210)
+        Dim strRate As String = "00" & NewName("码")
+        Dim frmSet As frmRoomRateList = Open(Of frmRoomRateList)()
+        AddRateLine(frmSet, strType, strRate, 190)
+        frmSet.Close()
+        ' a code added before any kind is clicked (it goes to the first kind, checked at Load), and
+        ' the rate code added under the kind clicked
+        Dim strCode As String = NewName("源")
+        WhenShown(Of frmBasicType)(Sub(frm)
+                                       For Each strName As String In {strCode, strRate}
+                                           Dim strNew As String = strName
+                                           If strNew = strRate Then ClickItem(frm.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().First(Function(i) i.Text = "房价代码"))
+                                           WhenShown(Of frmBasicTypeEdit)(Sub(dlg)
+                                                                              dlg.TextBoxX3.Text = strNew
+                                                                              dlg.TextBoxX4.Text = "网络"
+                                                                              dlg.Button1.PerformClick()
+                                                                          End Sub)
+                                           ClickItem(frm.ButtonItem1)
+                                       Next
+                                       frm.Close()
+                                   End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmBasicType), True)
+        Dim lstCodes As New List(Of String)
+        WhenShown(Of frmBasicType)(Sub(frm)
+                                       lstCodes.AddRange(frm.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                                       frm.Close()
+                                   End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmBasicType), True)
+        ' the rate list opens on its rate codes' tab, the first code checked
+        Dim frmRate As frmRoomRateList = CType(ProgramSession.OpenFromMenu(GetType(frmRoomRateList)), frmRoomRateList)
+        Dim blnRate As Boolean = frmRate.ListView1.Items.Cast(Of ListViewItem)().Any(Function(i) i.Text = strRate AndAlso i.SubItems(1).Text = strType)
+        frmRate.Close()
+        Assert.Equal("客源类型", CStr(Scalar("SELECT Item_Type FROM TR_Basic_Item WHERE Item_Name='" & strCode & "'")))
+        Assert.Equal("房价代码", CStr(Scalar("SELECT Item_Type FROM TR_Basic_Item WHERE Item_Name='" & strRate & "'")))
+        Assert.Contains(strCode, lstCodes)
+        Assert.True(blnRate)
+    End Sub
+
+    <Fact>
     Public Sub CheckItem_price_request_is_approved_in_frmCheckItemList_and_the_waiting_desk_sees_it()
         Dim strType As String = NewName("型")
         AddRoomType(strType, 200)

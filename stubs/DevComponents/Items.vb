@@ -677,9 +677,16 @@ Namespace DevComponents.DotNetBar
                 Return m_Items
             End Get
         End Property
+        ' The checked buttons, whether checked by code (the forms check their first button at Load)
+        ' or by a click.
         Public ReadOnly Property SelectedItems As List(Of BaseItem)
             Get
-                Return m_Selected
+                Dim lst As New List(Of BaseItem)
+                For Each it As BaseItem In m_Items
+                    Dim b As ButtonItem = TryCast(it, ButtonItem)
+                    If b IsNot Nothing AndAlso b.Checked Then lst.Add(it)
+                Next
+                Return lst
             End Get
         End Property
         Public Property ItemSpacing As Integer
@@ -717,12 +724,16 @@ Namespace DevComponents.DotNetBar
             PerformLayout()
         End Sub
 
-        ' The clicked item is selected before ItemClick, whose handlers read SelectedItems
-        ' (frmRoomRateList, frmBasicType).
+        ' The clicked button of an option group is checked before ItemClick, whose handlers read
+        ' SelectedItems (frmRoomRateList, frmBasicType); SelectedIndexChanged follows when the
+        ' selection differs from the one the last click left.
         Friend Sub OnItemClicked(ByVal item As BaseItem)
-            Dim blnChanged As Boolean = Not (m_Selected.Count = 1 AndAlso m_Selected(0) Is item)
+            Dim b As ButtonItem = TryCast(item, ButtonItem)
+            If b IsNot Nothing AndAlso b.OptionGroup <> "" Then b.Checked = True
+            Dim lst As List(Of BaseItem) = SelectedItems
+            Dim blnChanged As Boolean = Not (lst.Count = m_Selected.Count AndAlso lst.TrueForAll(AddressOf m_Selected.Contains))
             m_Selected.Clear()
-            m_Selected.Add(item)
+            m_Selected.AddRange(lst)
             RaiseEvent ItemClick(item, EventArgs.Empty)
             If blnChanged Then RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
         End Sub
