@@ -1249,6 +1249,30 @@ Public Class PartATests
         Assert.Contains("H504", strShown)
     End Sub
 
+    <Fact>
+    Public Sub InHouseOrders_ListsFollowAResizeOnEveryTab()
+        Dim frm As frmSitedManage = CType(OpenFromMenu(GetType(frmSitedManage)), frmSitedManage)
+        frm.WindowState = FormWindowState.Normal
+        ' each tab's panel, its group box and its list: the box fills the panel, the list the box less 3
+        Dim objTabs As Control()() = {New Control() {frm.SuperTabControlPanel1, frm.GroupBox2, frm.ListView1},
+                                      New Control() {frm.SuperTabControlPanel2, frm.GroupBox3, frm.ListView2},
+                                      New Control() {frm.SuperTabControlPanel3, frm.GroupBox4, frm.ListView3},
+                                      New Control() {frm.SuperTabControlPanel4, frm.GroupBox5, frm.ListView4},
+                                      New Control() {frm.SuperTabControlPanel5, frm.GroupBox7, frm.ListView5}}
+        Dim lstFit As New List(Of String)
+        For i As Integer = 0 To 4
+            frm.SuperTabControl1.SelectedTabIndex = i
+            Pump()
+            ' the window resized while the tab is shown
+            frm.Size = New Drawing.Size(1000 + 40 * i, 520 + 20 * i)
+            Pump()
+            Dim p As Control = objTabs(i)(0), g As Control = objTabs(i)(1), lv As Control = objTabs(i)(2)
+            lstFit.Add(i & ": " & (p.Width - g.Right) & "," & (p.Height - g.Bottom) & "," & (g.Width - lv.Right) & "," & (g.Height - lv.Bottom))
+        Next
+        frm.Close()
+        Assert.Equal({"0: 0,0,3,3", "1: 0,0,3,3", "2: 0,0,3,3", "3: 0,0,3,3", "4: 0,0,3,3"}, lstFit.ToArray())
+    End Sub
+
 #End Region
 
 End Class

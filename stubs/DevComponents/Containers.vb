@@ -69,7 +69,8 @@ Namespace DevComponents.DotNetBar
         Public ReadOnly Property MenuBox As New BaseItem
     End Class
 
-    ' Tabs drawn along the top (or left); the selected tab's panel fills the rest.
+    ' Tabs drawn along the top (or left); the selected tab's panel fills the rest, and every tab's
+    ' panel has that area, shown or not.
     Public Class SuperTabControl
         Inherits Control
         Implements ISupportInitialize
@@ -165,6 +166,17 @@ Namespace DevComponents.DotNetBar
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             ShowSelectedPanel()
+        End Sub
+
+        ' The panels take the panel area in the tabs' order, hidden ones too, before the shown one
+        ' is docked (frmSitedManage sizes every tab's list from the first tab's panel).
+        Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
+            Dim r As Rectangle = DisplayRectangle
+            For Each it As BaseItem In m_Tabs
+                Dim t As SuperTabItem = TryCast(it, SuperTabItem)
+                If t IsNot Nothing AndAlso t.AttachedControl IsNot Nothing AndAlso t.AttachedControl.Parent Is Me Then t.AttachedControl.Bounds = r
+            Next
+            MyBase.OnLayout(levent)
         End Sub
 
         Private Function FontOf(ByVal t As SuperTabItem) As Font
