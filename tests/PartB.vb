@@ -224,6 +224,18 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Guest_account_opens_on_its_charges_with_the_partial_settle_button()
+        Dim strNo As String = NewInHouseOrder(120)
+        Dim strSeen As String = ""
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          strSeen = f.SuperTabControl1.SelectedTabIndex & " " & f.ButtonB10.Text & " " & f.ButtonB10.Visible
+                                          f.Close()
+                                      End Sub, Function(f) f.ListViewT1.Items.Count > 0)}, Sub() ShowOrderConsume(strNo, "0", True, False, Nothing, False), 60)
+        Assert.Equal("0 部分结账 True", strSeen)
+    End Sub
+
+    <Fact>
     Public Sub Bill_print_shows_the_account_rows_and_the_totals_the_form_worked_out()
         Dim strNo As String = NewOrder(300)
         PayDeposit(strNo, 200)

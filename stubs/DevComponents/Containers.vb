@@ -77,6 +77,7 @@ Namespace DevComponents.DotNetBar
         Private ReadOnly m_Tabs As SubItemsCollection
         Private m_SelectedIndex As Integer = -1
         Private m_Initializing As Boolean
+        Private m_blnAnnounced As Boolean
         Private m_Alignment As eTabStripAlignment
         Private ReadOnly m_TabRects As New Dictionary(Of SuperTabItem, Rectangle)
         Private m_Strip As Size
@@ -132,9 +133,19 @@ Namespace DevComponents.DotNetBar
             m_SelectedIndex = index
             ShowSelectedPanel()
             Invalidate()
-            If Not m_Initializing AndAlso index >= 0 AndAlso index < m_Tabs.Count Then
-                RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs)
-            End If
+            If Not m_Initializing AndAlso index >= 0 AndAlso index < m_Tabs.Count Then RaiseSelectedTabChanged()
+        End Sub
+
+        Private Sub RaiseSelectedTabChanged()
+            m_blnAnnounced = True
+            RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs)
+        End Sub
+
+        ' The tab selected when the form was built is announced as a selection when the control is
+        ' first shown, after the form's Load, so that the handlers set up what that tab shows.
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible AndAlso Not m_blnAnnounced AndAlso SelectedTab IsNot Nothing Then RaiseSelectedTabChanged()
         End Sub
 
         Friend Sub TabsChanged()
