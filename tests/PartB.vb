@@ -526,6 +526,34 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Hand_in_C_new_starts_where_the_last_hand_in_ended()
+        ProgramSession.Start()
+        ' where the new hand-in begins: the end of the branch's last one, or 1900-01-01 before any
+        Dim objLast As Object = Scalar("SELECT EndTime FROM TR_PayUp_List WHERE ListNo=(SELECT MAX(ListNo) FROM TR_PayUp_List WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "')")
+        Dim strStart As String = If(objLast Is Nothing, "1900-01-01 00:00:00", CDate(objLast).ToString("yyyy-MM-dd HH:mm:ss"))
+        ' the menu entry 总台交款 opens a new hand-in of the kind set in frmConfig, modally; its
+        ' confirmation shows the period it saves (a second one within ten minutes is refused, so
+        ' it is cancelled here)
+        Dim strShown As String = ""
+        main_ParamList.m_intReportPayUpTypeID = 2
+        Try
+            Dim frmC As New frmReportPayUpC
+            frmC.m_blnIsNewFlag = True
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmReportPayUpC)(Sub(f) f.Button0.PerformClick()),
+                OnTop(Of frmReportPayUpEdit)(Sub(f)
+                                                 strShown = f.LabelT2.Text
+                                                 f.Button2.PerformClick()
+                                             End Sub),
+                OnTop(Of frmReportPayUpC)(Sub(f) f.Button3.PerformClick())}, Sub() frmC.ShowDialog(), 60)
+            frmC.Dispose()
+        Finally
+            main_ParamList.m_intReportPayUpTypeID = 0
+        End Try
+        Assert.Equal(strStart, strShown)
+    End Sub
+
+    <Fact>
     Public Sub Hand_over_saved_marks_the_takings_and_shows_in_the_hand_over_list()
         Dim strNo As String = NewOrder(35)
         PayDeposit(strNo, 35)

@@ -105,6 +105,24 @@ Namespace DevComponents.Editors.DateTimeAdv
                 End Select
             End Set
         End Property
+        ' Value takes any date, as the program's code expects of the control: an unset Date
+        ' (0001-01-01) is taken before the code sets the real one (frmReportPayUpC). A date outside
+        ' the picker's range is kept here until another one is set or picked.
+        Private m_datOutside As Date
+        Private m_blnOutside As Boolean
+        Public Shadows Property Value As Date
+            Get
+                Return If(m_blnOutside, m_datOutside, MyBase.Value)
+            End Get
+            Set(ByVal value As Date)
+                m_blnOutside = value < MinDate OrElse value > MaxDate
+                If m_blnOutside Then m_datOutside = value Else MyBase.Value = value
+            End Set
+        End Property
+        Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
+            m_blnOutside = False
+            MyBase.OnValueChanged(eventargs)
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
