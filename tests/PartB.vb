@@ -224,6 +224,18 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Guest_account_opens_on_its_charges_with_the_partial_settle_button()
+        Dim strNo As String = NewInHouseOrder(120)
+        Dim strSeen As String = ""
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          strSeen = f.SuperTabControl1.SelectedTabIndex & " " & f.ButtonB10.Text & " " & f.ButtonB10.Visible
+                                          f.Close()
+                                      End Sub, Function(f) f.ListViewT1.Items.Count > 0)}, Sub() ShowOrderConsume(strNo, "0", True, False, Nothing, False), 60)
+        Assert.Equal("0 部分结账 True", strSeen)
+    End Sub
+
+    <Fact>
     Public Sub Bill_print_shows_the_account_rows_and_the_totals_the_form_worked_out()
         Dim strNo As String = NewOrder(300)
         PayDeposit(strNo, 200)
@@ -569,6 +581,34 @@ Public Class PartBTests
         Handler(frm, "ButtonX1_Click")
         Assert.Contains(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) CStr(x.Tag) = lngList.ToString)
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Hand_in_C_new_starts_where_the_last_hand_in_ended()
+        ProgramSession.Start()
+        ' where the new hand-in begins: the end of the branch's last one, or 1900-01-01 before any
+        Dim objLast As Object = Scalar("SELECT EndTime FROM TR_PayUp_List WHERE ListNo=(SELECT MAX(ListNo) FROM TR_PayUp_List WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "')")
+        Dim strStart As String = If(objLast Is Nothing, "1900-01-01 00:00:00", CDate(objLast).ToString("yyyy-MM-dd HH:mm:ss"))
+        ' the menu entry 总台交款 opens a new hand-in of the kind set in frmConfig, modally; its
+        ' confirmation shows the period it saves (a second one within ten minutes is refused, so
+        ' it is cancelled here)
+        Dim strShown As String = ""
+        main_ParamList.m_intReportPayUpTypeID = 2
+        Try
+            Dim frmC As New frmReportPayUpC
+            frmC.m_blnIsNewFlag = True
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmReportPayUpC)(Sub(f) f.Button0.PerformClick()),
+                OnTop(Of frmReportPayUpEdit)(Sub(f)
+                                                 strShown = f.LabelT2.Text
+                                                 f.Button2.PerformClick()
+                                             End Sub),
+                OnTop(Of frmReportPayUpC)(Sub(f) f.Button3.PerformClick())}, Sub() frmC.ShowDialog(), 60)
+            frmC.Dispose()
+        Finally
+            main_ParamList.m_intReportPayUpTypeID = 0
+        End Try
+        Assert.Equal(strStart, strShown)
     End Sub
 
     <Fact>

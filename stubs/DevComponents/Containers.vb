@@ -69,13 +69,15 @@ Namespace DevComponents.DotNetBar
         Public ReadOnly Property MenuBox As New BaseItem
     End Class
 
-    ' Tabs drawn along the top (or left); the selected tab's panel fills the rest.
+    ' Tabs drawn along the top (or left); the selected tab's panel fills the rest, and every tab's
+    ' panel has that area, shown or not.
     Public Class SuperTabControl
         Inherits Control
         Implements ISupportInitialize
         Private ReadOnly m_Tabs As SubItemsCollection
         Private m_SelectedIndex As Integer = -1
         Private m_Initializing As Boolean
+        Private m_blnAnnounced As Boolean
         Private m_Alignment As eTabStripAlignment
         Private ReadOnly m_TabRects As New Dictionary(Of SuperTabItem, Rectangle)
         Private m_Strip As Size
@@ -131,9 +133,19 @@ Namespace DevComponents.DotNetBar
             m_SelectedIndex = index
             ShowSelectedPanel()
             Invalidate()
-            If Not m_Initializing AndAlso index >= 0 AndAlso index < m_Tabs.Count Then
-                RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs)
-            End If
+            If Not m_Initializing AndAlso index >= 0 AndAlso index < m_Tabs.Count Then RaiseSelectedTabChanged()
+        End Sub
+
+        Private Sub RaiseSelectedTabChanged()
+            m_blnAnnounced = True
+            RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs)
+        End Sub
+
+        ' The tab selected when the form was built is announced as a selection when the control is
+        ' first shown, after the form's Load, so that the handlers set up what that tab shows.
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible AndAlso Not m_blnAnnounced AndAlso SelectedTab IsNot Nothing Then RaiseSelectedTabChanged()
         End Sub
 
         Friend Sub TabsChanged()
@@ -165,6 +177,17 @@ Namespace DevComponents.DotNetBar
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             ShowSelectedPanel()
+        End Sub
+
+        ' The panels take the panel area in the tabs' order, hidden ones too, before the shown one
+        ' is docked (frmSitedManage sizes every tab's list from the first tab's panel).
+        Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
+            Dim r As Rectangle = DisplayRectangle
+            For Each it As BaseItem In m_Tabs
+                Dim t As SuperTabItem = TryCast(it, SuperTabItem)
+                If t IsNot Nothing AndAlso t.AttachedControl IsNot Nothing AndAlso t.AttachedControl.Parent Is Me Then t.AttachedControl.Bounds = r
+            Next
+            MyBase.OnLayout(levent)
         End Sub
 
         Private Function FontOf(ByVal t As SuperTabItem) As Font
