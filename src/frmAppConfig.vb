@@ -83,7 +83,7 @@ PROC_ERR:
         Err.Clear()
     End Sub
 
-    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
         On Error GoTo PROC_ERR
 
         ListViewSetOrder(ListView3, e.Column)

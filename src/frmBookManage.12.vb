@@ -124,7 +124,7 @@ Error_Handle:
     ''' <summary>
     ''' Double-click prefers editing and falls back to the charges view when editing is disabled.
     ''' </summary>
-    Private Sub ListView1_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub ListView1_DoubleClick(sender As Object, e As EventArgs) Handles ListView1.DoubleClick
         If ButtonX4.Enabled = True Then
             ButtonX4_Click(sender, e)
         ElseIf ButtonX5.Enabled = True Then

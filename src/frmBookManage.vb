@@ -66,7 +66,7 @@ Partial Public Class frmBookManage
 	''' <summary>
 	''' Any sort error is discarded and the list keeps its current order.
 	''' </summary>
-	Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView1, e.Column)
@@ -75,7 +75,7 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView2, e.Column)
@@ -84,7 +84,7 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView3, e.Column)
@@ -93,7 +93,7 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView4.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView4, e.Column)
@@ -102,7 +102,7 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView5_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView5.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView5, e.Column)
@@ -111,7 +111,7 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub ListView6_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+	Private Sub ListView6_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView6.ColumnClick
 		On Error GoTo L0
 		
 		ListViewSetOrder(ListView6, e.Column)
@@ -231,14 +231,14 @@ L0:
 		Err.Clear()
 	End Sub
 	
-	Private Sub frmBookManage_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub frmBookManage_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 		Call ReSizeForm()
 	End Sub
 	
 	''' <summary>
 	''' The date inputs are editable only while the date-range box is checked.
 	''' </summary>
-	Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 		On Error GoTo L0
 		
 		If CheckBox1.Checked = True Then

@@ -12,7 +12,7 @@ Partial Public Class frmConfig
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmConfig_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmConfig_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.F1 Then '保存
             ' The shortcut checks the button's Enabled state, so F1 cannot save while the Save
@@ -24,7 +24,7 @@ Partial Public Class frmConfig
         End If
     End Sub
 
-    Private Sub frmConfig_Load(sender As Object, e As EventArgs)
+    Private Sub frmConfig_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         SetFormIcon(Me)
 

@@ -200,7 +200,7 @@ DealError:
         Err.Clear()
     End Sub
 
-    Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Me.Button1.Enabled = True Then
                 Call Button1_Click(sender, e)

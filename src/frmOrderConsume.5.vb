@@ -556,7 +556,7 @@ err_:
         End If
     End Sub
 
-    Private Sub ButtonItem3_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem3_Click(sender As Object, e As EventArgs) Handles ButtonItem3.Click
         ButtonItem3.Expanded = True
     End Sub
 
@@ -564,21 +564,21 @@ err_:
     ''' ButtonItem3.Tag records the chosen filter as a string from "0" to "4" before the refresh
     ''' runs.
     ''' </summary>
-    Private Sub ButtonSub1_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonSub1_Click(sender As Object, e As EventArgs) Handles ButtonSub1.Click
         ButtonItem3.Tag = "0"
         If m_blnIsFristRefresh = False Then
             RefershConsumeMain()
         End If
     End Sub
 
-    Private Sub ButtonSub2_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonSub2_Click(sender As Object, e As EventArgs) Handles ButtonSub2.Click
         ButtonItem3.Tag = "1"
         If m_blnIsFristRefresh = False Then
             RefershConsumeMain()
         End If
     End Sub
 
-    Private Sub ButtonSub3_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonSub3_Click(sender As Object, e As EventArgs) Handles ButtonSub3.Click
         ButtonItem3.Tag = "2"
         If m_blnIsFristRefresh = False Then
             RefershConsumeMain()
@@ -631,7 +631,7 @@ err_:
     ''' Ticks every row on the current tab except the last one. The tab order does not follow the
     ''' list names: tab 0 is T1, 1 is T2, 2 is T5, 3 is T3 and 4 is T0.
     ''' </summary>
-    Private Sub ButtonSelA_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonSelA_Click(sender As Object, e As EventArgs) Handles ButtonSelA.Click
         On Error GoTo OuputPassword_Error
         Dim p_lstData As ListView
         Dim p_intIndex As Integer

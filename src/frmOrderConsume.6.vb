@@ -1,7 +1,7 @@
 Partial Public Class frmOrderConsume
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private Sub ButtonSelB_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonSelB_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSelB.Click
         ' All errors are discarded, so a failure ends the click silently.
         On Error GoTo PROC_ERR
 

@@ -199,7 +199,7 @@ myerr:
 myerr:
         Err.Clear()
     End Sub
-    Private Sub ListView6_ColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub ListView6_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles ListView6.ColumnClick
 
         On Error GoTo myerr
         ListViewSetOrder(ListView6, e.Column)

@@ -75,7 +75,7 @@ ErrorHandler:
 ErrorHandler:
         Err.Clear()
     End Sub
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo ErrorHandler
         ListViewSetOrder(Me.ListView2, e.Column)
         Exit Sub

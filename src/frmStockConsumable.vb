@@ -46,7 +46,7 @@ errH:
     End Sub
 
 
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo errH
 
         Call ListViewSetOrder(ListView2, e.Column)

@@ -507,7 +507,7 @@ RefreshBillItemListErr:
             End If
         End If
     End Sub
-    Private Sub TextBox6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
         On Error GoTo ErrH
         If Char.IsDigit(e.KeyChar) Or e.KeyChar = "." Or e.KeyChar = Chr(8) Then
             If e.KeyChar = "." And InStr(CType(sender, TextBox).Text, ".") > 0 Then

@@ -58,14 +58,14 @@ Err_Lab:
         End If
     End Sub
 
-    Private Sub ListView1_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo Err_Lab
         ListViewSetOrder(Me.ListView1, e.Column)
         Exit Sub
 Err_Lab:
         Err.Clear()
     End Sub
-    Private Sub ListView2_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo Err_Lab
         ListViewSetOrder(Me.ListView2, e.Column)
         Exit Sub

@@ -73,7 +73,7 @@ L0:
 
 
     End Sub
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo L0
         ListViewSetOrder(ListView1, e.Column)
         Exit Sub

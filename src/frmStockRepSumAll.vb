@@ -28,7 +28,7 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo ErrorHandler
         Call ListViewSetOrder(ListView1, e.Column)
         Exit Sub

@@ -51,7 +51,7 @@ ErrHandler: Err.Clear()
         Exit Sub
 ErrHandler: Err.Clear()
     End Sub
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo ErrHandler
         ListViewSetOrder(ListView2, e.Column)
         Exit Sub

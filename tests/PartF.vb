@@ -699,6 +699,42 @@ Public Class PartFTests
         If Not frm.IsDisposed Then frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub Config_from_the_menu_shows_the_saved_hourly_room_values_again_and_save_all_keeps_them()
+        ProgramSession.Start()
+        Dim intHours As Integer = main_ParamList.m_intTimeRoomHours
+        Dim fltAdd As Double = main_ParamList.m_fltTimeRoomHourAddValue
+        Dim strNew As String = If(intHours = 3, "5", "3") & "|15.5"
+        Dim lstShown As New List(Of String)
+        Try
+            WhenShown(Of frmConfig)(Sub(f)
+                                        f.TextBoxA1.Text = strNew.Split("|"c)(0)
+                                        f.TextBoxA2.Text = "15.5"
+                                        f.ButtonX1.PerformClick()
+                                    End Sub)
+            ProgramSession.OpenFromMenu(GetType(frmConfig), True)
+            WhenShown(Of frmConfig)(Sub(f)
+                                        lstShown.Add(f.TextBoxA1.Text & "|" & f.TextBoxA2.Text)
+                                        f.ButtonX5.PerformClick()
+                                    End Sub)
+            ProgramSession.OpenFromMenu(GetType(frmConfig), True)
+            WhenShown(Of frmConfig)(Sub(f)
+                                        lstShown.Add(f.TextBoxA1.Text & "|" & f.TextBoxA2.Text)
+                                        f.ButtonX2.PerformClick()
+                                    End Sub)
+            ProgramSession.OpenFromMenu(GetType(frmConfig), True)
+            ' shown on reopening, and again after 保存所有参数 wrote every item as shown
+            Assert.Equal({strNew, strNew}, lstShown)
+            Dim strWhere As String = " FROM TR_Config WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "' AND Item_Name="
+            Assert.Equal(strNew, CStr(Scalar("SELECT Item_Value" & strWhere & "'钟点房起租时间小时'")) & "|" & CStr(Scalar("SELECT Item_Value" & strWhere & "'钟点房超过1小时加收费用'")))
+        Finally
+            main_ParamList.SaveTRConfigItemToDB("钟点房起租时间小时", intHours.ToString)
+            main_ParamList.SaveTRConfigItemToDB("钟点房超过1小时加收费用", fltAdd.ToString)
+            main_ParamList.m_intTimeRoomHours = intHours
+            main_ParamList.m_fltTimeRoomHourAddValue = fltAdd
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- card, kiosk, app dialogs
 
     <Fact>
