@@ -1485,6 +1485,41 @@ Partial Public Class PartETests
     End Sub
 
     <Fact>
+    Public Sub MemberCard_OnTheLockInterfaceReaderIsReadAtCheckIn()
+        Dim strTag As String = Now.ToString("mmssfff")
+        NewMemberCard("L" & strTag, "锁" & strTag)
+        Assert.True(RunCommSql("UPDATE VIP_Item SET Card_Rom='C" & strTag & "' WHERE Sub_No='L" & strTag & "'", True, False, False))
+        ' the card on the reader (VipCardLib's stand-in reads VipCard.txt in the program's folder); card type 门锁卡
+        Dim strFile As String = IO.Path.Combine(main_ParamList.m_strAppPath, "VipCard.txt")
+        IO.File.WriteAllText(strFile, "C" & strTag, Text.Encoding.UTF8)
+        Dim intOld As Integer = main_ParamList.m_intVIPCardType
+        main_ParamList.m_intVIPCardType = 4
+        Dim strShown As String = ""
+        Try
+            G11CheckIn(
+                Sub(f)
+                    WhenShown(Of frmVIPReadCard)(
+                        Sub(r)
+                            ' a card the reader never finds leaves the window polling: closed after a while
+                            Dim tmr As New Timer With {.Interval = 5000}
+                            AddHandler tmr.Tick, Sub()
+                                                     tmr.Dispose()
+                                                     If Not r.IsDisposed Then r.Close()
+                                                 End Sub
+                            tmr.Start()
+                        End Sub)
+                    WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+                    CallMember(f, "Button6_Click", f.Button6, EventArgs.Empty)
+                    strShown = f.LabelV1.Text & "|" & f.LabelV2.Text
+                End Sub)
+        Finally
+            main_ParamList.m_intVIPCardType = intOld
+            IO.File.Delete(strFile)
+        End Try
+        Assert.Equal("L" & strTag & "|锁" & strTag, strShown)
+    End Sub
+
+    <Fact>
     Public Sub MemberCard_OfTwoOnOneIDNumberIsChosenAtCheckIn()
         Dim strTag As String = Now.ToString("mmssfff")
         G11Card("A" & strTag, "甲" & strTag, "5101" & strTag)
