@@ -22,11 +22,13 @@ Public Class frmMain
         End If
         objFrm.Dispose()
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
+        Call StartGBConv()
         Me.Text = Me.Text + " - " + main_ParamList.m_strSelChainName + " - " + main_ParamList.m_strUserName
         Call CreateMainMenu()
     End Sub
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Call ReleaseGBConv()
         Call ReleaseSystem()
     End Sub
 

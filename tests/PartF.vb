@@ -236,6 +236,51 @@ Public Class PartFTests
         Assert.Equal(5.5, CDbl(Scalar("SELECT Item_Price FROM TR_Item_List WHERE Item_Name='" & strItem & "' AND TypeListNo=" & intType)))
     End Sub
 
+    <Fact>
+    Public Sub Item_saved_through_frmItemList_is_found_by_its_initials_in_the_item_picker()
+        Dim strType As String = NewName("类")
+        Dim strTag As String = Now.ToString("mmssfff")
+        Dim frm As frmItemList = Open(Of frmItemList)()
+        ' the spell-code table beside the program (HotelRoomT6.exe's folder: the tests' start path is
+        ' the runner's), loaded as frmMain's Load does after the login
+        Dim strAppPath As String = main_ParamList.m_strAppPath
+        main_ParamList.m_strAppPath = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
+        Try
+            Assert.True(StartGBConv())
+        Finally
+            main_ParamList.m_strAppPath = strAppPath
+        End Try
+        WhenShown(Of frmItemTypeEdit)(Sub(dlg)
+                                          dlg.TextBox1.Text = strType
+                                          dlg.Button1.PerformClick()
+                                      End Sub)
+        frm.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        frm.ListView2.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strType).Selected = True
+        WhenShown(Of frmItemListEdit)(Sub(dlg)
+                                          dlg.TextBoxX1.Text = "P" & strTag
+                                          dlg.TextBoxX2.Text = "枕巾鳗鲡" & strTag
+                                          dlg.ComboBoxEx2.Text = "条"
+                                          dlg.TextBoxX6.Text = "15"
+                                          dlg.Button1.PerformClick()
+                                      End Sub)
+        frm.ButtonT1.PerformClick()
+        ProgramSession.Pump()
+        frm.Close()
+        Assert.Equal("ZJML" & strTag, CStr(Scalar("SELECT Item_Spell FROM TR_Item_List WHERE Item_No='P" & strTag & "'")))
+        ' the charge's item picker (frmConsumeList) finds it by the initials typed
+        Dim frmSel As New frmConsumeList
+        frmSel.m_blnIsMoreFlag = False
+        frmSel.Show()
+        ProgramSession.Pump()
+        frmSel.TextBoxX1.Text = "ZJML" & strTag
+        frmSel.ButtonX1.PerformClick()
+        ProgramSession.Pump()
+        Dim strFound As String = String.Join(",", frmSel.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        frmSel.Close()
+        Assert.Equal("枕巾鳗鲡" & strTag, strFound)
+    End Sub
+
     ' ---------------------------------------------------------------- users, groups, rights, login
 
     ''' <summary>
