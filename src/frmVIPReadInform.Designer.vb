@@ -37,6 +37,7 @@ Partial Class frmVIPReadInform
         Me.CheckBox1 = New DevComponents.DotNetBar.Controls.CheckBoxX
         Me.Button1 = New DevComponents.DotNetBar.ButtonX
         Me.Button2 = New DevComponents.DotNetBar.ButtonX
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX
         Me.SuspendLayout()
         '
         'Label1
@@ -165,11 +166,21 @@ Partial Class frmVIPReadInform
         Me.Button2.Size = New System.Drawing.Size(100, 28)
         Me.Button2.Text = "取 消 ESC"
         '
+        'Button3
+        '
+        Me.Button3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button3.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.Button3.Location = New System.Drawing.Point(370, 100)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(100, 28)
+        Me.Button3.Text = "积分兑换"
+        '
         'frmVIPReadInform
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(500, 270)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.CheckBox1)
@@ -217,4 +228,5 @@ Partial Class frmVIPReadInform
     Friend WithEvents CheckBox1 As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
 End Class

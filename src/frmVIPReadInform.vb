@@ -1,5 +1,5 @@
 Public Class frmVIPReadInform
-    '读取会员卡信息：选定会员(可验证密码)，或用会员卡余额支付账单
+    '读取会员卡信息：选定会员(可验证密码，入住时可积分兑换)，或用会员卡余额支付账单
     Public m_blnUpdateFlag As Boolean
     Public m_blnOnlyPayFor As Boolean          '会员卡支付模式
     Public m_blnOnlyReckPswd As Boolean        '需要验证会员密码
@@ -16,7 +16,7 @@ Public Class frmVIPReadInform
     Public m_fltLeaveVal As Double
     Public m_blnNoUseVIPInform As Boolean
     Public m_mds As DataSet
-    '积分兑换(本界面不提供兑换，返回未兑换)
+    '积分兑换(入住房号时由 frmVIPIntegralDH 兑换，返回兑换结果)
     Public m_blnDHIntegralFlag As Boolean
     Public m_intDHCheckDays As Integer
     Public m_strDHItemName As String = ""
@@ -34,6 +34,7 @@ Public Class frmVIPReadInform
         Label6.Visible = m_blnOnlyPayFor
         TextBox1.Visible = m_blnOnlyPayFor
         CheckBox1.Visible = Not m_blnOnlyPayFor
+        Button3.Visible = Not m_blnOnlyPayFor AndAlso Len(Trim(m_strRoomNo)) > 0
         TextBox1.Text = IIf(m_fltDefScoreVal = 0, "", Trim(Math.Round(m_fltDefScoreVal, 2).ToString))
         If Trim(m_strVIPSubNo).Length = 0 Then
             '未指定会员则读卡
@@ -159,6 +160,35 @@ err_:
         WriteUsedInform("会员卡支付:单号:" & Trim(m_strOrderNo) & ",会员:" & Trim(m_strVIPSubNo) & ",金额:" & strValue)
         PayForByVIPCard = True
     End Function
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        '积分兑换：兑换成功后即确定本会员
+        On Error GoTo err_
+        If m_intSubState <> 0 Then
+            MsgBox("该会员卡已停用，不能使用！", MsgBoxStyle.Exclamation, "会员——提示")
+            Exit Sub
+        End If
+        Dim frmD As New frmVIPIntegralDH
+        frmD.m_strVIPNo = m_strVIPNo
+        frmD.m_strVIPName = m_strVIPSubName
+        frmD.m_strVIPSubNo = Trim(LabelT1.Text)
+        frmD.m_strVIPSubName = m_strVIPSubName
+        frmD.m_strVIPType = m_strVIPType
+        frmD.m_fltOldIntegral = Val(LabelT5.Text)
+        frmD.m_strIntegralRoomNo = Trim(m_strRoomNo)
+        frmD.ShowDialog(Me)
+        If frmD.m_blnUpdateFlag Then
+            m_blnDHIntegralFlag = True
+            m_intDHCheckDays = frmD.m_intSelCheckDays
+            m_strDHItemName = frmD.m_strDHItemName
+            m_fltDHIntegralVal = frmD.m_fltDHIntegralVal
+            Button1_Click(sender, e)
+        End If
+        frmD.Dispose()
+        Exit Sub
+err_:
+        Err.Clear()
+    End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()

@@ -1506,6 +1506,39 @@ Partial Public Class PartETests
             End Sub)
         Assert.Equal("2|B" & strTag, strShown)
     End Sub
+
+    <Fact>
+    Public Sub MemberPoints_RedeemedForNightsInTheCardDialogAtCheckInMakeTheStayFree()
+        Dim strTag As String = Now.ToString("mmssfff")
+        G11Card("D" & strTag, "兑" & strTag, "6101" & strTag)
+        Assert.True(RunCommSql("EXECUTE VIP_IntegralAdjust '" & Chain() & "','D" & strTag & "','D" & strTag & "','admin',300,0,'入住积分','','',1", True, False, False))
+        Dim strShown As String = ""
+        ' the ID number typed at check-in (Enter) opens the member dialog; its 积分兑换 opens
+        ' frmVIPIntegralDH for the room's type, whose redemption the check-in takes back
+        G11CheckIn(
+            Sub(f)
+                Assert.True(RunCommSql("INSERT INTO VIP_Ingegral_Item(InteItemName,InteItemValue,RoomType,CheckDays,Chain_No) VALUES('两晚" & strTag & "',200,'" & Trim(f.LabelR3.Text) & "',2,'" & Chain() & "')", True, False, False))
+                WhenShown(Of frmVIPReadInform)(
+                    Sub(v)
+                        WhenShown(Of frmVPTVIPIntegDH)(Sub(p) p.Close())
+                        WhenShown(Of frmVIPIntegralDH)(
+                            Sub(d)
+                                d.ComboT1.SelectedItem = d.ComboT1.Items.Cast(Of DevComponents.AdvTree.Node)().First(Function(n) n.Text = "两晚" & strTag)
+                                d.TextBox6.Text = "积分换房"
+                                d.Button1.PerformClick()
+                                If d.Visible Then d.Button2.PerformClick()
+                            End Sub)
+                        v.Button3.PerformClick()
+                        If v.Visible Then v.Close()
+                    End Sub)
+                f.TextBoxM2.Text = "6101" & strTag
+                CallMember(f, "TextBoxM2_KeyDown", f.TextBoxM2, New KeyEventArgs(Keys.Enter))
+                strShown = f.LabelV1.Text & "|" & f.TextBox1.Text & "|" & f.TextBox2.Text & "|" & f.TextBoxM11.Text
+            End Sub)
+        Assert.Equal("D" & strTag & "|2|0|积分换房：D" & strTag & "|兑" & strTag & ",两晚" & strTag & ",消耗积分200", strShown)
+        Assert.Equal(100.0, CDbl(Rows("SELECT VIP_IntegVal FROM VIP_Main WHERE VIP_No='D" & strTag & "'")(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub VoucherPay_TheMembersVoucherIsPickedAndAnExpiredOneRefused()
         Dim strTag As String = Now.ToString("mmssfff")

@@ -1890,7 +1890,9 @@ CREATE TABLE VIP_Item (
     Card_Rom varchar(50),
     Sub_Sex varchar(50),
     LastTime datetime,
-    Sub_Pswd varchar(50)
+    Sub_Pswd varchar(50),
+    Sub_National nvarchar(100),
+    Sub_Nation nvarchar(100)
 );
 
 CREATE TABLE VIP_Main (
