@@ -1,5 +1,5 @@
 Public Class frmLendOutNoReturnList
-    '退房前未归还的借出物品：可逐项登记归还
+    '退房前未归还的借出物品：可逐项登记归还，双击打开物品(归还或损坏赔偿)
     Public m_blnUpdateFlag As Boolean
     Public m_strOrderNo As String
     Public m_pds As DataSet
@@ -47,6 +47,27 @@ err_:
             ListView1.Items.Remove(lv)
             If ListView1.Items.Count = 0 Then Me.Close()
         End If
+        Exit Sub
+err_:
+        Err.Clear()
+    End Sub
+
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
+        '退房时打开物品(可归还或损坏赔偿)
+        On Error GoTo err_
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
+        Dim lv As ListViewItem = ListView1.SelectedItems(0)
+        Dim frm As New frmLendOutEdit
+        frm.m_blnIsNewFlag = False
+        frm.m_strListNo = Trim(lv.Tag)
+        frm.m_blnIsCancelRoom = True
+        frm.ShowDialog()
+        If frm.m_blnUpdateFlag Then
+            m_blnUpdateFlag = True
+            ListView1.Items.Remove(lv)
+            If ListView1.Items.Count = 0 Then Me.Close()
+        End If
+        frm.Dispose()
         Exit Sub
 err_:
         Err.Clear()

@@ -325,6 +325,39 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Damage_to_a_rental_found_at_checkout_is_charged_to_the_room()
+        Dim strNo As String = NewInHouseOrder(200)
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Dim strItem As String = NewNo("熨斗")
+        Assert.True(RunCommSql("INSERT INTO TR_LendOut_Item(Chain_No,ItemName,ItemCount,LendCount,ItemPrice,ItemValue,FreeFlag) VALUES('" & main_ParamList.m_strCurrentChainNo & "','" & strItem & "',3,1,120,10,0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_LendOut_List(Chain_No,Order_No,Room_No,Custom_Name,BListNo,LendOutTime,LendOutMan,LendOutCount,LendOutState,ItemName,ItemPrice,ItemValue,FreeFlag,ReturnTime,CBListNo) VALUES('" &
+            main_ParamList.m_strCurrentChainNo & "','" & strNo & "','8101','客人'," & strBList & ",'" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "','admin',1,0,'" & strItem & "',120,10,0,'2001-01-01',0)", False))
+        Dim lstSeen As New List(Of String)
+        ' 退房 of the room stops at the rental not returned (frmLendOutNoReturnList); the item opened
+        ' from that list offers 损坏赔偿, whose charge goes on the room
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.ButtonR1.PerformClick()
+                                      End Sub, Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmLendOutNoReturnList)(Sub(f)
+                                                 SelectRow(f.ListView1, Function(x) x.SubItems(1).Text = strItem)
+                                                 Handler(f, "ListView1_DoubleClick")
+                                             End Sub),
+            OnTop(Of frmLendOutEdit)(Sub(f)
+                                         lstSeen.Add(f.LabelT6.Text & " " & f.Button4.Visible)
+                                         f.Button4.PerformClick()
+                                     End Sub, Function(f) f.TextBox1.Text = strItem),
+            OnTop(Of frmLendOutReturnPay)(Sub(f)
+                                              lstSeen.Add(f.TextBox1.Text)
+                                              f.Button1.PerformClick()
+                                          End Sub)})
+        Assert.Equal({"未归还 True", "120"}, lstSeen.ToArray())
+        Assert.Equal(2, CInt(Scalar("SELECT LendOutState FROM TR_LendOut_List WHERE Order_No='" & strNo & "'")))
+        Assert.Equal(120.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='" & strItem & "' AND BListNo=" & strBList)))
+    End Sub
+
+    <Fact>
     Public Sub Preauthorisation_is_recorded_and_stays_open_when_the_payment_service_does_not_confirm()
         Dim strNo As String = NewOrder(0)
         Dim frm As New frmRoomCreditEdit
