@@ -126,8 +126,9 @@ err_:
     End Sub
 
     ''' <summary>
-    ''' Posts the card payment on the order and takes it off the card balance. The balance is only
-    ''' reduced while it still covers the amount, so two desks cannot overdraw the card.
+    ''' Posts the card payment on the order, takes it off the card balance and logs the card's use
+    ''' (VIP_Consume_List). The balance is only reduced while it still covers the amount, so two
+    ''' desks cannot overdraw the card.
     ''' </summary>
     Private Function PayForByVIPCard(ByVal p_fltValue As Double) As Boolean
         PayForByVIPCard = False
@@ -156,6 +157,13 @@ err_:
             RunCommSql("UPDATE VIP_Main SET VIP_LiftSum=VIP_LiftSum+" & strValue & ",VIP_UsedSum=VIP_UsedSum-" & strValue & " WHERE VIP_No='" & Replace(m_strVIPNo, "'", "''") & "'", True, False, False)
             Exit Function
         End If
+        '会员卡使用记录(收款记录表的会员卡一栏读取)
+        sqlstr = "INSERT INTO VIP_Consume_List(Chain_No,VIP_No,Sub_No,Trade_Date,User_Name,Take_Place,Score_Item,Score_Val,Score_Cash,Score_Other,Integ_Val,LiftSum_Val,"
+        sqlstr = sqlstr & "Remarks,OrderNo,PayMent_Type,PayFor_Val,PayFree_Val,PayOtherListNo,PayUpListNo,SalerMan,CommissVal,UserCommVal) "
+        sqlstr = sqlstr & "VALUES('" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & Replace(m_strVIPNo, "'", "''") & "','" & Replace(Trim(m_strVIPSubNo), "'", "''")
+        sqlstr = sqlstr & "','" & GetServerDate().ToString("yyyy-MM-dd HH:mm:ss") & "','" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "','客房','会员卡'," & strValue
+        sqlstr = sqlstr & ",0,0,0," & Trim(fltLeave.ToString(System.Globalization.CultureInfo.InvariantCulture)) & ",'" & Replace("房号:" & Trim(m_strRoomNo), "'", "''") & "','" & Replace(Trim(m_strOrderNo), "'", "''") & "','',0,0,0,0,'',0,0)"
+        RunCommSql(sqlstr, True, False, False)
         m_fltLeaveVal = fltLeave
         WriteUsedInform("会员卡支付:单号:" & Trim(m_strOrderNo) & ",会员:" & Trim(m_strVIPSubNo) & ",金额:" & strValue)
         PayForByVIPCard = True

@@ -808,6 +808,32 @@ Partial Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Payments_report_shows_a_member_card_payment_at_checkout_in_its_card_line()
+        Dim strNo As String = NewOrder(50)
+        Dim strVIP As String = NewNo("V")
+        Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strVIP & "','金卡',200,0,0,'" & main_ParamList.m_strCurrentChainNo & "')", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_Pswd,Sub_State) VALUES('" & strVIP & "','S" & strVIP & "','会员乙','123','0')", False))
+        Dim frm As frmReportPayMentList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayMentList)), frmReportPayMentList)
+        frm.DateTime3.Value = Today
+        frm.DateTime1.Value = Today.AddDays(1)
+        Handler(frm, "Button1_Click")
+        Dim fltBefore As Double = Cell(frm.ListView1, "4.会员卡", 2)
+        ' the checkout settles the balance of 50 with the guest's member card (frmVIPReadInform)
+        Dim frmOut As New frmOrderReckon With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = "1", .m_strDefCustomNo = "", .m_strDefVipSubNo = "S" & strVIP}
+        ShowDialogOf(frmOut)
+        frmOut.ComboBox1.Text = "会员卡"
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmVIPReadInform)(Sub(f)
+                                           f.TextBox2.Text = "123"
+                                           f.Button1.PerformClick()
+                                       End Sub)}, Sub() frmOut.Button1.PerformClick(), 30)
+        Assert.Equal(150.0, CDbl(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='" & strVIP & "'")))
+        Handler(frm, "Button1_Click")
+        Assert.Equal(fltBefore + 50, Cell(frm.ListView1, "4.会员卡", 2))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Checkout_reports_list_the_settled_account_with_its_charges_and_payments()
         Dim strNo As String = SettledOrder()
         For Each t As Type In {GetType(frmReportReckonList), GetType(frmReportReckonTJ), GetType(frmReportScoreTJList)}
