@@ -337,6 +337,39 @@ Public Class PartBTests
     End Sub
 
     <Fact>
+    Public Sub Damage_to_a_rental_found_at_checkout_is_charged_to_the_room()
+        Dim strNo As String = NewInHouseOrder(200)
+        Dim strBList As String = Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & strNo & "'").ToString
+        Dim strItem As String = NewNo("熨斗")
+        Assert.True(RunCommSql("INSERT INTO TR_LendOut_Item(Chain_No,ItemName,ItemCount,LendCount,ItemPrice,ItemValue,FreeFlag) VALUES('" & main_ParamList.m_strCurrentChainNo & "','" & strItem & "',3,1,120,10,0)", False))
+        Assert.True(RunCommSql("INSERT INTO TR_LendOut_List(Chain_No,Order_No,Room_No,Custom_Name,BListNo,LendOutTime,LendOutMan,LendOutCount,LendOutState,ItemName,ItemPrice,ItemValue,FreeFlag,ReturnTime,CBListNo) VALUES('" &
+            main_ParamList.m_strCurrentChainNo & "','" & strNo & "','8101','客人'," & strBList & ",'" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "','admin',1,0,'" & strItem & "',120,10,0,'2001-01-01',0)", False))
+        Dim lstSeen As New List(Of String)
+        ' 退房 of the room stops at the rental not returned (frmLendOutNoReturnList); the item opened
+        ' from that list offers 损坏赔偿, whose charge goes on the room
+        OnAccount(strNo, New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmOrderConsume)(Sub(f)
+                                          SelectRow(f.ListView1, Function(x) x.Text = "8101")
+                                          f.ButtonR1.PerformClick()
+                                      End Sub, Function(f) f.ListView1.Items.Count > 0),
+            OnTop(Of frmLendOutNoReturnList)(Sub(f)
+                                                 SelectRow(f.ListView1, Function(x) x.SubItems(1).Text = strItem)
+                                                 Handler(f, "ListView1_DoubleClick")
+                                             End Sub),
+            OnTop(Of frmLendOutEdit)(Sub(f)
+                                         lstSeen.Add(f.LabelT6.Text & " " & f.Button4.Visible)
+                                         f.Button4.PerformClick()
+                                     End Sub, Function(f) f.TextBox1.Text = strItem),
+            OnTop(Of frmLendOutReturnPay)(Sub(f)
+                                              lstSeen.Add(f.TextBox1.Text)
+                                              f.Button1.PerformClick()
+                                          End Sub)})
+        Assert.Equal({"未归还 True", "120"}, lstSeen.ToArray())
+        Assert.Equal(2, CInt(Scalar("SELECT LendOutState FROM TR_LendOut_List WHERE Order_No='" & strNo & "'")))
+        Assert.Equal(120.0, CDbl(Scalar("SELECT SUM(Item_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND Item_Name='" & strItem & "' AND BListNo=" & strBList)))
+    End Sub
+
+    <Fact>
     Public Sub Preauthorisation_is_recorded_and_stays_open_when_the_payment_service_does_not_confirm()
         Dim strNo As String = NewOrder(0)
         Dim frm As New frmRoomCreditEdit
@@ -904,6 +937,32 @@ Partial Public Class PartBTests
         SettledOrder()
         Handler(frm, "Button1_Click")
         Assert.Equal(fltBefore + 300, objCash())
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Payments_report_shows_a_member_card_payment_at_checkout_in_its_card_line()
+        Dim strNo As String = NewOrder(50)
+        Dim strVIP As String = NewNo("V")
+        Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strVIP & "','金卡',200,0,0,'" & main_ParamList.m_strCurrentChainNo & "')", False))
+        Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_Pswd,Sub_State) VALUES('" & strVIP & "','S" & strVIP & "','会员乙','123','0')", False))
+        Dim frm As frmReportPayMentList = CType(ProgramSession.OpenFromMenu(GetType(frmReportPayMentList)), frmReportPayMentList)
+        frm.DateTime3.Value = Today
+        frm.DateTime1.Value = Today.AddDays(1)
+        Handler(frm, "Button1_Click")
+        Dim fltBefore As Double = Cell(frm.ListView1, "4.会员卡", 2)
+        ' the checkout settles the balance of 50 with the guest's member card (frmVIPReadInform)
+        Dim frmOut As New frmOrderReckon With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = "1", .m_strDefCustomNo = "", .m_strDefVipSubNo = "S" & strVIP}
+        ShowDialogOf(frmOut)
+        frmOut.ComboBox1.Text = "会员卡"
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmVIPReadInform)(Sub(f)
+                                           f.TextBox2.Text = "123"
+                                           f.Button1.PerformClick()
+                                       End Sub)}, Sub() frmOut.Button1.PerformClick(), 30)
+        Assert.Equal(150.0, CDbl(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='" & strVIP & "'")))
+        Handler(frm, "Button1_Click")
+        Assert.Equal(fltBefore + 50, Cell(frm.ListView1, "4.会员卡", 2))
         frm.Close()
     End Sub
 
