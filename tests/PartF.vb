@@ -366,6 +366,60 @@ Public Class PartFTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Login_settings_button_saves_the_branch_and_data_host_port_for_the_next_start_and_cancel_keeps_the_file()
+        ' frmLogin's settings button loads AppConfigLib.dll by file name from the current folder: the
+        ' program's own, as when it starts from there. The settings go to the process's config file
+        ' (in the tests HotelRoomT6.Tests.dll.config), whose bytes are put back afterwards.
+        ProgramSession.Start()
+        Dim strFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim bytOld() As Byte = IO.File.ReadAllBytes(strFile)
+        Dim strCurDir As String = Environment.CurrentDirectory
+        Dim strChainNo As String = NewName("S")
+        Dim strSaved As String = ""
+        Dim frm As New frmLogin
+        Try
+            Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(frmLogin).Assembly.Location)
+            frm.Show()
+            ProgramSession.Pump(Function() frm.ComboBox2.Enabled)
+            For Each blnSave As Boolean In {True, False}
+                Dim blnShown As Boolean = False
+                Dim tmr As New Timer With {.Interval = 50}
+                AddHandler tmr.Tick, Sub()
+                                         Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmConnectSet" AndAlso f.Visible)
+                                         If dlg Is Nothing Then Exit Sub
+                                         tmr.Stop()
+                                         blnShown = True
+                                         dlg.Controls("TextBoxChainNo").Text = If(blnSave, strChainNo, "X" & strChainNo)
+                                         dlg.Controls("TextBoxPort").Text = If(blnSave, "8799", "8798")
+                                         CType(dlg.Controls(If(blnSave, "ButtonSave", "ButtonCancel")), Button).PerformClick()
+                                     End Sub
+                tmr.Start()
+                frm.ButtonX3.PerformClick()
+                tmr.Dispose()
+                Assert.True(blnShown)
+                If blnSave Then strSaved = IO.File.ReadAllText(strFile)
+            Next
+            Assert.Equal(strSaved, IO.File.ReadAllText(strFile))
+            ' the next start, in a new application domain on that config file: the branch that
+            ' LoadParamInfor reads and the data host that the web-service client is made for
+            Dim objDomain As AppDomain = AppDomain.CreateDomain("next start", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = strFile})
+            objDomain.DoCallBack(AddressOf ReadSettingsAtStart)
+            Assert.Equal(strChainNo & "|8799", CStr(objDomain.GetData("settings")))
+            AppDomain.Unload(objDomain)
+        Finally
+            frm.Dispose()
+            Environment.CurrentDirectory = strCurDir
+            IO.File.WriteAllBytes(strFile, bytOld)
+        End Try
+    End Sub
+
+    Private Shared Sub ReadSettingsAtStart()
+        Dim objParam As New clsParamList
+        objParam.LoadParamInfor()
+        AppDomain.CurrentDomain.SetData("settings", objParam.m_strLocalChainNo & "|" & New ZennoLio.ZennoLioSoapClient().Endpoint.Address.Uri.Port)
+    End Sub
+
     ' ---------------------------------------------------------------- night audit
 
     Private Shared Function CallMember(ByVal objTarget As Object, ByVal strName As String, ByVal ParamArray objArgs() As Object) As Object
