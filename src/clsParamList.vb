@@ -146,7 +146,7 @@ Public Class clsParamList
         On Error Resume Next
         Dim l_intI As Integer
 
-        m_strAppPath = Application.StartupPath
+        m_strAppPath = Application.StartupPath & System.IO.Path.DirectorySeparatorChar
         m_strComputerName = Environment.MachineName
         m_strComputerIp = "127.0.0.1"
         For Each l_ipAddr As System.Net.IPAddress In System.Net.Dns.GetHostAddresses(System.Net.Dns.GetHostName())

@@ -1,6 +1,7 @@
 ' The program's main window, missing from the first commit and written from what its callers need:
-' an MDI container that runs the startup licence check, shows the login, and opens each job's
-' root form from its menu (a window as an MDI child, a dialog with ShowDialog).
+' an MDI container that runs the startup licence check, shows the login, starts the updater when a newer
+' version is published, and opens each job's root form from its menu (a window as an MDI child, a
+' dialog with ShowDialog).
 Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -21,10 +22,22 @@ Public Class frmMain
             Exit Sub
         End If
         objFrm.Dispose()
+        If RunAutoUpdate() Then Exit Sub
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         Me.Text = Me.Text + " - " + main_ParamList.m_strSelChainName + " - " + main_ParamList.m_strUserName
         Call CreateMainMenu()
     End Sub
+
+    '自动升级:发布了新版本时先更新AutoUpdate.exe,再由它升级本系统并退出
+    Private Function RunAutoUpdate() As Boolean
+        main_ParamList.GetSystemVerNoAndUpdateURL()
+        AutoUpdateToolExeFile()
+        If ScanAutoUpdateFile() Then
+            Me.Close()
+            Return True
+        End If
+        Return False
+    End Function
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call ReleaseSystem()

@@ -1037,6 +1037,68 @@ Partial Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub Start_runs_the_updater_and_ends_once_SysVerNo_publishes_a_newer_version()
+        ' The update check that frmMain's Load runs after the login, on a main window of its own shown
+        ' without its Load (the licence check); the test only records its closing and keeps it open.
+        ' The update address is a folder on this machine (a file: URL) holding the updater that the
+        ' build made; AutoUpdateToolExeFile fetches it into the program's folder (m_strAppPath, in the
+        ' tests the runner's) when its number is newer, and the check starts it from there.
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim lngToolID As Long = main_ParamList.m_lngAutoUpdateAppID
+        Dim strFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim bytOld() As Byte = IO.File.ReadAllBytes(strFile)
+        Dim strArgs As String = IO.Path.Combine(main_ParamList.m_strAppPath, "AutoUpdateArgs.txt")
+        Dim strWeb As String = IO.Path.Combine(IO.Path.GetTempPath(), NewName("upd"))
+        IO.Directory.CreateDirectory(strWeb)
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AutoUpdate.exe"), IO.Path.Combine(strWeb, "AutoUpdate.exe"))
+        Dim strUrl As String = New Uri(strWeb).AbsoluteUri
+        Dim frmNew As New frmMain
+        Dim objLoad = GetType(frmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        GetType(Form).GetEvent("Load").RemoveEventHandler(frmNew, [Delegate].CreateDelegate(GetType(EventHandler), frmNew, objLoad))
+        Dim blnClosing As Boolean = False
+        Dim objClosing As FormClosingEventHandler = Sub(sender As Object, e As FormClosingEventArgs)
+                                                        blnClosing = True
+                                                        e.Cancel = True
+                                                    End Sub
+        AddHandler frmNew.FormClosing, objClosing
+        Try
+            frmNew.Show()
+            ' first this install's own version and updater number, then one newer of each
+            For Each lngNewer As Long In {0, 1}
+                WhenShown(Of frmSysVerNo)(Sub(dlg)
+                                              dlg.TextBox1.Text = (main_ParamList.m_lngVIPAppVerListNo + lngNewer).ToString
+                                              dlg.TextBox0.Text = (lngToolID + lngNewer).ToString
+                                              dlg.TextBox2.Text = strUrl
+                                              dlg.CheckBox1.Checked = True
+                                              CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                          End Sub)
+                CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+                IO.File.Delete(strArgs)
+                CallMember(frmNew, "RunAutoUpdate")
+                ProgramSession.Pump(Function() IO.File.Exists(strArgs) AndAlso New IO.FileInfo(strArgs).Length > 0, If(blnClosing, 15000, 1000))
+                ProgramSession.Pump()
+                If lngNewer = 0 Then
+                    Assert.False(blnClosing)
+                    Assert.False(IO.File.Exists(strArgs))
+                End If
+            Next
+            Assert.True(blnClosing)
+            Assert.Equal({"tyvipaud", strUrl, "HotelRoomT6", "酒店管理系统"}, IO.File.ReadAllLines(strArgs))
+            ' the fetched updater's number is kept
+            Assert.Equal(lngToolID + 1, main_ParamList.m_lngAutoUpdateAppID)
+        Finally
+            RemoveHandler frmNew.FormClosing, objClosing
+            frmNew.Dispose()
+            main_ParamList.m_lngAutoUpdateAppID = lngToolID
+            IO.File.WriteAllBytes(strFile, bytOld)
+            IO.File.Delete(strArgs)
+            IO.File.Delete(IO.Path.Combine(main_ParamList.m_strAppPath, "AutoUpdate.exe"))
+            IO.Directory.Delete(strWeb, True)
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChainClearPswd_refuses_a_wrong_code_and_stays_open()
         Dim frm As frmConfig = Open(Of frmConfig)()
         Dim blnFlag As Boolean = True, blnOpen As Boolean = False
