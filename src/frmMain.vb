@@ -1,9 +1,10 @@
 ' The program's main window, missing from the first commit and written from what its callers need:
-' an MDI container that runs the startup licence check, shows the login, and opens each job's
-' root form from its menu (a window as an MDI child, a dialog with ShowDialog).
+' an MDI container that runs the startup licence check, shows the login, starts the updater when a newer
+' version is published, and opens each job's root form from its menu (a window as an MDI child, a
+' dialog with ShowDialog).
 Public Class frmMain
-    ' A start that ends (refused, or the login cancelled) closes the window once it is shown: a
-    ' close during Load disposes it while Mono's application framework still goes on to show it.
+    ' A start that ends (refused, the login cancelled, the updater started) closes the window once it
+    ' is shown: a close during Load disposes it while Mono's application framework goes on to show it.
     Private m_blnEndOnShown As Boolean
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -24,11 +25,23 @@ Public Class frmMain
             Exit Sub
         End If
         objFrm.Dispose()
+        If RunAutoUpdate() Then Exit Sub
         main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
         Call StartGBConv()
         Me.Text = Me.Text + " - " + main_ParamList.m_strSelChainName + " - " + main_ParamList.m_strUserName
         Call CreateMainMenu()
     End Sub
+
+    '自动升级:发布了新版本时先更新AutoUpdate.exe,再由它升级本系统并退出
+    Private Function RunAutoUpdate() As Boolean
+        main_ParamList.GetSystemVerNoAndUpdateURL()
+        AutoUpdateToolExeFile()
+        If ScanAutoUpdateFile() Then
+            m_blnEndOnShown = True
+            Return True
+        End If
+        Return False
+    End Function
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If m_blnEndOnShown Then Me.Close()

@@ -430,6 +430,60 @@ Public Class PartFTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Login_settings_button_saves_the_branch_and_data_host_port_for_the_next_start_and_cancel_keeps_the_file()
+        ' frmLogin's settings button loads AppConfigLib.dll by file name from the current folder: the
+        ' program's own, as when it starts from there. The settings go to the process's config file
+        ' (in the tests HotelRoomT6.Tests.dll.config), whose bytes are put back afterwards.
+        ProgramSession.Start()
+        Dim strFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim bytOld() As Byte = IO.File.ReadAllBytes(strFile)
+        Dim strCurDir As String = Environment.CurrentDirectory
+        Dim strChainNo As String = NewName("S")
+        Dim strSaved As String = ""
+        Dim frm As New frmLogin
+        Try
+            Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(frmLogin).Assembly.Location)
+            frm.Show()
+            ProgramSession.Pump(Function() frm.ComboBox2.Enabled)
+            For Each blnSave As Boolean In {True, False}
+                Dim blnShown As Boolean = False
+                Dim tmr As New Timer With {.Interval = 50}
+                AddHandler tmr.Tick, Sub()
+                                         Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmConnectSet" AndAlso f.Visible)
+                                         If dlg Is Nothing Then Exit Sub
+                                         tmr.Stop()
+                                         blnShown = True
+                                         dlg.Controls("TextBoxChainNo").Text = If(blnSave, strChainNo, "X" & strChainNo)
+                                         dlg.Controls("TextBoxPort").Text = If(blnSave, "8799", "8798")
+                                         CType(dlg.Controls(If(blnSave, "ButtonSave", "ButtonCancel")), Button).PerformClick()
+                                     End Sub
+                tmr.Start()
+                frm.ButtonX3.PerformClick()
+                tmr.Dispose()
+                Assert.True(blnShown)
+                If blnSave Then strSaved = IO.File.ReadAllText(strFile)
+            Next
+            Assert.Equal(strSaved, IO.File.ReadAllText(strFile))
+            ' the next start, in a new application domain on that config file: the branch that
+            ' LoadParamInfor reads and the data host that the web-service client is made for
+            Dim objDomain As AppDomain = AppDomain.CreateDomain("next start", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = strFile})
+            objDomain.DoCallBack(AddressOf ReadSettingsAtStart)
+            Assert.Equal(strChainNo & "|8799", CStr(objDomain.GetData("settings")))
+            AppDomain.Unload(objDomain)
+        Finally
+            frm.Dispose()
+            Environment.CurrentDirectory = strCurDir
+            IO.File.WriteAllBytes(strFile, bytOld)
+        End Try
+    End Sub
+
+    Private Shared Sub ReadSettingsAtStart()
+        Dim objParam As New clsParamList
+        objParam.LoadParamInfor()
+        AppDomain.CurrentDomain.SetData("settings", objParam.m_strLocalChainNo & "|" & New ZennoLio.ZennoLioSoapClient().Endpoint.Address.Uri.Port)
+    End Sub
+
     ' ---------------------------------------------------------------- night audit
 
     Private Shared Function CallMember(ByVal objTarget As Object, ByVal strName As String, ByVal ParamArray objArgs() As Object) As Object
@@ -1202,6 +1256,69 @@ Partial Public Class PartFTests
         frm.Close()
         Assert.Equal("321|7|" & strUrl, strShown)
         Assert.Equal(321L, CLng(Scalar("SELECT HotelRoomVerNo FROM VIP_Config WHERE ListNo=1")))
+    End Sub
+
+    <Fact>
+    Public Sub Start_runs_the_updater_and_ends_once_SysVerNo_publishes_a_newer_version()
+        ' The update check that frmMain's Load runs after the login, on a main window of its own shown
+        ' without its Load (the licence check); the test only records its closing and keeps it open.
+        ' The update address is a folder on this machine (a file: URL) holding the updater that the
+        ' build made; AutoUpdateToolExeFile fetches it into the program's folder (m_strAppPath, in the
+        ' tests the runner's) when its number is newer, and the check starts it from there.
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim lngToolID As Long = main_ParamList.m_lngAutoUpdateAppID
+        Dim strFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim bytOld() As Byte = IO.File.ReadAllBytes(strFile)
+        Dim strArgs As String = IO.Path.Combine(main_ParamList.m_strAppPath, "AutoUpdateArgs.txt")
+        Dim strWeb As String = IO.Path.Combine(IO.Path.GetTempPath(), NewName("upd"))
+        IO.Directory.CreateDirectory(strWeb)
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AutoUpdate.exe"), IO.Path.Combine(strWeb, "AutoUpdate.exe"))
+        Dim strUrl As String = New Uri(strWeb).AbsoluteUri
+        Dim frmNew As New frmMain
+        Dim objLoad = GetType(frmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        GetType(Form).GetEvent("Load").RemoveEventHandler(frmNew, [Delegate].CreateDelegate(GetType(EventHandler), frmNew, objLoad))
+        Dim blnClosing As Boolean = False
+        Dim objClosing As FormClosingEventHandler = Sub(sender As Object, e As FormClosingEventArgs)
+                                                        blnClosing = True
+                                                        e.Cancel = True
+                                                    End Sub
+        AddHandler frmNew.FormClosing, objClosing
+        Try
+            frmNew.Show()
+            ' first this install's own version and updater number, then one newer of each
+            For Each lngNewer As Long In {0, 1}
+                WhenShown(Of frmSysVerNo)(Sub(dlg)
+                                              dlg.TextBox1.Text = (main_ParamList.m_lngVIPAppVerListNo + lngNewer).ToString
+                                              dlg.TextBox0.Text = (lngToolID + lngNewer).ToString
+                                              dlg.TextBox2.Text = strUrl
+                                              dlg.CheckBox1.Checked = True
+                                              CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                          End Sub)
+                CallMember(frm, "ButtonX4_Click", frm.ButtonX4, EventArgs.Empty)
+                IO.File.Delete(strArgs)
+                CallMember(frmNew, "RunAutoUpdate")
+                CallMember(frmNew, "frmMain_Shown", frmNew, EventArgs.Empty)   ' as the window is shown after its Load
+                ProgramSession.Pump(Function() IO.File.Exists(strArgs) AndAlso New IO.FileInfo(strArgs).Length > 0, If(blnClosing, 15000, 1000))
+                ProgramSession.Pump()
+                If lngNewer = 0 Then
+                    Assert.False(blnClosing)
+                    Assert.False(IO.File.Exists(strArgs))
+                End If
+            Next
+            Assert.True(blnClosing)
+            Assert.Equal({"tyvipaud", strUrl, "HotelRoomT6", "酒店管理系统"}, IO.File.ReadAllLines(strArgs))
+            ' the fetched updater's number is kept
+            Assert.Equal(lngToolID + 1, main_ParamList.m_lngAutoUpdateAppID)
+        Finally
+            RemoveHandler frmNew.FormClosing, objClosing
+            frmNew.Dispose()
+            main_ParamList.m_lngAutoUpdateAppID = lngToolID
+            IO.File.WriteAllBytes(strFile, bytOld)
+            IO.File.Delete(strArgs)
+            IO.File.Delete(IO.Path.Combine(main_ParamList.m_strAppPath, "AutoUpdate.exe"))
+            IO.Directory.Delete(strWeb, True)
+            frm.Close()
+        End Try
     End Sub
 
     <Fact>
