@@ -471,7 +471,6 @@ Public Class PartBTests
     Private Shared Sub ClickMenu(ByVal strMenu As String, ByVal strItem As String)
         ProgramSession.Start()
         Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
-        If frmM.MenuStrip1.Items.Count = 0 Then GetType(frmMain).GetMethod("CreateMainMenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frmM, Nothing)
         Dim mnu As ToolStripMenuItem = frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strMenu)
         mnu.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = strItem).PerformClick()
     End Sub

@@ -1,8 +1,8 @@
 ' Starts the program the way its start path does, behind the licence check: the settings through
 ' LoadParamInfor (as frmSplashScreen), then the administrator's login through frmLogin, then the
-' hotel parameters (as frmMain); opens a job's root form as frmMain's menu opens it, inside the
-' program's main window. Message boxes
-' that the program shows are answered and their text kept in Messages.
+' hotel parameters and the menu (as frmMain); opens a job's root form as frmMain's menu opens it,
+' inside the program's main window. Message boxes that the program shows are answered and their
+' text kept in Messages.
 Imports System.Collections.Generic
 
 Public Module ProgramSession
@@ -26,6 +26,7 @@ Public Module ProgramSession
         Dim objLoad = GetType(frmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         GetType(Form).GetEvent("Load").RemoveEventHandler(m_frmMain, [Delegate].CreateDelegate(GetType(EventHandler), m_frmMain, objLoad))
         main_Form = m_frmMain
+        GetType(frmMain).GetMethod("CreateMainMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m_frmMain, Nothing)
         m_frmMain.Show()
         Pump()
     End Sub
