@@ -806,6 +806,60 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' ---- g20a
+    ' Rooms of a new type (p_intRooms of them) entered through the setup forms, each with a walk-in guest who came in on
+    ' p_datDay at 14:00; the rooms are returned.
+    Private Shared Function G20Stays(ByVal p_strType As String, ByVal p_intRooms As Integer, ByVal p_dblPrice As Double, ByVal p_datDay As Date) As String()
+        ProgramSession.Start()
+        Dim strPrefix As String = "W" & Now.ToString("ssf")
+        PartFTests.AddRoomType(p_strType, p_dblPrice)
+        PartFTests.AddBuilding(p_strType & "楼")
+        PartFTests.AddRooms(p_strType & "楼", p_strType, strPrefix, 1, 1, p_intRooms)
+        Dim strRooms As String() = Enumerable.Range(1, p_intRooms).Select(Function(i) strPrefix & (100 + i).ToString).ToArray()
+        For Each strRoom As String In strRooms
+            Assert.True(WalkIn(strRoom, p_strType & "客"), String.Join(" | ", ProgramSession.Messages))
+            Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & p_datDay.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE Room_No='" & strRoom & "' AND Room_BillState=2", False))
+        Next
+        Return strRooms
+    End Function
+
+    ' The night audit's "make the reports again" saves the day before the hotel date.
+    Private Shared Sub G20ReReport()
+        Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
+        dlg.Show()
+        ProgramSession.Pump()
+        Try
+            dlg.ButtonA1.PerformClick()
+            ProgramSession.Pump()
+            Assert.Contains("住房统计OK", dlg.ListView1.Items(0).Text)
+        Finally
+            dlg.Close()
+            dlg.Dispose()
+        End Try
+    End Sub
+
+    ' The monthly report lists the day the night audit saved, with its rooms let by the day.
+    <Fact>
+    Public Sub MonthReport_ShowsTheDaySavedByTheNightAudit()
+        ProgramSession.Start()
+        Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
+        G20Stays("月" & Now.ToString("mmssf"), 1, 166, datDay.AddHours(14))
+        G20ReReport()
+        Dim strDay As String = datDay.ToString("yyyy-MM-dd")
+        Dim intLet As Integer = Sql("SELECT COUNT(ListNo) AS n FROM TR_RepHotelDayList WHERE HotelDate='" & strDay & "' AND Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND BListNo>0").Rows(0)(0)
+        Dim frm As frmReportHotelMonthReport = OpenReport(Of frmReportHotelMonthReport)()
+        Try
+            frm.DateTime1.Value = datDay
+            frm.DateTime2.Value = datDay.AddHours(23.9999)
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            Dim row As String() = Cells(frm.ListView1, strDay)
+            Assert.True(row IsNot Nothing, Dump(frm.ListView1))
+            Assert.Equal(intLet.ToString, row(1))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' The windows with a chart open from the menu and run their query (their Chart is the stand-in in stubs/DataVisualization).
     <Theory>
     <InlineData(GetType(frmReportHotelYearReport), "ButtonX1_Click")>

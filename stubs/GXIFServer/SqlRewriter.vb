@@ -1,8 +1,9 @@
 ' Stand-in for the SQL Server behind the chain's GXIF web service: turns the T-SQL forms that the
 ' program's SQL uses and SQLite lacks (TOP n, GetDate(), DateDiff/DateAdd/DatePart with a unit,
 ' Convert, Cast, Len, IsNull, Str, Left/Right, string +, date arithmetic, [brackets], N'..',
-' DELETE without FROM, IDENTITY columns) into SQLite's forms. It works on tokens, not on whole
-' statements.
+' DELETE without FROM, IDENTITY columns) into SQLite's forms, and declares the datetime columns
+' of the tables it creates with the collation SQLDATE (SqlDateCollation). It works on tokens, not
+' on whole statements.
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.Text
@@ -882,6 +883,9 @@ Namespace GXIFServer
                                 If v < col.Count AndAlso col(v).Kind = SqlKind.Raw Then col(v) = New SqlNode(SqlKind.Raw, "(" & col(v).Text & ")")
                             End If
                         Next
+                        ' a date column compares as a date, as on SQL Server (SqlDateCollation)
+                        Dim typeAt As Integer = NextIndex(col, NextIndex(col, 0) + 1)
+                        If typeAt < col.Count AndAlso (col(typeAt).IsWord("datetime") OrElse col(typeAt).IsWord("smalldatetime") OrElse col(typeAt).IsWord("date")) Then col.Add(New SqlNode(SqlKind.Raw, " COLLATE SQLDATE"))
                     End If
                     If rebuilt.Count > 0 Then rebuilt.Add(New SqlNode(SqlKind.Comma, ","))
                     rebuilt.AddRange(col)

@@ -23,6 +23,7 @@ Namespace GXIFServer
             SqlProcedures.RegisterFunctions()
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
             SqliteFunction.RegisterFunction(GetType(TR_GetNewSTOrderNo))
+            SqliteFunction.RegisterFunction(GetType(SqlDateCollation))
             m_conn.Open()
             m_procs = New SqlProcedures(m_conn, m_rewriter)
             TR_GetNewSTOrderNo.Connection = m_conn
