@@ -860,6 +860,31 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' 房型出租统计表 over one audited day: the fixed rooms are the hotel's rooms for one day, and a type whose two
+    ' rooms were both let that day shows a rate of 100.
+    <Fact>
+    Public Sub RoomTypeTJ_CountsOneDayForADaysAudit()
+        ProgramSession.Start()
+        Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
+        Dim strType As String = "型" & Now.ToString("mmssf")
+        G20Stays(strType, 2, 150, datDay.AddHours(14))
+        G20ReReport()
+        Dim intRooms As Integer = Sql("SELECT COUNT(a.ListNo) AS n FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'").Rows(0)(0)
+        Dim frm As frmReportRoomTypeTJ = OpenReport(Of frmReportRoomTypeTJ)()
+        Try
+            frm.DateTime1.Value = datDay
+            frm.DateTime2.Value = datDay.AddHours(23.9999)
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            Assert.Equal("固定房间数 = 房间数 X 营业天数 = " & intRooms, frm.Label6.Text)
+            Dim row As String() = Cells(frm.ListView1, strType)
+            Assert.True(row IsNot Nothing, Dump(frm.ListView1))
+            ' two nights let of the type's two rooms on one day, at 150
+            Assert.Equal({"2", "300", "100"}, {row(1), row(2), row(4)})
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' The windows with a chart open from the menu and run their query (their Chart is the stand-in in stubs/DataVisualization).
     <Theory>
     <InlineData(GetType(frmReportHotelYearReport), "ButtonX1_Click")>

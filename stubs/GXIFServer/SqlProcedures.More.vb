@@ -72,8 +72,8 @@ Namespace GXIFServer
 
         ' the lines saved by TR_AutoReportSitedList for the days of the window, d, with their order o
         Private Const c_strSavedLines As String = " FROM TR_Rephoteldaylist d LEFT JOIN TR_Order_Inform o ON o.Order_No=d.Order_No WHERE d.Chain_No=@ChainNo AND date(d.HotelDate) BETWEEN @A AND @B"
-        ' a room let for the night: the room's first line, not hourly, not free
-        Private Const c_strLetNight As String = "d.rowid=1 AND ifnull(d.Sited_TimeFlag,0)=0 AND ifnull(d.Sited_FreeFlag,0)=0"
+        ' a room let for the night: a room line (not the day's other lines), not hourly, not free
+        Private Const c_strLetNight As String = "d.BListNo>0 AND ifnull(d.Sited_TimeFlag,0)=0 AND ifnull(d.Sited_FreeFlag,0)=0"
 
         Private Shared Function Number(ByVal p_value As Object) As Double
             If p_value Is DBNull.Value OrElse p_value Is Nothing Then Return 0
@@ -118,8 +118,8 @@ Namespace GXIFServer
             s.Lines.Add(New KeyValuePair(Of String, Double)("可出租房数", rooms - p_repairNow))
 
             Dim tot As DataRow = c.Rows("SELECT SUM(CASE WHEN " & c_strLetNight & " THEN 1 ELSE 0 END),SUM(CASE WHEN " & c_strLetNight & " THEN ifnull(d.RoomPrice,0) ELSE 0 END)," &
-                "SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_TimeFlag,0)=1 THEN 1 ELSE 0 END),SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_FreeFlag,0)=1 THEN 1 ELSE 0 END)," &
-                "SUM(CASE WHEN d.rowid=1 AND ifnull(d.Sited_LongFlag,0)>0 THEN 1 ELSE 0 END),SUM(ifnull(d.Man_Count,0))" & c_strSavedLines).Rows(0)
+                "SUM(CASE WHEN d.BListNo>0 AND ifnull(d.Sited_TimeFlag,0)=1 THEN 1 ELSE 0 END),SUM(CASE WHEN d.BListNo>0 AND ifnull(d.Sited_FreeFlag,0)=1 THEN 1 ELSE 0 END)," &
+                "SUM(CASE WHEN d.BListNo>0 AND ifnull(d.Sited_LongFlag,0)>0 THEN 1 ELSE 0 END),SUM(ifnull(d.Man_Count,0))" & c_strSavedLines).Rows(0)
             Dim letCount As Double = Number(tot(0))
             Dim roomVal As Double = Number(c.Scalar("SELECT SUM(k.Item_Value)" & c_strChargesInWindow & " AND k.Item_Type='客房'"))
             Dim byType As DataTable = c.Rows("SELECT t.Room_Type,COUNT(r.ListNo)*@Days AS Rooms," &

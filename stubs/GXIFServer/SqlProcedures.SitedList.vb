@@ -8,8 +8,8 @@ Namespace GXIFServer
 
     Partial Friend Class SqlProcedures
 
-        ' the lines read @ChainNo, @Day, @DayEnd; rowid 2 puts them after the rooms (ORDER BY RowID), BListNo 0 keeps
-        ' them out of the room counts
+        ' the lines read @ChainNo, @Day, @DayEnd; saved after the rooms, they are numbered after them (ORDER BY RowID),
+        ' BListNo 0 keeps them out of the room counts
         Private Shared Sub SaveDayOtherLines(ByVal c As ProcCall)
             Dim lines()() As String = {
                 New String() {"已退房", "k.BListNo IN (SELECT s.ListNo FROM TR_Order_Room_List s WHERE s.Room_BillState=3 AND s.Cancel_Date<@DayEnd AND NOT (ifnull(s.Sited_TimeFlag,0)=1 AND s.Cancel_Date>=@Day))"},
@@ -17,7 +17,7 @@ Namespace GXIFServer
             For Each l() As String In lines
                 c.SetArg("Line", l(0))
                 c.Run("INSERT INTO TR_Rephoteldaylist(Chain_No,rowid,HotelDate,Room_No,BListNo,TJ_RoomVal,TJ_TelVal,TJ_FBVal,TJ_PCVal,TJ_VIPVal,TJ_OtherVal,TJ_SumVal)" &
-                      " SELECT @ChainNo,2,@Day,@Line,0,r,t,f,p,v,o,s FROM (SELECT COUNT(*) AS n," &
+                      " SELECT @ChainNo,0,@Day,@Line,0,r,t,f,p,v,o,s FROM (SELECT COUNT(*) AS n," &
                       "SUM(CASE WHEN k.Item_Type='客房' THEN k.Item_Value ELSE 0 END) AS r," &
                       "SUM(CASE WHEN k.Item_Name LIKE '%电话%' THEN k.Item_Value ELSE 0 END) AS t," &
                       "SUM(CASE WHEN k.RoomBar=1 THEN k.Item_Value ELSE 0 END) AS f," &
