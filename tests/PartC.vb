@@ -885,6 +885,41 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' A room price changed two hours after check-in, in the stay's own window, is listed under 入住30分钟后更改房价
+    ' with the minutes between.
+    <Fact>
+    Public Sub AbnormalList_ListsAPriceChangedLongAfterCheckIn()
+        ProgramSession.Start()
+        Dim strRoom As String = G20Stays("价" & Now.ToString("mmssf"), 1, 190, GetServerDate().AddHours(-2))(0)
+        Dim r As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "' AND Room_BillState=2").Rows(0)
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                Dim dlg As frmCheckInEdit = Application.OpenForms.OfType(Of frmCheckInEdit).FirstOrDefault(Function(f) f.Visible)
+                If dlg Is Nothing Then Exit Sub
+                tmr.Stop()
+                ProgramSession.Pump(Function() dlg.TextBox2.Text = "190", 5000)
+                dlg.TextBox2.Text = "170"
+                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                ProgramSession.Pump()
+                dlg.Close()
+            End Sub
+        tmr.Start()
+        ShowCheckInEdit(r("Order_No").ToString, r("ListNo").ToString, strRoom, False, "", False)
+        tmr.Dispose()
+        Dim frm As frmReportAbnormalList = OpenReport(Of frmReportAbnormalList)()
+        Try
+            frm.TabControl1.SelectedTabIndex = 2
+            ProgramSession.Pump()
+            Dim row As String() = RowWith(frm.ListView3, strRoom)
+            Assert.True(row IsNot Nothing, Dump(frm.ListView3))
+            Assert.Equal({"190", "170"}, {row(9), row(10)})
+            Assert.InRange(CInt(row(11)), 120, 122)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' The windows with a chart open from the menu and run their query (their Chart is the stand-in in stubs/DataVisualization).
     <Theory>
     <InlineData(GetType(frmReportHotelYearReport), "ButtonX1_Click")>

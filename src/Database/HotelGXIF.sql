@@ -1649,7 +1649,7 @@ CREATE TABLE TR_RoomPrice_List (
     Old_Price float,
     New_Price float,
     Remarks nvarchar(1000),
-    LongTime datetime,
+    LongTime float,
     Order_No varchar(50),
     BListNo int,
     MinuteSum float,
