@@ -836,6 +836,39 @@ Partial Public Class PartBTests
         frm.Close()
         Assert.Equal({"frmReportPayUpB 总结账100,预付款200", "cash True", "frmReportPayUpC 总结账100,预付款200", "checkout 300/300"}, lstSeen.ToArray())
     End Sub
+
+    ' Hand-in C (settled orders only), opened new as the front desk's hand-in entry opens it: saving it tags the
+    ' settled order's takings and leaves the deposit of a stay still in house to a later hand-in.
+    <Fact>
+    Public Sub Hand_in_C_leaves_an_unsettled_stays_deposit_to_a_later_hand_in()
+        Dim strOpen As String = NewOrder(60)
+        PayDeposit(strOpen, 66)
+        Dim strDone As String = SettledOrder()
+        Dim frmC As New frmReportPayUpC With {.m_blnIsNewFlag = True}
+        main_ParamList.m_intReportPayUpTypeID = 2
+        Try
+            RunWhileModal(New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmReportPayUpC)(Sub(f)
+                                              f.CheckBox2.Checked = False
+                                              f.DateTime1.Value = Now.AddMinutes(1)
+                                              f.Button1.PerformClick()
+                                              f.Button0.PerformClick()
+                                          End Sub),
+                OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick()),
+                OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() frmC.ShowDialog(), 30)
+        Finally
+            main_ParamList.m_intReportPayUpTypeID = 0
+            frmC.Dispose()
+        End Try
+        Assert.True(CLng(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strDone & "' AND PayFor_Value=200")) > 0, String.Join(" | ", ProgramSession.Messages))
+        Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
+        ShowDialogOf(frmA)
+        Try
+            Assert.True(Listed(frmA.ListView2, strOpen), "the deposit is not in the next hand-in")
+        Finally
+            frmA.Close()
+        End Try
+    End Sub
 End Class
 
 ' ---- g12

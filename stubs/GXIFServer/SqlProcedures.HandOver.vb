@@ -50,11 +50,13 @@ Namespace GXIFServer
         End Sub
 
         ' the takings of the chain not yet in a record, up to the end time (of this user when
-        ' @UserFlag is 1), get the new record's number
+        ' @UserFlag is 1), get the new record's number; the hand-in types 2 and 3 (frmReportPayUpC)
+        ' count only the orders settled (Order_State 3) by the end time, and so tag only theirs
         Private Shared Sub MarkTakings(ByVal c As ProcCall, ByVal p_column As String)
             Dim mine As Boolean = c.Num("UserFlag") = 1
-            c.Run("UPDATE TR_Consume_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND TradeTime<=@EndTime" &
-                  " AND Order_No IN (SELECT Order_No FROM TR_Order_Inform WHERE Chain_No=@ChainNo)" & If(mine, " AND TradeUser=@TradeMan", ""))
+            Dim settled As Boolean = p_column = "PayUpListNo" AndAlso (c.Num("TypeID") = 2 OrElse c.Num("TypeID") = 3)
+            c.Run("UPDATE TR_Consume_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0" & If(settled, "", " AND TradeTime<=@EndTime") &
+                  " AND Order_No IN (SELECT Order_No FROM TR_Order_Inform WHERE Chain_No=@ChainNo" & If(settled, " AND Order_State=3 AND ReckonTime<=@EndTime", "") & ")" & If(mine, " AND TradeUser=@TradeMan", ""))
             c.Run("UPDATE TR_Custom_Dubt_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND TradeTime<=@EndTime AND Chain_No=@ChainNo" & If(mine, " AND TradeMan=@TradeMan", ""))
             c.Run("UPDATE VIP_Consume_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND Trade_Date<=@EndTime AND Chain_No=@ChainNo" & If(mine, " AND User_Name=@TradeMan", ""))
         End Sub
