@@ -23,6 +23,7 @@ Namespace GXIFServer
             SqlProcedures.RegisterFunctions()
             m_conn = New SqliteConnection("Data Source=" & p_dbFile & ";Version=3")
             SqliteFunction.RegisterFunction(GetType(TR_GetNewSTOrderNo))
+            SqliteFunction.RegisterFunction(GetType(SqlDateCollation))
             m_conn.Open()
             ' the schema's cascades (REFERENCES ... ON DELETE CASCADE), which SQLite keeps only when asked
             Using cmd As New SqliteCommand("PRAGMA foreign_keys=ON", m_conn)
