@@ -627,16 +627,13 @@ Public Class PartBTests
         Dim strShown As String = ""
         main_ParamList.m_intReportPayUpTypeID = 2
         Try
-            Dim frmC As New frmReportPayUpC
-            frmC.m_blnIsNewFlag = True
             RunWhileModal(New List(Of Func(Of Boolean)) From {
                 OnTop(Of frmReportPayUpC)(Sub(f) f.Button0.PerformClick()),
                 OnTop(Of frmReportPayUpEdit)(Sub(f)
                                                  strShown = f.LabelT2.Text
                                                  f.Button2.PerformClick()
                                              End Sub),
-                OnTop(Of frmReportPayUpC)(Sub(f) f.Button3.PerformClick())}, Sub() frmC.ShowDialog(), 60)
-            frmC.Dispose()
+                OnTop(Of frmReportPayUpC)(Sub(f) f.Button3.PerformClick())}, Sub() ClickMenu("收银账务", "总台交款"), 60)
         Finally
             main_ParamList.m_intReportPayUpTypeID = 0
         End Try
@@ -1028,14 +1025,13 @@ Partial Public Class PartBTests
         Assert.Equal({"frmReportPayUpB 总结账100,预付款200", "cash True", "frmReportPayUpC 总结账100,预付款200", "checkout 300/300"}, lstSeen.ToArray())
     End Sub
 
-    ' Hand-in C (settled orders only), opened new as the front desk's hand-in entry opens it: saving it tags the
+    ' Hand-in C (settled orders only), opened new from 收银账务 › 总台交款: saving it tags the
     ' settled order's takings and leaves the deposit of a stay still in house to a later hand-in.
     <Fact>
     Public Sub Hand_in_C_leaves_an_unsettled_stays_deposit_to_a_later_hand_in()
         Dim strOpen As String = NewOrder(60)
         PayDeposit(strOpen, 66)
         Dim strDone As String = SettledOrder()
-        Dim frmC As New frmReportPayUpC With {.m_blnIsNewFlag = True}
         main_ParamList.m_intReportPayUpTypeID = 2
         Try
             RunWhileModal(New List(Of Func(Of Boolean)) From {
@@ -1046,12 +1042,13 @@ Partial Public Class PartBTests
                                               f.Button0.PerformClick()
                                           End Sub),
                 OnTop(Of frmReportPayUpEdit)(Sub(f) f.Button1.PerformClick()),
-                OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() frmC.ShowDialog(), 30)
+                OnTop(Of frmListViewPrintSet)(Sub(f) f.Close())}, Sub() ClickMenu("收银账务", "总台交款"), 30)
         Finally
             main_ParamList.m_intReportPayUpTypeID = 0
-            frmC.Dispose()
         End Try
         Assert.True(CLng(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strDone & "' AND PayFor_Value=200")) > 0, String.Join(" | ", ProgramSession.Messages))
+        ' the settled order is counted in this hand-in, not again in the next (its bill count)
+        Assert.Equal(Scalar("SELECT PayUpListNo FROM TR_Consume_List WHERE Order_No='" & strDone & "' AND PayFor_Value=200").ToString, Scalar("SELECT PayUpListNo FROM TR_Order_Inform WHERE Order_No='" & strDone & "'").ToString)
         Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
         ShowDialogOf(frmA)
         Try

@@ -2,8 +2,9 @@
 ' TR_PayOther_List) procedures: TR_SavePayUpList, TR_SavePayOtherList, TR_DeletePayUpList,
 ' TR_DeletePayOtherList. Saving records the amounts the form computed and marks the takings not
 ' yet handed in/over up to the end time (PayUpListNo / PayOtherListNo of TR_Consume_List,
-' TR_Custom_Dubt_List, VIP_Consume_List, which the hand-in reports read) with the new record's
-' number; deleting the record gives those takings back.
+' TR_Custom_Dubt_List, VIP_Consume_List, which the hand-in reports read, and of TR_Order_Inform for
+' the orders settled by then, whose count the hand-in shows) with the new record's number;
+' deleting the record gives those takings back.
 Imports System.Collections.Generic
 
 Namespace GXIFServer
@@ -57,6 +58,7 @@ Namespace GXIFServer
             Dim settled As Boolean = p_column = "PayUpListNo" AndAlso (c.Num("TypeID") = 2 OrElse c.Num("TypeID") = 3)
             c.Run("UPDATE TR_Consume_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0" & If(settled, "", " AND TradeTime<=@EndTime") &
                   " AND Order_No IN (SELECT Order_No FROM TR_Order_Inform WHERE Chain_No=@ChainNo" & If(settled, " AND Order_State=3 AND ReckonTime<=@EndTime", "") & ")" & If(mine, " AND TradeUser=@TradeMan", ""))
+            c.Run("UPDATE TR_Order_Inform SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND Order_State=3 AND ReckonTime<=@EndTime AND Chain_No=@ChainNo")
             c.Run("UPDATE TR_Custom_Dubt_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND TradeTime<=@EndTime AND Chain_No=@ChainNo" & If(mine, " AND TradeMan=@TradeMan", ""))
             c.Run("UPDATE VIP_Consume_List SET " & p_column & "=@NewListNo WHERE ifnull(" & p_column & ",0)=0 AND Trade_Date<=@EndTime AND Chain_No=@ChainNo" & If(mine, " AND User_Name=@TradeMan", ""))
         End Sub
@@ -74,7 +76,7 @@ Namespace GXIFServer
 
         Private Shared Sub DeleteHandOver(ByVal c As ProcCall, ByVal p_table As String, ByVal p_column As String)
             If c.Run("DELETE FROM " & p_table & " WHERE ListNo=@ListNo") = 0 Then Throw New InvalidOperationException("record " & c.Str("ListNo") & " not found")
-            For Each t As String In {"TR_Consume_List", "TR_Custom_Dubt_List", "VIP_Consume_List"}
+            For Each t As String In {"TR_Consume_List", "TR_Order_Inform", "TR_Custom_Dubt_List", "VIP_Consume_List"}
                 c.Run("UPDATE " & t & " SET " & p_column & "=0 WHERE " & p_column & "=@ListNo")
             Next
         End Sub
