@@ -1819,12 +1819,18 @@ Partial Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub RoomStateViewSet_keeps_the_room_size_within_its_bounds_and_saves_it_for_the_hotel()
+    Public Sub RoomStateViewSet_keeps_the_room_size_within_its_bounds_saves_it_and_the_board_takes_it()
+        Dim strType As String = NewName("型")
+        AddRoomType(strType, 200)
+        Dim strBuild As String = NewName("楼")
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "V" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
         Dim frm As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
-        CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
         CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
         Dim strNames() As String = {"房态图中单元格高度", "房态图中单元格宽度", "房态图中单元格列间距", "房态图中单元格行间距"}
         Dim intOld() As Integer = {main_ParamList.m_intRoomSuitHeight, main_ParamList.m_intRoomSuitWidth, main_ParamList.m_intRoomSuitColSpace, main_ParamList.m_intRoomSuitRowSpace}
+        ' below the dialog's smallest height and above its largest width: it keeps them to 10 and 1000
         WhenShown(Of frmRoomStateViewSet)(Sub(dlg)
                                               dlg.CheckBoxItem17.Checked = False
                                               dlg.TextBoxItem1.Text = "5"
@@ -1836,6 +1842,8 @@ Partial Public Class PartFTests
         CallMember(frm, "ButtonT4_Click", Nothing, EventArgs.Empty)
         Dim strSaved As String = String.Join("|", strNames.Select(Function(n) CStr(Scalar("SELECT Item_Value FROM TR_Config WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "' AND Item_Name='" & n & "'"))))
         Dim strInUse As String = main_ParamList.m_intRoomSuitHeight & "|" & main_ParamList.m_intRoomSuitWidth & "|" & main_ParamList.m_intRoomSuitColSpace & "|" & main_ParamList.m_intRoomSuitRowSpace
+        Dim objTile As RoomSuit = frm.RoomView1.Controls.OfType(Of RoomSuit)().First(Function(s) s.Visible AndAlso s.m_strRoomNo = strPrefix & "101")
+        Dim strTile As String = objTile.Width & "x" & objTile.Height
         frm.Close()
         ' the board's sizes as they were, for the other tests
         main_ParamList.m_intRoomSuitHeight = intOld(0)
@@ -1847,41 +1855,7 @@ Partial Public Class PartFTests
         Next
         Assert.Equal("10|1000|0|7", strSaved)
         Assert.Equal(strSaved, strInUse)
-    End Sub
-
-    <Fact>
-    Public Sub RoomStateViewSet_a_small_room_size_is_taken_by_the_board()
-        Dim strType As String = NewName("型")
-        AddRoomType(strType, 200)
-        Dim strBuild As String = NewName("楼")
-        AddBuilding(strBuild)
-        Dim strPrefix As String = "V" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
-        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
-        Dim frm As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
-        If Not frm.IsHandleCreated Then CallMember(frm, "frmRoomStateView_Load", frm, EventArgs.Empty)
-        CallMember(frm, "frmRoomStateView_Deactivate", frm, EventArgs.Empty)
-        Dim strNames() As String = {"房态图中单元格高度", "房态图中单元格宽度", "房态图中单元格列间距", "房态图中单元格行间距"}
-        Dim intOld() As Integer = {main_ParamList.m_intRoomSuitHeight, main_ParamList.m_intRoomSuitWidth, main_ParamList.m_intRoomSuitColSpace, main_ParamList.m_intRoomSuitRowSpace}
-        WhenShown(Of frmRoomStateViewSet)(Sub(dlg)
-                                              dlg.CheckBoxItem17.Checked = False
-                                              dlg.TextBoxItem1.Text = "15"
-                                              dlg.TextBoxItem2.Text = "60"
-                                              dlg.TextBoxItem3.Text = "4"
-                                              dlg.TextBoxItem4.Text = "4"
-                                              CallMember(dlg, "ButtonX1_Click", dlg.ButtonX1, EventArgs.Empty)
-                                          End Sub, 10000)
-        CallMember(frm, "ButtonT4_Click", Nothing, EventArgs.Empty)
-        Dim objTile As RoomSuit = frm.RoomView1.Controls.OfType(Of RoomSuit)().First(Function(s) s.Visible AndAlso s.m_strRoomNo = strPrefix & "101")
-        Dim strTile As String = objTile.Width & "x" & objTile.Height
-        frm.Close()
-        main_ParamList.m_intRoomSuitHeight = intOld(0)
-        main_ParamList.m_intRoomSuitWidth = intOld(1)
-        main_ParamList.m_intRoomSuitColSpace = intOld(2)
-        main_ParamList.m_intRoomSuitRowSpace = intOld(3)
-        For i As Integer = 0 To 3
-            main_ParamList.SaveTRConfigItemToDB(strNames(i), intOld(i).ToString)
-        Next
-        Assert.Equal("60x15", strTile)
+        Assert.Equal("1000x10", strTile)
     End Sub
 
     <Fact>
