@@ -678,7 +678,7 @@ Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub CheckItem_price_request_is_approved_in_frmCheckItemList_and_the_waiting_desk_sees_it()
+    Public Sub CheckItem_price_request_is_listed_under_its_type_approved_and_the_waiting_desk_sees_it()
         Dim strType As String = NewName("型")
         AddRoomType(strType, 200)
         Dim strBuild As String = NewName("楼")
@@ -686,22 +686,29 @@ Public Class PartFTests
         Dim strRoom As String = "S" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString & "101"
         AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "审核客", 200), String.Join(" | ", ProgramSession.Messages))
-        Dim strLine As String = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'"))
-        ' the desk asks for a lower price, as frmRoomPriceSet opens the request
-        Dim dlgNew As New frmCheckItemNew With {.m_intCheckTypeID = 0, .m_strListNo = strLine, .m_fltNewPrice = 150}
-        dlgNew.Show()
+        ' a lower price asked for from the rate dialog, for a guest who came in today: it opens the
+        ' request, then the desk's waiting dialog (closed here, opened again below)
+        Dim dlgPrice As New frmRoomPriceSet With {.m_strBListNo = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")), .m_blnIsBookFlag = False, .m_strRoomType = strType}
+        dlgPrice.Show()
         ProgramSession.Pump()
-        dlgNew.TextBox1.Text = "熟客"
-        CallMember(dlgNew, "ButtonX2_Click", dlgNew.ButtonX2, EventArgs.Empty)
+        dlgPrice.TextBox2.Text = "150"
+        WhenShown(Of frmCheckItemNew)(Sub(dlg)
+                                          dlg.TextBox1.Text = "熟客"
+                                          dlg.ButtonX2.PerformClick()
+                                      End Sub)
+        WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
+        dlgPrice.ButtonX1.PerformClick()
         ProgramSession.Pump()
-        Assert.True(dlgNew.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
-        Dim strCheck As String = dlgNew.m_strCheckListNo
-        Assert.Contains("房号:" & strRoom, CStr(Scalar("SELECT ItemText FROM TR_CheckItem_List WHERE ListNo=" & strCheck)))
-        ' the supervisor approves it from the approvals list
+        dlgPrice.Close()
+        Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%'"))
+        ' the supervisor finds it in the approvals list under its type, and approves it
         Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
-        CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+        frm.ComboBox2.Text = "更改房价当天"
+        frm.Button1.PerformClick()
         ProgramSession.Pump()
-        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strCheck).Selected = True
+        Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) CStr(i.Tag) = strCheck)
+        Assert.Equal("更改房价当天", itm.SubItems(2).Text)
+        itm.Selected = True
         WhenShown(Of frmCheckItemEdit)(Sub(dlg)
                                            dlg.TextBoxX2.Text = "同意"
                                            CallMember(dlg, "Button3_Click", dlg.Button3, EventArgs.Empty)
@@ -722,38 +729,6 @@ Public Class PartFTests
         ProgramSession.Pump(Function() dlgSend.m_blnUpdateFlag, 8000)
         Assert.True(dlgSend.m_blnUpdateFlag)
         If Not dlgSend.IsDisposed Then dlgSend.Close()
-    End Sub
-
-    <Fact>
-    Public Sub CheckItem_price_request_is_listed_under_its_type()
-        Dim strType As String = NewName("型")
-        AddRoomType(strType, 200)
-        Dim strBuild As String = NewName("楼")
-        AddBuilding(strBuild)
-        Dim strRoom As String = "Q" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString & "101"
-        AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
-        Assert.True(WalkIn(strRoom, "改价客", 200), String.Join(" | ", ProgramSession.Messages))
-        ' a price change asked for from the rate dialog, for a guest who came in today
-        Dim dlgPrice As New frmRoomPriceSet With {.m_strBListNo = CStr(Scalar("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")), .m_blnIsBookFlag = False, .m_strRoomType = strType}
-        dlgPrice.Show()
-        ProgramSession.Pump()
-        dlgPrice.TextBox2.Text = "150"
-        WhenShown(Of frmCheckItemNew)(Sub(dlg)
-                                          dlg.TextBox1.Text = "熟客"
-                                          dlg.ButtonX2.PerformClick()
-                                      End Sub)
-        WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
-        dlgPrice.ButtonX1.PerformClick()
-        ProgramSession.Pump()
-        dlgPrice.Close()
-        ' the approvals list, filtered by that type
-        Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
-        frm.ComboBox2.Text = "更改房价当天"
-        frm.Button1.PerformClick()
-        ProgramSession.Pump()
-        Dim strListed As String = String.Join(",", frm.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(3).Text.Contains("房号:" & strRoom)).Select(Function(i) i.SubItems(2).Text))
-        frm.Close()
-        Assert.Equal("更改房价当天", strListed)
     End Sub
 
     <Fact>
