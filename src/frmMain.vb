@@ -145,6 +145,7 @@ Public Class frmMain
         AddMenuItem(objMenu, "客源结构分析表", GetType(frmReportCustomTypeTJ), False)
         AddMenuItem(objMenu, "营销员业绩报表", GetType(frmReportSalerJobTJ), False)
         AddMenuItem(objMenu, "会员充值报告", GetType(frmReportVIPPayForList), False)
+        objMenu.DropDownItems.Add("会员往来账目明细表", Nothing, AddressOf RPS_MenuConsumeDubtVIP)
         AddMenuItem(objMenu, "短信发送", GetType(frmSMSSendEdit), True)
         AddMenuItem(objMenu, "退房请求记录表", GetType(frmVIPRoomCancelList), False)
         AddMenuItem(objMenu, "电子券管理", GetType(frmVoucherList), False)
@@ -250,6 +251,13 @@ ErrorHandler:
         objFrm.m_blnNewFlag = True
         objFrm.ShowDialog()
         objFrm.Dispose()
+    End Sub
+
+    '会员往来账目明细表:会员号在窗口中输入后查询
+    Public Sub RPS_MenuConsumeDubtVIP(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim objFrm As New frmReportConsumeDubtVIP("") With {.MdiParent = Me}
+        objFrm.Show()
+        objFrm.WindowState = FormWindowState.Maximized
     End Sub
 
 End Class

@@ -967,4 +967,40 @@ Public Class PartCTests
         frm.Close()
         Assert.DoesNotContain(ProgramSession.Messages, Function(m) m.Contains("错误"))
     End Sub
+
+    ' A card through frmVIPNewEdit and two top-ups through frmVIPInputCash (receipts closed); 客户营销 › 会员往来账目明细表
+    ' opens with no number, lists nothing for an unknown one and the two top-ups for the card number typed in.
+    <Fact>
+    Public Sub MemberStatement_FromTheMenuListsTwoTopUpsOfTheCardTyped()
+        ProgramSession.Start()
+        Dim strV As String = "C30V" & Now.ToString("mmssfff")
+        Dim tmr As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler tmr.Tick, Sub() Application.OpenForms.OfType(Of frmVIPPayForPrint)().ToList().ForEach(Sub(p) p.Close())
+        Dim fn As New frmVIPNewEdit With {.m_blnIsNewFlag = True, .m_strBListNo = ""}
+        fn.Show() : ProgramSession.Pump()
+        fn.TextBoxX1.Text = strV : fn.ComboBoxEx1.Text = "普通卡" : fn.TextBoxX2.Text = "钱七"
+        fn.Button1.PerformClick()
+        For Each strPay As String In {"300", "200"}
+            Dim fv As New frmVIPInputCash With {.m_strVIPNo = "", .m_strVIPSubNo = strV, .m_strVIPName = "", .m_strVIPSubName = "钱七", .m_strVIPChainNo = Trim(main_ParamList.m_strCurrentChainNo)}
+            fv.Show() : ProgramSession.Pump()
+            fv.ComboBox1.Text = "现金" : fv.TextBox1.Text = strPay : fv.TextBox2.Text = "0"
+            fv.Button1.PerformClick()
+        Next
+        tmr.Dispose()
+        Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "客户营销").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "会员往来账目明细表").PerformClick()
+        ProgramSession.Pump()
+        Dim frm As frmReportConsumeDubtVIP = frmM.MdiChildren.OfType(Of frmReportConsumeDubtVIP)().Last()
+        Try
+            Assert.Equal("", frm.TextBox1.Text)
+            frm.TextBox1.Text = "X" & strV
+            frm.Button1.PerformClick()
+            Assert.Equal(0, frm.ListView1.Items.Count)
+            frm.TextBox1.Text = strV
+            frm.Button1.PerformClick()
+            Assert.Equal("账户充值 现金 300 300|账户充值 现金 200 500|  500 ", String.Join("|", frm.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) String.Join(" ", {6, 7, 8, 14}.Select(Function(i) x.SubItems(i).Text.Trim())))))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
