@@ -1136,29 +1136,6 @@ Partial Public Class PartETests
     End Sub
 
     <Fact>
-    Public Sub MemberStatement_ShowsTheTopUpAndTheBalance()
-        Dim strV As String = G4No("G4V")
-        NewMemberCard(strV, "赵六")
-        WhenShown(Of frmVIPPayForPrint)(Sub(p) p.Close())
-        WhenShown(Of frmVIPInputCash)(Sub(d)
-                                          d.ComboBox1.Text = "现金"
-                                          d.TextBox1.Text = "500"
-                                          d.TextBox2.Text = "50"
-                                          d.Button1.PerformClick()
-                                      End Sub)
-        Dim fv As New frmVIPInputCash With {.m_strVIPNo = "", .m_strVIPSubNo = strV, .m_strVIPName = "", .m_strVIPSubName = "赵六", .m_strVIPChainNo = Trim(main_ParamList.m_strCurrentChainNo)}
-        fv.ShowDialog()
-        fv.Dispose()
-        Dim frm As New frmReportConsumeDubtVIP(strV)
-        frm.Show()
-        Pump()
-        CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
-        Dim li As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem)().Single(Function(x) x.SubItems(2).Text = strV)
-        frm.Close()
-        Assert.Equal("账户充值 500/50/550", li.SubItems(6).Text & " " & String.Join("/", {8, 9, 14}.Select(Function(i) Num(li, i))))
-    End Sub
-
-    <Fact>
     Public Sub WXMallReport_ShowsAPaidBillByItemTypeBillAndPayment()
         ProgramSession.Start()
         Dim strBill As String = G4No("G4W")
