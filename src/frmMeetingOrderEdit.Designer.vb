@@ -40,6 +40,7 @@ Partial Class frmMeetingOrderEdit
         Me.TextBoxX5 = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.Button1 = New DevComponents.DotNetBar.ButtonX()
         Me.Button2 = New DevComponents.DotNetBar.ButtonX()
+        Me.Button3 = New DevComponents.DotNetBar.ButtonX()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -56,6 +57,7 @@ Partial Class frmMeetingOrderEdit
         Me.Panel1.Controls.Add(Me.TextBoxX4)
         Me.Panel1.Controls.Add(Me.Label5)
         Me.Panel1.Controls.Add(Me.ComboBox1)
+        Me.Panel1.Controls.Add(Me.Button3)
         Me.Panel1.Controls.Add(Me.Label6)
         Me.Panel1.Controls.Add(Me.DateTime1)
         Me.Panel1.Controls.Add(Me.Label7)
@@ -145,6 +147,14 @@ Partial Class frmMeetingOrderEdit
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(180, 21)
         Me.ComboBox1.TabIndex = 5
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(268, 144)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(20, 21)
+        Me.Button3.TabIndex = 11
+        Me.Button3.Text = "..."
         '
         'Label6
         '
@@ -287,4 +297,5 @@ Partial Class frmMeetingOrderEdit
     Friend WithEvents TextBoxX5 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Button3 As DevComponents.DotNetBar.ButtonX
 End Class

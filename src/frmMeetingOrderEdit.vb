@@ -1,7 +1,8 @@
 ' Written for this build: frmMeetintBill opens it to make a meeting booking (m_blnIsNewFlag,
 ' with the room, day and session clicked: m_strDefRoomNo, m_datDefDate, m_intDefRuns) or to
 ' change one (m_strOrderNo). The booking is MT_Order_Inform with one MT_Order_Room_List row a
-' day from the start to the end day; m_blnUpdateFlag tells the caller to reload.
+' day from the start to the end day; m_blnUpdateFlag tells the caller to reload. The button beside
+' the room list picks the room in frmMTRoomSel, which shows each room's sessions on the start day.
 Public Class frmMeetingOrderEdit
 
     Public m_blnUpdateFlag As Boolean
@@ -220,6 +221,15 @@ L0:
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        '-----按开始日期的会议室使用情况选择会议室
+        Dim l_objfrmMTRoomSel As New frmMTRoomSel
+        l_objfrmMTRoomSel.m_datDefDay = DateTime1.Value.Date
+        l_objfrmMTRoomSel.ShowDialog()
+        If l_objfrmMTRoomSel.m_blnUpdateFlag Then ComboBox1.SelectedIndex = m_colRoomNo.IndexOf(Trim(l_objfrmMTRoomSel.m_strSelRoomNo))
+        l_objfrmMTRoomSel.Dispose()
     End Sub
 
 End Class

@@ -1711,4 +1711,45 @@ Partial Public Class PartETests
         Assert.Equal(Rows("SELECT ListNo FROM TR_Vouchers_Item WHERE Item_No='Y" & strTag & "'")(0)(0).ToString, frm.m_strVListNo)
         frm.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub MeetingBooking_RoomPickedInTheRoomPickerIsBooked()
+        EnsureMeetingRoom("M11", "一号厅")
+        EnsureMeetingRoom("M12", "二号厅")
+        Dim datDay As Date = GetServerDate().Date.AddDays(6)
+        ' 客户营销 › 会议信息管理, then the morning slot of M11's tile on datDay (a new booking)
+        Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "客户营销").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "会议信息管理").PerformClick()
+        Pump()
+        Dim frmBill As frmMeetintBill = frmM.MdiChildren.OfType(Of frmMeetintBill)().First()
+        frmBill.ListView0.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = "M11").Selected = True
+        Pump()
+        Dim tile As MeetItem = frmBill.MeetPanle.Controls.Cast(Of MeetItem)().First(Function(x) x.m_datDate.Date = datDay)
+        Dim strSeen As String = ""
+        WhenShown(Of frmMeetingOrderEdit)(
+            Sub(f)
+                WhenShown(Of frmMTRoomSel)(
+                    Sub(d)
+                        ' a search that finds no room leaves nothing to confirm: the picker stays open
+                        d.TextBox1.Text = "无此厅"
+                        d.ButtonX1.PerformClick()
+                        d.ButtonX2.PerformClick()
+                        strSeen = d.DateTime1.Value.ToString("yyyy-MM-dd") & "|" & d.Visible & "|" & d.m_blnUpdateFlag
+                        d.TextBox1.Text = "M12"
+                        d.ButtonX1.PerformClick()
+                        d.ButtonX2.PerformClick()
+                    End Sub)
+                f.Button3.PerformClick()
+                f.TextBoxX1.Text = "戊公司"
+                f.Button1.PerformClick()
+                If f.Visible Then f.Button2.PerformClick()
+            End Sub)
+        CallMember(frmBill, "MeetItem1_MyDoubleClick1", tile, EventArgs.Empty)
+        Pump()
+        frmBill.Close()
+        Assert.Equal(datDay.ToString("yyyy-MM-dd") & "|True|False", strSeen)
+        Dim r As DataRowCollection = Rows("SELECT b.Room_No,b.Room_Name,b.MT_Day FROM MT_Order_Inform a,MT_Order_Room_List b WHERE a.OrderNo=b.OrderNo AND a.GuestName='戊公司'")
+        Assert.Equal(1, r.Count)
+        Assert.Equal("M12|二号厅|" & datDay.ToString("yyyy-MM-dd"), r(0)("Room_No").ToString & "|" & r(0)("Room_Name").ToString & "|" & CDate(r(0)("MT_Day")).ToString("yyyy-MM-dd"))
+    End Sub
 End Class
