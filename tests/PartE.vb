@@ -1001,27 +1001,6 @@ Public Class PartETests
         Assert.Equal(5.0, CDbl(r(0)("NowCount")))
     End Sub
 
-    <Fact>
-    Public Sub MeetingRoomPicker_ShowsTheBookedSessionAndGivesTheChosenRoom()
-        EnsureMeetingRoom("M08", "贵宾厅")
-        Dim datDay As Date = GetServerDate().Date.AddDays(5)
-        BookFromCalendar("M08", datDay, "丁公司")
-        Dim f As New frmMTRoomSel With {.m_datDefDay = datDay}
-        Dim strRow As String = ""
-        WhenShown(Of frmMTRoomSel)(
-            Sub(d)
-                Dim li As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim = "M08")
-                strRow = li.SubItems(1).Text & "|" & li.SubItems(3).Text & "|" & li.SubItems(4).Text
-                li.Selected = True
-                d.ButtonX2.PerformClick()
-            End Sub)
-        f.ShowDialog()
-        Assert.Equal("贵宾厅|预订| ", strRow)
-        Assert.True(f.m_blnUpdateFlag)
-        Assert.Equal("M08", f.m_strSelRoomNo)
-        f.Dispose()
-    End Sub
-
 End Class
 
 ' ---- g4: reports
@@ -1694,6 +1673,8 @@ Partial Public Class PartETests
         EnsureMeetingRoom("M11", "一号厅")
         EnsureMeetingRoom("M12", "二号厅")
         Dim datDay As Date = GetServerDate().Date.AddDays(6)
+        EnsureMeetingRoom("M13", "三号厅")
+        BookFromCalendar("M13", datDay, "丁公司")
         ' 客户营销 › 会议信息管理, then the morning slot of M11's tile on datDay (a new booking)
         Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
         frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "客户营销").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "会议信息管理").PerformClick()
@@ -1707,11 +1688,13 @@ Partial Public Class PartETests
             Sub(f)
                 WhenShown(Of frmMTRoomSel)(
                     Sub(d)
-                        ' a search that finds no room leaves nothing to confirm: the picker stays open
+                        ' M13's morning shows its booking; a search that finds no room leaves nothing to confirm
+                        Dim li As ListViewItem = d.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) x.Text.Trim = "M13")
+                        strSeen = li.SubItems(1).Text & "|" & li.SubItems(3).Text & "|" & li.SubItems(4).Text & "|"
                         d.TextBox1.Text = "无此厅"
                         d.ButtonX1.PerformClick()
                         d.ButtonX2.PerformClick()
-                        strSeen = d.DateTime1.Value.ToString("yyyy-MM-dd") & "|" & d.Visible & "|" & d.m_blnUpdateFlag
+                        strSeen &= d.DateTime1.Value.ToString("yyyy-MM-dd") & "|" & d.Visible & "|" & d.m_blnUpdateFlag
                         d.TextBox1.Text = "M12"
                         d.ButtonX1.PerformClick()
                         d.ButtonX2.PerformClick()
@@ -1724,7 +1707,7 @@ Partial Public Class PartETests
         CallMember(frmBill, "MeetItem1_MyDoubleClick1", tile, EventArgs.Empty)
         Pump()
         frmBill.Close()
-        Assert.Equal(datDay.ToString("yyyy-MM-dd") & "|True|False", strSeen)
+        Assert.Equal("三号厅|预订| |" & datDay.ToString("yyyy-MM-dd") & "|True|False", strSeen)
         Dim r As DataRowCollection = Rows("SELECT b.Room_No,b.Room_Name,b.MT_Day FROM MT_Order_Inform a,MT_Order_Room_List b WHERE a.OrderNo=b.OrderNo AND a.GuestName='戊公司'")
         Assert.Equal(1, r.Count)
         Assert.Equal("M12|二号厅|" & datDay.ToString("yyyy-MM-dd"), r(0)("Room_No").ToString & "|" & r(0)("Room_Name").ToString & "|" & CDate(r(0)("MT_Day")).ToString("yyyy-MM-dd"))
