@@ -30,6 +30,11 @@ Partial Class frmChainAppSetC
         Me.Label5 = New System.Windows.Forms.Label
         Me.Button1 = New DevComponents.DotNetBar.ButtonX
         Me.Button2 = New DevComponents.DotNetBar.ButtonX
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.ListView1 = New System.Windows.Forms.ListView
+        Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX
+        Me.ButtonX2 = New DevComponents.DotNetBar.ButtonX
+        Me.ButtonX3 = New DevComponents.DotNetBar.ButtonX
         Me.SuspendLayout()
         '
         'Label1
@@ -131,7 +136,7 @@ Partial Class frmChainAppSetC
         '
         Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Button1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
-        Me.Button1.Location = New System.Drawing.Point(348, 286)
+        Me.Button1.Location = New System.Drawing.Point(348, 416)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(88, 30)
         Me.Button1.TabIndex = 2
@@ -141,17 +146,66 @@ Partial Class frmChainAppSetC
         '
         Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Button2.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
-        Me.Button2.Location = New System.Drawing.Point(446, 286)
+        Me.Button2.Location = New System.Drawing.Point(446, 416)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(88, 30)
         Me.Button2.TabIndex = 3
         Me.Button2.Text = "取消(Esc)"
         '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label6.Location = New System.Drawing.Point(14, 286)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "房型照片:"
+        '
+        'ListView1
+        '
+        Me.ListView1.Columns.Add("房型照片", 180)
+        Me.ListView1.Columns.Add("照片说明", 240)
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.HideSelection = False
+        Me.ListView1.Location = New System.Drawing.Point(93, 282)
+        Me.ListView1.MultiSelect = False
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(441, 120)
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ButtonX1
+        '
+        Me.ButtonX1.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.ButtonX1.Location = New System.Drawing.Point(14, 416)
+        Me.ButtonX1.Name = "ButtonX1"
+        Me.ButtonX1.Size = New System.Drawing.Size(88, 30)
+        Me.ButtonX1.Text = "添加照片"
+        '
+        'ButtonX2
+        '
+        Me.ButtonX2.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.ButtonX2.Location = New System.Drawing.Point(108, 416)
+        Me.ButtonX2.Name = "ButtonX2"
+        Me.ButtonX2.Size = New System.Drawing.Size(88, 30)
+        Me.ButtonX2.Text = "编辑照片"
+        '
+        'ButtonX3
+        '
+        Me.ButtonX3.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.ButtonX3.Location = New System.Drawing.Point(202, 416)
+        Me.ButtonX3.Name = "ButtonX3"
+        Me.ButtonX3.Size = New System.Drawing.Size(88, 30)
+        Me.ButtonX3.Text = "删除照片"
+        '
         'frmChainAppSetC
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(552, 330)
+        Me.ClientSize = New System.Drawing.Size(552, 460)
+        Me.Controls.Add(Me.ButtonX3)
+        Me.Controls.Add(Me.ButtonX2)
+        Me.Controls.Add(Me.ButtonX1)
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label5)
@@ -186,4 +240,9 @@ Partial Class frmChainAppSetC
     Friend WithEvents TextBoxX4 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
 End Class

@@ -2,7 +2,8 @@
 ''' One branch's room type as the mobile app shows it (frmAppConfig, list of TR_Room_Type): the
 ''' caller sets m_strChainNo, m_strChainName and m_strListNo (the room type's ListNo), shows it,
 ''' and reloads its list when m_blnUpdateFlag is True. Only the picture and the description are
-''' written; branch and room type are shown.
+''' written; branch and room type are shown. Below them, the type's photo entries
+''' (TR_Room_Type_Image), added, edited and deleted through frmRoomTypeImgEdit, which nothing opened.
 ''' </summary>
 Public Class frmChainAppSetC
     Public m_strChainNo As String = ""
@@ -22,6 +23,7 @@ Public Class frmChainAppSetC
 
     Private Sub frmChainAppSetC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitRoomTypeInform()
+        RefreshImgList()
         m_blnUpdateFlag = False
     End Sub
 
@@ -79,6 +81,56 @@ ErrorHandler:
             m_blnUpdateFlag = True
             Me.Close()
         End If
+    End Sub
+
+    '房型照片列表
+    Private Sub RefreshImgList()
+        On Error GoTo ErrHand
+        ListView1.Items.Clear()
+        sqlstr = "SELECT ListNo,ImageName,Remarks FROM TR_Room_Type_Image WHERE TypeListNo=" & CLng(Val(m_strListNo)) & " ORDER BY ListNo"
+        mds = GetDateSet(sqlstr, True, False)
+        If Not mds Is Nothing Then
+            If mds.Tables.Count > 0 Then
+                For Each objRow As DataRow In mds.Tables(0).Rows
+                    With ListView1.Items.Add(Trim(objRow.Item("ImageName").ToString))
+                        .SubItems.Add(Trim(objRow.Item("Remarks").ToString))
+                        .Tag = Trim(objRow.Item("ListNo").ToString)
+                    End With
+                Next
+            End If
+            mds.Clear()
+        End If
+        Exit Sub
+ErrHand:
+        Err.Clear()
+    End Sub
+
+    '添加(ButtonX1)或编辑选择的房型照片
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click, ButtonX2.Click, ListView1.DoubleClick
+        Dim frmObj As frmRoomTypeImgEdit
+        If sender IsNot ButtonX1 AndAlso ListView1.SelectedItems.Count <= 0 Then Exit Sub
+        frmObj = New frmRoomTypeImgEdit
+        frmObj.m_blnNewFlag = sender Is ButtonX1
+        frmObj.m_strTypeListNo = CLng(Val(m_strListNo)).ToString
+        If Not frmObj.m_blnNewFlag Then frmObj.m_strListNo = Trim(ListView1.SelectedItems(0).Tag)
+        frmObj.ShowDialog()
+        If frmObj.m_blnUpdateFlag Then RefreshImgList()
+        frmObj.Dispose()
+    End Sub
+
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
+        On Error GoTo ErrHand
+        If ListView1.SelectedItems.Count <= 0 Then Exit Sub
+        If MsgBox("确实要删除选择的项目吗？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
+            sqlstr = "DELETE FROM TR_Room_Type_Image WHERE ListNo=" & CLng(Val(ListView1.SelectedItems(0).Tag))
+            If RunCommSql(sqlstr, True, False, False) Then
+                WriteUsedInform("删除房型照片信息:" & Trim(ListView1.SelectedItems(0).Text))
+                RefreshImgList()
+            End If
+        End If
+        Exit Sub
+ErrHand:
+        Err.Clear()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

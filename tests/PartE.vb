@@ -1711,4 +1711,47 @@ Partial Public Class PartETests
         Assert.Equal(Rows("SELECT ListNo FROM TR_Vouchers_Item WHERE Item_No='Y" & strTag & "'")(0)(0).ToString, frm.m_strVListNo)
         frm.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub RoomTypePhotos_TwoAddedOneEditedOneDeletedAndANamelessOneRefused()
+        Dim strTag As String = Now.ToString("mmssfff")
+        ProgramSession.Start()
+        Dim intType As Integer = PartFTests.AddRoomType("照" & strTag, 200)
+        ' 系统设置 › 手机端信息设置, its room-type tab, 修改房型图片 on the new type (frmChainAppSetC)
+        Dim frm As frmAppConfig = CType(OpenFromMenu(GetType(frmAppConfig)), frmAppConfig)
+        frm.TabControl1.SelectedTabIndex = 2
+        Pump()
+        frm.ListView3.Items.Cast(Of ListViewItem)().First(Function(x) CStr(x.Tag) = intType.ToString).Selected = True
+        Dim Fill As Action(Of String, String) = Sub(n, t) WhenShown(Of frmRoomTypeImgEdit)(
+            Sub(d)
+                d.TextBoxX1.Text = n
+                d.TextBoxX2.Text = t
+                d.Button1.PerformClick()
+                If d.Visible Then d.Close()
+            End Sub)
+        Dim strShown As String = ""
+        Messages.Clear()
+        MessageAnswer = DialogResult.Yes
+        WhenShown(Of frmChainAppSetC)(
+            Sub(c)
+                For Each p As String() In {New String() {"", "无名"}, New String() {"a" & strTag & ".jpg", "大床"}, New String() {"b" & strTag & ".jpg", "窗景"}}
+                    Fill(p(0), p(1))
+                    c.ButtonX1.PerformClick()
+                Next
+                c.ListView1.Items(0).Selected = True
+                Fill("c" & strTag & ".jpg", "It's 大床")
+                c.ButtonX2.PerformClick()
+                c.ListView1.Items(1).Selected = True
+                c.ButtonX3.PerformClick()
+                strShown = String.Join(";", c.ListView1.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text & "|" & x.SubItems(1).Text))
+                c.Close()
+            End Sub)
+        CallMember(frm, "ButtonC1_Click", frm.ButtonC1, EventArgs.Empty)
+        MessageAnswer = DialogResult.OK
+        frm.Close()
+        Assert.Contains(Messages, Function(m) m.Contains("请输入房型照片文件名"))
+        Assert.Equal("c" & strTag & ".jpg|It's 大床", strShown)
+        Dim r As DataRowCollection = Rows("SELECT ImageName,Remarks FROM TR_Room_Type_Image WHERE TypeListNo=" & intType)
+        Assert.Equal("c" & strTag & ".jpg|It's 大床", String.Join(";", r.Cast(Of DataRow)().Select(Function(x) x(0) & "|" & x(1))))
+    End Sub
 End Class
