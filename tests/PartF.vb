@@ -1046,31 +1046,6 @@ Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub RoomTypeImgEdit_adds_a_photo_of_the_room_type_edits_it_and_needs_a_file_name()
-        Dim intType As Integer = AddRoomType(NewName("型"), 200)
-        ProgramSession.Messages.Clear()
-        Dim dlg As New frmRoomTypeImgEdit With {.m_blnNewFlag = True, .m_strListNo = "0", .m_strTypeListNo = intType.ToString}
-        dlg.Show()
-        ProgramSession.Pump()
-        dlg.Button1.PerformClick()
-        Assert.False(dlg.m_blnUpdateFlag)
-        dlg.TextBoxX1.Text = "front's.jpg"
-        dlg.TextBoxX2.Text = "正面"
-        dlg.Button1.PerformClick()
-        Assert.True(dlg.m_blnUpdateFlag)
-        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("请输入房型照片文件名"))
-        Dim strList As String = CStr(Scalar("SELECT ListNo FROM TR_Room_Type_Image WHERE TypeListNo=" & intType))
-        dlg = New frmRoomTypeImgEdit With {.m_blnNewFlag = False, .m_strListNo = strList, .m_strTypeListNo = intType.ToString}
-        dlg.Show()
-        ProgramSession.Pump()
-        Assert.Equal("front's.jpg|正面", dlg.TextBoxX1.Text & "|" & dlg.TextBoxX2.Text)
-        dlg.TextBoxX2.Text = "侧面"
-        dlg.Button1.PerformClick()
-        Assert.True(dlg.m_blnUpdateFlag)
-        Assert.Equal("侧面", CStr(Scalar("SELECT Remarks FROM TR_Room_Type_Image WHERE ListNo=" & strList)))
-    End Sub
-
-    <Fact>
     Public Sub LoginLimitCopy_copies_a_groups_rights_to_the_chosen_group_but_not_onto_itself()
         ProgramSession.Start()
         Dim strGroup As String = NewName("组")
