@@ -354,7 +354,7 @@ L0:
         Dim l_strOrderNo As String = ""
 
         sqlstr = "SELECT TOP 1 a.ListNo,a.Order_No FROM TR_Order_Room_List a,TR_Order_Inform b WHERE a.Order_No=b.Order_No AND (b.Order_State=0 OR b.Order_State=1)"
-        sqlstr = sqlstr & " AND (a.Room_BillState=2) ORDER BY a.ListNo DESC"
+        sqlstr = sqlstr & " AND (a.Room_BillState=2) AND a.Room_No='" & Replace(Trim(Me.TextBox1.Text), "'", "''") & "' ORDER BY a.ListNo DESC"
         If Not mds Is Nothing Then mds.Clear()
         mds = GetDateSet(sqlstr, True, False)
         If Not mds Is Nothing Then

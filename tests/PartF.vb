@@ -766,10 +766,12 @@ Public Class PartFTests
         Dim strBuild As String = NewName("楼")
         AddBuilding(strBuild)
         Dim strPrefix As String = "K" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
-        AddRooms(strBuild, strType, strPrefix, 1, 1, 1)
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
         Dim strRoom As String = strPrefix & "101"
         Assert.True(WalkIn(strRoom, "卡客", 200), String.Join(" | ", ProgramSession.Messages))
         Dim strOrder As String = CStr(Scalar("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "' AND Room_BillState=2")).Trim()
+        ' a guest in the room beside it, checked in later
+        Assert.True(WalkIn(strPrefix & "102", "邻客", 200), String.Join(" | ", ProgramSession.Messages))
         ' the guest's card, made as the board's card button opens the encoder (tied to no room)
         Dim dlgMake As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
         dlgMake.Show()
@@ -804,6 +806,8 @@ Public Class PartFTests
         End Try
         Assert.False(IO.File.Exists(strCard))
         Assert.NotEqual(2L, CLng(Scalar("SELECT Room_BillState FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'")))
+        ' the erase is logged under the room's own stay
+        Assert.Equal(strOrder, CStr(Scalar("SELECT Order_No FROM TR_Room_MadeLock_List WHERE Room_No='" & strRoom & "' AND DoType LIKE '注销%'")).Trim())
     End Sub
 
     ' ---------------------------------------------------------------- devices
