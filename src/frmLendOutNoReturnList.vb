@@ -40,8 +40,7 @@ err_:
         Dim lngListNo As Long = CLng(Val(lv.Tag))
         If lngListNo <= 0 Then Exit Sub
         If MsgBox("确认物品 " & Trim(lv.SubItems(1).Text) & " 已归还吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
-        sqlstr = "UPDATE TR_LendOut_List SET LendOutState=1,ReturnTime=GETDATE(),ReturnMan='" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "' WHERE ListNo=" & lngListNo & " AND LendOutState=0"
-        If RunCommSql(sqlstr, True, False, False) Then
+        If frmLendOutReturn.LendOutClose(lngListNo.ToString, 1, 0, lv.SubItems(1).Text, CInt(Val(lv.SubItems(2).Text))) Then
             WriteUsedInform("借出物品归还:单号:" & Trim(m_strOrderNo) & ",房号:" & Trim(lv.Text) & ",物品:" & Trim(lv.SubItems(1).Text))
             m_blnUpdateFlag = True
             ListView1.Items.Remove(lv)

@@ -321,19 +321,23 @@ Public Class PartBTests
     <Fact>
     Public Sub Returning_a_rental_before_checkout_marks_it_returned()
         Dim strNo As String = NewOrder(0)
+        Dim strItem As String = NewNo("吹风机")
+        Assert.True(RunCommSql("INSERT INTO TR_LendOut_Item(Chain_No,ItemName,ItemCount,LendCount,ItemPrice,ItemValue,FreeFlag) VALUES('" & main_ParamList.m_strCurrentChainNo & "','" & strItem & "',3,1,120,10,0)", False))
         Assert.True(RunCommSql("INSERT INTO TR_LendOut_List(Chain_No,Order_No,Room_No,BListNo,LendOutTime,LendOutCount,LendOutState,ItemName) VALUES('" &
-            main_ParamList.m_strCurrentChainNo & "','" & strNo & "','8101',1,'" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "',1,0,'吹风机')", False))
+            main_ParamList.m_strCurrentChainNo & "','" & strNo & "','8101',1,'" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "',1,0,'" & strItem & "')", False))
         Dim frm As New frmLendOutNoReturnList
         frm.m_strOrderNo = strNo
         frm.m_pds = GetDateSet("SELECT * FROM TR_LendOut_List WHERE Order_No='" & strNo & "' AND LendOutState=0", True, False)
         ShowDialogOf(frm)
-        Assert.Equal("吹风机", frm.ListView1.Items(0).SubItems(1).Text)
+        Assert.Equal(strItem, frm.ListView1.Items(0).SubItems(1).Text)
         ProgramSession.MessageAnswer = DialogResult.Yes
         frm.Button1.PerformClick()
         ProgramSession.Pump()
         ProgramSession.MessageAnswer = DialogResult.OK
         Assert.True(frm.m_blnUpdateFlag)
         Assert.Equal(1, CInt(Scalar("SELECT LendOutState FROM TR_LendOut_List WHERE Order_No='" & strNo & "'")))
+        ' the item is back in the rental stock
+        Assert.Equal(0, CInt(Scalar("SELECT LendCount FROM TR_LendOut_Item WHERE ItemName='" & strItem & "'")))
     End Sub
 
     <Fact>
