@@ -162,6 +162,7 @@ Public Class frmMain
         AddMenuItem(objMenu, "系统用户管理", GetType(frmLoginUser), True)
         AddMenuItem(objMenu, "夜审处理", GetType(frmNightCheck), False)
         AddMenuItem(objMenu, "客房批量添加", GetType(frmRoomInfromAdd), True)
+        AddMenuItem(objMenu, "客房信息设置", GetType(frmRoomInform), False)
         AddMenuItem(objMenu, "折扣类型设置", GetType(frmRoomRateList), False)
         AddMenuItem(objMenu, "客房类型设置", GetType(frmRoomType), False)
         AddMenuItem(objMenu, "房型展示", GetType(frmSelfRoomPhoto), True)

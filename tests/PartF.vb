@@ -1644,7 +1644,7 @@ Partial Public Class PartFTests
 
     <Fact>
     Public Sub RoomInformSet_hands_back_a_room_type_or_a_row_number_and_refuses_a_missing_one()
-        ' nothing in the program opens it: it is shown as a rooms list opens its batch changes
+        ' shown as the rooms list 客房信息设置 (frmRoomInform) opens it for its batch changes
         Dim strType As String = NewName("型")
         Dim intType As Integer = AddRoomType(strType, 160)
         ProgramSession.Messages.Clear()
@@ -1872,6 +1872,75 @@ Partial Public Class PartFTests
         frm.Close()
         Assert.Equal(strType2, strListed)
         Assert.Equal(CLng(Scalar("SELECT ListNo FROM TR_Item_Type WHERE Item_Type='" & strType2 & "'")), CLng(Scalar("SELECT TypeListNo FROM TR_Item_List WHERE Item_Name='" & strItem & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub RoomInform_gives_two_ticked_rooms_a_lock_prefix_a_type_and_an_attribute_that_the_card_and_the_board_read()
+        Dim strType As String = NewName("型"), strType2 As String = NewName("型"), strAttr As String = NewName("景"), strBuild As String = NewName("楼")
+        AddRoomType(strType, 200)
+        Dim intType2 As Integer = AddRoomType(strType2, 260)
+        AddBuilding(strBuild)
+        Dim strPrefix As String = "P" & Now.ToString("mmss") & (m_intSeq Mod 10).ToString
+        AddRooms(strBuild, strType, strPrefix, 1, 1, 6)
+        ' the attribute: a basic code of the kind 客房属性 (基础信息设置)
+        WhenShown(Of frmBasicType)(Sub(frm)
+                                       ClickItem(frm.ItemPanel1.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().First(Function(i) i.Text = "客房属性"))
+                                       WhenShown(Of frmBasicTypeEdit)(Sub(dlg)
+                                                                          dlg.TextBoxX3.Text = strAttr
+                                                                          dlg.Button1.PerformClick()
+                                                                      End Sub)
+                                       ClickItem(frm.ButtonItem1)
+                                       frm.Close()
+                                   End Sub)
+        ProgramSession.OpenFromMenu(GetType(frmBasicType), True)
+        ' 客房信息设置 from the 系统设置 menu: rooms 102 and 105 ticked, then three batch changes
+        Dim frmM As frmMain = HotelRoomT6.My.MyProject.Forms.frmMain
+        frmM.MenuStrip1.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "系统设置").DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(m) m.Text = "客房信息设置").PerformClick()
+        ProgramSession.Pump()
+        Dim frmList As frmRoomInform = main_Form.MdiChildren.OfType(Of frmRoomInform)().First()
+        For Each itm As ListViewItem In frmList.ListView1.Items
+            itm.Checked = (itm.Text = strPrefix & "102" OrElse itm.Text = strPrefix & "105")
+        Next
+        ProgramSession.Messages.Clear()
+        For Each intDo As Integer In {3, 0, 5}
+            Dim intSel As Integer = intDo
+            WhenShown(Of frmRoomInformSet)(Sub(dlg)
+                                               dlg.ComboBox1.SelectedIndex = intSel
+                                               ' an attribute left empty is refused
+                                               If intSel = 5 Then dlg.Button1.PerformClick()
+                                               dlg.TextBoxItem1.Text = "L"
+                                               dlg.ComboBox2.Text = intType2 & "|" & strType2
+                                               dlg.ComboBox3.Text = strAttr
+                                               dlg.Button1.PerformClick()
+                                           End Sub)
+            frmList.ButtonX1.PerformClick()
+        Next
+        Dim strRow As String = String.Join("|", frmList.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strPrefix & "105").SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(t) t.Text))
+        frmList.Close()
+        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("请选择客房属性"))
+        Assert.Equal(strPrefix & "105|" & strBuild & "|" & strType2 & "|1|0||L" & strPrefix & "105||" & strAttr, strRow)
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM TR_Room_Inform WHERE Room_No LIKE '" & strPrefix & "%' AND TypeListNo=" & intType2 & " AND RoomText='" & strAttr & "' AND Room_LockNo='L'+Room_No")))
+        ' a guest card of room 105 (制宾客卡) carries its new lock number
+        Dim dlgMake As New frmLockReader With {.m_strOrderNo = "", .m_strRoomNo = "", .m_strBListNo = ""}
+        dlgMake.Show()
+        ProgramSession.Pump(Function() Not dlgMake.Timer1.Enabled)
+        dlgMake.TextBox1.Text = strPrefix & "105"
+        dlgMake.Button1.PerformClick()
+        ProgramSession.Pump()
+        dlgMake.Close()
+        Assert.Contains("LockNo=L" & strPrefix & "105", IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LockCard.txt")))
+        ' the board's 客房属性查询 with the attribute ticked shows just the two rooms
+        For Each frmOld As frmRoomStateView In main_Form.MdiChildren.OfType(Of frmRoomStateView)().ToList()
+            frmOld.Close()
+        Next
+        Dim frmBoard As frmRoomStateView = CType(ProgramSession.OpenFromMenu(GetType(frmRoomStateView)), frmRoomStateView)
+        CallMember(frmBoard, "frmRoomStateView_Deactivate", frmBoard, EventArgs.Empty)
+        ClickItem(frmBoard.ButtonT0)
+        frmBoard.ListViewRP.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = strAttr).Checked = True
+        frmBoard.ButtonRP2.PerformClick()
+        Dim strShown As String = frmBoard.RoomView1.GetCurrentRoomCount & "|" & frmBoard.RoomView1.FindRoomNo(strPrefix & "102") & "|" & frmBoard.RoomView1.FindRoomNo(strPrefix & "105")
+        frmBoard.Close()
+        Assert.Equal("2|True|True", strShown)
     End Sub
 
 End Class
