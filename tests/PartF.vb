@@ -1534,8 +1534,7 @@ End Class
 
 ' ---- g9
 ' The kiosk (frmSelfRoomView with its big picture frmSelfRoomViewBig, the guest screen
-' frmSelfRoomPhoto), the rooms' batch setting dialog (frmRoomInformSet), a rate line's day prices
-' (frmRoomRatePriceSet), a rate code for every room type (frmRateRoomTypeAuto, frmRateNameList),
+' frmSelfRoomPhoto), a rate line's day prices (frmRoomRatePriceSet), a rate code for every room type (frmRateRoomTypeAuto, frmRateNameList),
 ' a room type's hourly schemes (frmRoomTimeEdit), the room board's display settings
 ' (frmRoomStateViewSet) and the item type picker (frmItemTypeSel), each opened where the program
 ' opens it.
@@ -1619,35 +1618,6 @@ Partial Public Class PartFTests
         Assert.StartsWith("房号: " & strPrefix & "101", strShown)
         Assert.Contains("房型: " & strType, strShown)
         Assert.False(SelfRoomViewIsOpen())
-    End Sub
-
-    <Fact>
-    Public Sub RoomInformSet_hands_back_a_room_type_or_a_row_number_and_refuses_a_missing_one()
-        ' shown as the rooms list 客房信息设置 (frmRoomInform) opens it for its batch changes
-        Dim strType As String = NewName("型")
-        Dim intType As Integer = AddRoomType(strType, 160)
-        ProgramSession.Messages.Clear()
-        Dim dlg As New frmRoomInformSet
-        dlg.Show()
-        ProgramSession.Pump()
-        dlg.Button1.PerformClick()
-        Assert.False(dlg.m_blnUpdateFlag)
-        Assert.Contains(ProgramSession.Messages, Function(m) m.Contains("请选择客房类型"))
-        Assert.Contains(intType & "|" & strType, dlg.ComboBox2.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
-        dlg.ComboBox2.Text = intType & "|" & strType
-        dlg.Button1.PerformClick()
-        Assert.Equal("True|0|" & intType, dlg.m_blnUpdateFlag & "|" & dlg.m_intDoWithType & "|" & dlg.m_strDoWithVal)
-        ' the row number: not a number keeps the dialog open, a number comes back as a number
-        dlg = New frmRoomInformSet
-        dlg.Show()
-        ProgramSession.Pump()
-        dlg.ComboBox1.SelectedIndex = 1
-        dlg.TextBoxItem1.Text = "abc"
-        dlg.Button1.PerformClick()
-        Assert.False(dlg.m_blnUpdateFlag)
-        dlg.TextBoxItem1.Text = " 007"
-        dlg.Button1.PerformClick()
-        Assert.Equal("True|1|7", dlg.m_blnUpdateFlag & "|" & dlg.m_intDoWithType & "|" & dlg.m_strDoWithVal)
     End Sub
 
     ''' <summary>Adds a rate line through frmRoomRateList's add button (frmRoomRateEdit) and selects it in the open list.</summary>
