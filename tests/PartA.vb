@@ -847,13 +847,8 @@ Public Class PartATests
     End Sub
 
 
-    <Fact>
-    Public Sub Booking_AGuestWhoLeftWithoutSettlingIsShownWhenBookedAgain()
-        EnsureRoomsC()
-        Dim strName As String = NewGuest("欠")
-        Assert.True(WalkIn("C102", strName, 1))
-        Dim strStay As String = Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Man_Name='" & strName & "'")(0)(0).ToString
-        ' the guest leaves (全退房) and the bill is kept for later (离店未结)
+    ''' <summary>The guests of order p_orderNo leave (全退房 in frmOrderConsume) and the bill is kept for later (离店未结).</summary>
+    Private Shared Sub LeaveUnsettled(ByVal p_orderNo As String)
         WhenShown(Of frmOrderConsume)(
             Sub(c)
                 Pump(Function() c.ListView1.Items.Count > 0 AndAlso c.ButtonR2.Enabled, 5000)
@@ -865,12 +860,21 @@ Public Class PartATests
                                              End Sub)
                 CallMember(c, "ButtonR2_Click", c.ButtonR2, EventArgs.Empty)
                 ' where checking out the last room did not open the settlement itself, the account's button does
-                If CInt(Rows("SELECT SelRoomState FROM TR_Order_Inform WHERE Order_No='" & strStay & "'")(0)(0)) <> 2 Then CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
+                If CInt(Rows("SELECT SelRoomState FROM TR_Order_Inform WHERE Order_No='" & p_orderNo & "'")(0)(0)) <> 2 Then CallMember(c, "Button2_Click", c.Button2, EventArgs.Empty)
                 MessageAnswer = DialogResult.OK
                 c.Close()
             End Sub)
+        ShowOrderConsume(p_orderNo, "0", True)
+    End Sub
+
+    <Fact>
+    Public Sub Booking_AGuestWhoLeftWithoutSettlingIsShownWhenBookedAgain()
+        EnsureRoomsC()
+        Dim strName As String = NewGuest("欠")
+        Assert.True(WalkIn("C102", strName, 1))
+        Dim strStay As String = Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Man_Name='" & strName & "'")(0)(0).ToString
         Messages.Clear()
-        ShowOrderConsume(strStay, "0", True)
+        LeaveUnsettled(strStay)
         Assert.DoesNotContain(Messages, Function(m) m.StartsWith("连接错误"))
         Dim lstListed As New List(Of String)
         InNewBookingEditor(
@@ -1398,5 +1402,36 @@ Public Class PartATests
     End Sub
 
 #End Region
+
+    ' ---- g32a: guest history
+    <Fact>
+    Public Sub GuestHistory_EachCheckOutGoesIntoTheGuestsRecord()
+        EnsureRoomsC()
+        Dim strName As String = NewGuest("史"), strID As String = "11010119850101" & Now.ToString("mmss")
+        Dim lstStays As New List(Of String)
+        For Each strRoom As String In {"C105", "C106"}
+            InStay(strRoom, strName, Sub(f) f.TextBoxM2.Text = strID, Nothing)
+            lstStays.Insert(0, StayRow(strRoom)("Order_No").ToString.Trim)
+            LeaveUnsettled(lstStays(0))
+            ' the first checkout adds the guest's record from the stay, the second finds it
+            Assert.Equal(1, Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_IDNo='" & strID & "' AND His_Name='" & strName & "'").Count)
+        Next
+        ' 客史档案管理: the record's stays (修改 → 3.消费记录) and its count, with no 刷新统计
+        Dim frm As frmHisCustom = CType(OpenFromMenu(GetType(frmHisCustom)), frmHisCustom)
+        Dim strH As String = Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_IDNo='" & strID & "'")(0)(0).ToString
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strH).Selected = True
+        Dim lstListed As New List(Of String), strCount As String = ""
+        WhenShown(Of frmHisCustomEdit)(
+            Sub(f)
+                Pump(Function() f.ListView1.Items.Count > 1, 3000)
+                lstListed = f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim).ToList
+                strCount = f.LabelT3.Text.Trim
+                f.Close()
+            End Sub)
+        CallMember(frm, "ButtonX4_Click", frm, EventArgs.Empty)
+        frm.Close()
+        Assert.Equal(lstStays, lstListed)
+        Assert.Equal("2", strCount)
+    End Sub
 
 End Class

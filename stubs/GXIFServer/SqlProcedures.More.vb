@@ -811,6 +811,21 @@ Namespace GXIFServer
                   "His_SumValue=(SELECT ifnull(SUM(k.Item_Value),0) FROM TR_Consume_List k WHERE k.BListNo IN (SELECT b.ListNo" & stays & guest & ")) WHERE ListNo=@ListNo")
         End Sub
 
+        ' at checkout (TR_CancelOrderRoom): the stay goes to the chain's guest history that takes it
+        ' in TR_RefreshHisCustomValue (by ID number, else by name), one added from the stay's guest
+        ' when there is none, and its totals are worked out again.
+        Private Shared Sub LinkStayToHisCustom(ByVal c As ProcCall)
+            c.SetArg("ListNo", c.Scalar("SELECT h.ListNo FROM TR_His_Custom_Inform h,TR_Order_Room_List b WHERE b.ListNo=@BListNo AND h.Chain_No=@Line_Chain_No" &
+                                        " AND CASE WHEN ifnull(h.His_IDNo,'')<>'' THEN h.His_IDNo=b.Man_IDNo ELSE h.His_Name=b.Man_Name END ORDER BY ifnull(h.His_IDNo,'')='' LIMIT 1"))
+            If c.Arg("ListNo") Is DBNull.Value Then
+                If c.Run("INSERT INTO TR_His_Custom_Inform(TradeTime,Chain_No,His_Name,His_Sex,His_IDType,His_IDNo,His_Nation,His_National,His_Borth,His_Company,His_Area,His_Address,His_TelNo)" &
+                         " SELECT " & c_strNow & ",@Line_Chain_No,Man_Name,Man_Sex,Man_IDType,Man_IDNo,Man_Nation,Man_Nationality,Man_Borth,Man_Company,Man_Area,Man_Address,Man_TelNo" &
+                         " FROM TR_Order_Room_List WHERE ListNo=@BListNo AND (ifnull(Man_IDNo,'')<>'' OR ifnull(Man_Name,'')<>'')") = 0 Then Return
+                c.SetArg("ListNo", c.Scalar("SELECT last_insert_rowid()"))
+            End If
+            RefreshHisCustomValue(c)
+        End Sub
+
 #End Region
 
     End Class

@@ -100,6 +100,7 @@ Namespace GXIFServer
             If Not LoadLine(c) Then Return
             If c.Num("Line_Room_BillState") <> 2 Then Return
             c.Run("UPDATE TR_Order_Room_List SET Room_BillState=3,Cancel_Date=" & c_strNow & " WHERE ListNo=@BListNo")
+            LinkStayToHisCustom(c)
             RoomTo(c, c.Arg("Line_Room_No"), 5, "退房")
         End Sub
 
