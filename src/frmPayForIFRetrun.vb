@@ -1,5 +1,5 @@
 Public Class frmPayForIFRetrun
-    '扫码支付退款：经支付服务确认后记一笔负数付款冲回原付款
+    '扫码支付退款(微信支付的单号前加*，经微信支付退款frmWXRefund)：经支付服务确认后记一笔负数付款冲回原付款
     Public m_blnUpdateFlag As Boolean
     Public m_strCBListNo As String
     Public m_strMchBillNo As String
@@ -35,24 +35,43 @@ err_:
         End If
         If MsgBox("确实要退款 " & Trim(fltValue.ToString) & " 吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
         Button1.Enabled = False
+        Dim strKind As String = "扫码退款"
+        Dim strBillNo As String = Trim(m_strMchBillNo)
         main_payItem.ClearAll()
         main_payItem.m_strItemName = "PMS退款"
         main_payItem.m_strOrderNo = m_strOrderNo
         main_payItem.m_strRemarks = main_ParamList.m_strCurrentChainName
         main_payItem.m_lngPayForVal = CLng(fltValue * 100)
         main_payItem.m_strMchBillNo = Trim(m_strMchBillNo)
-        RunPayForDoWith()
+        If Mid(strBillNo, 1, 1) = "*" Then
+            '微信支付(单号前加*)经微信支付退款确认，入账同扫码退款
+            Dim frmWX As New frmWXRefund
+            frmWX.m_strMchBillNo = Replace(strBillNo, "*", "")
+            frmWX.m_lngFreeTotle = CLng(main_ParamList.StringToDouble(LabelT2.Text) * 100)
+            frmWX.m_lngFreeRet = main_payItem.m_lngPayForVal
+            frmWX.ShowDialog()
+            frmWX.Dispose()
+            If frmWX.m_blnUpdateFlag = False Then
+                Button1.Enabled = True
+                Exit Sub
+            End If
+            strKind = "微信退款"
+            strBillNo = "*" & Trim(frmWX.m_strMchBillNoNew) & "*"
+            main_payItem.m_intReturnID = 1
+        Else
+            RunPayForDoWith()
+        End If
         If main_payItem.m_intReturnID = 1 Then
             sqlstr = "INSERT INTO TR_Consume_List(Order_No,BListNo,OrigBListNo,Room_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Spell,"
             sqlstr = sqlstr & "Item_Type,Item_Unite,Item_Price,Item_Count,Item_Value,Item_State,PayFor_Type,PayFor_Value,Remarks,"
             sqlstr = sqlstr & "Credit_Flag,StrikeListNo,HavePrintTimes,Stock_Flag,VIP_Flag,CheckOk,PayOtherListNo,PayUpListNo,VBListNo,MBillNo,RoomBar,SBillNo) "
             sqlstr = sqlstr & "SELECT Order_No,BListNo,OrigBListNo,Room_No,'" & GetServerDate().ToString("yyyy-MM-dd HH:mm:ss") & "','" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "',Item_No,Item_Name,Item_Spell,"
             sqlstr = sqlstr & "Item_Type,Item_Unite,0,0,0,Item_State,PayFor_Type," & Trim((-fltValue).ToString(System.Globalization.CultureInfo.InvariantCulture))
-            sqlstr = sqlstr & ",'" & Replace("扫码退款,商户单号:[/" & Trim(m_strMchBillNo) & "/]", "'", "''") & "',Credit_Flag,0,0,0,0,0,0,0,0,'',0,'' FROM TR_Consume_List WHERE ListNo=" & CLng(Val(m_strCBListNo))
+            sqlstr = sqlstr & ",'" & Replace(strKind & ",商户单号:[/" & strBillNo & "/]", "'", "''") & "',Credit_Flag,0,0,0,0,0,0,0,0,'',0,'' FROM TR_Consume_List WHERE ListNo=" & CLng(Val(m_strCBListNo))
             If RunCommSql(sqlstr, True, False, False) = False Then
-                MsgBox("扫码退款成功，酒店软件退款入账异常！请核实后手动入账！", MsgBoxStyle.Exclamation, "提示")
+                MsgBox(strKind & "成功，酒店软件退款入账异常！请核实后手动入账！", MsgBoxStyle.Exclamation, "提示")
             End If
-            WriteUsedInform("扫码退款," & m_strOrderNo & ",金额:" & Trim(fltValue.ToString) & ",商户号:" & Trim(m_strMchBillNo))
+            WriteUsedInform(strKind & "," & m_strOrderNo & ",金额:" & Trim(fltValue.ToString) & ",商户号:" & strBillNo)
             m_blnUpdateFlag = True
             Me.Close()
             Exit Sub

@@ -1354,4 +1354,58 @@ Partial Public Class PartBTests
         frmV.Close()
         Assert.Equal({"frmPOSPrinter [总台交款报表]打印选项... False True", "frmPOSPrinter2 [" & frmV.Text & "]打印选项... False True"}, lstSeen.ToArray())
     End Sub
+    ''' <summary>支付退款 of a 微信支付 line from the account: an amount above the payment is refused by the
+    ''' dialog; the WeChat pay stand-in as it starts refuses (nothing posted); started approving, the
+    ''' refund is posted as a negative line with its new number, and logged.</summary>
+    <Fact>
+    Public Sub WeChat_payment_refund_goes_to_the_WeChat_pay_service_and_posts_its_new_number_once_approved()
+        Dim strNo As String = NewInHouseOrder(100)
+        Dim strBill As String = "4200" & Now.ToString("yyyyMMddHHmmss") & "01"
+        ' the WeChat booking service's payment line
+        Dim strList As String = AddCharge(strNo, "预付款", 0, 88)
+        Assert.True(RunCommSql("UPDATE TR_Consume_List SET PayFor_Type='微信支付',Remarks='微信订房,单号:[/*" & strBill & "*/]' WHERE ListNo=" & strList, False))
+        Dim strOld As String = main_ParamList.m_strWeiXinPayUrl
+        RunWhileModal(New List(Of Func(Of Boolean)) From {
+            OnTop(Of frmConfig)(Sub(f)
+                                    f.TextBoxD1.Text = "http://127.0.0.1:8755/"     ' 系统参数配置's WeChat address: the stand-in
+                                    f.ButtonX1.PerformClick()
+                                End Sub)}, Sub() ProgramSession.OpenFromMenu(GetType(frmConfig), True), 60)
+        Dim lstSeen As New List(Of String)
+        ' the stand-in as it starts (refuses), then started approving
+        For Each strSwitch As String In {"", " approve"}
+            Dim prc As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "WXPayServer.exe 8755" & strSwitch) With {
+                .WorkingDirectory = IO.Path.GetDirectoryName(GetType(PartBTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True})
+            prc.StandardOutput.ReadLine()
+            ProgramSession.Messages.Clear()
+            Dim lstSteps As New List(Of Func(Of Boolean)) From {
+                OnTop(Of frmOrderConsume)(Sub(f)
+                                              SelectRow(f.ListViewT1, Function(x) Trim(CStr(x.Tag)) = strList)
+                                              f.ButtonB8.PerformClick()
+                                          End Sub, Function(f) f.ListViewT1.Items.Cast(Of ListViewItem).Any(Function(x) Trim(CStr(x.Tag)) = strList)),
+                OnTop(Of frmConsumeEdit)(Sub(f) f.Button9.PerformClick(), Function(f) f.Button9.Visible),
+                OnTop(Of frmPayForIFRetrun)(Sub(f)
+                                                f.TextBox1.Text = "100"       ' more than the 88 paid
+                                                f.Button1.PerformClick()
+                                                lstSeen.Add(f.LabelT1.Text & " " & f.Controls.OfType(Of Label).Any(Function(l) l.Text.Contains("不能超过支付金额")))
+                                                f.TextBox1.Text = "30"
+                                                f.Button1.PerformClick()
+                                            End Sub)}
+            If strSwitch = "" Then lstSteps.AddRange({OnTop(Of frmPayForIFRetrun)(Sub(f) f.Button2.PerformClick(), Function(f) f.Button1.Enabled AndAlso ProgramSession.Messages.Count > 1),
+                                                      OnTop(Of frmConsumeEdit)(Sub(f) f.Close())})
+            Try
+                OnAccount(strNo, lstSteps)
+            Finally
+                prc.Kill()
+                prc.WaitForExit()
+                If strSwitch <> "" Then main_ParamList.m_strWeiXinPayUrl = strOld : main_ParamList.SaveOneConfigItemToFile("strWeiXinPayUrl", strOld)
+            End Try
+            lstSeen.Add(prc.StandardOutput.ReadToEnd().Trim() & "|" & CDbl(Scalar("SELECT SUM(PayFor_Value) FROM TR_Consume_List WHERE Order_No='" & strNo & "'")) & "|" & String.Join(",", ProgramSession.Messages.Where(Function(x) x.Contains("微信支付"))))
+        Next
+        Dim r As DataRow = GetDateSet("SELECT PayFor_Type,PayFor_Value,Remarks FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value<0", False, False).Tables(0).Rows(0)
+        Dim strNew As String = Text.RegularExpressions.Regex.Match(CStr(r("Remarks")), "WXR\d+").Value
+        Dim strAsked As String = "POST /wxbooksk/refund.php?mchid=" & strBill & "&freeT=8800&freeR=3000 HTTP/1.1 -> "
+        Assert.Equal({"*" & strBill & "* True", strAsked & "2|88|提示: 微信支付退款失败！退款失败！", "*" & strBill & "* True", strAsked & "1" & strNew & "|58|"}, lstSeen)
+        Assert.Equal("微信支付 -30 微信退款,商户单号:[/*" & strNew & "*/] 微信退款," & strNo & ",金额:30,商户号:*" & strNew & "*",
+                     r("PayFor_Type") & " " & CDbl(r("PayFor_Value")) & " " & r("Remarks") & " " & Scalar("SELECT Remarks FROM Used_Record WHERE Remarks LIKE '微信退款," & strNo & ",%'"))
+    End Sub
 End Class
