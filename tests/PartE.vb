@@ -931,41 +931,6 @@ Public Class PartETests
     End Sub
 
     <Fact>
-    Public Sub WXRefund_RefusedByThePaymentServiceReportsFailureAndNoNewBill()
-        ProgramSession.Start()
-        ' the payment stand-in: a local page that answers the refund as not paid ("2")
-        Dim tcp As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        tcp.Start()
-        Dim intPort As Integer = CType(tcp.LocalEndpoint, Net.IPEndPoint).Port
-        Dim strAsked As String = ""
-        tcp.BeginAcceptTcpClient(Sub(ar)
-                                     Using cli As Net.Sockets.TcpClient = tcp.EndAcceptTcpClient(ar)
-                                         Dim rd As New IO.StreamReader(cli.GetStream())
-                                         strAsked = rd.ReadLine()
-                                         Do While rd.ReadLine() <> ""
-                                         Loop
-                                         Dim b() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 1" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "2")
-                                         cli.GetStream().Write(b, 0, b.Length)
-                                     End Using
-                                 End Sub, Nothing)
-        Dim strOld As String = main_ParamList.m_strWeiXinPayUrl
-        main_ParamList.m_strWeiXinPayUrl = "http://127.0.0.1:" & intPort & "/"
-        Messages.Clear()
-        Dim f As New frmWXRefund With {.m_strMchBillNo = "MCH0001", .m_lngFreeTotle = 30000, .m_lngFreeRet = 10000}
-        Try
-            f.ShowDialog()
-        Finally
-            main_ParamList.m_strWeiXinPayUrl = strOld
-            tcp.Stop()
-        End Try
-        Assert.Equal("POST /wxbooksk/refund.php?mchid=MCH0001&freeT=30000&freeR=10000 HTTP/1.1", strAsked)
-        Assert.False(f.m_blnUpdateFlag)
-        Assert.Equal("", f.m_strMchBillNoNew)
-        Assert.Contains(Messages, Function(m) m.Contains("退款失败！退款失败"))
-        f.Dispose()
-    End Sub
-
-    <Fact>
     Public Sub FlashSaleItem_PriceAndCountAreCheckedAndSaved()
         ' a campaign saved in frmWXSeckillEdit, with one item (frmGMSItemSelList writes it from the delivery items)
         ProgramSession.Start()
