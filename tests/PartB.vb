@@ -969,8 +969,13 @@ Partial Public Class PartBTests
     <Fact>
     Public Sub Checkout_reports_list_the_settled_account_with_its_charges_and_payments()
         Dim strNo As String = SettledOrder()
+        Dim datOut As Date = CDate(Scalar("SELECT ReckonTime FROM TR_Order_Inform WHERE Order_No='" & strNo & "'"))
         For Each t As Type In {GetType(frmReportReckonList), GetType(frmReportReckonTJ), GetType(frmReportScoreTJList)}
             Dim frm As Form = ProgramSession.OpenFromMenu(t)
+            ' The reports open on the business day that starts today at the night-audit time; a checkout before
+            ' that time is on the day that started yesterday, which is asked for.
+            Dim dtp1 As DateTimePicker = CType(frm.Controls.Find("DateTime1", True)(0), DateTimePicker), dtp2 As DateTimePicker = CType(frm.Controls.Find("DateTime2", True)(0), DateTimePicker)
+            If datOut < dtp1.Value Then dtp1.Value = dtp1.Value.AddDays(-1) : dtp2.Value = dtp2.Value.AddDays(-1)
             frm.Controls.Find("TextBox1", True)(0).Text = strNo
             Handler(frm, "Button1_Click")
             Dim lv As ListView = CType(frm.Controls.Find("ListView1", True)(0), ListView)

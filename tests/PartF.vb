@@ -89,6 +89,7 @@ Public Class PartFTests
                                           dlg.TextBoxX1.Text = strName
                                           dlg.TextBoxV1.Text = fltPrice.ToString
                                           dlg.TextBoxV3.Text = fltPrice.ToString
+                                          dlg.TextBoxV4.Text = fltPrice.ToString ' the small-hours price (a walk-in between the night-audit time and 凌晨房住房结算时间 gets it)
                                           dlg.TextBoxV5.Text = (fltPrice / 2).ToString
                                           dlg.TextBoxV9.Text = "2"
                                           dlg.Button1.PerformClick()
