@@ -100,7 +100,7 @@ Public Class Config
         Try
 
             ' select the 'add' element that contains the key
-            Dim elem As XmlElement = CType(node.SelectSingleNode("//add[@key='" & Key & "']"), XmlElement)
+            Dim elem As XmlElement = CType(node.SelectSingleNode("add[@key='" & Key & "']"), XmlElement)
 
             If Not (elem Is Nothing) Then
 
@@ -131,7 +131,7 @@ Public Class Config
         Try
 
             ' select the 'add' element that contains the key
-            Dim elem As XmlElement = CType(node.SelectSingleNode("//add[@key='" & Key & "']"), XmlElement)
+            Dim elem As XmlElement = CType(node.SelectSingleNode("add[@key='" & Key & "']"), XmlElement)
 
             If Not (elem Is Nothing) Then
 
@@ -168,6 +168,7 @@ Public Class Config
 
             ' initialize the XmlTextWriter for the given path
             writer = New XmlTextWriter(cfgDocPath, Nothing)
+            Try
 
             ' set indentation to be used
             writer.Formatting = Formatting.Indented
@@ -177,7 +178,9 @@ Public Class Config
 
             ' close the writer
             writer.Flush()
+            Finally
             writer.Close()
+            End Try
 
         Catch
             Throw  ' rethrow
@@ -199,7 +202,7 @@ Public Class Config
                Throw New InvalidOperationException("appSettings section not found")
 
 
-            node.RemoveChild(node.SelectSingleNode("//add[@key='" & elementKey & "']"))
+            node.RemoveChild(node.SelectSingleNode("add[@key='" & elementKey & "']"))
 
 
             saveConfigDoc(doc, docName)
