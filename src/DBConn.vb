@@ -120,9 +120,16 @@ L0:
         Exit Function
 L0:
         If Not s Is Nothing Then
+            CloseLogWriter(s)
             s = Nothing
         End If
         Err.Clear()
 
     End Function
+    Private Sub CloseLogWriter(ByVal p_s As System.IO.StreamWriter)
+        Try
+            p_s.Close()
+        Catch
+        End Try
+    End Sub
 End Class
