@@ -76,8 +76,8 @@ L0:
         If m_intPriceType = 1 Then
             Me.Label1.BackColor = Color.DarkSeaGreen
             Me.Label2.BackColor = Color.DarkSeaGreen
-            ' This colours the control directly, so if it is focused the red is lost until the
-            ' next focus change or RefreshSuit call.
+            ' This colours the control directly; the RefreshSuit call below restores the red
+            ' if it is focused.
             Me.BackColor = Color.DarkSeaGreen
 
         ElseIf m_intPriceType = 2 Then
@@ -93,6 +93,7 @@ L0:
         End If
 
         Me.Enabled = True
+        RefreshSuit()
 
         Exit Sub
 L0:
