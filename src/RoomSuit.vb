@@ -217,6 +217,11 @@ L0:
         Exit Sub
 L0:
         Err.Clear()                                               '清除错误
+        If myPen IsNot Nothing Then myPen.Dispose()
+        If Brush1 IsNot Nothing Then Brush1.Dispose()
+        If FontSmall IsNot Nothing Then FontSmall.Dispose()
+        If FontBigger IsNot Nothing Then FontBigger.Dispose()
+        If objGraphic IsNot Nothing Then objGraphic.Dispose()
     End Sub
 
     '突出显示边线, p_blnMouseIn:鼠标是移入还是移出控件（true：聚集，false:移开）
