@@ -74,7 +74,7 @@ L0:
         Dim l_result As System.Drawing.Color = Color.Black
         Dim l_defaultColor As System.Drawing.Color = l_result
         ' The self-use text colour is looked up under "免费房", the key SetRoomViewStateColor stores
-        ' it under.
+        ' it under, and under "自用房", the state name GetStateColor uses.
         Select Case Trim(p_strState)
             Case "空房"
                 l_result = m_colorRoomFree(1)
@@ -86,7 +86,7 @@ L0:
                 l_result = m_colorRoomDirty(1)
             Case "维修房"
                 l_result = m_colorRoomRepare(1)
-            Case "免费房"
+            Case "免费房", "自用房"
                 l_result = m_colorRoomSelf(1)
             Case "钟点房"
                 l_result = m_colorRoomTime(1)
@@ -242,6 +242,7 @@ L0:
         End If
 
         m_blnHaveLoadColor = True
+        l_result = True
 
         SetRoomViewStateColor = l_result
 
