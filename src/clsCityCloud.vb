@@ -62,6 +62,9 @@ Public Class clsCityCloud
 ' Network errors, and HTTP error statuses thrown by GetResponse, all end here with False.
 Err:
         Err.Clear()
+        If rsp IsNot Nothing Then
+            rsp.Close()
+        End If
         Return blnFlag
     End Function
     Public Function GetCityCloud() As Boolean
@@ -140,6 +143,15 @@ Err:
 
 Err:
         Err.Clear()
+        If reader IsNot Nothing Then
+            reader.Close()
+        End If
+        If rspStream IsNot Nothing Then
+            rspStream.Close()
+        End If
+        If rsp IsNot Nothing Then
+            rsp.Close()
+        End If
         Return result
     End Function
 
