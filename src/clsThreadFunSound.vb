@@ -26,32 +26,32 @@ Public Class clsThreadFunSound
                 If main_ParamList.m_blnReportCheckFlag(4) Then
                     Dim FileName As String = ""
 
-                    If main_intSoundIndex > 0 And main_intSoundIndex < 4 Then
-                        If main_intSoundIndex = 1 Then
+                    Dim intSoundIndex As Integer = main_intSoundIndex
+                    If intSoundIndex > 0 And intSoundIndex < 4 AndAlso Interlocked.CompareExchange(main_intSoundIndex, 0, intSoundIndex) = intSoundIndex Then
+                        If intSoundIndex = 1 Then
                             FileName = "消费成功.wav"
-                        ElseIf main_intSoundIndex = 2 Then
+                        ElseIf intSoundIndex = 2 Then
                             FileName = "扣款成功.wav"
-                        ElseIf main_intSoundIndex = 3 Then
+                        ElseIf intSoundIndex = 3 Then
                             FileName = "刷卡失败.wav"
                         End If
                         ' The slot is cleared before playback, so a request that arrives while the
                         ' sound plays stays pending for the next pass.
-                        main_intSoundIndex = 0
                         FileName = main_ParamList.m_strAppPath + "Sound\" + FileName
                         ' SND_SYNC is zero, so this call blocks until the file has finished
                         ' playing.
                         PlaySound(FileName, 0, SND_FILENAME) '打开系统基本标识音
                     End If
 
-                    If main_intSoundMsg > 0 And main_intSoundMsg < 4 Then
-                        If main_intSoundMsg = 1 Then
+                    Dim intSoundMsg As Integer = main_intSoundMsg
+                    If intSoundMsg > 0 And intSoundMsg < 4 AndAlso Interlocked.CompareExchange(main_intSoundMsg, 0, intSoundMsg) = intSoundMsg Then
+                        If intSoundMsg = 1 Then
                             FileName = "有消息.wav"
-                        ElseIf main_intSoundMsg = 2 Then
+                        ElseIf intSoundMsg = 2 Then
                             FileName = "有退房.wav"
-                        ElseIf main_intSoundMsg = 3 Then
+                        ElseIf intSoundMsg = 3 Then
                             FileName = "计时提醒.wav"
                         End If
-                        main_intSoundMsg = 0
                         FileName = main_ParamList.m_strAppPath + "Sound\" + FileName
                         PlaySound(FileName, 0, SND_FILENAME) '打开系统基本标识音
                     End If
