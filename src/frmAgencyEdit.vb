@@ -259,10 +259,10 @@ err_:
             If RunCommSql(sqlstr, True, False, False) Then
                 m_blnUpdateFlag = True
                 SaveCustomInform = True
+                WriteUsedInform("添加中介公司:" & m_strOldCustomNo & "|" & m_strOldCustomName & "=>" & strNewComp_No & "|" & strNewComp_Name & "," & m_strBListNo)
+                m_strOldCustomNo = strNewComp_No
+                m_strOldCustomName = strNewComp_Name
             End If
-            WriteUsedInform("添加中介公司:" & m_strOldCustomNo & "|" & m_strOldCustomName & "=>" & strNewComp_No & "|" & strNewComp_Name & "," & m_strBListNo)
-            m_strOldCustomNo = strNewComp_No
-            m_strOldCustomName = strNewComp_Name
         End If
         Exit Function
 err_:
