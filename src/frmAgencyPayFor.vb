@@ -68,6 +68,7 @@ Public Class frmAgencyPayFor
         Exit Sub
 PROC_ERR:
         Me.Button1.Enabled = True
+        ShowTostMessage(Me, "保存失败：" & Err.Description, 2000, True)
         Err.Clear()
     End Sub
 
@@ -90,6 +91,7 @@ PROC_ERR:
         Dim fltValue As Double
         If strListNos.Length > 1 Then
             If Mid(strListNos, 1, 1) = "," Then strListNos = Mid(strListNos, 2) ' ",10," 改为 "10,"
+            If Microsoft.VisualBasic.Right(strListNos, 1) = "," Then strListNos = Microsoft.VisualBasic.Left(strListNos, Len(strListNos) - 1) ' "10," 改为 "10"
             strBListNos = Replace(NormalizeListNos(strListNos), ",", " OR ListNo=")
             sqlstr = "SELECT SUM(AgencyVal)AS SumValue,COUNT(ListNo)AS RDCount FROM TR_Agency_RoomList WHERE AListNo=" & _
             Trim(main_ParamList.StringToLong(Me.m_strCListNo).ToString) & " AND AgState=0 AND (ListNo=" & strBListNos & ")"
