@@ -221,6 +221,7 @@ L0:
 L0:
         ' The wait overlay is hidden on the error path too, otherwise it would stay over the list.
         Me.UcWaiterFor1.Visible = False
+        MsgBox("刷新数据失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
 
     End Sub
