@@ -13,7 +13,7 @@ Public Class frmAgencyReportHZ
     End Sub
 
     Private Sub frmAgencyReportHZ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Any load error is dropped, and the form opens with whatever was set before it.
+        ' Any load error is reported, and the form opens with whatever was set before it.
         On Error GoTo LbErr '有错, 转checking处理.
         m_datServerTime = GetServerDate()
         DateTime1.Value = m_datServerTime.Date
@@ -30,6 +30,7 @@ Public Class frmAgencyReportHZ
         Call RefreshRoomChangeList()
         Exit Sub
 LbErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -194,10 +195,11 @@ LbErr:
         End If
         UcWaiterFor1.Visible = False
         Exit Sub
-' On any error the wait panel is hidden and the error dropped, which can leave the list half
+' On any error the wait panel is hidden and the error reported, which can leave the list half
 ' filled.
 LbErr:
         UcWaiterFor1.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
