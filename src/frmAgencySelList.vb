@@ -132,6 +132,8 @@ err_control:
         ' left after filtering leaves nothing selected.
         If Me.ListView1.Items.Count > intSIndex Then
             Me.ListView1.Items.Item(intSIndex).Selected = True
+        Else
+            Me.ListView2.Items.Clear()
         End If
 
         Exit Sub
