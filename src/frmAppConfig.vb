@@ -16,9 +16,6 @@ PROC_ERR:
     Private Sub frmAppConfig_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo PROC_ERR
 
-        '刷新项目列表
-        Call RefreshItemListA()
-
         '设定标签页数据是否刷新
         TabControl1.Tabs(0).Tag = "1"
         TabControl1.Tabs(1).Tag = ""
@@ -40,6 +37,9 @@ PROC_ERR:
             ComboBoxX1.Enabled = False
             ComboBoxX2.Enabled = False
         End If
+
+        '刷新项目列表
+        Call RefreshItemListA()
         m_blnIsFristRefresh = False
         Exit Sub
 PROC_ERR:
@@ -137,8 +137,8 @@ PROC_ERR:
     Private Sub TabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel3.Resize
         On Error GoTo PROC_ERR
 
-        GroupBoxC1.Width = TabControlPanel1.ClientSize.Width - GroupBoxC1.Left
-        GroupBoxC1.Height = TabControlPanel1.ClientSize.Height - GroupBoxC1.Top - 2
+        GroupBoxC1.Width = TabControlPanel3.ClientSize.Width - GroupBoxC1.Left
+        GroupBoxC1.Height = TabControlPanel3.ClientSize.Height - GroupBoxC1.Top - 2
 
         GroupBoxC2.Width = GroupBoxC1.Width
 
@@ -153,9 +153,9 @@ PROC_ERR:
     Private Sub TabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel4.Resize
         On Error GoTo PROC_ERR
 
-        GroupBoxD1.Width = TabControlPanel1.ClientSize.Width - GroupBoxD1.Left
+        GroupBoxD1.Width = TabControlPanel4.ClientSize.Width - GroupBoxD1.Left
 
-        GroupBoxD1.Height = TabControlPanel1.ClientSize.Height - GroupBoxD1.Top - 2
+        GroupBoxD1.Height = TabControlPanel4.ClientSize.Height - GroupBoxD1.Top - 2
 
 
         Exit Sub
@@ -674,6 +674,7 @@ PROC_ERR:
             Case 2
                 frmObj.m_objListView = ListView3
             Case Else
+                frmObj.Dispose()
                 Exit Sub
         End Select
 
@@ -916,15 +917,15 @@ PROC_ERR:
 
 
         strTemp0 = TextBoxX5.Text '微信订房首页酒店介绍
-        strTemp0 = strTemp0.Replace("'", "")
+        strTemp0 = strTemp0.Replace("'", "''")
         strTemp1 = TextBoxX4.Text '预订单提交界面下方温馨提示
-        strTemp1 = strTemp1.Replace("'", "")
+        strTemp1 = strTemp1.Replace("'", "''")
         strTemp2 = TextBoxX6.Text '预订选房后我的订单里友情提醒
-        strTemp2 = strTemp2.Replace("'", "")
+        strTemp2 = strTemp2.Replace("'", "''")
         strTemp3 = TextBoxX7.Text '接待入住后我的住房里友情提醒
-        strTemp3 = strTemp3.Replace("'", "")
+        strTemp3 = strTemp3.Replace("'", "''")
         strTemp4 = TextBoxX8.Text '续住界面友情提醒
-        strTemp4 = strTemp4.Replace("'", "")
+        strTemp4 = strTemp4.Replace("'", "''")
 
         If CheckBox1.Checked Then
             intTemp1 = 1

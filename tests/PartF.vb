@@ -1093,7 +1093,7 @@ Public Class PartFTests
             End If
             frm.Close()
         Next
-        Assert.Equal(strBanner & "|Its 近地铁|True", strShown)
+        Assert.Equal(strBanner & "|It's 近地铁|True", strShown)
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_MobileParam")))
     End Sub
 
