@@ -245,7 +245,7 @@ L0:
             blnNameExists = True
 
             ' A blank or non-numeric m_strListNo makes Long.Parse raise an error, which jumps to
-            ' L0 and is cleared: nothing is saved and the dialog stays open.
+            ' L0 and is reported: nothing is saved and the dialog stays open.
             lng_ListNo = Long.Parse(Trim(m_strListNo), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture)
 
             ' ListNo<> leaves out the entry being edited, so keeping its own name is not reported
@@ -294,6 +294,7 @@ L0:
         Exit Sub
 
 L0:
+        MsgBox("保存数据失败！" & ChrW(13) & ChrW(10) & Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -328,7 +329,9 @@ L0:
                     "','" & SqlText(Trim(p_strItemNameNew)) & "','" & _
                     SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        Call RunCommSql(sqlstr, True, False, False)
+        If Not RunCommSql(sqlstr, True, False, False) Then
+            MsgBox("历史数据更新失败！", MsgBoxStyle.Exclamation, "提示")
+        End If
 
         Exit Sub
 
