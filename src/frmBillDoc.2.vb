@@ -10,8 +10,8 @@ Partial Public Class frmBillDoc
     ''' in ComboBox2.
     ''' </summary>
     Private Sub RefreshOrderInformA()
-        ' Any error jumps to L1. There the wait overlay is closed and the error is dropped, so the
-        ' list may be left partly filled with no message to the user.
+        ' Any error jumps to L1. There the wait overlay is closed and the error is shown to the
+        ' user; the list may be left partly filled.
         On Error GoTo L1
 
         ' This overlay is closed on both the success path and the error path. Any new early exit
@@ -269,6 +269,7 @@ Partial Public Class frmBillDoc
         Exit Sub
 L1:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -279,7 +280,7 @@ L1:
     ''' colouring.
     ''' </summary>
     Private Sub RefreshOrderInformB()
-        ' Errors go to L1, which closes the overlay and discards the error. The list can be left
+        ' Errors go to L1, which closes the overlay and shows the error. The list can be left
         ' partly filled.
         On Error GoTo L1
         UcWaiterFor1.ShowWaitFor("正在连接远程服务,请稍后...", 0)
@@ -471,10 +472,11 @@ L1:
         End If
         UcWaiterFor1.CloseWaitFor()
         ' Set only on the success path. An error leaves the flag unchanged.
-        m_blnHaveRef(0) = True
+        m_blnHaveRef(1) = True
         Exit Sub
 L1:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 

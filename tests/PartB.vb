@@ -487,6 +487,7 @@ Public Class PartBTests
     Public Sub Open_documents_list_the_order_in_house_and_after_checkout()
         Dim strIn As String = NewOrder(90)
         Dim strOut As String = NewOrder(60)
+        Dim strBook As String = NewOrder(40, 0)            ' a booking: tab 0 lists it
         Checkout(strOut).Button1.PerformClick()
         ProgramSession.Pump()
         Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
@@ -496,6 +497,8 @@ Public Class PartBTests
         frm.SuperTabControl1.SelectedTabIndex = 1
         Handler(frm, "ButtonX1_Click")
         Assert.True(Listed(frm.ListView2, strIn))
+        frm.SuperTabControl1.SelectedTabIndex = 0          ' a search made on another tab applies here too
+        Assert.False(Listed(frm.ListView1, strBook))
         frm.TextBox1.Text = strOut
         frm.SuperTabControl1.SelectedTabIndex = 3          ' settled orders (tab 2 lists cancelled ones)
         Handler(frm, "ButtonX1_Click")
