@@ -210,13 +210,13 @@ Partial Public Class frmBillDoc
 
         UcWaiterFor1.CloseWaitFor()
         ' The refresh flag is set only when the load finishes without an error.
-        m_blnHaveRef(0) = True
+        m_blnHaveRef(2) = True
         Exit Sub
-' On any error the wait box is closed and the error is discarded. The list may be left partly
-' filled and m_blnHaveRef(0) is not set.
+' On any error the wait box is closed and the error message is shown. The list may be left partly
+' filled and m_blnHaveRef(2) is not set.
 L1:
         UcWaiterFor1.CloseWaitFor()
-
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
