@@ -13,7 +13,7 @@ Partial Public Class frmBillDoc
     '查询订单明细信息显示
     Private Sub RefreshOrderInformD()
         ' Fills ListView4 (tab 3). Any runtime error jumps to PROC_ERR, which closes the wait
-        ' indicator and swallows the error, so the list can be left empty or partly filled.
+        ' indicator and shows the error; the list can be left empty or partly filled.
         On Error GoTo PROC_ERR
         UcWaiterFor1.ShowWaitFor("正在连接远程服务,请稍后...", 0)
         Dim nowdt As DateTime
@@ -259,10 +259,11 @@ Partial Public Class frmBillDoc
 
         UcWaiterFor1.CloseWaitFor()
 
-        m_blnHaveRef(0) = True
+        m_blnHaveRef(3) = True
         Exit Sub
 PROC_ERR:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 

@@ -504,6 +504,10 @@ Public Class PartBTests
         Handler(frm, "ButtonX1_Click")
         Assert.True(Listed(frm.ListView4, strOut))
         Assert.False(Listed(frm.ListView4, strIn))
+        frm.TextBox1.Text = strBook
+        Handler(frm, "ButtonX1_Click")
+        frm.SuperTabControl1.SelectedTabIndex = 0
+        Assert.True(Listed(frm.ListView1, strBook))
         frm.Close()
     End Sub
 
