@@ -124,8 +124,8 @@ UpdateErr:
         ' The default range starts at midnight of the day before the server date, so it follows
         ' the server clock rather than the workstation's.
         DateTime1.Value = m_datServerTime.Date.AddDays(-1)
-        ' 23.99 hours is 23 h 59.4 min, so the range ends at 23:59:24 of the server date and the
-        ' last 36 seconds of the day fall outside it.
+        ' 23.99 hours is 23 h 59.4 min. The queries take only the date of this value and end the
+        ' range at 23:59:59 of it.
         DateTime2.Value = m_datServerTime.Date.AddHours(23.99)
         ' The first list load runs on the first tick, after Load returns. InitBasic and the sort
         ' setup below still finish before that tick, since both run on the same UI thread.
@@ -295,11 +295,11 @@ UpdateErr:
     ''' <remarks></remarks>
     Private Sub SuperTabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel2.Resize
         On Error GoTo UpdateErr
-        GroupBox3.Width = SuperTabControlPanel1.Width - GroupBox2.Left
-        GroupBox3.Height = SuperTabControlPanel1.Height - GroupBox2.Top
+        GroupBox3.Width = GroupBox3.Parent.Width - GroupBox3.Left
+        GroupBox3.Height = GroupBox3.Parent.Height - GroupBox3.Top
         '列表控件.
-        ListView2.Width = GroupBox2.Width - ListView1.Left - 3
-        ListView2.Height = GroupBox2.Height - ListView1.Top - 3
+        ListView2.Width = GroupBox3.Width - ListView2.Left - 3
+        ListView2.Height = GroupBox3.Height - ListView2.Top - 3
         Exit Sub
 UpdateErr:
         VB.Err.Clear()
@@ -312,11 +312,11 @@ UpdateErr:
     ''' <remarks></remarks>
     Private Sub SuperTabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel3.Resize
         On Error GoTo UpdateErr
-        GroupBox4.Width = SuperTabControlPanel1.Width - GroupBox2.Left
-        GroupBox4.Height = SuperTabControlPanel1.Height - GroupBox2.Top
+        GroupBox4.Width = GroupBox4.Parent.Width - GroupBox4.Left
+        GroupBox4.Height = GroupBox4.Parent.Height - GroupBox4.Top
         '列表控件.
-        ListView3.Width = GroupBox2.Width - ListView1.Left - 3
-        ListView3.Height = GroupBox2.Height - ListView1.Top - 3
+        ListView3.Width = GroupBox4.Width - ListView3.Left - 3
+        ListView3.Height = GroupBox4.Height - ListView3.Top - 3
         Exit Sub
 UpdateErr:
         VB.Err.Clear()
@@ -329,11 +329,11 @@ UpdateErr:
     ''' <remarks></remarks>
     Private Sub SuperTabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SuperTabControlPanel4.Resize
         On Error GoTo UpdateErr
-        GroupBox5.Width = SuperTabControlPanel1.Width - GroupBox2.Left
-        GroupBox5.Height = SuperTabControlPanel1.Height - GroupBox2.Top
+        GroupBox5.Width = GroupBox5.Parent.Width - GroupBox5.Left
+        GroupBox5.Height = GroupBox5.Parent.Height - GroupBox5.Top
         '列表控件.
-        ListView4.Width = GroupBox2.Width - ListView1.Left - 3
-        ListView4.Height = GroupBox2.Height - ListView1.Top - 3
+        ListView4.Width = GroupBox5.Width - ListView4.Left - 3
+        ListView4.Height = GroupBox5.Height - ListView4.Top - 3
         Exit Sub
 UpdateErr:
         VB.Err.Clear()
