@@ -266,7 +266,9 @@ err_label:
             ' The update leaves chain, registration time, registrant and photo unchanged.
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            WriteUsedInform("修改黑名单:" & m_strBlackName & ",证件号:" & Trim(TextBox2.Text))
+            If SaveItem = True Then
+                WriteUsedInform("修改黑名单:" & m_strBlackName & ",证件号:" & Trim(TextBox2.Text))
+            End If
         End If
 
 
@@ -303,6 +305,7 @@ err_label:
         SaveSubPhotoImage()
         Exit Sub
 err_label:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
     Private Sub ShowManPictureOnly(ByVal p_pboxTemp As PictureBox, ByVal p_strFileName As String)
@@ -327,7 +330,7 @@ err_label:
         Exit Sub
 
 err_label:
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -340,8 +343,8 @@ err_label:
             If RunCommSql(sqlstr, True, False, False) = True Then
                 LabelT3.Text = "所有分店"
                 WriteUsedInform("修改黑名单应用所有分店:" & Trim(TextBox1.Text) & ",证件号:" & Trim(TextBox2.Text))
+                Button4.Enabled = False
             End If
-            Button4.Enabled = False
         End If
 
         Exit Sub
@@ -437,7 +440,7 @@ err_label:
         ' RawFormat keeps the encoding the image was loaded with. If PictureBox1 has no image,
         ' this raises an error and the function returns Nothing.
         Image.Image.Save(ms, Image.Image.RawFormat)
-        Dim buf As Byte() = ms.GetBuffer
+        Dim buf As Byte() = ms.ToArray
         ms.Close()
         ms.Dispose()
         ms = Nothing
