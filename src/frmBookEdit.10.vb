@@ -361,7 +361,7 @@ err_:
         strSmSText = strSmSText.Replace("[%分店电话%]", main_ParamList.m_strCurrentChainTelNo)
         strSmSText = strSmSText.Replace("[%预住天数%]", strDays)
         ' Without assigned rooms, the [%房号%] placeholder is left in the text as is.
-        If strRoomNo.Length > 1 Then strSmSText = strSmSText.Replace("[%房号%]", strRoomNo)
+        If strRoomNo.Length > 0 Then strSmSText = strSmSText.Replace("[%房号%]", strRoomNo)
 
         If p_blnOK Then
             sqlstr = "Insert Into Web_SMS_Item(TradeTime,SMS_State,SMS_TelNo,SMS_Text,SMS_SendTime,Chain_No,VIP_SubNo,VIP_SubName,Remarks,"
