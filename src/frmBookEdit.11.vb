@@ -55,7 +55,10 @@ Partial Public Class frmBookEdit
         intIndex = GetRoomTypeIndex(strNewRoomType)
         ' The index is 1-based, as the -1 below shows. A value below 1 means the room type is not
         ' in the list, so nothing is changed or saved.
-        If intIndex < 1 Then Exit Sub
+        If intIndex < 1 Then
+          frmOTANewForm.Dispose()
+          Exit Sub
+        End If
         ' For a new reservation, Button1_Click runs before the row is edited. The database writes
         ' below run only when m_blnNewFlag is False.
         If m_blnNewFlag = True Then
@@ -107,9 +110,9 @@ Partial Public Class frmBookEdit
                      & " WHERE order_no='" & SqlSafe(m_strOrderNo) & "' and room_type='" & SqlSafe(strNewRoomType) & "'"
             RunCommSql(sqlstr, True, True, False)
             Call RefreshCheckInRoomList()
+            strMsg = "保存预订房型:" & strNewRoomType & ",订房数:" & Trim(intAddCount.ToString) & ",房价:" & Trim(dblAddPrice.ToString) & ",单号:" & m_strOrderNo
+            WriteUsedInform(strMsg)
           End If
-          strMsg = "保存预订房型:" & strNewRoomType & ",订房数:" & Trim(intAddCount.ToString) & ",房价:" & Trim(dblAddPrice.ToString) & ",单号:" & m_strOrderNo
-          WriteUsedInform(strMsg)
         End If
         ' Set even when nothing was written yet, so the caller sees the reservation as changed.
         m_blnUpdateFlag = True
@@ -120,12 +123,14 @@ Partial Public Class frmBookEdit
     frmOTANewForm = Nothing
     Exit Sub
 Error_Handler:
+    MsgBox(Err.Description, vbExclamation, "提示")
     Err.Clear()
+    If frmOTANewForm IsNot Nothing Then frmOTANewForm.Dispose()
   End Sub
 
   Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
-    ' On any runtime error, execution jumps to Error_Handler, which clears the error and returns
-    ' without a message.
+    ' On any runtime error, execution jumps to Error_Handler, which shows a message, clears the
+    ' error and returns.
     On Error GoTo Error_Handler
     If MsgBox("确实要将该预订单状态变更为已入住吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then
       Exit Sub
@@ -184,6 +189,7 @@ Error_Handler:
     End If
     Exit Sub
 Error_Handler:
+    MsgBox(Err.Description, vbExclamation, "提示")
     Err.Clear()
   End Sub
 End Class
