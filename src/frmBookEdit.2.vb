@@ -116,7 +116,7 @@ errHand:
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
 
-        ' Any error jumps to errHand and is cleared silently. All later steps are skipped, and
+        ' Any error jumps to errHand and is reported, then cleared. All later steps are skipped, and
         ' m_blnIsFristRef stays True.
         On Error GoTo errHand
         ' The timer is disabled first so the loading below runs only once.
@@ -209,6 +209,7 @@ errHand:
 
         Exit Sub
 errHand:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         Exit Sub
     End Sub
