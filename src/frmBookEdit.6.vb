@@ -33,6 +33,7 @@ Partial Public Class frmBookEdit
 
         Exit Sub
 err_:
+        m_blnIsFristRef = False
         Err.Clear()
 
     End Sub
@@ -65,6 +66,7 @@ err_:
 
         Exit Sub
 err_:
+        m_blnIsFristRef = False
         Err.Clear()
 
     End Sub
@@ -184,9 +186,9 @@ err_:
                             sqlstr = "Update TR_Order_Room_List Set RoomPrice=" & Trim(fltRoomPrice.ToString) & " WHERE order_no='" & Replace(m_strOrderNo, "'", "''") & "' and room_type='" & Replace(strRoomType, "'", "''") & "'"
                             RunCommSql(sqlstr, True, True, False)
                             RefreshCheckInRoomList()
-                        End If
 
-                        WriteUsedInform("保存预订房型:" & strRoomType & ",订房数:" & Trim(intOldRoomCount.ToString) & ",房价:" & Trim(fltRoomPrice.ToString) & ",单号:" & m_strOrderNo)
+                            WriteUsedInform("保存预订房型:" & strRoomType & ",订房数:" & Trim(intOldRoomCount.ToString) & ",房价:" & Trim(fltRoomPrice.ToString) & ",单号:" & m_strOrderNo)
+                        End If
                     End If
 
                     ' Tells the caller that the booking changed.
