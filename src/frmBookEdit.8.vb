@@ -9,7 +9,7 @@ Partial Public Class frmBookEdit
     Inherits DevComponents.DotNetBar.OfficeForm
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        ' Any error ends the handler silently through err_err. Steps already completed, including
+        ' Any error ends the handler through err_err, which reports it. Steps already completed, including
         ' database writes, are not undone.
         On Error GoTo err_err
         '会员卡P1
@@ -38,7 +38,7 @@ Partial Public Class frmBookEdit
             strSubNo2 = Trim(LabelV2.Text)
             '清除会员关联
             If strSubNo1.Length > 0 Then
-                ' m_strOrderNo must not be Nothing here. Otherwise the error is swallowed by
+                ' m_strOrderNo must not be Nothing here. Otherwise the error is reported by
                 ' err_err and the card stays attached.
                 If m_strOrderNo.Length > 0 Then
                     '清除预排房会员关联
@@ -156,6 +156,7 @@ Partial Public Class frmBookEdit
         End If
         Exit Sub
 err_err:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
