@@ -54,8 +54,8 @@ Partial Public Class frmBookEdit
                     End If
                 End If
             Next i
-            If strRoomNoList.Length > 2 Then strRoomNoList = Mid(strRoomNoList, 2)
-            If strRoomNoList.Length > 1 Then
+            If strRoomNoList.Length > 0 Then strRoomNoList = Mid(strRoomNoList, 2)
+            If strRoomNoList.Length > 0 Then
                 ' The list holds bare room numbers, not quoted ones. "101,102" becomes "101' OR
                 ' a.Room_No='102", and the quotes on the next line close it into (a.Room_No='101'
                 ' OR a.Room_No='102').
@@ -85,7 +85,7 @@ Partial Public Class frmBookEdit
             End If
 
             '提示是否已在住，再排房同一个房间同一时间段多次入住
-            If strRoomNoList.Length > 1 Then
+            If strRoomNoList.Length > 0 Then
                 ' The list is expanded in place, so it no longer holds plain room numbers. It is
                 ' rebuilt before the check-in loop.
                 strRoomNoList = Replace(strRoomNoList, ",", "' OR a.Room_No='")
@@ -195,8 +195,6 @@ Partial Public Class frmBookEdit
             strRoomNoList = "" : k = lvwControl.Items.Count
             For i = 0 To k - 1
                 If lvwControl.Items(i).Checked Then
-                    ' The first ticked row is remembered even if its procedure call later fails.
-                    If NewRowIndex < 0 Then NewRowIndex = i
                     strRoomNo = Trim(lvwControl.Items(i).Text)
                     longID = main_ParamList.StringToLong(lvwControl.Items(i).Tag)
                     strTemp2 = Trim(lvwControl.Items(i).SubItems(5).Text)
@@ -206,6 +204,8 @@ Partial Public Class frmBookEdit
                     sqlstr = "EXECUTE TR_BookRoomToCheckIn '" & QuoteSqlText(Trim(strRoomNo)) & "'," & Trim(longID.ToString)
                     sqlstr = sqlstr & ",'" & QuoteSqlText(Trim(main_ParamList.m_strUserName)) & "','" & datOutTime.ToString("yyyy-MM-dd HH:mm") & "'"
                     If RunCommSql(sqlstr, True, False, False) Then
+                        ' The first ticked row whose procedure call succeeds is remembered.
+                        If NewRowIndex < 0 Then NewRowIndex = i
                         blnFlag = True
                         strRoomNoList = strRoomNoList & strRoomNo & ","
                         Call AddToBookTakeInList(m_strOrderNo, strRoomNo, Now, longID.ToString, 0)
