@@ -331,7 +331,7 @@ Partial Public Class frmBookManage
             SaveN0TN = SaveN0TN + 1
             ' Data rows keep ListNo in the item Tag and the room number in SubItems(1).Tag.
             MyItem.Tag = Trim$(mds.Tables(0).Rows(k).Item("ListNo").ToString)
-            MyItem.SubItems(1).Tag = Trim$(mds.Tables(0).Rows(k).Item("Room_No"))
+            MyItem.SubItems(1).Tag = Trim$(mds.Tables(0).Rows(k).Item("Room_No").ToString)
             MyItem.SubItems(2).Tag = "+"
             ListView6.Items.Add(MyItem)
         Next
