@@ -11,7 +11,7 @@ Partial Public Class frmBookManage
     '刷新单据
     Private Sub RefreshOrderAll()
         ' Any runtime error from here on jumps to L0, so a failed query or conversion ends the
-        ' refresh silently with whatever rows were already added.
+        ' refresh with a message, keeping whatever rows were already added.
         On Error GoTo L0
 
         Dim strT, strTime, strSQL As String
@@ -56,11 +56,11 @@ Partial Public Class frmBookManage
             sqlstr = "SELECT a.Order_No,SUM(b.PayFor_Value)AS SumPayFor FROM TR_Order_Inform a,TR_Consume_List b" _
                      & " WHERE b.Order_No=a.Order_No AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
         Else
-            ' A room-type filter joins TR_Book_RoomType, so only orders with a booked row of that
+            ' A room-type filter checks TR_Book_RoomType, so only orders with a booked row of that
             ' type qualify.
-            sqlstr = "SELECT a.Order_No,SUM(b.PayFor_Value)AS SumPayFor FROM TR_Order_Inform a,TR_Consume_List b,TR_Book_RoomType c" _
-                     & " WHERE a.Order_No=c.Order_No AND b.Order_No=a.Order_No AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
-            sqlstr = sqlstr & " AND c.Room_Type='" & Replace(Trim(ComboBox3.Text), "'", "''") & "'"
+            sqlstr = "SELECT a.Order_No,SUM(b.PayFor_Value)AS SumPayFor FROM TR_Order_Inform a,TR_Consume_List b" _
+                     & " WHERE b.Order_No=a.Order_No AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
+            sqlstr = sqlstr & " AND EXISTS (SELECT 1 FROM TR_Book_RoomType c WHERE c.Order_No=a.Order_No AND c.Room_Type='" & Replace(Trim(ComboBox3.Text), "'", "''") & "')"
         End If
         ' Order_State=0 limits both queries to the orders this screen lists.
         sqlstr = sqlstr & "AND a.Order_State=0 AND b.PayFor_Value<>0"
@@ -393,9 +393,10 @@ Partial Public Class frmBookManage
         Return
 
 L0:
-        ' Error path: the error is discarded without a message and the refreshed flag is left
+        ' Error path: the error is shown in a message and the refreshed flag is left
         ' unchanged.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         Return
     End Sub
