@@ -596,8 +596,8 @@ Partial Public Class frmBookManage
         Exit Sub
 errocc:
         UcWaiterFor1.CloseWaitFor()
-        ' The error is discarded with no message. The only visible result is a list that is partly
-        ' filled or empty.
+        ' The error is reported to the user, and the list may be partly filled or empty.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
