@@ -38,6 +38,9 @@ Partial Public Class frmBookManage
         If Trim(ComboBox4.Text) <> "<所有>" Then
             sqlstr = sqlstr & " AND a.Book_Type='" & Replace(Trim(ComboBox4.Text), "'", "''") & "'"
         End If
+        If Trim(ComboBox5.Text) <> "<所有>" Then
+            sqlstr = sqlstr & " AND a.Custom_Source='" & Replace(Trim(ComboBox5.Text), "'", "''") & "'"
+        End If
         If Trim(ComboBox7.Text) <> "<所有>" Then
             sqlstr = sqlstr & " AND a.SalerName='" & Replace(Trim(ComboBox7.Text), "'", "''") & "'"
         End If
