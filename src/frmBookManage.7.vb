@@ -15,7 +15,7 @@ Partial Public Class frmBookManage
 #Region "刷新预订信息"
     '--刷新已取消信息
     Private Sub RefreshBookCancelList()
-        ' Any runtime error jumps to Err_, which closes the wait indicator and returns without a
+        ' Any runtime error jumps to Err_, which closes the wait indicator and shows the error
         ' message, leaving the list partly filled and m_blnHaveRef(3) unset.
         On Error GoTo Err_
 
@@ -289,8 +289,9 @@ Partial Public Class frmBookManage
         Exit Sub
 Err_:
         UcWaiterFor1.CloseWaitFor()
-        ' The error is cleared without being reported, so a failed query looks the same as an
-        ' empty result apart from the stale refresh flag.
+        ' The error is reported to the user before it is cleared, so a failed query is not
+        ' mistaken for an empty result.
+        MessageBox.Show(Err.Description, "提示", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
     End Sub
 #End Region
