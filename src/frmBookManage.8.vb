@@ -238,11 +238,13 @@ Partial Public Class frmBookManage
         ' This is set only when the whole refresh succeeds. The error path leaves it unchanged.
         m_blnHaveRef(4) = True
         Exit Sub
-' Errors are swallowed. The wait message is closed, and the list may be left empty or partly
-' filled.
+' Errors are reported to the user. The wait message is closed, and the list may be left empty or
+' partly filled.
 errHand:
+        Str0 = Err.Description
         UcWaiterFor1.CloseWaitFor()
         Err.Clear()
+        MsgBox("刷新列表失败: " & Str0, MsgBoxStyle.Exclamation)
     End Sub
 
     '获取已选定的房间数
