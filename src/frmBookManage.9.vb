@@ -375,10 +375,11 @@ Partial Public Class frmBookManage
         ' flag unchanged.
         m_blnHaveRef(5) = True
         Exit Sub
-' Any failure ends up here. The wait indicator is closed and the error is discarded without a
-' message, so the list may be left partly filled.
+' Any failure ends up here. The wait indicator is closed and the error is shown in a
+' message; the list may be left partly filled.
 errHand:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
