@@ -263,10 +263,12 @@ L0:
 		Call UcWaiterFor1.ShowWaitFor("正在连接远程服务,获取信息,请稍后...", 0L)
 
 		Me.ComboBox1.Items.Clear()
+		Me.ComboBox2.Items.Clear()
 		Me.ComboBox3.Items.Clear()
 		Me.ComboBox4.Items.Clear()
 		Me.ComboBox5.Items.Clear()
 		Me.ComboBox6.Items.Clear()
+		Me.ComboBox7.Items.Clear()
 		
 		Me.ComboBox1.Items.Add("<所有>")
 		Me.ComboBox2.Items.Add("<所有>")
