@@ -37,15 +37,16 @@ ErrHand:
         Dim strDay As String
         Dim strFullYear As String
         ' Characters 7-8 reading "19" or "20" mean a four-digit year, with month at 11-12 and day
-        ' at 13-14.
-        If strYear = "19" Or strYear = "20" Then
+        ' at 13-14, unless the number has 15 characters.
+        If (strYear = "19" Or strYear = "20") And strCode.Length <> 15 Then
             strFullYear = Mid(strCode, 7, 4)
             strMonth = Mid(strCode, 11, 2)
             strDay = Mid(strCode, 13, 2)
             GetManBorthFromManID = main_ParamList.StringToDate(strFullYear & "-" & strMonth & "-" & strDay)
         Else
-            ' A two-digit year pivots at 30: "85" gives 1985 and "30" gives 2030.
-            If main_ParamList.StringToLong(strYear) > 30 Then
+            ' A two-digit year pivots at 30: "85" gives 1985 and "30" gives 2030; a 15-character
+            ' number reading "19" or "20" gives 1919 or 1920.
+            If main_ParamList.StringToLong(strYear) > 30 Or (strCode.Length = 15 And (strYear = "19" Or strYear = "20")) Then
                 strFullYear = Mid(strCode, 7, 2)
                 strFullYear = (1900 + main_ParamList.StringToLong(strFullYear)).ToString("0000")
             Else
