@@ -244,15 +244,16 @@ err_label:
         ' key, the same voucher gets a new key in a different second.
         strBreakFastNumber = "BRF:" & i.ToString("00000000") & Mid(Now.ToString("HH:mm:ss"), 7, 2) & Me.m_strBListNo
         ' The QR image must be stored under this key before the query below, because the report's
-        ' only data source is the BarImg row found by this TelNo. The query runs whatever
-        ' SaveSubPhotoImage returns.
-        SaveSubPhotoImage(strBreakFastNumber)
+        ' only data source is the BarImg row found by this TelNo. If SaveSubPhotoImage fails,
+        ' the viewer is left empty.
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If SaveSubPhotoImage(strBreakFastNumber) = False Then Exit Sub
         strSql = "SELECT BarImg AS imgBarCode FROM TCP_ManTel_List WHERE TelNo='" & Replace(strBreakFastNumber, "'", "''") & "'"
         If Not ds Is Nothing Then ds.Clear()
         ds = GetDateSet(strSql, True, False)
 
         ' If the query returned nothing, this line raises an error and the handler leaves the
-        ' viewer showing its previous report.
+        ' viewer empty.
         rptDocument.SetDataSource(ds.Tables(0))
 
         ' Each value is assigned just before the ApplyCurrentValues call for its own parameter.
@@ -263,9 +264,13 @@ err_label:
         rParams.Value = Trim(main_ParamList.m_strCurrentChainName)
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strHotelName").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
         rParams.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strHotelTel").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         ' "0" means the voucher has not been saved yet, so only "No." is printed. Once saved,
         ' CListNo "123" with one print shows "No.0000000123-1".
@@ -277,46 +282,68 @@ err_label:
 
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strListNo").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Me.m_strSelOrderNo
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strOrderNo").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Me.m_strSelRoomNo
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strRoomNo").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Me.m_strSelManName
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strManName").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = "¥" & main_ParamList.m_strBreakFastPrice
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strPrice").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Me.m_strSelHotelDay
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strValidDay").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = main_ParamList.m_strBreakFastAddress
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strAddress").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = main_ParamList.m_strBreakFastTime
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strDiningTime").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = main_ParamList.m_strBreakFastTelNo
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strRestaurantTel").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Trim(main_ParamList.m_strUserName)
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strUserName").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Me.m_strUsedUser
         val.Add(rParams)
         rptDocument.DataDefinition.ParameterFields("m_strCheckInUser").ApplyCurrentValues(val)
+        rParams = New ParameterDiscreteValue
+        val = New ParameterValues
 
         rParams.Value = Now.ToString("yyyy-MM-dd HH:mm")
         val.Add(rParams)
@@ -344,6 +371,7 @@ err_label:
 
         Dim blnInDataSetFlag As Boolean = False
         Dim BarCodeImg As DotNetBarcode
+        Dim comd As SqlCommand = Nothing
 
         strSql = "SELECT ListNo FROM TCP_ManTel_List WHERE TelNo='" & Replace(p_strTelNo, "'", "''") & "'"
 
@@ -400,7 +428,7 @@ err_label:
 
             conn = objDBConn.GetDBConnection(main_ParamList.m_strConnectionString2)
 
-            Dim comd As New SqlCommand
+            comd = New SqlCommand
             comd.CommandText = strSql
             comd.Connection = conn
             comd.Parameters.Add(New SqlParameter("@Sub_Photo", SqlDbType.Image)).Value = img
@@ -418,6 +446,10 @@ err_label:
 
 err_label:
         Err.Clear()
+        If Not comd Is Nothing Then
+            comd.Dispose()
+            objDBConn.DisposeDBConnection(conn)
+        End If
         Return blnImageFlag
     End Function
 
