@@ -1,4 +1,5 @@
 Public Class frmBreakFastList
+    Private m_SortOrder As Windows.Forms.SortOrder = Windows.Forms.SortOrder.None
     Private Sub frmBreakFastList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo err_
         Exit Sub
@@ -30,19 +31,31 @@ err_:
 
     Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo err_
-        ' The sorter gets the direction in effect before this click. Sorting is then flipped, so
-        ' each click reverses the order.
+        ' The sorter gets the direction in effect before this click. The stored direction is then
+        ' flipped, so each click reverses the order.
         Dim ListViewItemSorter As New clsListViewSort(e.Column)
-        ListViewItemSorter.bAscending = (Me.ListView1.Sorting = Windows.Forms.SortOrder.Ascending)
+        Dim itemTotal As ListViewItem = Nothing
+        If Me.ListView1.Items.Count > 0 Then
+            itemTotal = Me.ListView1.Items(Me.ListView1.Items.Count - 1)
+            If itemTotal.Text.StartsWith("合计:") Then
+                Me.ListView1.Items.Remove(itemTotal)
+            Else
+                itemTotal = Nothing
+            End If
+        End If
+        ListViewItemSorter.bAscending = (m_SortOrder = Windows.Forms.SortOrder.Ascending)
         If ListViewItemSorter.bAscending Then
-            Me.ListView1.Sorting = Windows.Forms.SortOrder.Descending
+            m_SortOrder = Windows.Forms.SortOrder.Descending
         Else
-            Me.ListView1.Sorting = Windows.Forms.SortOrder.Ascending
+            m_SortOrder = Windows.Forms.SortOrder.Ascending
         End If
         ' Assigning the sorter sorts the list at once. Clearing it stops later Items.Add calls
         ' from being re-sorted.
         Me.ListView1.ListViewItemSorter = ListViewItemSorter
         Me.ListView1.ListViewItemSorter = Nothing
+        If Not itemTotal Is Nothing Then
+            Me.ListView1.Items.Add(itemTotal)
+        End If
         Exit Sub
 err_:
         Err.Clear()
@@ -265,6 +278,7 @@ err_:
         ' The wait overlay is closed on the error path too, so a failed query does not leave it on
         ' screen.
         Call Me.UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
