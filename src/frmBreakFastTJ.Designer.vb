@@ -105,7 +105,7 @@ Partial Class frmBreakFastTJ
         Me.DateTime2.CustomFormat = "HH:mm"
         Me.DateTime2.DisabledBackColor = System.Drawing.Color.WhiteSmoke
         Me.DateTime2.Enabled = False
-        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.[Short]
+        Me.DateTime2.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
         Me.DateTime2.IsPopupCalendarOpen = False
         Me.DateTime2.Location = New System.Drawing.Point(150, 20)
         '
