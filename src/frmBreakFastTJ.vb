@@ -424,6 +424,7 @@ err_Renamed:
 ' hidden.
 err_Renamed:
         UcWaiterFor1.Visible = False
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
@@ -436,7 +437,7 @@ err_Renamed:
         Dim l_frmSet As New frmListViewPrintSet
         l_frmSet.m_objListView = ListView1
         l_frmSet.m_strReportTitle = Me.Text
-        l_frmSet.m_strReportSubTitle = "日期:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 客源类型:" & Trim(ComboBox1.Text) & ", 方式:" & Trim(ComboBox2.Text) & ", 查找:" & Trim(TextBox1.Text) & ", 打印:" & _
+        l_frmSet.m_strReportSubTitle = "日期:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime1.Value.AddHours(23.9999).ToString("yyyy-MM-dd HH:mm") & ", 客源类型:" & Trim(ComboBox1.Text) & ", 方式:" & Trim(ComboBox2.Text) & ", 查找:" & Trim(TextBox1.Text) & ", 打印:" & _
               m_datServerTime.ToString("yyyy-MM-dd HH:mm") & ", 打印人:" & Trim(main_ParamList.m_strUserName)
         l_frmSet.ShowDialog()
 
