@@ -80,11 +80,12 @@ Public Class frmBuild
         UcWaiterFor1.CloseWaitFor()
         Item = Nothing
         Exit Sub
-' Any error during loading is dropped without a message. The wait indicator is still closed, and
+' Any error during loading is shown in a message. The wait indicator is still closed, and
 ' the list keeps whatever rows were added before the failure.
 ErrHand:
         Item = Nothing
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
     Private Sub ButtonX0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX0.Click
