@@ -131,7 +131,9 @@ ErrHandle:
             strSql = "If Not Exists(Select BuildName From TR_Build WHERE BuildName='" & SqlText(Trim$(Me.TextBoxItem1.Text)) & "' And Chain_No='" & SqlText(Trim$(main_ParamList.m_strCurrentChainNo)) & "')"
             sqlstr = strSql & sqlstr
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("添加楼栋信息:" & Trim$(Me.TextBoxItem1.Text))
+            If SaveItem Then
+                WriteUsedInform("添加楼栋信息:" & Trim$(Me.TextBoxItem1.Text))
+            End If
 
         Else
             ' The duplicate check runs only when the name changed, and it excludes this row by
@@ -154,7 +156,9 @@ ErrHandle:
             sqlstr = sqlstr & " WHERE ListNo=" & Val(Trim$(m_strListNo))
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            WriteUsedInform("修改楼栋信息:" & Trim$(m_strOldBuildName) & "->" & Trim$(Me.TextBoxItem1.Text))
+            If SaveItem Then
+                WriteUsedInform("修改楼栋信息:" & Trim$(m_strOldBuildName) & "->" & Trim$(Me.TextBoxItem1.Text))
+            End If
         End If
         Exit Function
 ErrHandle:
