@@ -454,7 +454,9 @@ err_Renamed:
             strTempSQL = "If Not Exists(Select ListNo From CGS_Item_List WHERE ItemNo='" & SqlQuote(Trim$(TextBoxX1.Text)) & "' Or ItemName='" & SqlQuote(Trim$(TextBoxX2.Text)) & "')"
             sqlstr = strTempSQL & sqlstr
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("添加配送项目:" & Trim$(TextBoxX1.Text) & "|" & Trim$(TextBoxX2.Text))
+            If SaveItem = True Then
+                WriteUsedInform("添加配送项目:" & Trim$(TextBoxX1.Text) & "|" & Trim$(TextBoxX2.Text))
+            End If
         Else
             ' When editing, the duplicate check runs only if the number or name changed. The
             ' item's own row is excluded by ListNo, so saving unchanged values never collides with
@@ -491,7 +493,9 @@ err_Renamed:
             SaveItem = RunCommSql(sqlstr, True, False, False)
             ' The log records old and new number and name, using the values captured when the item
             ' was loaded.
-            WriteUsedInform("修改配送项目:" & Trim$(m_strOldItemNo) & "|" & Trim$(m_strOldItemName) & "->" & Trim$(TextBoxX1.Text) & "|" & Trim$(TextBoxX2.Text))
+            If SaveItem = True Then
+                WriteUsedInform("修改配送项目:" & Trim$(m_strOldItemNo) & "|" & Trim$(m_strOldItemName) & "->" & Trim$(TextBoxX1.Text) & "|" & Trim$(TextBoxX2.Text))
+            End If
         End If
 
         Exit Function
