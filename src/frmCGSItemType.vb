@@ -105,7 +105,9 @@ L0:
             Dim strT As String = "If Not Exists(Select Item_Type From CGS_Item_Type WHERE Item_Type='" & Replace(Trim(Me.TextBox1.Text), "'", "''") & "')"
             sqlstr = strT & sqlstr
             blnValue = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("添加配送项目类型:" & Trim(Me.TextBox1.Text))
+            If blnValue Then
+                Call WriteUsedInform("添加配送项目类型:" & Trim(Me.TextBox1.Text))
+            End If
         ElseIf m_strOldTypeName <> Trim(Me.TextBox1.Text) Then
             ' The ListNo filter leaves out this entry's own row, so it never counts as its own
             ' duplicate.
@@ -123,13 +125,15 @@ L0:
             End If
             sqlstr = "Update CGS_Item_Type Set Item_Type='" & Replace(Trim(Me.TextBox1.Text), "'", "''") & "',Remarks='" & Replace(Trim(Me.TextBox2.Text), "'", "''") & "' WHERE ListNo = " & ListNoText()
             blnValue = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("修改配送项目类型:" & Trim(m_strOldTypeName) & "->" & Trim(Me.TextBox1.Text))
+            If blnValue Then
+                Call WriteUsedInform("修改配送项目类型:" & Trim(m_strOldTypeName) & "->" & Trim(Me.TextBox1.Text))
+            End If
         Else
             sqlstr = "Update CGS_Item_Type Set Remarks='" & Replace(Trim(Me.TextBox2.Text), "'", "''") & "' WHERE ListNo = " & ListNoText()
             blnValue = RunCommSql(sqlstr, True, False, False)
         End If
-        Return True
-' Return True above means this label is reached only on an error. The result is then False unless
+        Return blnValue
+' Returning above means this label is reached only on an error. The result is then False unless
 ' RunCommSql had already set blnValue.
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
