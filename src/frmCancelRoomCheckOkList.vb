@@ -309,6 +309,7 @@ ErrorHandler:
 ErrorHandler:
         ' The wait panel is also hidden on error, so it cannot stay over the list.
         Me.UcWaiterFor1.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
