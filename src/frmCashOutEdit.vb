@@ -7,6 +7,7 @@ Public Class frmCashOutEdit
     Public m_strListNo As String
     Public m_blnUpdateFlag As Boolean  '该界面的操作是否更新了数据
     Dim m_datServerTime As DateTime
+    Dim m_fltItemValue As Double  '已保存的项目金额
 
     Private Sub frmCashOutEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo err_handle
@@ -190,6 +191,7 @@ err_handle:
                     If Not IsDBNull(mds.Tables(0).Rows(0).Item("ItemValue")) Then
                         fltItemValue = mds.Tables(0).Rows(0).Item("ItemValue")  '项目金额
                         TextBoxX1.Text = Trim(fltItemValue.ToString)
+                        m_fltItemValue = fltItemValue
                     Else
                         TextBoxX1.Text = ""
                     End If
@@ -208,7 +210,7 @@ err_handle:
                         ' The stored type is added to the list so it can be shown even when it is
                         ' no longer in TR_Basic_Item. A DropDownList only accepts Text that
                         ' matches an item.
-                        ComboBox1.Items.Add(strStateName)
+                        If Not ComboBox1.Items.Contains(strStateName) Then ComboBox1.Items.Add(strStateName)
                         ComboBox1.Text = strStateName
                     Else
                         ComboBox1.Text = ""
@@ -293,7 +295,7 @@ err_handle:
             sqlstr = sqlstr & ",0,'1900-01-01','','" & DateTime1.Value.ToString("yyyy-MM-dd") & "','" & Replace(Trim(TextBoxX3.Text), "'", "''") & "')"
 
             If RunCommSql(sqlstr, True, False, False) Then
-                Call WriteUsedInform("现金支出添加:" & Trim(LabelT3.Text) & "," & Trim(TextBoxX1.Text))
+                Call WriteUsedInform("现金支出添加:" & Trim(strItemType) & "," & Trim(TextBoxX1.Text))
                 Return True
             End If
         Else  '修改
@@ -316,7 +318,7 @@ err_handle:
             MsgBox("该信息已审核,不能重复审核！", MsgBoxStyle.Exclamation, "提示")
             Exit Sub
         End If
-        Dim fltCheckCashMax As Double = main_ParamList.StringToDouble(TextBoxX1.Text) '审核的金额
+        Dim fltCheckCashMax As Double = m_fltItemValue '审核的金额
         ' Amounts above the user's limit in m_fltCashCheckMax cannot be approved by that user.
         If fltCheckCashMax > main_ParamList.m_fltCashCheckMax Then
             MsgBox("对不起,您没有审核该金额的权限！" & vbCrLf & vbCrLf & "您的权限范围为:" & Trim(main_ParamList.m_fltCashCheckMax.ToString), MsgBoxStyle.Exclamation, "提示")
