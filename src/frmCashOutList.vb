@@ -22,8 +22,8 @@ Public Class frmCashOutList
         TextBox1.Text = ""
         m_datServerTime = GetServerDate()
         DateTime1.Value = m_datServerTime.Date.AddDays(-10)
-        ' Adding 23.99 hours gives 23:59:24. The queries format the upper bound only to the
-        ' minute, so it is compared as 23:59.
+        ' Adding 23.99 hours gives 23:59:24. The registration-time queries take everything before
+        ' the minute after it, so the whole of 23:59 is included.
         DateTime2.Value = m_datServerTime.Date.AddHours(23.99)
 
         '设第1个列表选择 单击排序
@@ -297,7 +297,7 @@ Err_:
             sqlstr = sqlstr & "' AND BillDate<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm")
         Else
             sqlstr = "SELECT * FROM TR_CashOut_List WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")
-            sqlstr = sqlstr & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm")
+            sqlstr = sqlstr & "' AND TradeTime<'" & DateTime2.Value.AddMinutes(1).ToString("yyyy-MM-dd HH:mm")
         End If
         sqlstr = sqlstr & "' AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
         '操作员
@@ -484,7 +484,7 @@ Err_:
         Else
             sqlstr = "SELECT ItemType,SUM(ItemValue)AS SumVal FROM TR_CashOut_List "
             sqlstr = sqlstr & " WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")
-            sqlstr = sqlstr & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm")
+            sqlstr = sqlstr & "' AND TradeTime<'" & DateTime2.Value.AddMinutes(1).ToString("yyyy-MM-dd HH:mm")
         End If
         sqlstr = sqlstr & "' AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
         '操作员

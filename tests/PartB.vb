@@ -582,6 +582,12 @@ Public Class PartBTests
                                      End Sub)}, Sub() Handler(frm, "Button4_Click"), 30)
         Assert.Equal(66.5, CDbl(Scalar("SELECT ItemValue FROM TR_CashOut_List WHERE ItemText='" & strText & "' AND ItemType='" & strType & "' AND ItemState=0")))
         Assert.True(Listed(frm.ListView1, strText))
+        ' an entry made within the last minute of the default end time (23:59:24) is listed too
+        Dim strLate As String = NewNo("夜班")
+        Assert.True(RunCommSql("INSERT INTO TR_CashOut_List(Chain_No,TradeTime,TradeMan,ItemType,ItemValue,ItemText,ItemState,BillDate) VALUES('" & main_ParamList.m_strCurrentChainNo & "','" &
+            frm.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:10','admin','" & strType & "',12,'" & strLate & "',0,'" & frm.DateTime2.Value.ToString("yyyy-MM-dd") & "')", False))
+        Handler(frm, "Button1_Click")
+        Assert.True(Listed(frm.ListView1, strLate))
         frm.Close()
     End Sub
 
