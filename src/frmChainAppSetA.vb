@@ -79,7 +79,9 @@ Public Class frmChainAppSetA
         End If
         Exit Sub
 ErrHand:
-        ' Any load error is swallowed, so the form still opens, with some or all boxes left blank.
+        ' A load error is reported and saving is turned off, so the form still opens but blank boxes are never saved.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+        Button1.Enabled = False
         Err.Clear()
     End Sub
 
