@@ -61,10 +61,10 @@ Partial Public Class frmCheckInEdit
                             End If
                         End If
                     Else
-                        Me.LabelX1.Text = ""
-                        Me.LabelX2.Text = ""
-                        Me.LabelX3.Text = ""
-                        Me.LabelX4.Text = ""
+                        Me.LabelV1.Text = ""
+                        Me.LabelV2.Text = ""
+                        Me.LabelV3.Text = ""
+                        Me.LabelV4.Text = ""
 
                         '恢复原价
                         Me.TextBox2.Text = Trim(Me.m_fltRoomPriceS.ToString)
