@@ -104,6 +104,8 @@ lineerr:
 
         Dim blnDelSet As Boolean = False
         Dim blnSetOther As Boolean = False
+        Dim strOldAG1 As String = LabelAG1.Text
+        Dim strOldAG2 As String = LabelAG2.Text
         Dim frm As New frmAgencySelList
         frm.m_strDefText = Trim(LabelAG1.Text)
         '开启显示清除功能
@@ -128,7 +130,7 @@ lineerr:
             Dim m_fltNewPrice As Double
             sqlstr = "EXECUTE TR_AgencySetRoomBill '" & Replace(main_ParamList.m_strCurrentChainNo, "'", "''") & "'," & Trim(m_strBListNo) & ",'" & Replace(Trim(LabelAG1.Text), "'", "''") & "','" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "',1"
             If RunCommSql(sqlstr, True, False, False) = True Then
-                WriteUsedInform("清除中介关联:单号" & Trim(m_strOrderNo) & ",房号" & Trim(LabelR1.Text) & ",中介:" & LabelAG1.Text & "|" & LabelAG2.Text)
+                WriteUsedInform("清除中介关联:单号" & Trim(m_strOrderNo) & ",房号" & Trim(LabelR1.Text) & ",中介:" & strOldAG1 & "|" & strOldAG2)
                 '读取最新的房价
                 m_fltNewPrice = main_ParamList.StringToDouble(TextBox2.Text)
                 sqlstr = "SELECT RoomPrice FROM TR_Order_Room_List WHERE ListNo=" & Trim(m_strBListNo)
