@@ -318,7 +318,7 @@ ErrProc:
                 Me.ComboBoxA3.Text = frm.m_strNation
             End If
 
-            sqlstr = "UPDATE TR_Order_Room_List SET Man_NameA='" & Replace(frm.m_strCustomName, "'", "''") & "',Man_IDType='身份证'"
+            sqlstr = "UPDATE TR_Order_Room_List SET Man_NameA='" & Replace(frm.m_strCustomName, "'", "''") & "',Man_IDTypeA='身份证'"
             sqlstr = sqlstr & ",Man_SexA='" & Replace(frm.m_strCustomSex, "'", "''") & "'"
             sqlstr = sqlstr & ",Man_NationA='" & Replace(frm.m_strNation, "'", "''") & "'"
             sqlstr = sqlstr & ",Man_IDNoA='" & Replace(frm.m_strManIDNo, "'", "''") & "'"
@@ -368,7 +368,7 @@ ErrProc:
                 Me.ComboBoxB3.Text = frm.m_strNation
             End If
 
-            sqlstr = "UPDATE TR_Order_Room_List SET Man_NameB='" & Replace(frm.m_strCustomName, "'", "''") & "',Man_IDType='身份证'"
+            sqlstr = "UPDATE TR_Order_Room_List SET Man_NameB='" & Replace(frm.m_strCustomName, "'", "''") & "',Man_IDTypeB='身份证'"
             sqlstr = sqlstr & ",Man_SexB='" & Replace(frm.m_strCustomSex, "'", "''") & "'"
             sqlstr = sqlstr & ",Man_NationB='" & Replace(frm.m_strNation, "'", "''") & "'"
             sqlstr = sqlstr & ",Man_IDNoB='" & Replace(frm.m_strManIDNo, "'", "''") & "'"

@@ -1401,6 +1401,43 @@ Public Class PartATests
         Assert.Equal({"0: 0,0,3,3", "1: 0,0,3,3", "2: 0,0,3,3", "3: 0,0,3,3", "4: 0,0,3,3"}, lstFit.ToArray())
     End Sub
 
+    ' The ID card of the stay's first co-resident (同住1), read from the room list's menu, goes to
+    ' the 同住1 columns and leaves the main guest's ID type as it was.
+    <Fact>
+    Public Sub Stay_CoResidentIDCardIsReadIntoItsOwnColumns()
+        EnsureStayRooms()
+        InStay("H503", NewGuest("证"), Nothing, Nothing)
+        Dim strBListNo As String = StayRow("H503")("ListNo").ToString
+        Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET Man_IDType='护照',Man_IDTypeA='' WHERE ListNo=" & strBListNo, False))
+        Dim strFile As String = IO.Path.Combine(main_ParamList.m_strAppPath, "IDCard.txt")
+        IO.File.WriteAllLines(strFile, {"Name=李四", "Sex=女", "Nation=汉", "Address=某市某路2号", "IDNo=110101198502031234", "Issuer=某市公安局", "Birth=1985-02-03", "ValidFrom=2016-01-01", "ValidTo=2036-01-01"}, Text.Encoding.UTF8)
+        Dim strKeepType As String = main_ParamList.m_strManIDCardType
+        main_ParamList.m_strManIDCardType = "华视CVR100UD"
+        Try
+            WhenShown(Of frmCheckInEdit)(
+                Sub(f)
+                    Pump(Function() f.LabelR1.Text.Contains("H503"), 5000)
+                    f.SuperTabControl1.SelectedTabIndex = 2
+                    Pump()
+                    f.ListView1.Items.Cast(Of ListViewItem).First(Function(i) CStr(i.Tag) = strBListNo).Selected = True
+                    WhenShown(Of frmManIDReader)(
+                        Sub(d)
+                            Pump(Function() d.LabelT4.Text.Length > 0, 5000)
+                            d.Button1.PerformClick()
+                            If d.Visible Then d.Close()
+                        End Sub)
+                    CallMember(f, "读身份证同住1ToolStripMenuItem_Click", f, EventArgs.Empty)
+                    f.Close()
+                End Sub)
+            ShowCheckInEdit(StayRow("H503")("Order_No").ToString, strBListNo, "H503", False, "", False)
+        Finally
+            main_ParamList.m_strManIDCardType = strKeepType
+            IO.File.Delete(strFile)
+        End Try
+        Dim r As DataRow = Rows("SELECT Man_IDType,Man_IDTypeA,Man_NameA FROM TR_Order_Room_List WHERE ListNo=" & strBListNo)(0)
+        Assert.Equal({"护照", "身份证", "李四"}, {r("Man_IDType").ToString, r("Man_IDTypeA").ToString, r("Man_NameA").ToString})
+    End Sub
+
 #End Region
 
     ' ---- g32a: guest history
