@@ -217,8 +217,8 @@ err_1:
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' Any error jumps to err_1 and skips every later step, so m_blnIsFristRef stays True and
-        ' the original values are never recorded.
+        ' Any error jumps to err_1, which reports it and closes the form, so a half-loaded order
+        ' whose original values were never recorded cannot be saved.
         On Error GoTo err_1
 
         ' The timer is stopped first so the loading below runs only once.
@@ -321,7 +321,9 @@ err_1:
         m_strOldTextMS = Trim(TextBoxM11.Text)
         Exit Sub
 err_1:
+        MessageBox.Show(Me, "加载单据资料失败: " & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
+        Me.Close()
 
     End Sub
 
