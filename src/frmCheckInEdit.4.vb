@@ -284,7 +284,7 @@ Partial Public Class frmCheckInEdit
         If GetUserLimits("men_bar352") Then
             DateTime4.Enabled = True
         Else
-            DateTime4.Enabled = True
+            DateTime4.Enabled = False
         End If
         If GetUserLimits("men_bar343") = False Then
             ButtonR3.Enabled = False
