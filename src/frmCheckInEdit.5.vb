@@ -8,7 +8,7 @@ Partial Public Class frmCheckInEdit
     ''' </summary>
     Private Sub GetRoomInform(ByVal p_blnIsNewFlag As Boolean)
         ' Any failure, including a column value that cannot convert to the field's type, jumps to
-        ' L0, which clears the error and returns. Fields keep whatever was assigned before the
+        ' L0, which reports the error, clears it and returns. Fields keep whatever was assigned before the
         ' failure, and the form fields stay unset.
         On Error GoTo L0
         Dim l_fltDisPot As Double = 0
@@ -149,6 +149,7 @@ Partial Public Class frmCheckInEdit
         End If
         Exit Sub
 L0:
+        MsgBox(Err().Description, MsgBoxStyle.Exclamation)
         Err().Clear()
     End Sub
 End Class
