@@ -26,6 +26,7 @@ Partial Public Class frmCheckInEdit
         ' check only ever sets it to True.
         CheckBox2.Tag = "0"
         CheckBox7.Checked = False
+        CheckBox8.Checked = False
 
         m_intIsMainRoom = 0
 
@@ -628,6 +629,8 @@ Partial Public Class frmCheckInEdit
                     TextBoxB2.Text = ""
                     TextBoxB3.Text = ""
                     TextBoxB4.Text = ""
+                    ComboBoxA3.Text = ""
+                    ComboBoxB3.Text = ""
                     ComboBox8.Text = "无早餐"
                 End If
             End If
