@@ -496,16 +496,21 @@ Partial Public Class frmCheckInEdit
         End If
         If m_objMan.m_blnSitedFree <> Me.CheckBox1.Checked Then
             If Me.CheckBox1.Checked Then
-                sqlstr = sqlstr & "Sited_FreeFlag=1,"
+                If Me.CheckBox2.Checked Then
+                    sqlstr = sqlstr & "Sited_FreeFlag=0,"
+                Else
+                    sqlstr = sqlstr & "Sited_FreeFlag=1,"
+                End If
             Else
                 sqlstr = sqlstr & "Sited_FreeFlag=0,"
             End If
         End If
-        ' With both hourly and free ticked, the hourly flag is stored as 0.
+        ' With both hourly and free ticked, the free flag is stored as 0 and only the hourly flag
+        ' is set.
         If m_objMan.m_blnSitedTime <> Me.CheckBox2.Checked Then
             If Me.CheckBox2.Checked Then
                 If Me.CheckBox1.Checked Then
-                    sqlstr = sqlstr & "Sited_TimeFlag=0,"
+                    sqlstr = sqlstr & "Sited_TimeFlag=1,"
                 Else
                     sqlstr = sqlstr & "Sited_TimeFlag=1,"
                 End If
