@@ -260,7 +260,7 @@ ExitHere:
 
         If m_blnIsFristRef = True Then Exit Sub
         '计算天数
-        i = DateDiff(DateInterval.Day, DateTimeMB1.Value, DateTimeMB2.Value) + 1
+        i = DateDiff(DateInterval.Day, DateTimeMB1.Value, DateTimeMB2.Value)
         If i = 0 Then i = 1
         TextBoxMB6.Text = Trim(i.ToString)
 
