@@ -117,7 +117,9 @@ eventErr:
                      "',Sited_Days=Sited_Days - " & Trim(Math.Abs(intDiffDay).ToString) & _
                      ",Remarks='" & Replace(m_strDefRemarks, "'", "''") & "' WHERE ListNo=" & m_strBListNo
         End If
-        Call RunCommSql(sqlstr, True, False, False)
+        If RunCommSql(sqlstr, True, False, False) = False Then
+            Exit Sub
+        End If
         strTmp(0) = "设置长包房参数,单号:" & Trim(TextBox1.Text) & ",房号:" & Trim(TextBox2.Text)
         strTmp(1) = ",入住:" & DateTime1.Value.ToString("yyyy-MM-dd") & ",预离:" & DateTime2.Value.ToString("yyyy-MM-dd")
         strTmp(2) = ",首日:" & Trim(m_intFristDayPrice.ToString) & ",每日:" & Trim(m_intDayPrice.ToString)
