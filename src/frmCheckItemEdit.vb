@@ -105,7 +105,7 @@ err_Renamed:
                 Button4.Enabled = False
             End If
         Else
-            Button1.Enabled = False
+            Button1.Enabled = m_blnIsNewFlag
             Button3.Enabled = False
             Button4.Enabled = False
         End If
@@ -263,7 +263,7 @@ err_Renamed:
             End If
         Else
             ' An edit rewrites only the request text. State and reviewer fields are kept.
-            sqlstr = "UPDATE TR_CheckItem_List SET ItemText='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' WHERE ListNo=" & CLng(Val(m_strListNo))
+            sqlstr = "UPDATE TR_CheckItem_List SET ItemText='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' WHERE ItemState=0 AND ListNo=" & CLng(Val(m_strListNo))
             If RunCommSql(sqlstr, True, False, False) = True Then
                 Call WriteUsedInform("审核申请修改:" & Trim(LabelT3.Text) & "," & m_strOldText & "->" & Trim(TextBoxX1.Text))
                 SaveCheckInform = True
