@@ -20,7 +20,7 @@ Public Class frmCheckItemList
 
         DateTime1.Value = m_datServerTime.Date.AddDays(-10)
         ' 23.99 hours is 23:59:24, so the default end bound stays inside today; the query below
-        ' formats this bound to minutes only.
+        ' extends this bound to the last second of its minute.
         DateTime2.Value = m_datServerTime.Date.AddHours(23.99)
 
         ' Headers are clickable, and so sortable through ColumnClick, only when a saved column
@@ -147,7 +147,7 @@ errProc:
 
         UcWaiterFor1.ShowWaitFor("正在刷新数据,请稍后。。。", 0)
 
-        sqlstr = "SELECT * FROM TR_CheckItem_List WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "'"
+        sqlstr = "SELECT * FROM TR_CheckItem_List WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59'"
 
         sqlstr = sqlstr & " AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
 
@@ -294,10 +294,10 @@ errProc:
 
                         End If
                         m_objItem.SubItems.Add(m_strTemp)
-                        ' The operator column's Tag holds the raw ItemState value (0 when null);
+                        ' The operator column's Tag holds the raw ItemID value (0 when null);
                         ' Button4_Click reads it back from this Tag, so the column index and the
                         ' value stored here must stay in step with that handler.
-                        m_objItem.SubItems.Item(1).Tag = Trim(CStr(m_intTemp))
+                        m_objItem.SubItems.Item(1).Tag = Trim(CStr(CInt(IIf(IsDBNull(mds.Tables(0).Rows(I).Item("ItemID")), 0, mds.Tables(0).Rows(I).Item("ItemID")))))
 
                         If IsDBNull(mds.Tables(0).Rows(I).Item("CheckTime")) = False Then
                             m_datTemp = CType(mds.Tables(0).Rows(I).Item("CheckTime"), Date)

@@ -701,6 +701,8 @@ Public Class PartFTests
         ProgramSession.Pump()
         dlgPrice.Close()
         Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%'"))
+        ' made in the last minute of the day, which the list's default end bound takes in
+        Assert.True(RunCommSql("UPDATE TR_CheckItem_List SET TradeTime='" & Today.ToString("yyyy-MM-dd") & " 23:59:30' WHERE ListNo=" & strCheck, True, False, False))
         ' the supervisor finds it in the approvals list under its type, and approves it
         Dim frm As frmCheckItemList = CType(ProgramSession.OpenFromMenu(GetType(frmCheckItemList)), frmCheckItemList)
         frm.ComboBox2.Text = "更改房价当天"
