@@ -106,9 +106,9 @@ err_:
         If (Trim(m_strCListNo) = "") Then m_strCListNo = "0"
         If Not IsNumeric(Trim(m_strCListNo)) Then m_strCListNo = "0"
 
-        StartThreadDoWork()
-
         m_strSelUserName = ""
+
+        StartThreadDoWork()
 
         Timer1.Enabled = True
     End Sub
