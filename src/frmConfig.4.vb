@@ -288,8 +288,8 @@ Partial Public Class frmConfig
         End If
         If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
         '参数1.28：退房时没有房费自动生成房费
-        If main_ParamList.m_blnCheckOutNoScoreAutoAdd <> CheckBoxA1.Checked Or p_blnAllItem = True Then
-            main_ParamList.m_blnCheckOutNoScoreAutoAdd = CheckBoxA1.Checked
+        If main_ParamList.m_blnCheckOutNoScoreAutoAdd <> CheckBoxA12.Checked Then
+            main_ParamList.m_blnCheckOutNoScoreAutoAdd = CheckBoxA12.Checked
             If main_ParamList.m_blnCheckOutNoScoreAutoAdd = True Then
                 main_ParamList.SaveTRConfigItemToDB("退房时没有房费自动生成房费", "1")
             Else
@@ -298,8 +298,8 @@ Partial Public Class frmConfig
         End If
         If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
         '参数1.29：退房时加收房费显示消息提示
-        If main_ParamList.m_blnCheckOutNoScoreShowMsg <> CheckBoxA1.Checked Or p_blnAllItem = True Then
-            main_ParamList.m_blnCheckOutNoScoreShowMsg = CheckBoxA1.Checked
+        If main_ParamList.m_blnCheckOutNoScoreShowMsg <> CheckBoxA13.Checked Then
+            main_ParamList.m_blnCheckOutNoScoreShowMsg = CheckBoxA13.Checked
             If main_ParamList.m_blnCheckOutNoScoreShowMsg = True Then
                 main_ParamList.SaveTRConfigItemToDB("退房时加收房费显示消息提示", "1")
             Else
@@ -308,8 +308,8 @@ Partial Public Class frmConfig
         End If
         If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
         '参数1.30：退房时允许手动加收房费
-        If main_ParamList.m_blnCheckOutNoScoreCanInput <> CheckBoxA1.Checked Or p_blnAllItem = True Then
-            main_ParamList.m_blnCheckOutNoScoreCanInput = CheckBoxA1.Checked
+        If main_ParamList.m_blnCheckOutNoScoreCanInput <> CheckBoxA14.Checked Then
+            main_ParamList.m_blnCheckOutNoScoreCanInput = CheckBoxA14.Checked
             If main_ParamList.m_blnCheckOutNoScoreCanInput = True Then
                 main_ParamList.SaveTRConfigItemToDB("退房时允许手动加收房费", "1")
             Else
