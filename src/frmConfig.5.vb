@@ -358,7 +358,7 @@ errButtonX1:
         ' This runs the stock scan procedure for the current branch and reports completion with a
         ' two-second toast.
         If MsgBox("确实要执行库存项目单位和类型变更引起的账目吗吗？", MsgBoxStyle.Question + vbYesNo, "提示") = MsgBoxResult.Yes Then
-            sqlstr = "EXECUTE TR_StockAutoScanItem " & Trim(main_ParamList.m_strCurrentChainNo)
+            sqlstr = "EXECUTE TR_StockAutoScanItem '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
             RunCommSql(sqlstr, True, False, False)
             WriteUsedInform("库存项目单位和类型变更引起的账目扫描:分店" & Trim(main_ParamList.m_strCurrentChainNo) & "|" & Trim(main_ParamList.m_strCurrentChainName))
             ShowTostMessage(Me, "扫描完成！", 2000, True)
