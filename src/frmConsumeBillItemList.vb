@@ -429,6 +429,8 @@ L0:
                             m_dblSingleMoney = mds.Tables(0).Rows(i).Item("ItemCount")
                             aListItem.SubItems.Add(Trim(m_dblSingleMoney.ToString))
                             m_dblGuestCount = m_dblGuestCount + m_dblSingleMoney
+                        Else
+                            aListItem.SubItems.Add(" ")
                         End If
                         If Not IsDBNull(mds.Tables(0).Rows(i).Item("ItemPrice")) Then
                             m_dblSingleMoney = mds.Tables(0).Rows(i).Item("ItemPrice")
