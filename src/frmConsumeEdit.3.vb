@@ -500,6 +500,7 @@ lnError:
         End If
         Exit Sub
 lnError:
+        Me.Button5.Enabled = True
         Err.Clear()
     End Sub
     Private Sub ButtonB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB1.Click
