@@ -172,7 +172,11 @@ err_:
             If SaveScoreInform(False) Then
                 sqlstr = "UPDATE TR_Vouchers_Item SET Item_State=2,UsedTime=GETDATE(),UsedMan='" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "'"
                 sqlstr = sqlstr & ",Remarks='使用账单:" & Replace(Trim(m_strOrderNo), "'", "''") & "',OrderNo='" & Replace(Trim(m_strOrderNo), "'", "''") & "' WHERE (ListNo=" & strListNo & ")"
-                RunCommSql(sqlstr, True, False, False)
+                If RunCommSql(sqlstr, True, False, False) = False Then
+                    If RunCommSql(sqlstr, True, False, False) = False Then
+                        MsgBox("电子券状态更新失败,请手工核销电子券！", MsgBoxStyle.Exclamation + vbOKOnly, "提示")
+                    End If
+                End If
                 If m_strListNo.Length > 0 Then
                     '判断是否显示报账信息
                     If Button4.Visible = True Then
@@ -259,7 +263,9 @@ err_:
 
                 If RunCommSql(sqlstr, True, False, False) = True Then
                 Else
-                    RunCommSql(sqlstr, True, False, False) '执行第二次
+                    If RunCommSql(sqlstr, True, False, False) = False Then '执行第二次
+                        MsgBox("挂账信息保存失败,请手工补录挂账！", MsgBoxStyle.Exclamation + vbOKOnly, "提示")
+                    End If
                 End If
                 If m_strListNo.Length > 0 Then
                     If Button4.Visible = True Then
@@ -441,13 +447,18 @@ err_:
                     RunCommSql(sqlstr, True, False, False)
                     ShowTostMessage(Me, "已经生成协议客户挂账明细", 1000, True)
                     ButtonX1.Visible = False
+                Else
+                    ButtonX1.Enabled = True
                 End If
+            Else
+                ButtonX1.Enabled = True
             End If
         Else
             ButtonX1.Enabled = True
         End If
         Exit Sub
 err_:
+        ButtonX1.Enabled = True
         Err.Clear()
     End Sub
 
