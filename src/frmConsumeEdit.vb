@@ -279,7 +279,7 @@ ErrorHandle:
                 bb = InStr(strTmp, "*/]")
                 If aa > 0 Then
                     strTmp = Mid(strTmp, aa + 3)
-                    aa = InStr(strTmp, "/]")
+                    aa = InStr(strTmp, "*/]")
                     If aa > 0 Then
                         strTmp = Mid(strTmp, 1, aa - 1)
                         If strTmp.Length > 15 Then

@@ -1421,7 +1421,7 @@ Partial Public Class PartBTests
         Dim r As DataRow = GetDateSet("SELECT PayFor_Type,PayFor_Value,Remarks FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value<0", False, False).Tables(0).Rows(0)
         Dim strNew As String = Text.RegularExpressions.Regex.Match(CStr(r("Remarks")), "WXR\d+").Value
         Dim strAsked As String = "POST /wxbooksk/refund.php?mchid=" & strBill & "&freeT=8800&freeR=3000 HTTP/1.1 -> "
-        Assert.Equal({"*" & strBill & "* True", strAsked & "2|88|提示: 微信支付退款失败！退款失败！", "*" & strBill & "* True", strAsked & "1" & strNew & "|58|"}, lstSeen)
+        Assert.Equal({"*" & strBill & " True", strAsked & "2|88|提示: 微信支付退款失败！退款失败！", "*" & strBill & " True", strAsked & "1" & strNew & "|58|"}, lstSeen)
         Assert.Equal("微信支付 -30 微信退款,商户单号:[/*" & strNew & "*/] 微信退款," & strNo & ",金额:30,商户号:*" & strNew & "*",
                      r("PayFor_Type") & " " & CDbl(r("PayFor_Value")) & " " & r("Remarks") & " " & Scalar("SELECT Remarks FROM Used_Record WHERE Remarks LIKE '微信退款," & strNo & ",%'"))
     End Sub
