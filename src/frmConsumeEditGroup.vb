@@ -532,6 +532,7 @@ EDS:
             RefreshItemList()
             TextBoxX1.Text = ""
             If ListView1.Items.Count = 1 Then
+                ListView1.Items(0).Selected = True
                 '添加项目
                 ButtonX3_Click(sender, e)
             End If
