@@ -118,9 +118,10 @@ Public Class frmConsumeList
         End If
         objItem = Nothing
         Exit Sub
-' Errors are swallowed; whatever rows were added before the failure stay in the list.
+' Errors are reported; whatever rows were added before the failure stay in the list.
 err_Renamed:
         objItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -280,9 +281,10 @@ err_Renamed:
 
         objItem = Nothing
         Exit Sub
-' Errors are swallowed; the list may be partly filled and the previous selection is not restored.
+' Errors are reported; the list may be partly filled and the previous selection is not restored.
 err_Renamed:
         objItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
