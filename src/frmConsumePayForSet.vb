@@ -164,7 +164,7 @@ Public Class frmConsumePayForSet
         End If
 
         fltOrgSumVal = 0
-        blnJudge = True
+        blnJudge = False
         m_intRowCount = ListView1.Items.Count
         If m_intRowCount > 0 Then
             For intRowIndex = 0 To m_intRowCount - 1
@@ -174,6 +174,7 @@ Public Class frmConsumePayForSet
                     fltOrgSumVal = main_ParamList.StringToDouble(ListView1.Items(intRowIndex).SubItems(1).Text)
                     If fltOrgSumVal >= fltCZValue Then
                         '检查是否足够
+                        blnJudge = True
                     Else
                         blnJudge = False
                     End If
@@ -586,6 +587,8 @@ err_:
                 '检查当前是否可以挂账
                 If JudgeCustomCanHangReckon(frmX.m_blnSelCanHangFlag, frmX.m_fltSelLimitValue, frmX.m_fltSelSumHangVal, fltHangOn) Then
                     blnCustomFlag = True
+                Else
+                    blnCustomFlag = False
                 End If
             End If
 

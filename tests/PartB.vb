@@ -851,6 +851,10 @@ Public Class PartBTests
                                               f.TextBox2.Text = "付错方式"
                                               f.TextBox1.Text = "150"       ' more than the 100 paid in cash
                                               f.Button1.PerformClick()
+                                              f.ComboBox1.Text = strWay : f.ComboBox2.Text = "现金"
+                                              f.TextBox1.Text = "60"        ' from a way the account was never paid by
+                                              f.Button1.PerformClick()
+                                              f.ComboBox1.Text = "现金" : f.ComboBox2.Text = strWay
                                               f.TextBox1.Text = "60"
                                               f.Button1.PerformClick()
                                           End Sub, Function(f) f.ListView1.Items.Count > 0)})
