@@ -244,7 +244,9 @@ Public Class frmConsumePrint
 		End If
 		' Turns "12,13" into "12 OR c.ListNo=13", which sits inside "(c.ListNo=...)". In this
 		' partial-item branch, the latest Cancel_Date is used whatever the order state.
-		l_strTemp = SqlIdList(m_strNoAllCListNo).Replace(",", " OR c.ListNo=")
+		l_strTemp = Trim(SqlIdList(m_strNoAllCListNo))
+		If Mid(l_strTemp, 1, 1) = "," Then l_strTemp = Mid(l_strTemp, 2)
+		l_strTemp = l_strTemp.Replace(",", " OR c.ListNo=")
 		sqlstr = "SELECT 1 AS SelTime,Min(a.SelectRoomTime) AS DateTemp FROM TR_Order_Room_List a,TR_Consume_List c"
 		sqlstr = sqlstr & " WHERE a.Order_No='" & SqlText(Trim(m_strOrderNo)) & "' And a.Room_No=c.Room_No And (c.ListNo=" & l_strTemp & ")"
 		sqlstr = sqlstr & " UNION SELECT 2 AS ExtTime,Max(a.Cancel_Date) AS DateTemp FROM TR_Order_Room_List a,TR_Consume_List c "
@@ -437,7 +439,9 @@ err_:
 		l_strGuestName = ""
 		If m_strBListNo = "0" Then
 			If m_blnNoAllItemFlag Then
-				l_strTemp = SqlIdList(m_strNoAllCListNo).Replace(",", " OR c.ListNo=")
+				l_strTemp = Trim(SqlIdList(m_strNoAllCListNo))
+				If Mid(l_strTemp, 1, 1) = "," Then l_strTemp = Mid(l_strTemp, 2)
+				l_strTemp = l_strTemp.Replace(",", " OR c.ListNo=")
 				' Joining the consume list repeats a room once per selected line. GROUP BY
 				' collapses these repeats to one row per room.
 				sqlstr = "SELECT a.Room_No,a.RoomPrice,a.Room_Type,a.Man_Name,a.Man_NameA,a.Man_NameB,Count(a.Room_No)AS RCount FROM TR_Order_Room_List a,TR_Order_Inform b,TR_Consume_List c"
@@ -1087,7 +1091,7 @@ err_:
 		l_strPrinterName = GetDefPrintName()
 		SetDefPrinterName(l_strPrinterName)
 
-		If PrintDialog1.ShowDialog Then
+		If PrintDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 			l_strPrinterName = PrintDialog1.PrinterSettings.PrinterName
 			SetDefPrinterName(l_strPrinterName)
 			Me.Text = "结账凭证打印    " & l_strPrinterName
