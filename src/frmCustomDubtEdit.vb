@@ -91,6 +91,11 @@ Public Class frmCustomDubtEdit
         Else
             ' /*清帐*/
             strPayForType = Trim(ComboBox1.Text)
+            If m_strSqlWHERE = "" Then
+                ShowTostMessage(Me, "请选择要清帐的挂账单！", 2000, True)
+                Button1.Enabled = True
+                Exit Sub
+            End If
             ' Settlement has no amount check. The amount is the open balance loaded in
             ' GetCustomSelItemValue, and TextBox1 is read-only in this mode.
             If strPayForType = "" Then
