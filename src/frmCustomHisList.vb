@@ -262,7 +262,7 @@ ErrHandler:
         End If
         ' The outer grouping yields one row per stay, carrying Order_No, ListNo and SumScore,
         ' which GetRoomScoreVal reads.
-        l_strSql &= " order by a.Order_No,a.ListNo asc ) x,TR_Consume_List t WHERE t.BListNo=x.ListNo And t.Item_Value<>0 group by x.Order_No,x.ListNo Order By x.Order_No,x.ListNo ASC"
+        l_strSql &= " order by a.Order_No,a.Room_No,a.ListNo asc ) x,TR_Consume_List t WHERE t.BListNo=x.ListNo And t.Item_Value<>0 group by x.Order_No,x.ListNo Order By x.Order_No,x.ListNo ASC"
 
         sqlstr = "SELECT TOP " & Trim(IntInput1.Value.ToString) & " a.ListNo,a.HisListNo,a.Order_No,b.Custom_Type,b.Order_State,a.Room_No,a.RoomPrice,a.Sited_LongFlag,a.Sited_TimeFlag,a.Sited_FreeFlag,0 AS ScoreVal,a.SelectRoomTime,"
         sqlstr &= "a.Cancel_Date,a.Sited_Days,a.Man_Name,a.Man_Count,a.Man_IDType,a.Man_IDNo,a.Man_Borth,a.Man_TelNo,a.Man_Area,a.Man_Address,a.Man_Company,a.Remarks,a.Man_NameA,a.Man_IDNoA,a.Man_TelNoA,a.Man_NameB,a.Man_IDNoB,a.Man_TelNoB"
