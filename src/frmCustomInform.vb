@@ -666,6 +666,7 @@ ErrorHandler:
         Dim frmCustomRepDubtList1 As frmCustomRepDubtList
         If ListView1.Items.Count <= 0 Then Exit Sub
         If ListView1.SelectedItems.Count <= 0 Then Exit Sub
+        If Trim(ListView1.SelectedItems(0).Text) = "合计:" Then Exit Sub
         frmCustomRepDubtList1 = New frmCustomRepDubtList()
         frmCustomRepDubtList1.m_strBListNo = Trim$(ListView1.SelectedItems(0).Tag)
         frmCustomRepDubtList1.m_strCustomNo = Trim$(ListView1.SelectedItems(0).Text)
@@ -694,6 +695,7 @@ ErrorHandler:
         tmpForm = New frmCustomRepReceiveTJ
         tmpForm.ShowDialog()
         tmpForm.WindowState = FormWindowState.Maximized
+        tmpForm.Dispose()
         Exit Sub
 ErrorHandler:
         Err.Clear()
@@ -712,6 +714,7 @@ ErrorHandler:
         tmpForm = New frmCustomRepPayForList
         tmpForm.ShowDialog()
         tmpForm.WindowState = FormWindowState.Maximized
+        tmpForm.Dispose()
         Exit Sub
 ErrorHandler:
         Err.Clear()
@@ -730,6 +733,7 @@ ErrorHandler:
         tmpForm = New frmCustomRepScoreTJ
         tmpForm.ShowDialog()
         tmpForm.WindowState = FormWindowState.Maximized
+        tmpForm.Dispose()
         Exit Sub
 ErrorHandler:
         Err.Clear()
@@ -769,6 +773,7 @@ ErrorHandler:
         tmpForm = New frmCustomRepReceiveYLB
         tmpForm.ShowDialog()
         tmpForm.WindowState = FormWindowState.Maximized
+        tmpForm.Dispose()
         Exit Sub
 ErrorHandler:
         Err.Clear()
