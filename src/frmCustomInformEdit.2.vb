@@ -16,8 +16,8 @@ Partial Public Class frmCustomInformEdit
         End If
     End Sub
     Private Sub frmCustomInformEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any error skips every later step silently, including the caption setup and the flag
-        ' resets at the end.
+        ' Any error skips every later step, including the caption setup and the flag resets at
+        ' the end, so the error is shown and the form is closed.
         On Error GoTo LoadError
 
         Call InitControl()
@@ -72,8 +72,9 @@ Partial Public Class frmCustomInformEdit
 
         Exit Sub
 LoadError:
-
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
+        Me.Close()
     End Sub
     Private Sub InitControl()
         On Error GoTo InitError
@@ -163,8 +164,7 @@ LoadError:
 
         Exit Sub
 InitError:
-
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
     Private Sub InitBasicItem()
         On Error GoTo BasicError
