@@ -27,17 +27,16 @@ Partial Public Class frmCustomInformEdit
                     If Not IsDBNull(mds.Tables(0).Rows(0)("AgreeSettlementType")) Then TextBoxA5.Text = Trim(mds.Tables(0).Rows(0)("AgreeSettlementType"))
                     If Not IsDBNull(mds.Tables(0).Rows(0)("CustomType")) Then
                         ' The stored value is added to Items before Text is set, so it is present
-                        ' in the list. Each call adds it again, so loading twice duplicates the
-                        ' entry.
-                        ComboBoxA1.Items.Add(Trim(mds.Tables(0).Rows(0)("CustomType")))
+                        ' in the list. It is added only when the list does not already hold it.
+                        If Not ComboBoxA1.Items.Contains(Trim(mds.Tables(0).Rows(0)("CustomType"))) Then ComboBoxA1.Items.Add(Trim(mds.Tables(0).Rows(0)("CustomType")))
                         ComboBoxA1.Text = Trim(mds.Tables(0).Rows(0)("CustomType"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("AgreeType")) Then
-                        ComboBoxA2.Items.Add(Trim(mds.Tables(0).Rows(0)("AgreeType")))
+                        If Not ComboBoxA2.Items.Contains(Trim(mds.Tables(0).Rows(0)("AgreeType"))) Then ComboBoxA2.Items.Add(Trim(mds.Tables(0).Rows(0)("AgreeType")))
                         ComboBoxA2.Text = Trim(mds.Tables(0).Rows(0)("AgreeType"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("AgreeSaler")) Then
-                        ComboBoxA3.Items.Add(Trim(mds.Tables(0).Rows(0)("AgreeSaler")))
+                        If Not ComboBoxA3.Items.Contains(Trim(mds.Tables(0).Rows(0)("AgreeSaler"))) Then ComboBoxA3.Items.Add(Trim(mds.Tables(0).Rows(0)("AgreeSaler")))
                         ComboBoxA3.Text = Trim(mds.Tables(0).Rows(0)("AgreeSaler"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkMan")) Then TextBoxB1.Text = Trim(mds.Tables(0).Rows(0)("LinkMan"))
@@ -49,15 +48,15 @@ Partial Public Class frmCustomInformEdit
                     ' only if the combo accepts it as it stands.
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkManSex")) Then ComboBoxB1.Text = Trim(mds.Tables(0).Rows(0)("LinkManSex"))
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkManDepart")) Then
-                        ComboBoxB2.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManDepart")))
+                        If Not ComboBoxB2.Items.Contains(Trim(mds.Tables(0).Rows(0)("LinkManDepart"))) Then ComboBoxB2.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManDepart")))
                         ComboBoxB2.Text = Trim(mds.Tables(0).Rows(0)("LinkManDepart"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkManIDType")) Then
-                        ComboBoxB3.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManIDType")))
+                        If Not ComboBoxB3.Items.Contains(Trim(mds.Tables(0).Rows(0)("LinkManIDType"))) Then ComboBoxB3.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManIDType")))
                         ComboBoxB3.Text = Trim(mds.Tables(0).Rows(0)("LinkManIDType"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkManDuty")) Then
-                        ComboBoxB4.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManDuty")))
+                        If Not ComboBoxB4.Items.Contains(Trim(mds.Tables(0).Rows(0)("LinkManDuty"))) Then ComboBoxB4.Items.Add(Trim(mds.Tables(0).Rows(0)("LinkManDuty")))
                         ComboBoxB4.Text = Trim(mds.Tables(0).Rows(0)("LinkManDuty"))
                     End If
                     If Not IsDBNull(mds.Tables(0).Rows(0)("LinkManLike")) Then TextBoxC1.Text = Trim(mds.Tables(0).Rows(0)("LinkManLike"))
