@@ -32,13 +32,13 @@ Partial Public Class frmCustomInformEdit
             & " WHERE ListNo=" & Trim(m_strBListNo)
         If RunCommSql(sqlstr, True, False, False) Then
             WriteUsedInform("协议客户刷新余额:" & Me.m_strOldCustomNo & "|" & Me.m_strOldCustomName)
-        End If
 
-        ' The labels show the recalculated values whether or not the UPDATE reported success. Only
-        ' the log entry depends on it.
-        Me.LabelT4.Text = Trim(dblHangSumAll.ToString)
-        Me.LabelT5.Text = Trim(dblSumScore.ToString)
-        ShowTostMessage(Me, "已成功刷新协议客户账目金额！", 100, True)
+            ' The labels, the message and the log entry are updated only when the UPDATE reports
+            ' success.
+            Me.LabelT4.Text = Trim(dblHangSumAll.ToString)
+            Me.LabelT5.Text = Trim(dblSumScore.ToString)
+            ShowTostMessage(Me, "已成功刷新协议客户账目金额！", 100, True)
+        End If
         Exit Sub
 PrcError:
         Err.Clear()
@@ -53,12 +53,12 @@ PrcError:
         End If
         If MsgBox("确实要重新初始化房型协议信息吗？一旦重新生成，原来的协议价格将自动删除！", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示") = MsgBoxResult.Yes Then
             ' The stored procedure replaces the existing negotiated prices. The list is reloaded
-            ' only if the call succeeds, but the log line below is written either way.
+            ' and the log line written only if the call succeeds.
             sqlstr = "EXECUTE TR_CustomReSetRoomTypePrice " & Trim(m_strBListNo)
             If RunCommSql(sqlstr, True, False, False) Then
                 RefreshCustomRoomType()
+                WriteUsedInform("协议客户编辑:重新生成房型协议价格.")
             End If
-            WriteUsedInform("协议客户编辑:重新生成房型协议价格.")
         End If
         Exit Sub
 PrcError:
@@ -234,7 +234,7 @@ PrcError:
         End If
         If Me.ListView1.Items.Count > 0 Then
             If Me.ListView1.SelectedItems.Count > 0 Then
-                strRoomType = Trim(Me.ListView1.SelectedItems(0).Text)
+                strRoomType = Trim(Me.ListView1.SelectedItems(0).SubItems(1).Text)
                 strListNo = Trim(Me.ListView1.SelectedItems(0).Tag)
                 If MsgBox("确实要删除 " & strRoomType & " 的协议价格吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示") = MsgBoxResult.Yes Then
                     sqlstr = "DELETE FROM TR_Custom_RoomType_List WHERE ListNo=" & strListNo
