@@ -83,9 +83,14 @@ L0:
                 Next
             End If
             mds.Clear()
+        Else
+            Button1.Enabled = False
         End If
         Exit Sub
 L0:
+        ' The price could not be loaded, so saving stays off to keep the stored price as it is.
+        Button1.Enabled = False
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
