@@ -172,7 +172,9 @@ Public Class frmCustomNoReckList
                         If GetRoomScoreVal(strOrderNo, fltScore, fltPayFor) = True Then
                             objItem.SubItems.Add(Trim(fltScore.ToString))
                             objItem.SubItems.Add(Trim(fltPayFor.ToString))
+                            objItem.SubItems.Add(Trim((fltPayFor - fltScore).ToString))
                         Else
+                            objItem.SubItems.Add(" ")
                             objItem.SubItems.Add(" ")
                             objItem.SubItems.Add(" ")
                         End If
