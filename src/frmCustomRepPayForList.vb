@@ -123,7 +123,7 @@ PROC_ERR:
         Dim itmX As ListViewItem
         Dim sinTemp As Double
         Dim sinTotalPayValue, sinTotalSendValue As Double
-        Dim strCustomListNo, strSearch As String
+        Dim strCustomListNo, strSearch, strTradeMan As String
         Dim lngTemp As Integer
         Dim intSelIndex As Integer
 
@@ -144,6 +144,8 @@ PROC_ERR:
         ' Single quotes are doubled so the search text can sit inside the quoted literals below.
         ' The same text filters both the detail and the summary queries.
         strSearch = Trim(Me.TextBox1.Text).Replace("'", "''")
+        strTradeMan = ""
+        If Trim(Me.ComboBox1.Text).Length > 0 AndAlso Trim(Me.ComboBox1.Text) <> "<所有>" Then strTradeMan = " AND b.TradeMan='" & Trim(Me.ComboBox1.Text).Replace("'", "''") & "'"
 
         ' Each UNION branch fills one amount column and sets the other to 0. FreeFlag=0 rows go to
         ' PayValue and FreeFlag=1 rows go to SendValue. The outer GROUP BY then sums them per
@@ -151,13 +153,13 @@ PROC_ERR:
         sqlstr = "SELECT TradeTime,TradeMan,CustomNo,CustomName,Remarks,PayForType,SUM(PayValue)AS PayValue,SUM(SendValue)AS SendValue FROM("
         sqlstr = sqlstr & " SELECT b.TradeTime,b.TradeMan,a.CustomNo,a.CustomName,b.PayForValue AS PayValue,0 AS SendValue,b.PayForType,b.Remarks"
         sqlstr = sqlstr & " FROM TR_Custom_Inform a,TR_Custom_Dubt_List b WHERE b.CustomListNo=a.ListNo AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND b.PayForValue<>0 AND b.FreeFlag=0"
-        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & strTradeMan
         If strSearch.Length > 0 Then
             sqlstr = sqlstr & " AND (a.CustomNo='" & strSearch & "' OR a.CustomName LIKE '%" & strSearch & "%' OR a.CustomSpell LIKE '%" & strSearch & "%' OR b.Remarks LIKE '%" & strSearch & "%')"
         End If
-        sqlstr = sqlstr & " UNION SELECT b.TradeTime,b.TradeMan,a.CustomNo,a.CustomName,0 AS PayValue,b.PayForValue AS SendValue,b.PayForType,b.Remarks"
+        sqlstr = sqlstr & " UNION ALL SELECT b.TradeTime,b.TradeMan,a.CustomNo,a.CustomName,0 AS PayValue,b.PayForValue AS SendValue,b.PayForType,b.Remarks"
         sqlstr = sqlstr & " FROM TR_Custom_Inform a,TR_Custom_Dubt_List b WHERE b.CustomListNo=a.ListNo AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND b.PayForValue<>0 AND b.FreeFlag=1"
-        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & strTradeMan
         If strSearch.Length > 0 Then
             sqlstr = sqlstr & " AND (a.CustomNo='" & strSearch & "' OR a.CustomName LIKE '%" & strSearch & "%' OR a.CustomSpell LIKE '%" & strSearch & "%' OR b.Remarks LIKE '%" & strSearch & "%')"
         End If
@@ -264,14 +266,14 @@ PROC_ERR:
         '---------------------------------------------------------------------
         sqlstr = "SELECT 1 AS MRID,b.PayForType,SUM(b.PayForValue) AS PayValue FROM TR_Custom_Inform a,TR_Custom_Dubt_List b"
         sqlstr = sqlstr & " WHERE b.CustomListNo=a.ListNo AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND b.PayForValue<>0 AND b.FreeFlag=0"
-        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & strTradeMan
         If strSearch.Length > 0 Then
             sqlstr = sqlstr & " AND (a.CustomNo='" & strSearch & "' OR a.CustomName LIKE '%" & strSearch & "%' OR a.CustomSpell LIKE '%" & strSearch & "%' OR b.Remarks LIKE '%" & strSearch & "%')"
         End If
         sqlstr = sqlstr & " GROUP BY b.PayForType"
         sqlstr = sqlstr & " UNION SELECT 2 AS MRID,'赠送金额'AS PayForType,SUM(b.PayForValue) AS PayValue FROM TR_Custom_Inform a,TR_Custom_Dubt_List b"
         sqlstr = sqlstr & " WHERE b.CustomListNo=a.ListNo AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND b.PayForValue<>0 AND b.FreeFlag=1"
-        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " AND b.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND b.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & strTradeMan
         If strSearch.Length > 0 Then
             sqlstr = sqlstr & " AND (a.CustomNo='" & strSearch & "' OR a.CustomName LIKE '%" & strSearch & "%' OR a.CustomSpell LIKE '%" & strSearch & "%' OR b.Remarks LIKE '%" & strSearch & "%')"
         End If
@@ -398,6 +400,7 @@ PROC_ERR:
         ' The waiting panel is hidden on the error path as well, so a failed query does not leave
         ' it covering the list.
         Me.UcWaiterFor1.Visible = False
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 

@@ -1050,12 +1050,17 @@ Partial Public Class PartETests
         CallMember(frmC, "ButReport4_Click", Nothing, EventArgs.Empty)
         WhenShown(Of frmCustomRepReceiveYLB)(Sub(f) objRead(f, Function(lv) String.Join(",", lv.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text.Trim()))))))
         CallMember(frmC, "ButReport6_Click", Nothing, EventArgs.Empty)
+        ' a second repayment of 300 like the first (same time, operator, type and remarks) counts too
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks) SELECT TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks FROM TR_Custom_Dubt_List WHERE CustomListNo=" & strCListNo & " AND PayForValue=300", True, False, False))
+        WhenShown(Of frmCustomRepPayForList)(Sub(f) objRead(f, Function(lv) Num(lv.Items(0), 4) & "/" & Num(lv.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = "合计:"), 4)))
+        CallMember(frmC, "ButReport3_Click", Nothing, EventArgs.Empty)
         frmC.Close()
         Assert.Equal({"frmCustomRepReceiveTJ 800/300/500", "frmCustomRepPayForList 300现金", "frmCustomRepScoreTJ 1/260"}, lstSeen.Take(3).ToArray())
         ' the account's lines: the charge and the payment, then the total
         Assert.Contains("|未清||800||补账:会议费|,", lstSeen(3))
         Assert.Contains("|未清|||300|回款:|,", lstSeen(3))
         Assert.EndsWith(",总计:|||||800|300||", lstSeen(3))
+        Assert.Equal("frmCustomRepPayForList 600/600", lstSeen(4))
     End Sub
 
     <Fact>
