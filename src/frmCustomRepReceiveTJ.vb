@@ -264,6 +264,7 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         UcWaiterFor1.Visible = False
+        MessageBox.Show("刷新数据失败:" & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Err.Clear()
     End Sub
 
