@@ -51,6 +51,8 @@ Err_Handle:
         m_fltSelSumHangVal = 0.0#
         m_fltSelLimitValue = 0.0#
         m_strSelRemarks = ""
+        m_strSelRateName = ""
+        m_strSelSalerName = ""
         LabelR1.Text = ""
         ' The caller decides before showing the form whether the clear-link button is offered.
         If m_blnDisplayClear = True Then
