@@ -287,20 +287,19 @@ OnErrorHandle:
                         lvItemFS.SubItems.Add("")
                         lvItemFS.SubItems(1).Tag = Trim(Me.ListView3.Items.Item(lngRow).SubItems(1).Tag)
                         lvItemFS.Tag = "0"
-                        ' The row is added to the caller's list before its database insert runs. A
-                        ' failing insert leaves the row listed and skips the remaining checked
+                        ' The row is added to the caller's list only after its database insert
+                        ' runs. A failing insert shows the error and skips the remaining checked
                         ' items.
-                        Me.m_lvListView.Items.Add(lvItemFS)
                         If Me.m_strBillNo <> "" Then
                             ' Despite its name, this holds the unit price shown in the list. For
                             ' quantity box "2" and price "15.5", Item_Price gets 15.5 and
                             ' CGS_Count gets 2. A row with no price shows " ", which fails
-                            ' conversion and jumps to the handler after the row was already added
-                            ' to the caller's list.
+                            ' conversion and jumps to the handler before the row is added to the
+                            ' caller's list.
                             lngOrderCount = Convert.ToDouble(Trim(Me.ListView3.Items.Item(lngRow).SubItems(4).Text))
                             If m_blnIsWXSeckillFlag Then
                                 sqlstr = "INSERT INTO WX_Seckill_Item(MListNo,ItemNo,ItemName,ItemUnite,wximage,wxitemtype,ItemCount,ItemPrice,NowCount) Values(" & CLng(Trim(Me.m_strBillNo)).ToString
-                                sqlstr = sqlstr & ",'" & Replace(Trim(strItemNo), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(1).Text), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(3).Text), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(1).Tag), "'", "''") & "','" & Replace(strWXItemType, "'", "''") & "',"
+                                sqlstr = sqlstr & ",'" & Replace(Trim(strItemNo), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(1).Text), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(3).Text), "'", "''") & "','" & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(2).Tag), "'", "''") & "','" & Replace(strWXItemType, "'", "''") & "',"
                                 sqlstr = sqlstr & Trim(dblItemPrice.ToString) & "," & Trim(lngOrderCount.ToString) & "," & Trim(dblItemPrice.ToString) & ")"
                             Else
                                 sqlstr = "Insert Into CGS_Bill_Item(Bill_No,TradeTime,TradeUser,Item_No,Item_Name,Item_Spell,Item_Unite,"
@@ -312,8 +311,9 @@ OnErrorHandle:
                                 sqlstr = sqlstr & Replace(Trim(Me.ListView3.Items.Item(lngRow).SubItems(3).Text), "'", "''") & "','" & Replace(Trim(strWXItemType), "'", "''")
                                 sqlstr = sqlstr & "'," & Trim(lngOrderCount.ToString) & "," & Trim(dblItemPrice.ToString) & ",0,'')"
                             End If
-                            Call RunCommSql(sqlstr, True, False, False)
+                            If Not RunCommSql(sqlstr, True, False, False) Then Exit Sub
                         End If
+                        Me.m_lvListView.Items.Add(lvItemFS)
                         blnIsAddItem = True
                     End If
                 End If
@@ -329,6 +329,7 @@ OnErrorHandle:
         End If
         Exit Sub
 OnErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Call Err.Clear()
     End Sub
 

@@ -936,7 +936,7 @@ Public Class PartETests
         ProgramSession.Start()
         Dim f As New frmWXSeckillEdit With {.m_blnIsNewFlag = True, .m_strMListNo = "0"}
         Messages.Clear()
-        Dim strMList As String = ""
+        Dim strMList As String = "", strItem As String = ""
         WhenShown(Of frmWXSeckillEdit)(
             Sub(d)
                 d.TextBox1.Text = "G8秒杀" & Now.ToString("mmssfff")
@@ -955,10 +955,23 @@ Public Class PartETests
                         p.Button1.PerformClick()
                     End Sub)
                 CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                ' a delivery item added through 选择项目 (frmGMSItemSelList) keeps its picture
+                strItem = "G8H" & Now.ToString("HHmmssfff")
+                Assert.True(RunCommSql("INSERT INTO CGS_Item_Type(Item_Type) VALUES('G8鲜花')", True, False, False))
+                Assert.True(RunCommSql("INSERT INTO CGS_Item_List(ItemNo,ItemName,ItemSpell,ItemUnite,ItemPrice,Enabled,wximage,TypeListNo) SELECT '" & strItem & "','花束','HS','束',30,1,'hs.jpg',MAX(ListNo) FROM CGS_Item_Type", True, False, False))
+                WhenShown(Of frmGMSItemSelList)(
+                    Sub(s)
+                        s.TextBox1.Text = strItem
+                        s.ListView3.Items(0).Checked = True
+                        s.Button3.PerformClick()
+                        If s.Visible Then s.Close()
+                    End Sub)
+                CallMember(d, "Button3_Click", d.Button3, EventArgs.Empty)
                 d.Button2.PerformClick()
             End Sub)
         f.ShowDialog()
         f.Dispose()
+        Assert.Equal("hs.jpg", Rows("SELECT wximage FROM WX_Seckill_Item WHERE MListNo=" & strMList & " AND ItemNo='" & strItem & "'")(0)(0).ToString)
         Assert.Contains(Messages, Function(m) m.Contains("数量必须是大于0的整数"))
         Dim r As DataRowCollection = Rows("SELECT ItemPrice,ItemCount,NowCount FROM WX_Seckill_Item WHERE MListNo=" & strMList)
         Assert.Equal(9.9, CDbl(r(0)("ItemPrice")))
