@@ -543,8 +543,8 @@ Err_:
 
             sqlstr = "Insert Into CGS_Bill_Inform(Bill_No,TradeTime,TradeUser,Chain_No,Chain_Name,CGS_UseDate,CGS_Count,BillState,Remarks,CGS_Runs,StockFlag)"
             sqlstr = sqlstr & " Values('" & Trim(l_strOrderNo) & "',GetDate(),'" & Trim(main_ParamList.m_strUserName) & "','" & Trim(l_strChainNo)
-            sqlstr = sqlstr & "','" & l_strChainName & "','" & l_datBillDate.ToString("yyyy-MM-dd") & "'," & Trim(l_fltCount.ToString) & ",0,'" & Trim(l_strRemarks).Replace("'", "''") & "',"
-            sqlstr = sqlstr & "'" & l_strRunsName & "',0)"
+            sqlstr = sqlstr & "','" & l_strChainName.Replace("'", "''") & "','" & l_datBillDate.ToString("yyyy-MM-dd") & "'," & Trim(l_fltCount.ToString) & ",0,'" & Trim(l_strRemarks).Replace("'", "''") & "',"
+            sqlstr = sqlstr & "'" & l_strRunsName.Replace("'", "''") & "',0)"
 
             If (RunCommSql(sqlstr, True, False, False)) Then
 
@@ -565,13 +565,13 @@ Err_:
             If Trim(TextBox10.Text) = "登记" Then
 
                 sqlstr = "Update CGS_Bill_Inform Set CGS_Count=" & Trim(l_fltCount.ToString) & ",CGS_UseDate='" & l_datBillDate.ToString("yyyy-MM-dd") & "'"
-                sqlstr = sqlstr & ",Remarks='" & Trim(l_strRemarks).Replace("'", "''") & "',CGS_Runs='" & l_strRunsName & "' Where Bill_No='" & Trim(m_strBillNo) & "'"
+                sqlstr = sqlstr & ",Remarks='" & Trim(l_strRemarks).Replace("'", "''") & "',CGS_Runs='" & l_strRunsName.Replace("'", "''") & "' Where Bill_No='" & Trim(m_strBillNo) & "'"
 
             ElseIf Trim(TextBox10.Text) = "提交" Then
 
                 sqlstr = "Update CGS_Bill_Inform Set Send_Count=" & Trim(l_fltSendCount.ToString) & ",Send_Time='" & l_datSendDate.ToString("yyyy-MM-dd HH:mm") & "'"
 
-                sqlstr = sqlstr & ",Send_Man='" & Trim(l_strSendMan).Replace("'", "''") & "',Send_Remarks='" & Trim(l_strSendRemarks).Replace("'", "''") & "',CGS_Runs='" & l_strRunsName & "' Where Bill_No='" & Trim(m_strBillNo) & "'"
+                sqlstr = sqlstr & ",Send_Man='" & Trim(l_strSendMan).Replace("'", "''") & "',Send_Remarks='" & Trim(l_strSendRemarks).Replace("'", "''") & "',CGS_Runs='" & l_strRunsName.Replace("'", "''") & "' Where Bill_No='" & Trim(m_strBillNo) & "'"
 
             End If
 
@@ -981,10 +981,10 @@ err_:
 
         If m_blnNewFlag Then
             sqlstr = "Select Count(Bill_No)As BilLCount From CGS_Bill_Inform Where CGS_UseDate='" & p_datBillDate.ToString("yyyy-MM-dd") & "' And CGS_Runs='"
-            sqlstr = sqlstr & p_strRunsName & "' And Chain_No='" & Trim(p_strChainNo) & "'"
+            sqlstr = sqlstr & p_strRunsName.Replace("'", "''") & "' And Chain_No='" & Trim(p_strChainNo) & "'"
         Else
             sqlstr = "Select Count(Bill_No)As BilLCount From CGS_Bill_Inform Where CGS_UseDate='" & p_datBillDate.ToString("yyyy-MM-dd") & "' And CGS_Runs='"
-            sqlstr = sqlstr & p_strRunsName & "' And Bill_No<>'" & Trim(m_strBillNo) & "' And Chain_No='" & Trim(p_strChainNo) & "'"
+            sqlstr = sqlstr & p_strRunsName.Replace("'", "''") & "' And Bill_No<>'" & Trim(m_strBillNo) & "' And Chain_No='" & Trim(p_strChainNo) & "'"
         End If
         mds = GetDateSet(sqlstr, True, False)
         If (Not (mds Is Nothing)) Then
