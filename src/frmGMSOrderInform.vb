@@ -99,8 +99,8 @@ L0:
         ComboBox1.Items.Add(mstrText)
 
         sqlstr = "Select 1 As IdTemp,'分店名称' As Basic_Type,Chain_Name As ItemText,Chain_No As ItemNo From dbo.TRF_AppGetChainFromUser('" & Replace(Trim(main_ParamList.m_strUserNo), "'", "''") & "')"
-        ' The current branch is left out of the query's branch list.
-        sqlstr = sqlstr & " Where Chain_No<>'" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
+        ' The selected branch is left out of the query's branch list.
+        sqlstr = sqlstr & " Where Chain_No<>'" & Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''") & "'"
 
         ' IdTemp 1 and 2 make the Order By put all branches before all shifts. UNION also drops
         ' duplicate rows.
