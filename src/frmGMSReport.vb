@@ -196,9 +196,9 @@ err_Renamed:
 
         ' One UNION query loads three lookup lists. IdTemp keeps the groups in order, and
         ' Basic_Type tells the loop below which combo each row belongs to. The chain list leaves
-        ' out the current chain number.
+        ' out the selected chain number.
         sqlstr = "Select 1 As IdTemp,'分店名称' As Basic_Type,Chain_Name As ItemText,Chain_No As ItemNo From dbo.TRF_AppGetChainFromUser('" & SqlQuote(Trim(main_ParamList.m_strUserNo)) & "')"
-        sqlstr = sqlstr & " Where Chain_No<>'" & SqlQuote(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
+        sqlstr = sqlstr & " Where Chain_No<>'" & SqlQuote(Trim(main_ParamList.m_strSelChainNo)) & "'"
         sqlstr = sqlstr & " UNION Select 2 As IdTemp,'营业班次' As Basic_Type,Item_Name As ItemText,'' As ItemNo From TR_Basic_Item Where Item_Type='配送营业班次'"
         sqlstr = sqlstr & " UNION SELECT 3 As IdTemp,'项目类型' As Basic_Type,Item_Type as ItemText,'' As ItemNo FROM CGS_Item_Type"
         sqlstr = sqlstr & " Order By IdTemp,Basic_Type,ItemNo,ItemText ASC"
@@ -694,7 +694,7 @@ err_Renamed:
                     itmX.SubItems.Add(Trim(dblGMSCount.ToString))
                     itmX.SubItems.Add(Trim(dblSendCount.ToString))
                     itmX.SubItems.Add(" ")
-                    itmX.SubItems.Add(Trim(dblSendValue.ToString))
+                    itmX.SubItems.Add(Trim(Math.Round(dblSendValue, 2).ToString))
                     ListView2.Items.Add(itmX)
                 End If
             End If
