@@ -4,7 +4,7 @@ Partial Public Class frmGPCommPosReport
     Private m_strDepartName As String
     '刷新营业统计
     Private Sub RefreshMealTJ()
-        ' Any failure jumps to MyErr, which closes the wait dialog and discards the error. The
+        ' Any failure jumps to MyErr, which closes the wait dialog and reports the error. The
         ' list is then left half built, and m_blnHaveRef(3) is not set.
         On Error GoTo MyErr
         Dim li As Integer
@@ -72,10 +72,10 @@ Partial Public Class frmGPCommPosReport
                         Else
                             lsstr = ""
                         End If
-                        ' A NULL and a blank meal name both become "其他", which can add that header
-                        ' twice. GetMealTypeCol only ever matches the first of these.
+                        ' A NULL and a blank meal name both become "其他", so that header is added
+                        ' only once.
                         If lsstr = "" Then lsstr = "其他"
-                        Me.ListView4.Columns.Add(lsstr, 90, HorizontalAlignment.Right)
+                        If GetMealTypeCol(lsstr) = 0 Then Me.ListView4.Columns.Add(lsstr, 90, HorizontalAlignment.Right)
                     Next i
                 End If
             End If
@@ -280,23 +280,23 @@ Partial Public Class frmGPCommPosReport
                         liColNo = GetMealTypeCol(lsstr) ' 获取餐类对应的列数
 
                         '单据数量
-                        Me.ListView4.Items(0).SubItems(liColNo).Text = Trim(lsdouble(0).ToString("f0"))
+                        Me.ListView4.Items(0).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(0).SubItems(liColNo).Text) + lsdouble(0)).ToString("f0"))
 
                         '总人数
-                        Me.ListView4.Items(1).SubItems(liColNo).Text = Trim(lsdouble(1).ToString("f0"))
+                        Me.ListView4.Items(1).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(1).SubItems(liColNo).Text) + lsdouble(1)).ToString("f0"))
 
                         '消费总额(1)
-                        Me.ListView4.Items(2).SubItems(liColNo).Text = Trim(lsdouble(2).ToString("f1"))
+                        Me.ListView4.Items(2).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(2).SubItems(liColNo).Text) + lsdouble(2)).ToString("f1"))
                         '服务费（2）
-                        Me.ListView4.Items(3).SubItems(liColNo).Text = Trim(lsdouble(3).ToString("f1"))
+                        Me.ListView4.Items(3).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(3).SubItems(liColNo).Text) + lsdouble(3)).ToString("f1"))
                         '折扣金额（3）
-                        Me.ListView4.Items(4).SubItems(liColNo).Text = Trim(lsdouble(6).ToString("f1"))
+                        Me.ListView4.Items(4).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(4).SubItems(liColNo).Text) + lsdouble(6)).ToString("f1"))
                         '折后金额（4）
-                        Me.ListView4.Items(5).SubItems(liColNo).Text = Trim(lsdouble(7).ToString("f1"))
+                        Me.ListView4.Items(5).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(5).SubItems(liColNo).Text) + lsdouble(7)).ToString("f1"))
                         '整单折扣（5）
-                        Me.ListView4.Items(6).SubItems(liColNo).Text = Trim(lsdouble(4).ToString("f1"))
+                        Me.ListView4.Items(6).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(6).SubItems(liColNo).Text) + lsdouble(4)).ToString("f1"))
                         '实收金额(4)+（2）-(5）
-                        Me.ListView4.Items(7).SubItems(liColNo).Text = Trim(lsdouble(5).ToString("f1"))
+                        Me.ListView4.Items(7).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(7).SubItems(liColNo).Text) + lsdouble(5)).ToString("f1"))
                     Next
                 End If
             End If
@@ -394,10 +394,8 @@ Partial Public Class frmGPCommPosReport
                             lmi = New System.Windows.Forms.ListViewItem
                             lmi.Text = lsOldType
                             lmi.SubItems.Add(" ")
-                            ' This checks liColNo, not the column count. It is 0 if no bill rows
-                            ' were found, and 1 or less then leaves the row with only two
-                            ' subitems.
-                            If liColNo > 1 Then
+                            ' New rows get one cell per column, like the summary rows above.
+                            If Me.ListView4.Columns.Count > 2 Then
                                 For j = 2 To Me.ListView4.Columns.Count - 1
                                     lmi.SubItems.Add(" ")
                                 Next j
@@ -405,11 +403,11 @@ Partial Public Class frmGPCommPosReport
                             Me.ListView4.Items.Add(lmi)
                         End If
 
-                        ' Each value is written into the most recently added type row, in the
+                        ' Each value is added into the most recently added type row, in the
                         ' column for its meal type.
                         li = Me.ListView4.Items.Count - 1
                         liColNo = GetMealTypeCol(lsstr) ' 获取餐类对应的列数
-                        Me.ListView4.Items(li).SubItems(liColNo).Text = Trim(lidouble.ToString("f1"))
+                        Me.ListView4.Items(li).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(li).SubItems(liColNo).Text) + lidouble).ToString("f1"))
                     Next i
 
                     '统计交款的汇总
@@ -432,7 +430,7 @@ Partial Public Class frmGPCommPosReport
         ' Its own cells still hold " " when they are read.
         lmi.Text = "∑收款合计:"
         lmi.SubItems.Add(" ")
-        If liColNo > 1 Then
+        If Me.ListView4.Columns.Count > 2 Then
             For j = 2 To ListView4.Columns.Count - 1
                 lmi.SubItems.Add(" ")
             Next j
@@ -456,7 +454,7 @@ Partial Public Class frmGPCommPosReport
         lmi.Text = " "
         lmi.Tag = "NotAll"
         lmi.SubItems.Add(" ")
-        If liColNo > 1 Then
+        If Me.ListView4.Columns.Count > 2 Then
             For j = 2 To ListView4.Columns.Count - 1
                 lmi.SubItems.Add(" ")
             Next j
@@ -466,7 +464,7 @@ Partial Public Class frmGPCommPosReport
         lmi.Text = "营业项目类型"
         lmi.Tag = "Not"
         lmi.SubItems.Add(" ")
-        If liColNo > 1 Then
+        If Me.ListView4.Columns.Count > 2 Then
             For j = 2 To ListView4.Columns.Count - 1
                 lmi.SubItems.Add(" ")
             Next j
@@ -531,7 +529,7 @@ Partial Public Class frmGPCommPosReport
                             lmi = New System.Windows.Forms.ListViewItem
                             lmi.Text = lsOldType
                             lmi.SubItems.Add(" ")
-                            If liColNo > 1 Then
+                            If Me.ListView4.Columns.Count > 2 Then
                                 For j = 2 To Me.ListView4.Columns.Count - 1
                                     lmi.SubItems.Add(" ")
                                 Next j
@@ -541,7 +539,7 @@ Partial Public Class frmGPCommPosReport
 
                         li = Me.ListView4.Items.Count - 1
                         liColNo = GetMealTypeCol(lsstr) ' 获取餐类对应的列数
-                        Me.ListView4.Items(li).SubItems(liColNo).Text = Trim(lidouble.ToString("f1"))
+                        Me.ListView4.Items(li).SubItems(liColNo).Text = Trim((main_ParamList.StringToDouble(Me.ListView4.Items(li).SubItems(liColNo).Text) + lidouble).ToString("f1"))
                     Next
 
                     '统计消费的汇总
@@ -561,7 +559,7 @@ Partial Public Class frmGPCommPosReport
         lmi = New System.Windows.Forms.ListViewItem
         lmi.Text = "∑销售合计:"
         lmi.SubItems.Add(" ")
-        If liColNo > 1 Then
+        If Me.ListView4.Columns.Count > 2 Then
             For j = 2 To ListView4.Columns.Count - 1
                 lmi.SubItems.Add(" ")
             Next j
@@ -594,6 +592,7 @@ MyErr:
         ' The wait dialog opened at the start must be closed on this path as well, or it stays on
         ' screen.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
     '获取对应的餐类列数

@@ -709,6 +709,19 @@ Public Class PartCTests
             Assert.Equal("1", Cells(lv4, "单据数量")(intCol))
             Assert.Equal("3", Cells(lv4, "总 人 数")(intCol))
             Assert.Empty(ProgramSession.Messages)
+            ' Bills with a blank and with no kind of business are counted together under "其他".
+            Assert.True(RunCommSql("DELETE FROM GXIFM_" & p_strOutlet & "_Bill WHERE Runs_Name IS NULL OR Runs_Name=''", False))
+            WriteOutletBill(p_strOutlet, strTag & "a", "", 2, 10)
+            WriteOutletBill(p_strOutlet, strTag & "b", "", 2, 10)
+            Assert.True(RunCommSql("UPDATE GXIFM_" & p_strOutlet & "_Bill SET Runs_Name=NULL WHERE Bill_No='" & strTag & "b'", False))
+            CallMember(frm, "ButtonX1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            intCol = Array.IndexOf(Headers(lv4), "其他")
+            Assert.Equal(intCol, Array.LastIndexOf(Headers(lv4), "其他"))
+            Assert.Equal("2", Cells(lv4, "单据数量")(intCol))
+            Assert.Equal("4", Cells(lv4, "总 人 数")(intCol))
+            Assert.Equal("20.0", Cells(lv4, "∑收款合计:")(intCol))
+            Assert.Empty(ProgramSession.Messages)
         Finally
             frm.Close()
         End Try
