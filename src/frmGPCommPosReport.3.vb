@@ -129,7 +129,7 @@ Partial Public Class frmGPCommPosReport
                     tlvItem.Text = "∑销售合计:"
                     tlvItem.SubItems.Add("   " & RSet(tdblSumVal4.ToString("f1"), 12) & " - " & LSet(Trim(tdblSumVal5.ToString("f1")), 11) & " = " & Trim(tdblZHVal.ToString("f1")))
                     tlvItem.SubItems.Add(" ")
-                    tlvItem.Tag = Trim(tdblSumZQVal11.ToString("f1"))
+                    tlvItem.Tag = Trim(tdblSumVal4.ToString("f1"))
                     tlvItem.BackColor = Color.Cyan
                     tlvItem.UseItemStyleForSubItems = True
                     ListView5.Items.Add(tlvItem)
@@ -553,10 +553,12 @@ Partial Public Class frmGPCommPosReport
         ' elements before this runs.
         m_blnHaveRef(4) = True
         Exit Sub
-' Errors are cleared without a message; the wait panel is still closed so the form does not stay
-' blocked.
+' The wait panel is closed so the form does not stay blocked, then the error is shown and
+' cleared.
 ErrLine:
+        Dim tstrErrMsg As String = Err.Description
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("统计数据加载失败: " & tstrErrMsg, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
