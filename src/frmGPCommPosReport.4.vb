@@ -14,8 +14,8 @@ Partial Public Class frmGPCommPosReport
     '刷新餐饮挂帐统计；
     Private Sub RefreshReckonBack()
         ' Reloads ListView6 with credit bills in the chosen range, then a cyan total row. Any
-        ' error jumps to LabErr, which closes the wait screen and discards the error. The list
-        ' keeps whatever rows were already added, and m_blnHaveRef(5) is not set.
+        ' error jumps to LabErr, which closes the wait screen, empties the list and shows the
+        ' error message, and m_blnHaveRef(5) is not set.
         On Error GoTo LabErr
         Dim objItemA As ListViewItem
         Dim objValue() As Double
@@ -223,13 +223,15 @@ LabEndB:
         Exit Sub
 LabErr:
         UcWaiterFor1.CloseWaitFor()
+        ListView6.Items.Clear()
+        MessageBox.Show(Err.Description)
         Err.Clear()
     End Sub
 
     '刷新生产项目销售；
     Private Sub RefreshItemA()
         ' Reloads ListView7 with sales grouped by department and item type. On error the list
-        ' stays partly filled and m_blnHaveRef(6) is not set.
+        ' is emptied, the error message is shown and m_blnHaveRef(6) is not set.
         On Error GoTo LabErr
         Dim objItemA As ListViewItem
         Dim objValue() As Double
@@ -443,6 +445,8 @@ LabEndB:
 LabErr:
 
         UcWaiterFor1.CloseWaitFor()
+        ListView7.Items.Clear()
+        MessageBox.Show(Err.Description)
         Err.Clear()
 
     End Sub
