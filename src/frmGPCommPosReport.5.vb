@@ -212,6 +212,7 @@ Partial Public Class frmGPCommPosReport
         Exit Sub
 Line_Error:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
@@ -424,6 +425,7 @@ Line_Error:
         Exit Sub
 Line_Error:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
