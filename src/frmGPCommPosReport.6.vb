@@ -9,8 +9,8 @@ Partial Public Class frmGPCommPosReport
     '************************************************************************************
     Private Sub RefreshItemD()
         ' Rebuilds the department consumption summary list from the dates, chain and department on
-        ' screen. Errors are swallowed, so on failure the list may be empty or partly filled and
-        ' the tab stays marked as not loaded.
+        ' screen. On failure the list is emptied, the error is shown, and the tab stays marked as
+        ' not loaded.
         On Error GoTo ErrorHandler
         Dim l_objItem As ListViewItem
         Dim I As Integer
@@ -290,6 +290,8 @@ Partial Public Class frmGPCommPosReport
 ErrorHandler:
         ' The wait indicator must also be closed on the error path, or it would stay on screen.
         Call UcWaiterFor1.CloseWaitFor()
+        Me.ListView10.Items.Clear()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Call Err.Clear()
     End Sub
 
@@ -448,9 +450,9 @@ ErrorHandler:
                 l_ftmListViewSet.m_objListView = Me.ListView10
         End Select
         l_ftmListViewSet.m_strReportTitle = Me.SuperTabControl1.SelectedTab.Text
-        ' The start date shows the day only, while the end date also shows hours and minutes.
+        ' Both dates show the day only, as the queries cover whole days.
         l_ftmListViewSet.m_strReportSubTitle = "营业日期:" & Me.DateTime1.Value.ToString("yyyy-MM-dd") & _
-                                      " 至 " & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ",操作员:" & _
+                                      " 至 " & Me.DateTime2.Value.ToString("yyyy-MM-dd") & ",操作员:" & _
                                       Trim(main_ParamList.m_strUserName) & ",打印时间:" & Now()
         Call l_ftmListViewSet.ShowDialog()
         l_ftmListViewSet.Dispose()
