@@ -389,10 +389,11 @@ Partial Public Class frmGPDepartReport
         m_blnHaveRef(1) = True
         Exit Sub
 
-' Errors are cleared and not reported. ListView2 is left with whatever rows were added before the
-' failure.
+' Errors are shown to the user and then cleared. ListView2 is left with whatever rows were added
+' before the failure.
 err_Handler:
         mlistItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
