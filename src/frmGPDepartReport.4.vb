@@ -16,8 +16,8 @@ Partial Public Class frmGPDepartReport
     Private Sub RefreshReportC()
         ' Rebuilds ListView3 as four sections (item type, business summary, payment method, shift)
         ' plus an overall totals block, all limited to bills with BillState=2 in the chosen range.
-        ' Any runtime error jumps to SubErrorHand, which drops the error silently and leaves
-        ' whatever rows were already added.
+        ' Any runtime error jumps to SubErrorHand, which shows the error and leaves whatever rows
+        ' were already added.
         On Error GoTo SubErrorHand
         Dim DepartListNo As String
         Dim tmpValue As Double
@@ -488,10 +488,10 @@ Partial Public Class frmGPDepartReport
         SumValue2 = 0
         SumAllRate = 0
         ' This block reads TCP_Bill_Inform alone and filters on its own Chain_No or DListNo.
-        ' Unlike the sections above, it keeps the pickers' time of day: the start is cut to the
-        ' minute and the end to the second.
+        ' Like the sections above, it covers whole days from the start date to the end of the end
+        ' date.
         sqlstr = "SELECT COUNT(Bill_No)AS BillCount,Sum(ManCount)AS ManCount,Sum(ItemValue)AS SumValue,Sum(ShouldValue)AS SumRateVal,Sum(FactValue)AS SumFactVal,Sum(AllBillRate)AS SumAllBillVal FROM TCP_Bill_Inform"
-        sqlstr = sqlstr & " Where BillState=2 And ReckonTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "' And ReckonTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " Where BillState=2 And ReckonTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' And ReckonTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
         If DepartListNo = "0" Then
             sqlstr = sqlstr & " AND Chain_No='" & Trim(main_ParamList.m_strSelChainNo) & "'"
         Else
@@ -613,6 +613,7 @@ SubErrorHand:
         ' The wait box must be closed here too, or it would stay up after a failed query.
         TmpListItem = Nothing
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         Exit Sub
     End Sub
