@@ -157,9 +157,10 @@ Partial Public Class frmGPDepartReport
 		' This marks the report as loaded. An error jumps past this line, so the flag stays unset.
 		m_blnHaveRef(6) = True
 		Exit Sub
-' Errors are dropped without a message, and the list keeps any rows added before the failure.
+' Errors are shown in a message, and the list keeps any rows added before the failure.
 errH:
 		liTmp = Nothing
+		MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 		Err.Clear()
 	End Sub
 	''' <summary>
@@ -347,6 +348,7 @@ errH:
 		m_blnHaveRef(7) = True
 		Exit Sub
 errH:
+		MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 		Err.Clear()
 	End Sub
 	
