@@ -71,6 +71,7 @@ Partial Public Class frmGPDepartReport
             For lngRow = 0 To lngTotalRows
 
                 objLVItem = New ListViewItem
+                dblDepPrice = 0.0# : dblDepValue = 0.0#
 
                 '' 第一列 时间
                 If Not IsDBNull(.Tables(0).Rows(lngRow).Item("FreeTime")) Then
@@ -224,9 +225,10 @@ JumpOne:
 
         m_blnHaveRef(8) = True : Exit Sub
 
-' Any error ends the fill with no message. Rows added before the error stay in the list.
+' Any error ends the fill and shows its message. Rows added before the error stay in the list.
 ErrorHandler:
         objLVItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -283,10 +285,11 @@ ErrorHandler:
             For lngRow = 0 To lngTotalRows
 
                 objLVItem = New ListViewItem
+                dblDepPrice = 0.0# : dblDepValue = 0.0#
 
                 '' 第一列 时间
-                If Not IsDBNull(.Tables(0).Rows(lngRow).Item("TradeTime")) Then
-                    objTempDateTime = .Tables(0).Rows(lngRow).Item("TradeTime")
+                If Not IsDBNull(.Tables(0).Rows(lngRow).Item("DelTime")) Then
+                    objTempDateTime = .Tables(0).Rows(lngRow).Item("DelTime")
                     objLVItem.Text = objTempDateTime.ToString("yyyy-MM-dd HH:mm")
                 Else
                     objLVItem.Text = " "
@@ -464,6 +467,7 @@ JumpOne:
 
 ErrorHandler:
         objLVItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
