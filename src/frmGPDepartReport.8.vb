@@ -36,7 +36,11 @@ Partial Public Class frmGPDepartReport
             End If
             p_Combox.Items.Add(strDepartName)
         Next
-        p_Combox.Text = "<所有部门>"
+        If p_blnNoAll Then
+            p_Combox.SelectedIndex = 0
+        Else
+            p_Combox.Text = "<所有部门>"
+        End If
         Return True
 Err_Handle:
         Err.Clear()
