@@ -14,8 +14,8 @@ Partial Public Class frmGPMealReport
         Dim myStr As String
         Dim mySumBillCount, mySumMemberCount, myCustomCount, myManCount As Long
         Dim mySumServerPrice As Double
-        ' Any runtime error jumps to Err_, which closes the wait window and drops the error. The
-        ' rows added so far stay in the list and m_blnHaveRef(4) is not set.
+        ' Any runtime error jumps to Err_, which closes the wait window and shows the error. The
+        ' rows added so far are removed from the list and m_blnHaveRef(4) is not set.
         On Error GoTo Err_
 
         UcWaiterFor1.ShowWaitFor("正在连接远程服务,请稍后...", 0)
@@ -99,7 +99,7 @@ Partial Public Class frmGPMealReport
                     myItem.Text = "∑销售合计:"
                     myItem.SubItems.Add("   " & RSet(mySumPayVal.ToString("f1"), 12) & " - " & LSet(Trim(myPayVal.ToString("f1")), 11) & " = " & Trim(myRefAmount.ToString("f1")))
                     myItem.SubItems.Add(" ")
-                    myItem.Tag = Trim(mySumZQPrice.ToString("f1"))
+                    myItem.Tag = Trim(mySumPayVal.ToString("f1"))
                     myItem.BackColor = Cyan
                     myItem.UseItemStyleForSubItems = True
                     ListView5.Items.Add(myItem)
@@ -401,6 +401,8 @@ Partial Public Class frmGPMealReport
         Exit Sub
 Err_:
         UcWaiterFor1.CloseWaitFor()
+        ListView5.Items.Clear()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
