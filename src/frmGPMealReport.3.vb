@@ -206,9 +206,10 @@ Partial Public Class frmGPMealReport
         m_blnHaveRef(5) = True
         Exit Sub
 ' Any error stops loading, so the list may hold only part of the rows. The wait indicator is
-' closed and the error is discarded without a message.
+' closed and the error is shown in a message.
 L0:
         UcWaiterFor1.CloseWaitFor()
+        MessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
     End Sub
 
@@ -399,6 +400,7 @@ L0:
         Exit Sub
 L0:
         UcWaiterFor1.CloseWaitFor()
+        MessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
     End Sub
 
