@@ -247,10 +247,11 @@ Partial Public Class frmGPMealReport
         ' so showing the tab again retries.
         m_blnHaveRef(7) = True '标示已刷新
         Exit Sub
-' Any error closes the wait indicator and is discarded. The list may then hold only the rows added
+' Any error closes the wait indicator and is shown to the user. The list may then hold only the rows added
 ' before the error.
 err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -523,10 +524,11 @@ err_:
         ' so showing the tab again retries.
         m_blnHaveRef(8) = True '标示已刷新
         Exit Sub
-' Any error closes the wait indicator and is discarded. The list may then hold only the rows added
+' Any error closes the wait indicator and is shown to the user. The list may then hold only the rows added
 ' before the error.
 err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
