@@ -102,7 +102,9 @@ Partial Public Class frmGPMealReport
                         ' 1 the row total, and columns 2 and up hold one meal type each, in this
                         ' query's order. Every later section finds its column through
                         ' GetMealTypeCol, so a meal type missing here has no column of its own.
-                        ListView4.Columns.Add(strMealType, 90, HorizontalAlignment.Right)
+                        If GetMealTypeCol(strMealType) = 0 Then
+                            ListView4.Columns.Add(strMealType, 90, HorizontalAlignment.Right)
+                        End If
                     Next
                 End If
             End If
@@ -295,14 +297,14 @@ Partial Public Class frmGPMealReport
                         ' arrValue(6), row 5 shows arrValue(7), row 6 shows arrValue(4) and row 7
                         ' shows arrValue(5), so any change to the row order must also change these
                         ' indexes.
-                        ListView4.Items(0).SubItems(lngColID).Text = Trim(arrValue(0).ToString("f0"))
-                        ListView4.Items(1).SubItems(lngColID).Text = Trim(arrValue(1).ToString("f0"))
-                        ListView4.Items(2).SubItems(lngColID).Text = Trim(arrValue(2).ToString("f1"))
-                        ListView4.Items(3).SubItems(lngColID).Text = Trim(arrValue(3).ToString("f1"))
-                        ListView4.Items(4).SubItems(lngColID).Text = Trim(arrValue(6).ToString("f1"))
-                        ListView4.Items(5).SubItems(lngColID).Text = Trim(arrValue(7).ToString("f1"))
-                        ListView4.Items(6).SubItems(lngColID).Text = Trim(arrValue(4).ToString("f1"))
-                        ListView4.Items(7).SubItems(lngColID).Text = Trim(arrValue(5).ToString("f1"))
+                        ListView4.Items(0).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(0).SubItems(lngColID).Text) + arrValue(0)).ToString("f0"))
+                        ListView4.Items(1).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(1).SubItems(lngColID).Text) + arrValue(1)).ToString("f0"))
+                        ListView4.Items(2).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(2).SubItems(lngColID).Text) + arrValue(2)).ToString("f1"))
+                        ListView4.Items(3).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(3).SubItems(lngColID).Text) + arrValue(3)).ToString("f1"))
+                        ListView4.Items(4).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(4).SubItems(lngColID).Text) + arrValue(6)).ToString("f1"))
+                        ListView4.Items(5).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(5).SubItems(lngColID).Text) + arrValue(7)).ToString("f1"))
+                        ListView4.Items(6).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(6).SubItems(lngColID).Text) + arrValue(4)).ToString("f1"))
+                        ListView4.Items(7).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(7).SubItems(lngColID).Text) + arrValue(5)).ToString("f1"))
                     Next
                 End If
             End If
@@ -397,14 +399,14 @@ Partial Public Class frmGPMealReport
                         End If
 
 
-                        ' Each grouped result writes one meal-type cell into the current last row;
+                        ' Each grouped result adds its amount to one meal-type cell of the current last row;
                         ' a new row is added only when the type name changes.
                         If strTypeName <> strLastType Then
                             strLastType = strTypeName
                             lviNew = New ListViewItem
                             lviNew.Text = strLastType
                             lviNew.SubItems.Add(" ")
-                            If lngColID > 1 Then
+                            If ListView4.Columns.Count > 2 Then
                                 For lngJ = 2 To ListView4.Columns.Count - 1
                                     lviNew.SubItems.Add(" ")
                                 Next
@@ -415,7 +417,7 @@ Partial Public Class frmGPMealReport
                         lngItemID = ListView4.Items.Count - 1
                         lngColID = GetMealTypeCol(strMealType)
 
-                        ListView4.Items(lngItemID).SubItems(lngColID).Text = Trim(dblTotal.ToString("f1"))
+                        ListView4.Items(lngItemID).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(lngItemID).SubItems(lngColID).Text) + dblTotal).ToString("f1"))
                     Next
 
                     '统计各行汇总数据
@@ -438,7 +440,7 @@ Partial Public Class frmGPMealReport
         lviNew = New ListViewItem
         lviNew.Text = "∑收款合计:"
         lviNew.SubItems.Add(" ")
-        If lngColID > 1 Then
+        If ListView4.Columns.Count > 2 Then
             For lngJ = 2 To ListView4.Columns.Count - 1
                 lviNew.SubItems.Add(" ")
             Next
@@ -464,7 +466,7 @@ Partial Public Class frmGPMealReport
         lviNew.Text = " "
         lviNew.Tag = "NotAll"
         lviNew.SubItems.Add(" ")
-        If lngColID > 1 Then
+        If ListView4.Columns.Count > 2 Then
             For lngJ = 2 To ListView4.Columns.Count - 1
                 lviNew.SubItems.Add(" ")
             Next
@@ -475,7 +477,7 @@ Partial Public Class frmGPMealReport
         lviNew.Text = "营业项目类型"
         lviNew.Tag = "Not"
         lviNew.SubItems.Add(" ")
-        If lngColID > 1 Then
+        If ListView4.Columns.Count > 2 Then
             For lngJ = 2 To ListView4.Columns.Count - 1
                 lviNew.SubItems.Add(" ")
             Next
@@ -487,6 +489,7 @@ Partial Public Class frmGPMealReport
         ' The start row is moved past the new header, so that the sales totals count only
         ' item-category rows.
         lngStartRow = ListView4.Items.Count
+        strLastType = ""
 
         ' Item_Rate is taken as a percentage. Example: price 20, count 3, rate 90 gives 20 * 3 *
         ' 90 * 0.01 = 54. The SQL rounds to two decimals and the grid shows one.
@@ -541,7 +544,7 @@ Partial Public Class frmGPMealReport
                             lviNew = New ListViewItem
                             lviNew.Text = strLastType
                             lviNew.SubItems.Add(" ")
-                            If lngColID > 1 Then
+                            If ListView4.Columns.Count > 2 Then
                                 For lngJ = 2 To ListView4.Columns.Count - 1
                                     lviNew.SubItems.Add(" ")
                                 Next
@@ -552,7 +555,7 @@ Partial Public Class frmGPMealReport
                         lngItemID = ListView4.Items.Count - 1
                         lngColID = GetMealTypeCol(strMealType)
 
-                        ListView4.Items(lngItemID).SubItems(lngColID).Text = Trim(dblTotal.ToString("f1"))
+                        ListView4.Items(lngItemID).SubItems(lngColID).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(lngItemID).SubItems(lngColID).Text) + dblTotal).ToString("f1"))
                     Next
 
                     '统计各行汇总数据
@@ -575,7 +578,7 @@ Partial Public Class frmGPMealReport
         lviNew = New ListViewItem
         lviNew.Text = "∑销售合计:"
         lviNew.SubItems.Add(" ")
-        If lngColID > 1 Then
+        If ListView4.Columns.Count > 2 Then
             For lngJ = 2 To ListView4.Columns.Count - 1
                 lviNew.SubItems.Add(" ")
             Next
@@ -612,11 +615,13 @@ Partial Public Class frmGPMealReport
 
         Exit Sub
 
-' Any error stops the rebuild where it happened: the wait dialog is closed and the error is
+' Any error stops the rebuild where it happened: the wait dialog is closed, the error is shown and
 ' cleared, and the rows already filled stay on screen.
 Err_RefreshMealTJ:
 
         UcWaiterFor1.CloseWaitFor()
+
+        MessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Err.Clear()
 

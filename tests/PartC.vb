@@ -75,6 +75,21 @@ Public Class PartCTests
             Assert.Equal("A01", row(1))
             Assert.Equal("挂账:20,现金:100", row(14))
             Assert.Equal("中餐厅", row(15))
+            ' Bills with a blank and with no meal type are counted together under "其他" on the business page.
+            Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 13:00:00"
+            For Each strType As String In {"''", "NULL"}
+                Dim strBill As String = If(strType = "NULL", "M4", "M3")
+                Assert.True(RunCommSql("INSERT INTO GXIFM_Meal_Bill (Bill_No,Reckoning_Date,AllBillRate,Consum_Server,Meal_Type,Consum_Fact,Custom_Count,Depart_Name,Chain_No,Table_No,Consum_Sum) VALUES ('" &
+                    strBill & "','" & strDay & "',0,0," & strType & ",30,2,'中餐厅','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','C03',30)", False))
+                Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('现金',30,'" & strBill & "')", False))
+            Next
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            frm.SuperTabControl1.SelectedTabIndex = 3
+            ProgramSession.Pump()
+            Dim intCol As Integer = Array.IndexOf(Headers(frm.ListView4), "其他")
+            Assert.Equal(intCol, Array.LastIndexOf(Headers(frm.ListView4), "其他"))
+            Assert.Equal("2", Cells(frm.ListView4, "单据数量")(intCol))
+            Assert.Equal("60.0", Cells(frm.ListView4, "∑收款合计:")(intCol))
         Finally
             frm.Close()
         End Try
