@@ -158,7 +158,7 @@ Partial Public Class frmGPSnReport
                     tmpItem.SubItems.Add("   " + RSet(SumZQVal.ToString("f1"), 12) + " - " + _
                     LSet(Trim(SumZHVal.ToString("f1")), 11) + " = " + Trim(SumZEVal.ToString("f1")))
                     tmpItem.SubItems.Add(" ")
-                    tmpItem.Tag = Trim(CurrentVal.ToString("f1"))
+                    tmpItem.Tag = Trim(SumZQVal.ToString("f1"))
                     tmpItem.BackColor = Color.Cyan
                     tmpItem.UseItemStyleForSubItems = True
                     ListView5.Items.Add(tmpItem)
@@ -641,9 +641,10 @@ jmpHereSec:
         Exit Sub
 
 ErrHand:
-        ' On error the wait message is closed and the error is cleared. The rows added before the
-        ' failure stay in the list and the selection is not restored.
+        ' On error the wait message is closed, the error is shown and then cleared. The rows added
+        ' before the failure stay in the list and the selection is not restored.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("统计数据不完整: " & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
 
     End Sub
