@@ -8,7 +8,7 @@ Partial Public Class frmGPSnReport
 #Region "新的菜点统计表,可选择连锁店统计()"
     '刷新返发票据()
     Private Sub RefreshReckonBack()
-        ' Any failure closes the wait box and clears the error silently. The list may be left
+        ' Any failure closes the wait box and reports the error to the user. The list may be left
         ' partly filled, and m_blnHaveRef(5) is not set.
         On Error GoTo GoError
         Dim dtmTime As Date, dblVal As Double
@@ -162,11 +162,12 @@ Partial Public Class frmGPSnReport
         Exit Sub
 GoError:
         Call UcWaiterFor1.CloseWaitFor()
+        MsgBox("刷新数据失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Call Err.Clear()
     End Sub
     '刷新财务汇总表:
     Private Sub RefreshItemA()
-        ' On error the wait box is closed and the error dropped, and m_blnHaveRef(6) stays unset.
+        ' On error the wait box is closed and the error reported, and m_blnHaveRef(6) stays unset.
         On Error GoTo GoError
         Dim sinQty As Double, dblVal As Double, dblVal2 As Double
         Dim strType As String, strType2 As String, lngI As Integer, lngK As Integer
@@ -319,11 +320,12 @@ GoError:
         Exit Sub
 GoError:
         Call UcWaiterFor1.CloseWaitFor()
+        MsgBox("刷新数据失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Call Err.Clear()
     End Sub
     '刷新产品项目统计表:
     Private Sub RefreshItemB()
-        ' On error the wait box is closed and the error dropped, and m_blnHaveRef(7) stays unset.
+        ' On error the wait box is closed and the error reported, and m_blnHaveRef(7) stays unset.
         On Error GoTo GoError
         Dim sinQty As Double, dblVal As Double, dblVal2 As Double
         Dim strType As String, strType2 As String, lngI As Integer, lngK As Integer
@@ -479,6 +481,7 @@ GoError:
         Exit Sub
 GoError:
         Call UcWaiterFor1.CloseWaitFor()
+        MsgBox("刷新数据失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Call Err.Clear()
     End Sub
 #End Region
