@@ -231,10 +231,11 @@ Partial Public Class frmGPSnReport
         ' False, and the next visit to the tab tries again.
         m_blnHaveRef(8) = True
         Exit Sub
-' Any runtime error ends the refresh here, closes the waiting panel and discards the error. The
+' Any runtime error ends the refresh here, closes the waiting panel and shows the error. The
 ' list may be left empty or only partly filled.
 Err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -424,6 +425,7 @@ Err_:
         Exit Sub
 Err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
@@ -578,7 +580,7 @@ Err_:
         End Select
 
         objFrmListViewPrintSet.m_strReportTitle = SuperTabControl1.SelectedTab.Text
-        objFrmListViewPrintSet.m_strReportSubTitle = "营业日期:" & DateTime1.Value.ToString("yyyy-MM-dd") & " 至 " & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & _
+        objFrmListViewPrintSet.m_strReportSubTitle = "营业日期:" & DateTime1.Value.ToString("yyyy-MM-dd") & " 至 " & DateTime2.Value.ToString("yyyy-MM-dd") & _
                                                         ",操作员:" & Trim(main_ParamList.m_strUserName) & _
                                                         ",打印时间:" & Now()
         objFrmListViewPrintSet.ShowDialog()
