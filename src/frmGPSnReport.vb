@@ -79,7 +79,9 @@ Partial Public Class frmGPSnReport
                         ' in every later query so the column lookup finds them.
                         If lstr_MealName = "" Then lstr_MealName = "其他"
 
-                        ListView4.Columns.Add(lstr_MealName, 90, HorizontalAlignment.Right)
+                        If GetMealTypeCol(lstr_MealName) < 2 Then
+                            ListView4.Columns.Add(lstr_MealName, 90, HorizontalAlignment.Right)
+                        End If
                     Next
                 End If
             End If
@@ -207,14 +209,14 @@ Partial Public Class frmGPSnReport
                         ' would then overwrite the row label in SubItems(0). Step 3 must therefore
                         ' build its columns with the same Trim and "其他" rules used here.
                         li_MealCol = GetMealTypeCol(lstr_MealName)
-                        ListView4.Items(0).SubItems(li_MealCol).Text = Trim(larr_Data(0).ToString("f0"))
-                        ListView4.Items(1).SubItems(li_MealCol).Text = Trim(larr_Data(1).ToString("f0"))
-                        ListView4.Items(2).SubItems(li_MealCol).Text = Trim(larr_Data(2).ToString("f1"))
+                        ListView4.Items(0).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(0).SubItems(li_MealCol).Text) + larr_Data(0)).ToString("f0"))
+                        ListView4.Items(1).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(1).SubItems(li_MealCol).Text) + larr_Data(1)).ToString("f0"))
+                        ListView4.Items(2).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(2).SubItems(li_MealCol).Text) + larr_Data(2)).ToString("f1"))
                         ' Row 3 shows the AllBillRate sum in larr_Data(4), and row 4 shows the
                         ' PayFor sum in larr_Data(5). Rows are addressed by fixed index 0 to 4, so
                         ' they must stay in the order added above.
-                        ListView4.Items(3).SubItems(li_MealCol).Text = Trim(larr_Data(4).ToString("f1"))
-                        ListView4.Items(4).SubItems(li_MealCol).Text = Trim(larr_Data(5).ToString("f1"))
+                        ListView4.Items(3).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(3).SubItems(li_MealCol).Text) + larr_Data(4)).ToString("f1"))
+                        ListView4.Items(4).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(4).SubItems(li_MealCol).Text) + larr_Data(5)).ToString("f1"))
                     Next
                 End If
             End If
@@ -305,9 +307,8 @@ Partial Public Class frmGPSnReport
                             lvi = New ListViewItem
                             lvi.Text = lstr_OldMealName
                             lvi.SubItems.Add(" ")
-                            ' li_MealCol still holds the column found last in step 4. When that
-                            ' was 0 or 1, new rows get only the name and total cells.
-                            If li_MealCol > 1 Then
+                            ' New rows get one cell per column, like the summary rows above.
+                            If li_ColCount > 2 Then
                                 For li_Col = 2 To ListView4.Columns.Count - 1
                                     lvi.SubItems.Add(" ")
                                 Next
@@ -316,7 +317,7 @@ Partial Public Class frmGPSnReport
                         End If
                         li_ItemIndex = ListView4.Items.Count - 1
                         li_MealCol = GetMealTypeCol(lstr_MealName)
-                        ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text = Trim(ldbl_Compute.ToString("f1"))
+                        ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text) + ldbl_Compute).ToString("f1"))
                     Next
 
                     '5.1、计算合计列
@@ -338,7 +339,7 @@ Partial Public Class frmGPSnReport
         lvi = New ListViewItem
         lvi.Text = "∑收款合计:"
         lvi.SubItems.Add(" ")
-        If li_MealCol > 1 Then
+        If li_ColCount > 2 Then
             For li_Col = 2 To ListView4.Columns.Count - 1
                 lvi.SubItems.Add(" ")
             Next
@@ -362,7 +363,7 @@ Partial Public Class frmGPSnReport
         lvi.Text = " "
         lvi.Tag = "NotAll"
         lvi.SubItems.Add(" ")
-        If li_MealCol > 1 Then
+        If li_ColCount > 2 Then
             For li_Col = 2 To ListView4.Columns.Count - 1
                 lvi.SubItems.Add(" ")
             Next
@@ -373,7 +374,7 @@ Partial Public Class frmGPSnReport
         lvi.Text = "营业项目类型"
         lvi.Tag = "Not"
         lvi.SubItems.Add(" ")
-        If li_MealCol > 1 Then
+        If li_ColCount > 2 Then
             For li_Col = 2 To ListView4.Columns.Count - 1
                 lvi.SubItems.Add(" ")
             Next
@@ -426,7 +427,7 @@ Partial Public Class frmGPSnReport
                             lvi = New ListViewItem
                             lvi.Text = lstr_OldMealName
                             lvi.SubItems.Add(" ")
-                            If li_MealCol > 1 Then
+                            If li_ColCount > 2 Then
                                 For li_Col = 2 To ListView4.Columns.Count - 1
                                     lvi.SubItems.Add(" ")
                                 Next
@@ -435,7 +436,7 @@ Partial Public Class frmGPSnReport
                         End If
                         li_ItemIndex = ListView4.Items.Count - 1
                         li_MealCol = GetMealTypeCol(lstr_MealName)
-                        ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text = Trim(ldbl_Compute.ToString("f1"))
+                        ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text = Trim((main_ParamList.StringToDouble(ListView4.Items(li_ItemIndex).SubItems(li_MealCol).Text) + ldbl_Compute).ToString("f1"))
                     Next
 
                     '5.1、计算合计列
@@ -457,7 +458,7 @@ Partial Public Class frmGPSnReport
         lvi = New ListViewItem
         lvi.Text = "∑销售合计:"
         lvi.SubItems.Add(" ")
-        If li_MealCol > 1 Then
+        If li_ColCount > 2 Then
             For li_Col = 2 To ListView4.Columns.Count - 1
                 lvi.SubItems.Add(" ")
             Next
@@ -485,10 +486,11 @@ Partial Public Class frmGPSnReport
         ' The refresh flag is set only when the whole report completes. An error leaves it unset.
         m_blnHaveRef(3) = True
         Exit Sub
-' Any error ends the refresh silently, and the list keeps whatever rows were added before the
+' Any error ends the refresh with a message, and the list keeps whatever rows were added before the
 ' failure.
 ErrHand:
         UcWaiterFor1.CloseWaitFor()
+        MessageBox.Show(Err.Description)
         Err.Clear()
     End Sub
 
@@ -511,8 +513,7 @@ ErrHand:
         li_ColCount = ListView4.Columns.Count
         If li_ColCount > 1 Then
             ' The search starts at column 1, so a business type named "合计" would match the totals
-            ' column. With duplicate headers, for example NULL and empty names that both became
-            ' "其他", only the first match is ever returned.
+            ' column. With duplicate headers, only the first match is ever returned.
             For li_Col = 1 To li_ColCount - 1
                 If p_strMealType = Trim(ListView4.Columns(li_Col).Text) Then
                     GetMealTypeCol = li_Col
