@@ -183,7 +183,7 @@ ErrorHandler:
             sqlstr = "Update TR_Goods_Check Set GoodsNo='" & Replace(strGoodNo, "'", "''") & "',GuestName='" & Replace(Trim(TextBox2.Text), "'", "''") & "',RoomNo='" & Replace(Trim(TextBox3.Text), "'", "''") & "'"
             sqlstr &= ",Remarks='" & Replace(strRemarks, "'", "''") & "' WHERE ListNo=" & CLng(Trim(m_strListNo))
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            i = WriteUsedInform("修改物品寄存:" & strGoodNo & ",说明:" & strRemarks)
+            If (SaveItem) Then i = WriteUsedInform("修改物品寄存:" & strGoodNo & ",说明:" & strRemarks)
 
         End If
         '-------------------------------------
