@@ -125,6 +125,7 @@ err_err:
             intFocusRow = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
         '物品寄存
         sqlstr = "SELECT * FROM TR_Goods_Check WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         '其他条件
@@ -237,7 +238,9 @@ err_err:
         Exit Sub
 err_err:
         ' The wait indicator is closed on the error path too, otherwise it would stay on screen.
+        strTempt = Err.Description
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(strTempt, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
