@@ -1,4 +1,6 @@
 Public Class frmHisCustom
+    Private m_blnSortAscending As Boolean = False
+
     Private Sub frmHisCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo err_Renamed
 
@@ -69,9 +71,10 @@ err_Renamed:
 
         Dim inarry As New clsListViewSort(e.Column)
 
-        ' bAscending takes the order in effect before this click. Sorting is then flipped, so the
-        ' next click sees the opposite value and the direction alternates.
-        inarry.bAscending = CBool(ListView1.Sorting = SortOrder.Ascending)
+        ' bAscending takes the order in effect before this click. The stored order is then flipped,
+        ' so the next click sees the opposite value and the direction alternates.
+        inarry.bAscending = m_blnSortAscending
+        m_blnSortAscending = Not inarry.bAscending
         If inarry.bAscending Then
             Me.ListView1.Sorting = SortOrder.Descending
         Else
@@ -81,6 +84,7 @@ err_Renamed:
         ' as sorted, but stops later item adds in RefreshReport from being re-sorted.
         Me.ListView1.ListViewItemSorter = inarry
         Me.ListView1.ListViewItemSorter = Nothing
+        Me.ListView1.Sorting = SortOrder.None
 
         Exit Sub
 err_Renamed:
