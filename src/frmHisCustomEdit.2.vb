@@ -143,9 +143,9 @@ Error_Control:
         ' Single quotes are doubled so the chain number stays inside the SQL string literal.
         sqlstr = sqlstr & " AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' ORDER BY a.ListNo DESC"
         '获取房间积分
-        strSqlstr = "SELECT TOP 100 t.ListNo,SUM(x.Item_Value)AS SumValue FROM (SELECT a.ListNo FROM TR_Order_Room_List a,TR_Order_Inform b"
+        strSqlstr = "SELECT TOP 100 t.ListNo,SUM(x.Item_Value)AS SumValue FROM (SELECT TOP 100 a.ListNo FROM TR_Order_Room_List a,TR_Order_Inform b"
         strSqlstr = strSqlstr + " WHERE a.Order_No=b.Order_No AND (b.Order_State=1 OR b.Order_State=3)AND a.Room_BillState=3 AND a.HisListNo=" & CLng(Val(Trim(m_strListNo)))
-        strSqlstr = strSqlstr + " AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "') t,TR_Consume_List x WHERE t.ListNo=x.BListNo GROUP BY t.ListNo ORDER BY t.ListNo ASC"
+        strSqlstr = strSqlstr + " AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' ORDER BY a.ListNo DESC) t,TR_Consume_List x WHERE t.ListNo=x.BListNo GROUP BY t.ListNo ORDER BY t.ListNo ASC"
         If Not m_Rst Is Nothing Then
             m_Rst.Clear()
         End If
