@@ -1,13 +1,15 @@
 Imports DevComponents.DotNetBar
 Partial Public Class frmHisCustomEdit
     Inherits DevComponents.DotNetBar.OfficeForm
+    Private m_blnLoadFailed As Boolean = False
     ''-------------------------------------------------------------------------------------------------
     ''加载客史档案信息
     ''-------------------------------------------------------------------------------------------------
     Private Sub InitHisCustomInform()
         ' Any error here, such as a bad ListNo or a column value that cannot be converted, skips
-        ' the rest of the load without a message. Fields already filled keep their values.
+        ' the rest of the load and is shown to the user. Fields already filled keep their values.
         On Error GoTo L0
+        m_blnLoadFailed = False
         ' A new record has nothing to load, so the form keeps its defaults.
         If m_blnNewFlag = True Then Exit Sub
         m_strListNo = Trim(m_strListNo)
@@ -202,6 +204,8 @@ Partial Public Class frmHisCustomEdit
         End If
         Exit Sub
 L0:
+        m_blnLoadFailed = True
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
     ''-------------------------------------------------------------------------------------------------
@@ -251,6 +255,10 @@ L0:
             End If
         Else
             '' 编辑
+            If m_blnLoadFailed Then
+                MsgBox("客史档案加载失败，不能保存！", MsgBoxStyle.Exclamation, "提示")
+                Exit Function
+            End If
             sqlstr = "UPDATE TR_His_Custom_Inform SET His_Name='" & SqlEscape(strName) & "',His_Sex='" & SqlEscape(Trim(ComboBox1.Text)) & "'"
             sqlstr &= ",His_IDType='" & SqlEscape(Trim(ComboBox4.Text)) & "',His_IDNo='" & SqlEscape(strIDNo) & "'"
             sqlstr &= ",His_Nation='" & SqlEscape(Trim(ComboBox2.Text)) & "',His_National='" & SqlEscape(Trim(ComboBox3.Text)) & "'"
@@ -265,8 +273,8 @@ L0:
             ' throws and is reported at L0.
             sqlstr &= " WHERE ListNo = " & SqlListNo(m_strListNo)
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            ' This log line is written whatever result RunCommSql returned for the update.
-            WriteUsedInform("修改客史档案:" & strName & ",证件号:" & strIDNo)
+            ' This log line is written only when RunCommSql reports success for the update.
+            If SaveItem Then WriteUsedInform("修改客史档案:" & strName & ",证件号:" & strIDNo)
         End If
         Exit Function
 L0:
