@@ -64,7 +64,7 @@ errlabel:
         If m_strListNo.Length = 0 Then Exit Sub
         sqlstr = "SELECT * FROM TR_His_Custom_Temp WHERE ListNo=" + m_strListNo
         mds = GetDateSet(sqlstr, True, False)
-        If mds Is Nothing Then Exit Sub
+        If mds Is Nothing Then GoTo errlabel
         If mds.Tables.Count > 0 Then
             If mds.Tables(0).Rows.Count > 0 Then
                 If Not IsDBNull(mds.Tables(0).Rows(0).Item("Text1")) Then
@@ -105,6 +105,7 @@ errlabel:
         mds.Clear()
         Exit Sub
 errlabel:
+        Button1.Enabled = False
         Err.Clear()
     End Sub
 
@@ -139,10 +140,12 @@ errlabel:
             + "',ItemDay='" + DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") + "'"
             sqlstr += ",Text1='" + Replace(strText1, "'", "''") + "',Text2='" + Replace(strText2, "'", "''") + "' WHERE ListNo=" + Trim(m_strListNo)
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            If m_intTypeID = 0 Then
-                WriteUsedInform("修改客户反馈:" + DateTime1.Value.ToString("yyyy-MM-dd") + ",房号:" + strRoomNo)
-            Else
-                WriteUsedInform("修改回访记录:" + DateTime1.Value.ToString("yyyy-MM-dd"))
+            If SaveItem Then
+                If m_intTypeID = 0 Then
+                    WriteUsedInform("修改客户反馈:" + DateTime1.Value.ToString("yyyy-MM-dd") + ",房号:" + strRoomNo)
+                Else
+                    WriteUsedInform("修改回访记录:" + DateTime1.Value.ToString("yyyy-MM-dd"))
+                End If
             End If
         End If
         Exit Function
