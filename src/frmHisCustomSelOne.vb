@@ -40,6 +40,7 @@ Public Class frmHisCustomSelOne
     ''' </summary>
     Private m_Rst As DataSet = New DataSet()            '保存各房间分单消费总和的数据记录集对象
     Private m_strSelListNo As String                    '当前客史资料信息的编号
+    Private m_blnLoadFailed As Boolean = False
     '-----------------------------------------------------------------------------------
     '窗口关闭时，做一次当前订单的数据的清除，因为查询出来的数据太多，将会一直向系统占用内存，性能降低
     '-----------------------------------------------------------------------------------
@@ -128,9 +129,9 @@ ErrorHand:
 
         Call RefreshOrderRoomList()
 
-        ' Saving is allowed only when the caller passed a record ID. A record found by name or ID
-        ' number cannot be saved from this dialog.
-        If m_strListNo = "" Or m_strListNo = "0" Then
+        ' Saving is allowed only when the caller passed a record ID and it loaded without error. A
+        ' record found by name or ID number cannot be saved from this dialog.
+        If m_strListNo = "" Or m_strListNo = "0" Or m_blnLoadFailed Then
             ButtonX1.Enabled = False
         Else
             ButtonX1.Enabled = True
@@ -336,6 +337,8 @@ ErrorHand:
         mds.Clear()
         Exit Sub
 ErrorHand:
+        m_blnLoadFailed = True
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
     '----------------------------------------------------------------
@@ -376,7 +379,7 @@ ErrorHand:
         ' with no consumption rows gets no row here and shows a blank amount.
         Dim strSumItem As String = "SELECT TOP 30 t.ListNo,SUM(x.Item_Value)AS SumValue FROM (SELECT a.ListNo FROM TR_Order_Room_List a,TR_Order_Inform b"
         strSumItem = strSumItem & " WHERE a.Order_No=b.Order_No AND (b.Order_State=1 OR b.Order_State=3)AND a.Room_BillState=3 AND a.HisListNo=" & CLng(Trim(m_strSelListNo))
-        strSumItem = strSumItem & " AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "') t,TR_Consume_List x WHERE t.ListNo=x.BListNo GROUP BY t.ListNo ORDER BY t.ListNo ASC"
+        strSumItem = strSumItem & " AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "') t,TR_Consume_List x WHERE t.ListNo=x.BListNo GROUP BY t.ListNo ORDER BY t.ListNo DESC"
 
         If m_Rst IsNot Nothing Then m_Rst.Clear()
         m_Rst = GetDateSet(strSumItem, True, False)
@@ -503,9 +506,8 @@ ErrorHand:
         If m_Rst IsNot Nothing Then
             If m_Rst.Tables.Count > 0 Then
                 If m_Rst.Tables(0).Rows.Count > 0 Then
-                    ' The sums come back in ascending ListNo order while the list is filled in
-                    ' descending order, so scanning from the end usually finds the wanted bill
-                    ' near the tail.
+                    ' The sums come back in descending ListNo order, the same order in which the
+                    ' list is filled.
                     For i = m_Rst.Tables(0).Rows.Count - 1 To 0 Step -1
                         If IsDBNull(m_Rst.Tables(0).Rows(i).Item("ListNo")) = False Then
                             p_lngListNo = CLng(m_Rst.Tables(0).Rows(i).Item("ListNo"))
