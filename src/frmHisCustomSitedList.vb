@@ -62,7 +62,7 @@ Form_Unload_Err:
         Dim lngRowSingle As Integer
         Dim ItemX As ListViewItem
 
-        ' Any error ends the refresh silently, and rows added so far stay in the list.
+        ' Any error ends the refresh with a message, and rows added so far stay in the list.
         On Error GoTo RefreshOrderRoomList_Err
         ' The selected row index is kept so the same position is reselected after a refresh. It
         ' falls back to the first row.
@@ -215,6 +215,7 @@ Form_Unload_Err:
         End If
         Exit Sub
 RefreshOrderRoomList_Err:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
