@@ -187,8 +187,8 @@ ErrorHandle:
         UcWaiterFor1.ShowWaitFor("正在刷新数据,请稍后。。。", 0)
 
         ' This is an inner join on b.Order_No=a.OrderNo, so an invoice with no matching order row
-        ' is never listed. The upper bound is sent to the minute only.
-        sqlstr = "SELECT a.*,b.Custom_Type FROM TR_RoomInvoice_List a,TR_Order_Inform b WHERE a.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND a.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm")
+        ' is never listed. The upper bound is sent as the last second of its minute.
+        sqlstr = "SELECT a.*,b.Custom_Type FROM TR_RoomInvoice_List a,TR_Order_Inform b WHERE a.TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND a.TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59"
         sqlstr = sqlstr & "' AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' And b.Order_No=a.OrderNo"
         If Trim(Me.ComboBox1.Text) <> "<所有>" Then
             sqlstr = sqlstr & " AND a.TradeMan='" & Replace(Trim(Me.ComboBox1.Text), "'", "''") & "'"

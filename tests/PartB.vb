@@ -611,6 +611,10 @@ Public Class PartBTests
         Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).Single(Function(x) x.SubItems(8).Text.Trim() = strInv)
         Assert.Equal(strNo, itm.SubItems(2).Text.Trim())
         Assert.Equal(280.0, main_ParamList.StringToDouble(itm.SubItems(10).Text))
+        ' an invoice of the last minute of the default end day is listed too
+        Assert.True(RunCommSql("UPDATE TR_RoomInvoice_List SET TradeTime='" & frm.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:30' WHERE Inv_No='" & strInv & "'", False))
+        Handler(frm, "Button1_Click")
+        Assert.Single(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) x.SubItems(8).Text.Trim() = strInv)
         frm.Close()
     End Sub
 
