@@ -507,6 +507,7 @@ L0:
         If RunCommSql(sqlstr, True, False, False) = True Then
 
             Call RefreshType()
+            If Me.ListView2.SelectedItems.Count < 1 Then Call RefreshItemList()
             Call WriteUsedInform("删除项目类型:" & strListNo & "|" & strITemType)
         End If
 
