@@ -192,7 +192,7 @@ err_Button1_Click:
 				Call GetNewMaxItemNo()
 			End If
 		Else
-			TextBoxX1.Enabled = True
+			TextBoxX1.Enabled = Not m_blnIsSystemFlag
 
 			If m_blnNewFlag = True Then
 				Me.CheckBox4.Enabled = True
@@ -591,7 +591,7 @@ err_InitItemInfor:
 			sqlstr = l_strSQL3 & sqlstr
 
 			SaveItem = RunCommSql(sqlstr, True, False, False)
-			WriteUsedInform("添加消费项目:" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
+			If SaveItem Then WriteUsedInform("添加消费项目:" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
 		Else
 			' The duplicate check runs only when number or name changed, and excludes this row
 			' itself.
@@ -679,7 +679,7 @@ err_InitItemInfor:
 
 			sqlstr = sqlstr & ",CGS_ItemNo='" & SqlText(Trim(TextBoxX10.Text)) & "' WHERE ListNo=" & Trim(m_strListNo)
 			SaveItem = RunCommSql(sqlstr, True, False, False)
-			WriteUsedInform("修改消费项目:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
+			If SaveItem Then WriteUsedInform("修改消费项目:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
 		End If
 
 		Exit Function
@@ -897,7 +897,10 @@ err_RefreshCGSItemName:
 				If l_strSelTypeName.Length > 0 Then l_strText = l_strText & "|" & l_strSelTypeName
 
 				' The chosen type matches the current one, so nothing is written.
-				If l_strText = l_strTypeListNo Then Exit Sub
+				If l_strText = l_strTypeListNo Then
+					l_frmSel.Dispose()
+					Exit Sub
+				End If
 
 				Call ShowComboText(ComboBoxEx1, l_strText)
 
