@@ -129,7 +129,7 @@ err_category:
             sqlstr = strByIf & sqlstr
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("添加项目类型:" & Trim(Me.TextBox1.Text))
+            If SaveItem Then Call WriteUsedInform("添加项目类型:" & Trim(Me.TextBox1.Text))
         Else
             ' The duplicate check runs only when the name changed. ListNo<> excludes this record,
             ' so keeping its own name is never a clash.
@@ -151,9 +151,9 @@ err_category:
             ' SysFlag is left out of the update, so the stored system flag is kept.
             sqlstr = "Update TR_Item_Type Set Item_Type='" & strName & "',DisGood=" & Trim(nTemp.ToString()) & " WHERE ListNo = " & GetListNoLiteral()
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("修改项目类型:" & Trim(m_strOldTypeName) & "->" & Trim(Me.TextBox1.Text))
+            If SaveItem Then Call WriteUsedInform("修改项目类型:" & Trim(m_strOldTypeName) & "->" & Trim(Me.TextBox1.Text))
         End If
-        Return True
+        Exit Function
 err_category:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "错误")
         Err.Clear()
