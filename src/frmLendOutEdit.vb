@@ -308,8 +308,8 @@ Err_:
         in_dou_ItemValue = main_ParamList.StringToDouble(TextBox3.Text)
         in_int_LendOutCount = CInt(main_ParamList.StringToLong(TextBox4.Text))
 
-        ' A quantity of zero is rejected before any stock check or write.
-        If in_int_LendOutCount = 0 Then
+        ' A quantity of zero or less is rejected before any stock check or write.
+        If in_int_LendOutCount <= 0 Then
             MsgBox("请输入物品出租数！", vbExclamation, "提示")
             Return bln_Return
         End If
@@ -389,7 +389,7 @@ Err_:
             ' quantity box for existing loans.
             bln_Return = RunCommSql(sqlstr, True, False, False)
 
-            WriteUsedInform("修改物品出租:" & in_str_ItemName & ",房号:" & in_str_RoomNo & "," & in_str_OrderNo & "," & Trim(LabelT3.Text))
+            If bln_Return Then WriteUsedInform("修改物品出租:" & in_str_ItemName & ",房号:" & in_str_RoomNo & "," & in_str_OrderNo & "," & Trim(LabelT3.Text))
         End If
 
         Return bln_Return

@@ -1222,6 +1222,10 @@ Partial Public Class PartDTests
         Lend(frm, strRoom, strItem, 1)
         Assert.Contains(ProgramSession.Messages, Function(s) s.Contains("库存数不足"))
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'")))
+        ' a negative count is refused too: no loan, and the item's lent count stays
+        Lend(frm, strRoom, strItem, -1)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_LendOut_List WHERE Room_No='" & strRoom & "'")))
+        Assert.Equal(2L, CLng(Scalar("SELECT LendCount FROM TR_LendOut_Item WHERE ItemName='" & strItem & "'")))
         frm.DateTime1.Value = Now.Date
         frm.DateTime2.Value = Now.Date.AddHours(23.99)
         frm.TextBoxX1.Text = strRoom
