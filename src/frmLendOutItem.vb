@@ -139,6 +139,7 @@ err_Renamed:
 err_Renamed1:
         itmX = Nothing
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, vbExclamation, "错误")
         Err.Clear()
     End Sub
 
