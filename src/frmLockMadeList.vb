@@ -108,6 +108,7 @@ L0:
             nIndex = ListView1.SelectedItems(0).Index
         End If
         Call ListView1.Items.Clear()
+        ListView1.Sorting = System.Windows.Forms.SortOrder.None
         sqlstr = "SELECT * FROM TR_Room_MadeLock_List WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         sqlstr = sqlstr & " AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
 
@@ -214,6 +215,7 @@ L0:
         ' The wait panel is closed on the error path too, so a failed query does not leave it
         ' shown.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
