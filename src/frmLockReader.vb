@@ -442,6 +442,7 @@ err_:
         LabelT2.Text = ""
         LabelT3.Text = ""
         LabelT4.Text = ""
+        LabelT5.Text = ""
 
         Dim l_blnAppLock As Boolean
         Dim l_datSatrtTime, l_datEndTime As Date
