@@ -495,6 +495,8 @@ err_:
         End If
         Exit Function
 err_:
+        JudgeByUser = False
+        MsgBox(Err.Description, vbExclamation, "错误")
         If (mds IsNot Nothing) Then
             mds.Clear()
         End If
