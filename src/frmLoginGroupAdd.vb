@@ -195,10 +195,12 @@ MyError:
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            sqlstr = "EXECUTE UT_AddUserGroup '" & QuoteSql(Trim(Me.TextBox2.Text)) & "'"
-            RunCommSql(sqlstr, True, False, False)
+            If SaveItem Then
+                sqlstr = "EXECUTE UT_AddUserGroup '" & QuoteSql(Trim(Me.TextBox2.Text)) & "'"
+                RunCommSql(sqlstr, True, False, False)
 
-            WriteUsedInform("添加用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
+                WriteUsedInform("添加用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
+            End If
 
         Else '编辑
 
@@ -222,21 +224,21 @@ MyError:
                 sqlstr = sqlstr & ",CashCheckMax=" & Trim(Me.IntInput5.Value.ToString) & ",ReSitedDays=" & Trim(Me.IntInput6.Value.ToString) & " WHERE Group_Name='" & QuoteSql(Trim(m_strGroupName)) & "'"
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
+                If SaveItem Then WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
             ElseIf m_strChain_No <> Trim(CStr(Me.TextBox1.Tag)) Then
                 sqlstr = "Update User_Group Set Chain_No='" & QuoteSql(Trim(CStr(Me.TextBox1.Tag))) & "',Chain_Name='" & QuoteSql(Trim(CStr(Me.TextBox2.Tag))) & "'"
                 sqlstr = sqlstr & ",RoomRate1=" & Trim(Me.IntInput1.Value.ToString) & ",RoomRate2=" & Trim(Me.IntInput2.Value.ToString) & ",ReportDays=" & Trim(Me.IntInput3.Value.ToString)
                 sqlstr = sqlstr & ",CashCheckMax=" & Trim(Me.IntInput5.Value.ToString) & ",ReSitedDays=" & Trim(Me.IntInput6.Value.ToString) & " WHERE Group_Name='" & QuoteSql(Trim(m_strGroupName)) & "'"
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
+                If SaveItem Then WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
             Else
                 sqlstr = "Update User_Group Set RoomRate1=" & Trim(Me.IntInput1.Value.ToString) & ",RoomRate2=" & Trim(Me.IntInput2.Value.ToString)
                 sqlstr = sqlstr & ",ReportDays=" & Trim(Me.IntInput3.Value.ToString) & ",CashCheckMax=" & Trim(Me.IntInput5.Value.ToString)
                 sqlstr = sqlstr & ",ReSitedDays=" & Trim(Me.IntInput6.Value.ToString) & " WHERE Group_Name='" & QuoteSql(Trim(m_strGroupName)) & "'"
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
+                If SaveItem Then WriteUsedInform("修改用户组:所属分店" & Trim(CStr(Me.TextBox1.Tag)) & "|" & Trim(CStr(Me.TextBox2.Tag)) & ",用户组:" & Trim(Me.TextBox2.Text))
             End If
         End If
 
