@@ -17,6 +17,7 @@ Public Class frmLoginUserAdd
     Public m_strChainNo As String '所属连锁店
     Public m_datLockTime As Date ' 锁定时间
     Private m_strOldCardRom As String '关联卡号
+    Private m_blnCardRomLoaded As Boolean ' True once the stored card has been read
 
     ''' <summary>
     ''' Doubles single quotes for SQL string literals, e.g. O'Neil becomes O''Neil.
@@ -230,7 +231,7 @@ DbErrorHandler:
             Dim sqlstr_tmp As String = "If Not Exists(Select Use_No From User_QuanXian WHERE Use_No='" & SqlEscape(Trim(TextBox2.Text)) & "')"
             sqlstr = sqlstr_tmp + sqlstr
             bSaveOK = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("添加用户:用户名" & Trim(TextBox1.Text) & ",工号:" & Trim(TextBox2.Text))
+            If bSaveOK Then Call WriteUsedInform("添加用户:用户名" & Trim(TextBox1.Text) & ",工号:" & Trim(TextBox2.Text))
         Else '更新
             ' The duplicate check runs only when the work number has been changed.
             If m_strUserNo <> Trim(TextBox2.Text) Then
@@ -284,9 +285,11 @@ DbErrorHandler:
             End If
             ' WHERE uses the old number because Use_No may be renamed by this same statement.
             ' Group_No is written without quotes as a number.
-            sqlstr = "Update User_QuanXian Set Use_No='" & SqlEscape(Trim(TextBox2.Text)) & "',Use_Name='" & SqlEscape(Trim(TextBox1.Text)) & "',Group_No=" & Trim(sGroupNo) & ",CardRom='" & SqlEscape(strNewCardRom) & "' WHERE Use_No='" & SqlEscape(Trim(m_strUserNo)) & "'"
+            Dim sCardSet As String = ",CardRom='" & SqlEscape(strNewCardRom) & "'"
+            If Not m_blnCardRomLoaded And strNewCardRom = "" Then sCardSet = ""
+            sqlstr = "Update User_QuanXian Set Use_No='" & SqlEscape(Trim(TextBox2.Text)) & "',Use_Name='" & SqlEscape(Trim(TextBox1.Text)) & "',Group_No=" & Trim(sGroupNo) & sCardSet & " WHERE Use_No='" & SqlEscape(Trim(m_strUserNo)) & "'"
             bSaveOK = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("修改用户:用户名" & Trim(TextBox1.Text) & ",工号:" & Trim(TextBox2.Text))
+            If bSaveOK Then Call WriteUsedInform("修改用户:用户名" & Trim(TextBox1.Text) & ",工号:" & Trim(TextBox2.Text))
         End If
         ' The Return keeps a successful save from falling into the error handler below.
         Return bSaveOK
@@ -369,6 +372,7 @@ DbErrorHandler:
                         TextBox3.Text = CStr(mds.Tables(0).Rows(0).Item("CardRom"))
                     End If
                 End If
+                m_blnCardRomLoaded = True
             End If
             Call mds.Clear()
         End If
