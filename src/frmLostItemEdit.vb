@@ -207,8 +207,8 @@ err_err:
             sqlstr = sqlstr & ",GetComm='" & SqlText(Trim(TextBox4.Text)) & "'"
             sqlstr = sqlstr & " WHERE ListNo=" & Trim(m_strListNo)
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            ' The log entry is written whatever RunCommSql returns. Insert logs only on success.
-            Call WriteUsedInform("修改遗失物品:" & strNewName & ",拾物人:" & strPickUpMan)
+            ' The log entry is written only when RunCommSql succeeds, as for insert.
+            If SaveItem Then Call WriteUsedInform("修改遗失物品:" & strNewName & ",拾物人:" & strPickUpMan)
         End If
         Exit Function
 err_err:
