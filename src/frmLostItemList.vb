@@ -135,6 +135,7 @@ errHandle:
             HavDisTi = Me.ListView1.SelectedItems.Item(0).Index
         End If
         Me.ListView1.Items.Clear()
+        Me.ListView1.Sorting = Windows.Forms.SortOrder.None
 
         ' Both range ends are inclusive and compared as text to the second. Chain_No limits the
         ' list to the current branch.
@@ -298,6 +299,7 @@ errHandle:
         Exit Sub
 errHandle:
         Call Me.UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
