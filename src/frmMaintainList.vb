@@ -14,8 +14,8 @@ Public Class frmMaintainList
         ' By default the range starts at midnight ten days before the server date.
         Me.DateTime1.Value = m_datServerTime.Date.AddDays(-10)
         ' 23.99 hours is 23:59:24, so the default range ends at the last minute of the server's
-        ' current day. The query below keeps only hours and minutes of this bound, so it compares
-        ' against 23:59.
+        ' current day. The query below keeps hours and minutes of this bound and takes in the
+        ' whole final minute, so it compares against 23:59:59.
         Me.DateTime2.Value = m_datServerTime.Date.AddHours(23.99)
 
         '设置列表头点击是否有效
@@ -157,7 +157,7 @@ InitBasicItem_Err:
         Me.UcWaiterFor1.ShowWaitFor("正在刷新数据,请稍后。。。", 0)
 
 
-        sqlstr = "SELECT * FROM TR_Maintain_List WHERE TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "' AND Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
+        sqlstr = "SELECT * FROM TR_Maintain_List WHERE TradeTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND TradeTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59' AND Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
         ' "<所有>" must match the placeholder added in InitBasicItem exactly. Any other text becomes
         ' an equality filter.
         If Trim(Me.ComboBox1.Text) <> "<所有>" Then
