@@ -22,7 +22,7 @@ Public Class frmManIDPhoto
         ' With masking on, a Nothing name or ID raises at .Length.
         If main_ParamList.m_blnGuestDesensitize(0) Then
             If m_strManName.Length > 2 Then
-                LabelT1.Text = Mid$(m_strManName, 1, 1) & "*" & Mid$(m_strManName, m_strManName.Length - 1, 1)
+                LabelT1.Text = Mid$(m_strManName, 1, 1) & "*" & Mid$(m_strManName, m_strManName.Length, 1)
             Else
                 LabelT1.Text = Mid$(m_strManName, 1, 1) & "*"
             End If
