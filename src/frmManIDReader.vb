@@ -115,8 +115,10 @@ err_trap:
         Dim n_strManIDSql As String
         Dim n_cmdIDImage As SqlCommand
         Dim n_byteImage() As Byte
+        Dim n_blnConnOpen As Boolean
 
         SaveSubPhotoImage = False
+        n_blnConnOpen = False
         n_byteImage = Nothing
         ' A Nothing result skips saving and leaves the function returning False.
         n_byteImage = ZipImageByt(PictureBox1)
@@ -139,6 +141,7 @@ err_trap:
                 main_ParamList.m_strConnectionString2 = objDBConn.GetConnectString(0)
             End If
             conn = objDBConn.GetDBConnection(main_ParamList.m_strConnectionString2)
+            n_blnConnOpen = True
             n_cmdIDImage = New SqlCommand()
             n_cmdIDImage.CommandText = n_strSqlComm
             n_cmdIDImage.Connection = conn
@@ -149,6 +152,7 @@ err_trap:
             n_cmdIDImage.Dispose()
             n_cmdIDImage = Nothing
             objDBConn.DisposeDBConnection(conn)
+            n_blnConnOpen = False
         Else
             If webGXIFService.GXIFUpdateSqlToWebPhoto(main_strWebAuthIdTemp, n_strSqlComm, n_byteImage) = False Then
                 MsgBox("保存照片数据失败！", MsgBoxStyle.Exclamation, "提示-远程服务器")
@@ -159,6 +163,8 @@ err_trap:
         Exit Function
 
 err_trap:
+        If n_cmdIDImage IsNot Nothing Then n_cmdIDImage.Dispose()
+        If n_blnConnOpen Then objDBConn.DisposeDBConnection(conn)
         Err.Clear()
         Exit Function
     End Function
@@ -356,7 +362,7 @@ err_trap:
             '姓名脱敏操作
             If (main_ParamList.m_blnGuestDesensitize(0) = True) Then
                 If n_strTemp1.Length > 2 Then
-                    LabelT1.Text = Mid(n_strTemp1, 1, 1) & "*" & Mid(n_strTemp1, n_strTemp1.Length - 1, 1)
+                    LabelT1.Text = Mid(n_strTemp1, 1, 1) & "*" & Mid(n_strTemp1, n_strTemp1.Length, 1)
                 Else
                     ' A name of one or two characters shows only its first character and a star.
                     LabelT1.Text = Mid(n_strTemp1, 1, 1) & "*"
