@@ -206,6 +206,7 @@ err_info:
         lItem = Nothing
 
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "错误")
         Err.Clear()
 
     End Sub
