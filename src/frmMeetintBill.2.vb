@@ -288,6 +288,7 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         tmpLi = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
