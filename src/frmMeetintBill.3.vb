@@ -5,7 +5,7 @@ Partial Public Class frmMeetintBill
     Private Sub RefreshOrderAll()
         ' Fills ListView1 with one row per booked room session (order joined to its room list),
         ' filtered by the shared date range, status combo and search box. Any runtime error jumps
-        ' to Err_, which closes the wait panel and discards the error. The list may then be partly
+        ' to Err_, which closes the wait panel and shows the error message. The list may then be partly
         ' filled, and m_blnHaveRef(1) stays False so the next visit to the tab reloads it.
         On Error GoTo Err_
 
@@ -228,6 +228,7 @@ Partial Public Class frmMeetintBill
         Exit Sub
 Err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("读取会议档期失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -397,6 +398,7 @@ Err_:
         Exit Sub
 Err_:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("读取会议单据失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
