@@ -201,9 +201,10 @@ L0:
         l_datStartDay = CType(Me.DateTime1.Value, Date).Date
         Call RefreshItemSuitDay(l_datStartDay, p_strRoomNo)
         l_intWeek = l_datStartDay.DayOfWeek
-        ' The end day is start + 28 + DayOfWeek; a Monday start (1) ends 29 days later. The query
+        ' The end day is the last tile's day, start + 34 - DayOfWeek; a Monday start (1) ends 33
+        ' days later. The query
         ' begins at the start day, so it fetches no bookings for the tiles before it.
-        l_datEndDay = l_datStartDay.AddDays(7 * 4 + l_intWeek)
+        l_datEndDay = l_datStartDay.AddDays(34 - l_intWeek)
         sqlstr = "SELECT a.ListNo,a.OrderNo,a.MT_Day,a.MT_Runs,b.GuestName,b.MT_Title,b.Order_State FROM MT_Order_Room_List a,MT_Order_Inform b "
         ' Quotes are doubled because the chain and room numbers go straight into the SQL text.
         sqlstr = sqlstr & " WHERE a.OrderNo=b.OrderNo And b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' And a.MT_Day>='" & l_datStartDay.ToString("yyyy-MM-dd")
@@ -395,7 +396,7 @@ L0:
         On Error GoTo L0
         ' Both updates use the same filter: state below 2, current chain, and both end day and
         ' creation time more than 10 days ago. The remark is put before any existing text.
-        sqlstr = "Update MT_Order_Inform Set Remarks='过期10填未处理取消,' + Remarks Where Order_State<2 And Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
+        sqlstr = "Update MT_Order_Inform Set Remarks='过期10填未处理取消,' + IsNull(Remarks,'') Where Order_State<2 And Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
         sqlstr = sqlstr & " And MT_EndDay<DateAdd(day,-10,GetDate()) And MadeTime<DateAdd(day,-10,GetDate())"
         Call RunCommSql(sqlstr, True, False, False)
         ' This must run after the remark update. It moves these orders out of Order_State<2, so
