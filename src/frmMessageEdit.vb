@@ -88,7 +88,9 @@ Public Class frmMessageEdit
         Exit Sub
 
 ErrorHandler:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
+        Me.Close()
     End Sub
 
     Private Sub InitBasicItem()
@@ -171,7 +173,7 @@ ErrorHandler:
                         ComboBox1.Items.Add(Trim(mds.Tables(0).Rows(0).Item("MsgType"))) '消息类型
                         ComboBox1.Text = Trim(mds.Tables(0).Rows(0).Item("MsgType")) '消息类型
                     Else
-                        TextBox2.Text = "" '消息内容
+                        ComboBox1.Text = "" '消息类型
                     End If
 
 
