@@ -247,6 +247,7 @@ ErrorHandler:
         ' The wait panel is closed on the error path too, so a failed query does not leave it
         ' showing.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("读取消息列表失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
