@@ -155,8 +155,8 @@ err_Renamed:
         Dim i As Integer
         Dim mstrValue As String
 
-        ' Both flags are reset first, so a failure anywhere below returns with both buttons
-        ' enabled.
+        ' Both flags are reset first; a failure anywhere below sets both, so both buttons
+        ' stay disabled.
         m_blnHaveNightCheck = False
         m_blnHaveMorningCheck = False
 
@@ -258,6 +258,9 @@ err_Renamed:
 
         Exit Sub
 err_Renamed:
+        m_blnHaveNightCheck = True
+        m_blnHaveMorningCheck = True
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
