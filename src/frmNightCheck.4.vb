@@ -71,6 +71,7 @@ Partial Public Class frmNightCheck
         If ListView6.Items.Count > lngCurRow Then ListView6.Items.Item(lngCurRow).Selected = True
         Exit Sub
 Err_:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -86,7 +87,7 @@ Err_:
         ' The header style is only changed when the print dialog reports that its settings were
         ' saved.
         If obj.m_blnSaveConfitFlag = True Then
-            If ReadReportConfigSub(ListView1) = True Then
+            If ReadReportConfigSub(ListView6) = True Then
                 ListView6.HeaderStyle = ColumnHeaderStyle.Clickable
             Else
                 ListView6.HeaderStyle = ColumnHeaderStyle.Nonclickable
