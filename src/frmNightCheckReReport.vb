@@ -130,10 +130,13 @@ Public Class frmNightCheckReReport
         Me.ProgressBar1.Value = Me.ProgressBar1.Maximum
         LabelA.Text = "成功执行 " & Trim(intOKDay.ToString) & ",失败 " & Trim(intNODay.ToString)
         LabelA.Refresh()
+        Me.ButtonA1.Enabled = True
         Exit Sub
-' Any runtime error ends the run silently, leaving the label and bar as they were.
+' Any runtime error ends the run with a message, leaving the label and bar as they were.
 RunError:
+        MsgBox("重新生成报表出错：" & Err.Description, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
+        Me.ButtonA1.Enabled = True
 
     End Sub
 End Class
