@@ -165,10 +165,15 @@ Public Class frmNightCheckScanReport
         LabelA.Text = "扫描完成 " & Trim(lngCount.ToString) & "条,发现 " & Trim(lngErrorCount.ToString)
         LabelA.Refresh()
 
+        ButtonA1.Enabled = True
         Exit Sub
 ErrorHandler:
 
+        LabelA.Text = "扫描出错: " & Err.Description
+        LabelA.Refresh()
+        MsgBox("扫描出错: " & Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
+        ButtonA1.Enabled = True
 
     End Sub
 End Class
