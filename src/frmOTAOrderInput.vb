@@ -62,7 +62,7 @@ Public Class frmOTAOrderInput
             ShowTostMessage(Me, "入住日期不正确！", 1000, True)
             Exit Sub
         End If
-        If Me.m_datCheckOutDay < Now.Date Then
+        If Me.m_datCheckOutDay < Now.Date OrElse Me.m_datCheckOutDay < Me.m_datCheckInDay Then
             ShowTostMessage(Me, "预离日期不正确！", 1000, True)
             Exit Sub
         End If

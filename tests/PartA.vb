@@ -811,6 +811,11 @@ Public Class PartATests
                         strRead = d.TextBoxX0.Text
                         d.ComboBox1.Text = "标准间"
                         CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        ' and one leaving before it arrives (in three days, out tomorrow)
+                        d.TextBox1.Text = AgencyOrderText(strBillNo, NewGuest("旧"), Today.AddDays(3)).Replace("~" & Today.AddDays(5).ToString("yyyy-MM-dd"), "~" & Today.AddDays(1).ToString("yyyy-MM-dd"))
+                        CallMember(d, "ButtonX2_Click", d.ButtonX2, EventArgs.Empty)
+                        d.ComboBox1.Text = "标准间"
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
                         blnTaken = d.m_blnUpdateFlag OrElse Not d.Visible
                         d.Close()
                     End Sub)
