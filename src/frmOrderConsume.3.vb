@@ -53,6 +53,7 @@ Partial Public Class frmOrderConsume
         m_blnIsTempFixFlag = False
         m_blnIsNoReckonFlag = False
         m_datIsNoReckonTime = Now   '离店时间
+        ButtonX1.Visible = False
 
         sqlstr = "SELECT Order_State,SelRoomState,Custom_Name,Custom_Type,Vip_SubNo,Custom_No,Remarks,TempFlag,ReckonTime,GETDATE() AS SerTime,OTANoShow,OTAOrderFlag,TempFix"
         ' Single quotes in the order number are doubled so the value stays inside the SQL string
@@ -169,7 +170,7 @@ Partial Public Class frmOrderConsume
                         End If
                     End If
 
-                    ' ButtonX1 is only ever shown or enabled here, never hidden. It is disabled
+                    ' ButtonX1 is hidden during the reset and only shown or enabled here. It is disabled
                     ' again when OTANoShow is positive.
                     If Not IsDBNull(mds.Tables(0).Rows(0).Item("OTAOrderFlag")) Then
                         If mds.Tables(0).Rows(0).Item("OTAOrderFlag") > 0 Then
@@ -201,10 +202,10 @@ err_handle:
         Dim intTempCount, intCurRow, intMRID As Integer
         Dim fltTempValue As Double
 
-        ' Both labels are cleared on every call and refilled only if a row with MRID 1 or 2 comes
-        ' back. That happens only for p_intRefID 0, and for p_intRefID 4 for LabelA5.
-        LabelA5.Text = "" '会员编号、姓名、类型
-        LabelA6.Text = "" '客户编号、姓名、类型 
+        ' Each label is cleared only when this call reloads its row, and refilled only if a row
+        ' with MRID 1 or 2 comes back. LabelA5 is reloaded for p_intRefID 0 and 4, LabelA6 for 0.
+        If p_intRefID = 0 Or p_intRefID = 4 Then LabelA5.Text = "" '会员编号、姓名、类型
+        If p_intRefID = 0 Then LabelA6.Text = "" '客户编号、姓名、类型 
 
         ' p_intRefID 0 loads all five kinds of row; 1 loads pre-authorisation, 2 invoicing, 3
         ' transfers and 4 the member. Each SELECT tags its rows with MRID so the loop below can
@@ -323,10 +324,12 @@ err_handle:
                                     fltTempValue = 0
                                 End If
 
-                                ' The transfer button is only ever shown here, never hidden, and
-                                ' only when at least one transfer row exists.
+                                ' The transfer button is shown only when at least one transfer
+                                ' row exists, and hidden otherwise.
                                 If fltTempValue > 0 Then
                                     ButtonItemZZ.Visible = True
+                                Else
+                                    ButtonItemZZ.Visible = False
                                 End If
                             Case 4  '预授权
                                 If Not IsDBNull(mds.Tables(0).Rows(intCurRow).Item("VIP_LiftSum")) Then
