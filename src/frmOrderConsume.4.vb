@@ -11,8 +11,8 @@ Partial Public Class frmOrderConsume
 #Region "房单列表"
     ''' <summary>
     ''' Rebuilds the room list for m_strOrderNo and updates the main-room, total and checked-out
-    ''' labels. Any error jumps to errProc, which clears it and leaves the list half filled, without
-    ''' the 主单 row and with the labels unchanged.
+    ''' labels. Any error jumps to errProc, which reports it and then finishes the list with the
+    ''' 主单 row and the labels from the rows read so far.
     ''' </summary>
     Private Sub RefreshCheckInRoomList()
         On Error GoTo errProc
@@ -27,6 +27,7 @@ Partial Public Class frmOrderConsume
         Dim lngRow As Integer
         Dim intRecNO, intSD As Integer
         Dim strC, strTmp As String
+        Dim blnErr As Boolean
 
         intRC = 0
         MainRoom = ""
@@ -234,6 +235,11 @@ Error_Exit:
         LabelT3.Text = "已退:" & Trim(lngRT.ToString)              '退房数量
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+        If Not blnErr Then
+            blnErr = True
+            Resume Error_Exit
+        End If
         Err.Clear()
     End Sub
 #End Region
@@ -489,6 +495,7 @@ errProc:
         End If
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
