@@ -297,10 +297,11 @@ err_:
                         ' If the list number is not numeric, CLng raises an error, which jumps to
                         ' err_ with no message.
                         sqlstr = "EXECUTE TR_OrderRoomReBackSited '" & Replace(m_strOrderNo, "'", "''") & "'," & CLng(strBListNo) & ",'" & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "'"
-                        RunCommSql(sqlstr, True, False, False)
-                        WriteUsedInform("恢复入住,单号:" & Trim(m_strOrderNo) & ",房号:" & Trim(strCurrentRoomNo) & ",宾客:" & strCustomerName)
-                        m_blnUpdateFlag = True '有更新账目..
-                        RefreshCheckInRoomList()
+                        If RunCommSql(sqlstr, True, False, False) = True Then
+                            WriteUsedInform("恢复入住,单号:" & Trim(m_strOrderNo) & ",房号:" & Trim(strCurrentRoomNo) & ",宾客:" & strCustomerName)
+                            m_blnUpdateFlag = True '有更新账目..
+                            RefreshCheckInRoomList()
+                        End If
                     End If
                 End If
             End If
@@ -386,16 +387,16 @@ err_:
                     RefreshCheckInRoomList() '刷新房间，与人员选择......
                     '接着刷新...
                     Me.m_blnIsFristRefresh = False
-                End If
-                '退房写入日志......
-                WriteUsedInform("退房:单号:" & Trim(m_strOrderNo) & ",房号:" & Trim(strCurrentRoomNo) & "退房.")
-                If Me.Button2.Enabled = True Then Me.Button2.Focus()
-                m_blnUpdateFlag = True
-                ' When two or fewer rows remain after a checkout, Button2's handler runs
-                ' automatically if that button is enabled.
-                If Me.ListView1.Items.Count < 3 Then
-                    If Me.Button2.Enabled = True Then
-                        Button2_Click(sender, e)
+                    '退房写入日志......
+                    WriteUsedInform("退房:单号:" & Trim(m_strOrderNo) & ",房号:" & Trim(strCurrentRoomNo) & "退房.")
+                    If Me.Button2.Enabled = True Then Me.Button2.Focus()
+                    m_blnUpdateFlag = True
+                    ' When two or fewer rows remain after a checkout, Button2's handler runs
+                    ' automatically if that button is enabled.
+                    If Me.ListView1.Items.Count < 3 Then
+                        If Me.Button2.Enabled = True Then
+                            Button2_Click(sender, e)
+                        End If
                     End If
                 End If
             End If
