@@ -61,9 +61,9 @@ Partial Public Class frmOrderConsume
                     '查询是否有借物没还
                     sqlstr = "SELECT * FROM TR_LendOut_List WHERE Order_No='" & Trim(m_strOrderNo).Replace("'", "''") & "' AND LendOutState=0"
                 Else
-                    ' The list starts with a comma, so it must be longer than two characters to
+                    ' The list starts with a comma, so it must be longer than one character to
                     ' count here.
-                    If strSQL.Length > 2 Then
+                    If strSQL.Length > 1 Then
                         strSQL = Mid(strSQL, 2)
                         ' ",101,102" becomes "101' Or Room_No='102", so the query reads
                         ' (Room_No='101' Or Room_No='102').
