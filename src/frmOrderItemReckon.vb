@@ -203,7 +203,7 @@ L0:     m_strOrderRoomNos = ""
             m_strRoomTypes = Replace(m_strRoomTypes, "<*", "")
             m_strRoomTypes = Replace(m_strRoomTypes, "*>", "")
         End If
-        If Mid(m_strRoomTypes, m_strRoomTypes.Length, 1) = "/" Then m_strRoomTypes = Mid(m_strRoomTypes, 1, m_strRoomTypes.Length - 1)
+        If m_strRoomTypes.Length > 0 AndAlso Mid(m_strRoomTypes, m_strRoomTypes.Length, 1) = "/" Then m_strRoomTypes = Mid(m_strRoomTypes, 1, m_strRoomTypes.Length - 1)
         If m_strOrderRoomNos.Length > 0 Then
             m_strOrderRoomNos = Mid(m_strOrderRoomNos, 2)
         End If
@@ -662,7 +662,9 @@ err_Button4_Click:
                 If RunCommSql(strCInSqlstr, True, False, False) = False Then
                     ShowTostMessage(Me, "网络卡顿,请稍后...", 500, True)
                     System.Threading.Thread.Sleep(3000)
-                    RunCommSql(strCInSqlstr, True, False, False)
+                    If RunCommSql(strCInSqlstr, True, False, False) = False Then
+                        MsgBox("挂账入账保存失败,请手工补录挂账！", MsgBoxStyle.Exclamation, "提示")
+                    End If
                 End If
             End If
             Return True
