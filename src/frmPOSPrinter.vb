@@ -194,11 +194,11 @@ L0:
         m_ingPageLeft = dblValue
         strTmp += Trim(dblValue.ToString) & ","
 
-        SaveReportConfig(m_strReprotFormName, strTmp)
+        If SaveReportConfig(m_strReprotFormName, strTmp) = False Then Err.Raise(vbObjectError + 1, , "打印配置保存失败！")
 
         Exit Sub
 L0:
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     Private Function GetDefPrinterName() As String
@@ -263,6 +263,7 @@ L0:
         Exit Sub
 
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
 
@@ -370,7 +371,7 @@ L0:
     Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
         ' Seeds the dialog so it opens on the document's current printer.
         PrintDialog1.PrinterSettings = PrintDocument1.PrinterSettings
-        If PrintDialog1.ShowDialog() Then
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             ' Replacing DefaultPageSettings discards the margins, so they are set again as in
             ' InitPrinterPapeSet.
