@@ -261,7 +261,11 @@ L0:
                         For l_subitem = 2 To l_ColumnCount
                             If Me.m_objListView.Columns.Item(l_subitem - 1).Width > 3 Then
                                 '取字符
-                                l_strName = Me.m_objListView.Items.Item(l_item).SubItems(l_subitem - 1).Text
+                                If l_subitem - 1 < Me.m_objListView.Items.Item(l_item).SubItems.Count Then
+                                    l_strName = Me.m_objListView.Items.Item(l_item).SubItems(l_subitem - 1).Text
+                                Else
+                                    l_strName = ""
+                                End If
                                 '取加粗设置
                                 If l_blnBold Then
                                     e.Graphics.DrawString(l_strName, l_font1, Brushes.Black, l_subItemX, l_y)
@@ -294,6 +298,8 @@ L0:
 L0:
         l_fontSmall.Dispose()
         l_fontSmall = Nothing
+        If l_font1 IsNot Nothing Then l_font1.Dispose()
+        l_font1 = Nothing
         l_font.Dispose()
         l_font = Nothing
         myPen.Dispose()
@@ -309,7 +315,7 @@ L0:
     End Sub
     Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
         PrintDialog1.PrinterSettings = PrintDocument1.PrinterSettings
-        If PrintDialog1.ShowDialog() Then
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             ' Replacing DefaultPageSettings loses the narrow margins, so they are set again right
             ' after.
