@@ -101,11 +101,13 @@ ErrHand:
             m_blnUpdateFlag = True
             '调用过判房态定时器
             Me.Close()
+            Exit Sub
         End If
         Timer1.Enabled = True
         Exit Sub
 ErrHand:
         Err.Clear()
+        Timer1.Enabled = True
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer3.Tick
