@@ -83,6 +83,7 @@ Public Class frmParkSubHour
                 ' After a successful write, the display, the room choice and the old-hours value
                 ' are cleared.
                 Call ClearItem(True)
+                m_strSelBListNo = "0"
             End If
         End If
 
@@ -149,6 +150,9 @@ errProc:
             If p_strListNo <> "0" Then
                 m_strSelBListNo = p_strListNo
                 Call RefreshParkBill(p_strListNo)
+            Else
+                Call ClearItem(False)
+                MsgBox("该停车卡没有未结账的停车单！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
             End If
         Else
             ' An unrecognised card or a cancelled read clears the display and the room choice.
@@ -516,6 +520,7 @@ errProc:
             If RunCommSql(sqlstr, True, False, False) Then
                 ShowTostMessage(Me, "已提交减免信息！", 1500, True)
                 Call ClearItem(True)
+                m_strSelBListNo = "0"
             End If
         End If
 
@@ -540,7 +545,8 @@ errProc:
 
         p_strListNo = p_strSelBListNo
         If p_strListNo.Length > 0 Then
-            ' Only the display is refreshed for the returned bill; this method writes nothing.
+            ' The returned bill is selected and displayed; this method writes nothing.
+            m_strSelBListNo = p_strListNo
             Call RefreshParkBill(p_strListNo)
         End If
 

@@ -817,7 +817,7 @@ Partial Public Class PartDTests
         Assert.True(RunCommSql("INSERT INTO TR_Car_Order_List(Chain_No,CardNo,CardType,CarNo,StartTime,BillState,BillValue,Sub_Hours) VALUES('" & Chain & "','" & strCard & "','2','粤B77777','" & Now.AddHours(-3).ToString("yyyy-MM-dd HH:mm:ss") & "',0,0,0)", False))
         Dim strListNo As String = CStr(Scalar("SELECT ListNo FROM TR_Car_Order_List WHERE CardNo='" & strCard & "'"))
         Dim strCarNo As String = "", strMsgs As String = "", blnBackOpen As Boolean = False, blnHandOpen As Boolean = False
-        Dim strByRoom As String = ""
+        Dim strByRoom As String = "", strAgain As String = ""
         OnDialog(Of frmParkSubHour)(Sub(frm)
                                          ReadParkCard(strCard)
                                          frm.ButtonX2.PerformClick()
@@ -833,6 +833,17 @@ Partial Public Class PartDTests
                                          ProgramSession.MessageAnswer = DialogResult.Yes
                                          frm.ButtonX3.PerformClick()
                                          strByRoom = String.Join("|", GetDateSet("SELECT Sub_Hours,Sub_BListNo,Sub_RoomNo,Sub_Man FROM TR_Car_Order_List WHERE ListNo=" & strListNo, False, False).Tables(0).Rows(0).ItemArray)
+                                         ' pressed again, card not read anew: nothing is selected, the waiver stands
+                                         frm.CheckB4.Checked = True
+                                         OnDialog(Of frmParkRoomSelList)(Sub(d)
+                                                                              d.TextBox1.Text = strRoom
+                                                                              d.Button3.PerformClick()
+                                                                              d.ListView1.Items(0).Selected = True
+                                                                              d.Button2.PerformClick()
+                                                                          End Sub)
+                                         frm.ButtonX4.PerformClick()
+                                         frm.ButtonX3.PerformClick()
+                                         strAgain = CStr(Scalar("SELECT Sub_Hours FROM TR_Car_Order_List WHERE ListNo=" & strListNo))
                                          ' read again: it is waived already; a full waiver by hand needs its reason
                                          ProgramSession.Messages.Clear()
                                          ReadParkCard(strCard)
@@ -859,6 +870,7 @@ Partial Public Class PartDTests
         ProgramSession.OpenFromMenu(GetType(frmParkSubHour), True)
         Assert.Equal("粤B77777", strCarNo)
         Assert.Equal("2|" & strBListNo & "|" & strRoom & "|冯二", strByRoom)
+        Assert.Equal("2", strAgain)
         Assert.Contains("已经减免 2 小时", strMsgs)
         Assert.True(blnHandOpen)
         Assert.True(blnBackOpen)
