@@ -255,6 +255,7 @@ Partial Public Class frmBookManage
         Exit Sub
 ErrorHandler:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
