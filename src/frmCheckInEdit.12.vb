@@ -359,9 +359,10 @@ L0:
 
     ''' <summary>
     ''' Returns 1900-01-01 for IDs shorter than 12 characters or on error. If characters 7-8 are 19
-    ''' or 20, the 18-digit layout is used: 110101199003071234 gives 1990-03-07. Otherwise a
-    ''' two-digit year is used, with values above 30 mapped to 19xx and the rest to 20xx. For
-    ''' example 110101900307123 gives 1990-03-07, and 05 in that position gives 2005.
+    ''' or 20 and the ID is not 15 characters long, the 18-digit layout is used: 110101199003071234
+    ''' gives 1990-03-07. Otherwise a two-digit year is used, with values above 30 (or 19 and 20 in a
+    ''' 15-character ID) mapped to 19xx and the rest to 20xx. For example 110101900307123 gives
+    ''' 1990-03-07, and 05 in that position gives 2005.
     ''' </summary>
     Private Function GetManBorthFromManID(ByVal p_strManID As String) As Date
         On Error GoTo L0
@@ -372,13 +373,13 @@ L0:
         If strManID.Length < 12 Then Exit Function
         Dim m_strByYearFlag As String = Mid(strManID, 7, 2)
         Dim m_strYear As String
-        If m_strByYearFlag = "19" Or m_strByYearFlag = "20" Then
+        If (m_strByYearFlag = "19" Or m_strByYearFlag = "20") And strManID.Length <> 15 Then
             m_strYear = Mid(strManID, 7, 4)
             sh = Mid(strManID, 11, 2)
             sd = Mid(strManID, 13, 2)
             Return main_ParamList.StringToDate(m_strYear & "-" & sh & "-" & sd)
         End If
-        If main_ParamList.StringToLong(m_strByYearFlag) > 30 Then
+        If main_ParamList.StringToLong(m_strByYearFlag) > 30 Or (strManID.Length = 15 And (m_strByYearFlag = "19" Or m_strByYearFlag = "20")) Then
             m_strYear = Mid(strManID, 7, 2)
             Dim m_strNewYear As Long = CLng(1900 + main_ParamList.StringToLong(m_strYear))
             m_strYear = m_strNewYear.ToString("0000")
