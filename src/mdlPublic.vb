@@ -748,7 +748,7 @@ PROC_ERR:
         Mst = New MemoryStream
         ImageP.Save(Mst, System.Drawing.Imaging.ImageFormat.Jpeg)
         With Mst
-            byP = .GetBuffer
+            byP = .ToArray
             .Close()
             .Dispose()
         End With
