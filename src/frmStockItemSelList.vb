@@ -56,6 +56,7 @@ Public Class frmStockItemSelList
             ' A single match, such as a barcode hit, goes straight to the quantity/price dialog
             ' without moving to the list.
             If ListView1.Items.Count = 1 Then   '只有一条记录时，直接添加选择信息到数据列表
+                ListView1.Items(0).Selected = True
                 Call Button0_Click(sender, e)
             ElseIf ListView1.Items.Count > 1 Then
                 If Trim(TextBox1.Text) <> "" Then
