@@ -351,7 +351,7 @@ L0:
         mstrPrinterName = GetDefPrintName()
         SetDefPrinterName(mstrPrinterName)
 
-        If Me.PrintDialog1.ShowDialog() Then
+        If Me.PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             mstrPrinterName = Me.PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(mstrPrinterName)
 
