@@ -381,6 +381,7 @@ ErrorHandle:
         ' The wait panel is hidden on both exits. An error part way through leaves the rows loaded
         ' so far, with no total row.
         UcWaiterFor1.Visible = False
+        MessageBox.Show("刷新数据失败:" & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Err.Clear()
     End Sub
 
