@@ -506,6 +506,7 @@ PROC_ERR:
         ' The wait panel is hidden on failure too; otherwise it would stay over a partly filled
         ' list.
         UcWaiterFor1.Visible = False
+        MessageBox.Show("刷新数据失败:" & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Err.Clear()
     End Sub
 
