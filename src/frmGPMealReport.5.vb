@@ -34,9 +34,8 @@ Partial Public Class frmGPMealReport
         objPrintSet.m_strReportTitle = Me.SuperTabControl1.SelectedTab.Text
 
         With objPrintSet
-            ' The start date is printed without a time, while the end date includes hours and
-            ' minutes.
-            .m_strReportSubTitle = "营业日期:" & Me.DateTime1.Value.ToString("yyyy-MM-dd") & " 至 " & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ",操作员:" & Trim(main_ParamList.m_strUserName) & ",打印时间:" & Now
+            ' Both dates are printed without a time, as the queries cover whole days.
+            .m_strReportSubTitle = "营业日期:" & Me.DateTime1.Value.ToString("yyyy-MM-dd") & " 至 " & Me.DateTime2.Value.ToString("yyyy-MM-dd") & ",操作员:" & Trim(main_ParamList.m_strUserName) & ",打印时间:" & Now
             .ShowDialog()
             .Dispose()
 
