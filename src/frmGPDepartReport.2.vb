@@ -439,7 +439,8 @@ Partial Public Class frmGPDepartReport
         Exit Sub
 SubErr:
         item = Nothing
-        ' The error is discarded with no message. The user sees the partly built list.
+        ' The error is shown. The user sees the partly built list.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
