@@ -139,10 +139,11 @@ Partial Public Class frmGPDepartReport
         ' a refresh finishes without error.
         m_blnHaveRef(3) = True
         Exit Sub
-' Any error ends the refresh silently, and the list may stay partly filled with its refreshed flag
-' unchanged.
+' Any error ends the refresh with a message, and the list may stay partly filled with its refreshed
+' flag unchanged.
 err_RefreshReportD:
         objItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -273,6 +274,7 @@ err_RefreshReportD:
         Exit Sub
 err_RefreshReportE:
         objItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -448,6 +450,7 @@ err_RefreshReportE:
         Exit Sub
 err_RefreshReportF:
         objItem = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
