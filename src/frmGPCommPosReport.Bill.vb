@@ -19,6 +19,7 @@ Partial Public Class frmGPCommPosReport
         m_blnHaveRef(0) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -31,6 +32,7 @@ Error_lngProc:
         m_blnHaveRef(1) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -42,6 +44,7 @@ Error_lngProc:
         m_blnHaveRef(2) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
