@@ -62,6 +62,7 @@ Error_lngProc:
         m_blnHaveRef(0) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -74,6 +75,7 @@ Error_lngProc:
         m_blnHaveRef(1) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -85,6 +87,7 @@ Error_lngProc:
         m_blnHaveRef(2) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
