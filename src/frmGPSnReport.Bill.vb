@@ -35,6 +35,7 @@ Partial Public Class frmGPSnReport
         m_blnHaveRef(0) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -47,6 +48,7 @@ Error_lngProc:
         m_blnHaveRef(1) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -58,6 +60,7 @@ Error_lngProc:
         m_blnHaveRef(2) = True
         Exit Sub
 Error_lngProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
