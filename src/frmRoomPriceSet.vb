@@ -419,6 +419,7 @@ err_err:
         End If
         Exit Function
 err_err:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         If Not (mds Is Nothing) Then
             mds.Clear()
         End If
