@@ -265,8 +265,9 @@ errProc:
             MsgBox("没有您输入的用户名和工号！", MsgBoxStyle.Exclamation, "登录失败")
         End If
         Exit Function
-' On an error the function returns False without a message.
+' On an error the message is shown and the function returns False.
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         If Not (mds Is Nothing) Then mds.Clear()
         Err.Clear()
     End Function
