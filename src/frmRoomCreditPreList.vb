@@ -213,10 +213,10 @@ L0:
                 Call RefreshCreditMaxDay(True)
             End If
             sqlstr = "SELECT * FROM TR_RoomCreditPre_List"
-            ' The start value includes seconds and the end value is cut to minutes, so records in
-            ' the last minute of the end time are excluded.
+            ' The start value includes seconds and the end value is sent as the last second of its
+            ' minute.
             sqlstr = sqlstr & " WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")
-            sqlstr = sqlstr & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm")
+            sqlstr = sqlstr & "' AND TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59"
             sqlstr = sqlstr & "' AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'"
             ' "<所有>" means no operator filter. Any state text other than the two cases below adds
             ' no state filter.
