@@ -38,10 +38,10 @@ Partial Public Class frmReportAbnormalList
         sqlstr = sqlstr & "c.TradeTime,c.TradeMan,c.TradeText AS Remarks FROM TR_Order_Inform a,TR_Order_Room_List b,TR_ReckonBack_List c WHERE a.Order_No=b.Order_No AND a.Chain_No='" _
          & Trim(main_ParamList.m_strCurrentChainNo) & "'"
 
-        ' The start bound keeps seconds but the end bound is cut to the minute. For example, an
-        ' end of 18:30:45 becomes '18:30', so a trade at 18:30:10 falls outside.
+        ' The start bound keeps seconds and the end bound is sent as the last second of its
+        ' minute. For example, an end of 18:30:45 becomes '18:30:59'.
         sqlstr = sqlstr & " AND a.Order_No=c.Order_No AND a.Order_State=3 AND c.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
-               "' AND c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "'"
+               "' AND c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59'"
 
         ' Only operations more than the configured number of minutes after settlement are listed.
         ' With a setting of 30 and settlement at 10:00, a trade at 10:31 is included but one at
@@ -69,7 +69,7 @@ Partial Public Class frmReportAbnormalList
         ' DelFlag=0 rows in TR_Strike_List form the deletion branch. DelFlag=1 rows, read in the
         ' next branch, form the reversal branch.
         sqlstr = sqlstr & " AND c.DelFlag=" & CStr(0) & " AND a.Order_State=3 AND c.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & _
-               "' AND c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "' AND DATEDIFF(Minute,a.ReckonTime,c.TradeTime)>" & Trim(main_ParamList.m_intYCTJTimeReckonModify.ToString)
+               "' AND c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59' AND DATEDIFF(Minute,a.ReckonTime,c.TradeTime)>" & Trim(main_ParamList.m_intYCTJTimeReckonModify.ToString)
 
         If Trim(ComboBox1.Text) <> "<所有>" Then
             sqlstr = sqlstr & " AND c.TradeMan='" & Trim(ComboBox1.Text).Replace("'", "''") & "'"
@@ -85,7 +85,7 @@ Partial Public Class frmReportAbnormalList
          & Trim(main_ParamList.m_strCurrentChainNo) & "'"
 
         sqlstr = sqlstr & " AND c.DelFlag=" & CStr(1) & " And a.Order_State=3 And c.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & _
-               "' And c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "' And DATEDIFF(Minute,a.ReckonTime,c.TradeTime)>" & Trim(main_ParamList.m_intYCTJTimeReckonModify.ToString)
+               "' And c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59' And DATEDIFF(Minute,a.ReckonTime,c.TradeTime)>" & Trim(main_ParamList.m_intYCTJTimeReckonModify.ToString)
 
         If Trim(ComboBox1.Text) <> "<所有>" Then
             sqlstr = sqlstr & " AND c.TradeMan='" & Trim(ComboBox1.Text).Replace("'", "''") & "'"
@@ -102,7 +102,7 @@ Partial Public Class frmReportAbnormalList
         ' Consume entries whose trade time falls in the 23:00–23:59 hour are left out of this
         ' branch.
         sqlstr = sqlstr & " AND a.Order_State=3 And DATEPART(Hour,c.TradeTime)<>23 And c.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & _
-               "' And c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "'"
+               "' And c.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ":59'"
 
         sqlstr = sqlstr & " AND DATEDIFF(Minute,a.ReckonTime,c.TradeTime)>" & Trim(main_ParamList.m_intYCTJTimeReckonModify.ToString)
         If Trim(ComboBox1.Text) <> "<所有>" Then
