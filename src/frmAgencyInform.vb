@@ -114,6 +114,7 @@ err_Renamed:
         If Me.ListView1.SelectedItems.Count > 0 Then iCount = Me.ListView1.SelectedItems(0).Index
 
         Me.ListView1.Items.Clear()
+        Me.ListView1.Sorting = SortOrder.None
         ' Single quotes are doubled so the chain number stays inside its SQL literal. Only the
         ' current chain's agencies are listed.
         sqlstr = "SELECT * FROM TR_Agency_Inform WHERE Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'"
