@@ -205,6 +205,7 @@ Line_Error:
         End If
 
         ListView1.Items.Clear()
+        ListView1.Sorting = Windows.Forms.SortOrder.None
 
         strChainNo = Trim(Me.ComboBoxX1.Text)
         ' Both "<所有>" and text without "|" leave the branch number empty, which drops the branch
