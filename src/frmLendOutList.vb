@@ -134,6 +134,7 @@ ErrHand:
         If ListView1.SelectedItems.Count > 0 Then lngListNo = ListView1.SelectedItems(0).Index
 
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         ' Both date bounds are inclusive and carry the time of day from the pickers.
         mdlDataBase.sqlstr = "SELECT * FROM TR_LendOut_List WHERE LendOutTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
