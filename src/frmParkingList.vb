@@ -103,6 +103,7 @@ ErrorHandler:
         End If
 
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         Dim CurrencyTradeTime As Date
         Dim CurrencySale_Total As Double = 0
