@@ -133,6 +133,7 @@ Err_:
         ' selected.
         If ListView1.SelectedItems.Count > 0 Then l_lngSelectIndex = ListView1.SelectedItems(0).Index Else l_lngSelectIndex = 0
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
         Dim rowCount, i As Integer
         Dim l_objstr As String = main_ParamList.m_datNightCheckTime.ToString("HH:mm:ss")
         Label4.Text = "注:日期分界时间点为 " & l_objstr
