@@ -232,6 +232,7 @@ err_head:
             lngSelIndex = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
         ' With no rooms set up, the table stays empty and the chart is not redrawn.
         If m_lngFixRoomCount = 0 Then
             Label6.Text = "固定房间数 = 房间数 X 营业天数 = 0"
