@@ -166,6 +166,7 @@ errElse:
         ' after a refresh the first row is selected even if nothing was selected before.
         If ListView1.SelectedItems.Count > 0 Then iSelectedIndex = ListView1.SelectedItems(0).Index
         ListView1.Items.Clear()
+        ListView1.Sorting = Windows.Forms.SortOrder.None
 
         Dim strRecordValue As String
         Dim strRecordText As String
