@@ -165,6 +165,7 @@ ErrHand:
         ' different guest or the total row.
         If Me.ListView1.SelectedItems.Count > 0 Then iSelectedIndex = Me.ListView1.SelectedItems(0).Index
         Me.ListView1.Items.Clear()
+        Me.ListView1.Sorting = SortOrder.None
         blnNoSearchFlag = False
         ' TOP is applied after WHERE and ORDER BY, so it keeps the first N matching rows in the
         ' chosen order. IntegerInput1 allows 1 to 21400000 and defaults to 100. With the default
