@@ -248,6 +248,7 @@ Err_:
         End If
 
         Me.ListView1.Items.Clear()
+        Me.ListView1.Sorting = SortOrder.None
 
         ' The inner query is a UNION of one SELECT per measure. Each SELECT fills only its own
         ' column and puts 0 in all the others, and the outer SUM ... GROUP BY Chain_No folds them
@@ -629,6 +630,7 @@ Err_:
         End If
 
         Me.ListViewC1.Items.Clear()
+        Me.ListViewC1.Sorting = SortOrder.None
 
         ' Only the date parts are used here, so the range always covers whole days from the start
         ' day through 23:59:59 of the end day.
