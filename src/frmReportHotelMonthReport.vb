@@ -197,6 +197,7 @@ err_:
             RowIndex = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
         ' Columns are rebuilt before iCount is read, so iCount covers this range's item columns as
         ' well as the fixed indexes 0 to 16.
         Call ReCreateListViewColum()
