@@ -161,6 +161,7 @@ pErr:
             lngD = Me.ListView1.SelectedItems(0).Index
         End If
         Me.ListView1.Items.Clear()
+        Me.ListView1.Sorting = System.Windows.Forms.SortOrder.None
 
         ' Each inner SELECT below fills one group of columns and puts 0 in all the others, so the
         ' outer SUM per month merges them into one row per month. Every branch has its own
