@@ -167,6 +167,7 @@ PROC_ERR:
         End If
 
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         ' The date bounds are inclusive on both ends. The chain number has its quotes doubled
         ' before it goes into the SQL text.
