@@ -182,6 +182,7 @@ Err_size:
             intSelectIndex = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
         ' The dates are sent as text down to the second. The chain and operator values have single
         ' quotes doubled before they are joined into the SQL.
         sqlstr = "SELECT * FROM TR_PayUp_List WHERE TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
