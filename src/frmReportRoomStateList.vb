@@ -268,6 +268,7 @@ err_:
         '-----------------------------
 
         ListView1.Items.Clear()
+        ListView1.Sorting = Windows.Forms.SortOrder.None
 
         ' The range starts at midnight of DateTime1's date, because the time of day is dropped. It
         ' ends at 23:59:59 of DateTime2's date.
@@ -628,6 +629,7 @@ err_:
         UcWaiterFor1.ShowWaitFor("正在连接远程服务,请稍后...", 0)
 
         ListView2.Items.Clear()
+        ListView2.Sorting = Windows.Forms.SortOrder.None
         ' Columns are rebuilt on every refresh: the date first, then one per distinct cleaner in
         ' name order, then "小计" last. Code that indexes columns relies on that first and last
         ' position.
