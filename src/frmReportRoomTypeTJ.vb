@@ -210,6 +210,7 @@ line_error:
             lngSelectedIndex = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = System.Windows.Forms.SortOrder.None
         If m_lngFixRoomCount = 0 Then
             Label6.Text = "固定房间数 = 房间数 X 营业天数 = 0"
             Label6.Refresh()
