@@ -96,6 +96,7 @@ ErrorHand:
             LastIndex = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         sqlstr = "SELECT * FROM TR_Room_Fault_List" & " WHERE Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
 
