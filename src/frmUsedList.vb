@@ -204,6 +204,7 @@ Labl_InitBasic_Error:
         End If
 
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         strText = Trim(ComboBoxX1.Text)
         ' "<所有>" is kept as is and skips the branch filter. Otherwise the text before the first
