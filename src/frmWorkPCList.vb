@@ -180,6 +180,7 @@ ErrorHandler:
             PreSel = ListView1.SelectedItems(0).Index
         End If
         ListView1.Items.Clear()
+        ListView1.Sorting = SortOrder.None
 
         strSubValue = Trim(ComboBoxX1.Text)
         ' "<所有>" is left unchanged so the branch filter below is skipped. Otherwise only the
