@@ -194,7 +194,7 @@ L0:
             sqlstr = rsTemp & sqlstr
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            Call WriteUsedInform("添加出租物品信息:" & strItemName)
+            If SaveItem Then Call WriteUsedInform("添加出租物品信息:" & strItemName)
 
 
         Else
@@ -235,7 +235,7 @@ L0:
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            Call WriteUsedInform("修改出租物品信息:" & Trim(m_strOldItemName) & "->" & Trim(strItemName))
+            If SaveItem Then Call WriteUsedInform("修改出租物品信息:" & Trim(m_strOldItemName) & "->" & Trim(strItemName))
 
         End If
 
