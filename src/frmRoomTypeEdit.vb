@@ -361,7 +361,7 @@ L0:
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            Call WriteUsedInform("添加房型信息:" & Trim(TextBoxX1.Text))
+            If SaveItem Then Call WriteUsedInform("添加房型信息:" & Trim(TextBoxX1.Text))
         Else
             ' The duplicate check runs only when the name changed. It excludes this row by ListNo,
             ' so keeping your own name never counts as a duplicate.
@@ -419,7 +419,7 @@ L0:
             If m_OldintTimeHour <> rr15 Then tsstr = tsstr & ",起租小时:" & Trim(m_OldintTimeHour.ToString) & "->" & Trim(rr15.ToString)
             If m_OldfltTimeAdd <> rr16 Then tsstr = tsstr & ",钟点加收:" & Trim(m_OldfltTimeAdd.ToString) & "->" & Trim(rr16.ToString)
 
-            Call WriteUsedInform("修改房型信息:" & tsstr)
+            If SaveItem Then Call WriteUsedInform("修改房型信息:" & tsstr)
         End If
 
         Exit Function
