@@ -95,12 +95,12 @@ Handle:
             sqlstr = " Insert Into TR_Room_Type_Image(TypeListNo,ImageName,Remarks)" _
             & " Values(" & Trim(m_strTypeListNo) & ",'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "','" & Replace(Trim(TextBoxX2.Text), "'", "''") & "')"
             Result = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("添加房型照片信息:" & Trim(TextBoxX1.Text))
+            If Result Then WriteUsedInform("添加房型照片信息:" & Trim(TextBoxX1.Text))
         Else
             sqlstr = "Update TR_Room_Type_Image Set ImageName='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "',Remarks='" & Replace(Trim(TextBoxX2.Text), "'", "''") & "'"
             sqlstr = sqlstr & " WHERE ListNo=" & Trim(m_strListNo)
             Result = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("修改房型照片信息:" & Trim(TextBoxX1.Text))
+            If Result Then WriteUsedInform("修改房型照片信息:" & Trim(TextBoxX1.Text))
         End If
 
         SaveItem = Result
