@@ -208,7 +208,7 @@ L0:
             strSql = "If Not Exists(Select Comp_No From TR_Stock_Company WHERE Comp_No='" & SqlText(TextBox1.Text) & "' AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "')"
             sqlstr = strSql & sqlstr
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("添加供应商:" & Trim(TextBox1.Text) & "|" & Trim(TextBox2.Text))
+            If SaveItem Then WriteUsedInform("添加供应商:" & Trim(TextBox1.Text) & "|" & Trim(TextBox2.Text))
         Else '修改数据
             blnUpdateFlag = True
             ' The check runs only when the code changed. An unchanged code would otherwise find
@@ -241,7 +241,7 @@ L0:
             SaveItem = RunCommSql(sqlstr, True, False, False)
             ' Both the old and the new code|name are logged, so a renamed or renumbered supplier
             ' can be traced.
-            WriteUsedInform("修改供应商:" & "原公司:" & Trim(m_strOldCompNo) & "|" & Trim(m_strOldCompName) & _
+            If SaveItem Then WriteUsedInform("修改供应商:" & "原公司:" & Trim(m_strOldCompNo) & "|" & Trim(m_strOldCompName) & _
                             ",新公司:" & Trim(TextBox1.Text) & "|" & Trim(TextBox2.Text))
         End If
         Exit Function
