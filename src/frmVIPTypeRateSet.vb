@@ -93,7 +93,7 @@ Public Class frmVIPTypeRateSet
                         " And Modul_Name='" & strModuleCode & "' And Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "') "
             sqlstr = strT & sqlstr
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            Call WriteUsedInform("添加会员客房折扣代码:会员类型:" & Trim(m_strVIPType) & ",房价代码:" & Trim(TextBoxX2.Text))
+            If SaveItem Then Call WriteUsedInform("添加会员客房折扣代码:会员类型:" & Trim(m_strVIPType) & ",房价代码:" & Trim(TextBoxX2.Text))
             Exit Function
         End If
 
