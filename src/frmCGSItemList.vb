@@ -347,6 +347,7 @@ Err:
         ' The log entry is written only after the delete reports success.
         If RunCommSql(sqlstr, True, False, False) Then
             Call RefreshType()
+            If Me.ListView2.SelectedItems.Count < 1 Then Call RefreshItemList()
             WriteUsedInform("删除配送项目类型:" & strDeleteTypeNo & "|" & strDeleteTypeName)
         End If
         Exit Sub
