@@ -872,7 +872,7 @@ L0:
         Select Case p_intType
             Case 0
                 If l_strText.Length > 2 Then
-                    CreateGuestInformPSW = Mid(l_strText, 1, 1) & "*" & Mid(l_strText, l_strText.Length - 1, 1)
+                    CreateGuestInformPSW = Mid(l_strText, 1, 1) & "*" & Mid(l_strText, l_strText.Length, 1)
                 Else
                     CreateGuestInformPSW = Mid(l_strText, 1, 1) & "*"
                 End If
