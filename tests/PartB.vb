@@ -487,6 +487,7 @@ Public Class PartBTests
     Public Sub Open_documents_list_the_order_in_house_and_after_checkout()
         Dim strIn As String = NewOrder(90)
         Dim strOut As String = NewOrder(60)
+        Dim strBook As String = NewOrder(40, 0)            ' a booking: tab 0 lists it
         Checkout(strOut).Button1.PerformClick()
         ProgramSession.Pump()
         Dim frm As frmBillDoc = CType(ProgramSession.OpenFromMenu(GetType(frmBillDoc)), frmBillDoc)
@@ -496,11 +497,17 @@ Public Class PartBTests
         frm.SuperTabControl1.SelectedTabIndex = 1
         Handler(frm, "ButtonX1_Click")
         Assert.True(Listed(frm.ListView2, strIn))
+        frm.SuperTabControl1.SelectedTabIndex = 0          ' a search made on another tab applies here too
+        Assert.False(Listed(frm.ListView1, strBook))
         frm.TextBox1.Text = strOut
         frm.SuperTabControl1.SelectedTabIndex = 3          ' settled orders (tab 2 lists cancelled ones)
         Handler(frm, "ButtonX1_Click")
         Assert.True(Listed(frm.ListView4, strOut))
         Assert.False(Listed(frm.ListView4, strIn))
+        frm.TextBox1.Text = strBook
+        Handler(frm, "ButtonX1_Click")
+        frm.SuperTabControl1.SelectedTabIndex = 0
+        Assert.True(Listed(frm.ListView1, strBook))
         frm.Close()
     End Sub
 
@@ -575,6 +582,12 @@ Public Class PartBTests
                                      End Sub)}, Sub() Handler(frm, "Button4_Click"), 30)
         Assert.Equal(66.5, CDbl(Scalar("SELECT ItemValue FROM TR_CashOut_List WHERE ItemText='" & strText & "' AND ItemType='" & strType & "' AND ItemState=0")))
         Assert.True(Listed(frm.ListView1, strText))
+        ' an entry made within the last minute of the default end time (23:59:24) is listed too
+        Dim strLate As String = NewNo("夜班")
+        Assert.True(RunCommSql("INSERT INTO TR_CashOut_List(Chain_No,TradeTime,TradeMan,ItemType,ItemValue,ItemText,ItemState,BillDate) VALUES('" & main_ParamList.m_strCurrentChainNo & "','" &
+            frm.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:10','admin','" & strType & "',12,'" & strLate & "',0,'" & frm.DateTime2.Value.ToString("yyyy-MM-dd") & "')", False))
+        Handler(frm, "Button1_Click")
+        Assert.True(Listed(frm.ListView1, strLate))
         frm.Close()
     End Sub
 
@@ -598,6 +611,10 @@ Public Class PartBTests
         Dim itm As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).Single(Function(x) x.SubItems(8).Text.Trim() = strInv)
         Assert.Equal(strNo, itm.SubItems(2).Text.Trim())
         Assert.Equal(280.0, main_ParamList.StringToDouble(itm.SubItems(10).Text))
+        ' an invoice of the last minute of the default end day is listed too
+        Assert.True(RunCommSql("UPDATE TR_RoomInvoice_List SET TradeTime='" & frm.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:30' WHERE Inv_No='" & strInv & "'", False))
+        Handler(frm, "Button1_Click")
+        Assert.Single(frm.ListView1.Items.Cast(Of ListViewItem), Function(x) x.SubItems(8).Text.Trim() = strInv)
         frm.Close()
     End Sub
 
@@ -838,6 +855,10 @@ Public Class PartBTests
                                               f.TextBox2.Text = "付错方式"
                                               f.TextBox1.Text = "150"       ' more than the 100 paid in cash
                                               f.Button1.PerformClick()
+                                              f.ComboBox1.Text = strWay : f.ComboBox2.Text = "现金"
+                                              f.TextBox1.Text = "60"        ' from a way the account was never paid by
+                                              f.Button1.PerformClick()
+                                              f.ComboBox1.Text = "现金" : f.ComboBox2.Text = strWay
                                               f.TextBox1.Text = "60"
                                               f.Button1.PerformClick()
                                           End Sub, Function(f) f.ListView1.Items.Count > 0)})
@@ -1413,7 +1434,7 @@ Partial Public Class PartBTests
         Dim r As DataRow = GetDateSet("SELECT PayFor_Type,PayFor_Value,Remarks FROM TR_Consume_List WHERE Order_No='" & strNo & "' AND PayFor_Value<0", False, False).Tables(0).Rows(0)
         Dim strNew As String = Text.RegularExpressions.Regex.Match(CStr(r("Remarks")), "WXR\d+").Value
         Dim strAsked As String = "POST /wxbooksk/refund.php?mchid=" & strBill & "&freeT=8800&freeR=3000 HTTP/1.1 -> "
-        Assert.Equal({"*" & strBill & "* True", strAsked & "2|88|提示: 微信支付退款失败！退款失败！", "*" & strBill & "* True", strAsked & "1" & strNew & "|58|"}, lstSeen)
+        Assert.Equal({"*" & strBill & " True", strAsked & "2|88|提示: 微信支付退款失败！退款失败！", "*" & strBill & " True", strAsked & "1" & strNew & "|58|"}, lstSeen)
         Assert.Equal("微信支付 -30 微信退款,商户单号:[/*" & strNew & "*/] 微信退款," & strNo & ",金额:30,商户号:*" & strNew & "*",
                      r("PayFor_Type") & " " & CDbl(r("PayFor_Value")) & " " & r("Remarks") & " " & Scalar("SELECT Remarks FROM Used_Record WHERE Remarks LIKE '微信退款," & strNo & ",%'"))
     End Sub

@@ -75,6 +75,21 @@ Public Class PartCTests
             Assert.Equal("A01", row(1))
             Assert.Equal("挂账:20,现金:100", row(14))
             Assert.Equal("中餐厅", row(15))
+            ' Bills with a blank and with no meal type are counted together under "其他" on the business page.
+            Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 13:00:00"
+            For Each strType As String In {"''", "NULL"}
+                Dim strBill As String = If(strType = "NULL", "M4", "M3")
+                Assert.True(RunCommSql("INSERT INTO GXIFM_Meal_Bill (Bill_No,Reckoning_Date,AllBillRate,Consum_Server,Meal_Type,Consum_Fact,Custom_Count,Depart_Name,Chain_No,Table_No,Consum_Sum) VALUES ('" &
+                    strBill & "','" & strDay & "',0,0," & strType & ",30,2,'中餐厅','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','C03',30)", False))
+                Assert.True(RunCommSql("INSERT INTO GXIFM_Reckon_List (PayForType,PayForVal,Bill_No) VALUES ('现金',30,'" & strBill & "')", False))
+            Next
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            frm.SuperTabControl1.SelectedTabIndex = 3
+            ProgramSession.Pump()
+            Dim intCol As Integer = Array.IndexOf(Headers(frm.ListView4), "其他")
+            Assert.Equal(intCol, Array.LastIndexOf(Headers(frm.ListView4), "其他"))
+            Assert.Equal("2", Cells(frm.ListView4, "单据数量")(intCol))
+            Assert.Equal("60.0", Cells(frm.ListView4, "∑收款合计:")(intCol))
         Finally
             frm.Close()
         End Try
@@ -708,6 +723,19 @@ Public Class PartCTests
             Assert.True(intCol > 0, String.Join("#", Headers(lv4)))
             Assert.Equal("1", Cells(lv4, "单据数量")(intCol))
             Assert.Equal("3", Cells(lv4, "总 人 数")(intCol))
+            Assert.Empty(ProgramSession.Messages)
+            ' Bills with a blank and with no kind of business are counted together under "其他".
+            Assert.True(RunCommSql("DELETE FROM GXIFM_" & p_strOutlet & "_Bill WHERE Runs_Name IS NULL OR Runs_Name=''", False))
+            WriteOutletBill(p_strOutlet, strTag & "a", "", 2, 10)
+            WriteOutletBill(p_strOutlet, strTag & "b", "", 2, 10)
+            Assert.True(RunCommSql("UPDATE GXIFM_" & p_strOutlet & "_Bill SET Runs_Name=NULL WHERE Bill_No='" & strTag & "b'", False))
+            CallMember(frm, "ButtonX1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            intCol = Array.IndexOf(Headers(lv4), "其他")
+            Assert.Equal(intCol, Array.LastIndexOf(Headers(lv4), "其他"))
+            Assert.Equal("2", Cells(lv4, "单据数量")(intCol))
+            Assert.Equal("4", Cells(lv4, "总 人 数")(intCol))
+            Assert.Equal("20.0", Cells(lv4, "∑收款合计:")(intCol))
             Assert.Empty(ProgramSession.Messages)
         Finally
             frm.Close()

@@ -936,7 +936,7 @@ Public Class PartETests
         ProgramSession.Start()
         Dim f As New frmWXSeckillEdit With {.m_blnIsNewFlag = True, .m_strMListNo = "0"}
         Messages.Clear()
-        Dim strMList As String = ""
+        Dim strMList As String = "", strItem As String = ""
         WhenShown(Of frmWXSeckillEdit)(
             Sub(d)
                 d.TextBox1.Text = "G8秒杀" & Now.ToString("mmssfff")
@@ -955,10 +955,23 @@ Public Class PartETests
                         p.Button1.PerformClick()
                     End Sub)
                 CallMember(d, "Button4_Click", d.Button4, EventArgs.Empty)
+                ' a delivery item added through 选择项目 (frmGMSItemSelList) keeps its picture
+                strItem = "G8H" & Now.ToString("HHmmssfff")
+                Assert.True(RunCommSql("INSERT INTO CGS_Item_Type(Item_Type) VALUES('G8鲜花')", True, False, False))
+                Assert.True(RunCommSql("INSERT INTO CGS_Item_List(ItemNo,ItemName,ItemSpell,ItemUnite,ItemPrice,Enabled,wximage,TypeListNo) SELECT '" & strItem & "','花束','HS','束',30,1,'hs.jpg',MAX(ListNo) FROM CGS_Item_Type", True, False, False))
+                WhenShown(Of frmGMSItemSelList)(
+                    Sub(s)
+                        s.TextBox1.Text = strItem
+                        s.ListView3.Items(0).Checked = True
+                        s.Button3.PerformClick()
+                        If s.Visible Then s.Close()
+                    End Sub)
+                CallMember(d, "Button3_Click", d.Button3, EventArgs.Empty)
                 d.Button2.PerformClick()
             End Sub)
         f.ShowDialog()
         f.Dispose()
+        Assert.Equal("hs.jpg", Rows("SELECT wximage FROM WX_Seckill_Item WHERE MListNo=" & strMList & " AND ItemNo='" & strItem & "'")(0)(0).ToString)
         Assert.Contains(Messages, Function(m) m.Contains("数量必须是大于0的整数"))
         Dim r As DataRowCollection = Rows("SELECT ItemPrice,ItemCount,NowCount FROM WX_Seckill_Item WHERE MListNo=" & strMList)
         Assert.Equal(9.9, CDbl(r(0)("ItemPrice")))
@@ -1050,12 +1063,17 @@ Partial Public Class PartETests
         CallMember(frmC, "ButReport4_Click", Nothing, EventArgs.Empty)
         WhenShown(Of frmCustomRepReceiveYLB)(Sub(f) objRead(f, Function(lv) String.Join(",", lv.Items.Cast(Of ListViewItem)().Select(Function(x) String.Join("|", x.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text.Trim()))))))
         CallMember(frmC, "ButReport6_Click", Nothing, EventArgs.Empty)
+        ' a second repayment of 300 like the first (same time, operator, type and remarks) counts too
+        Assert.True(RunCommSql("INSERT INTO TR_Custom_Dubt_List(TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks) SELECT TradeTime,Chain_No,CustomListNo,PayForValue,ScoreValue,PayForType,TradeMan,FreeFlag,HangState,DoType,Remarks FROM TR_Custom_Dubt_List WHERE CustomListNo=" & strCListNo & " AND PayForValue=300", True, False, False))
+        WhenShown(Of frmCustomRepPayForList)(Sub(f) objRead(f, Function(lv) Num(lv.Items(0), 4) & "/" & Num(lv.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = "合计:"), 4)))
+        CallMember(frmC, "ButReport3_Click", Nothing, EventArgs.Empty)
         frmC.Close()
         Assert.Equal({"frmCustomRepReceiveTJ 800/300/500", "frmCustomRepPayForList 300现金", "frmCustomRepScoreTJ 1/260"}, lstSeen.Take(3).ToArray())
         ' the account's lines: the charge and the payment, then the total
         Assert.Contains("|未清||800||补账:会议费|,", lstSeen(3))
         Assert.Contains("|未清|||300|回款:|,", lstSeen(3))
         Assert.EndsWith(",总计:|||||800|300||", lstSeen(3))
+        Assert.Equal("frmCustomRepPayForList 600/600", lstSeen(4))
     End Sub
 
     <Fact>
