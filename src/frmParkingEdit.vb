@@ -323,7 +323,12 @@ errProc:
         If main_ParamList.m_blnPrinterDefPagSize = True Then
             rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.DefaultPaperSize
         End If
+        Dim oldRpt As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
         CrystalReportViewer1.ReportSource = rpt
+        If Not (oldRpt Is Nothing) Then
+            oldRpt.Close()
+            oldRpt.Dispose()
+        End If
         Exit Sub
 errProc:
         Err.Clear()
@@ -361,7 +366,7 @@ errProc:
         ' Puts the printer of the current report into the dialog before it opens.
         Dim strPrinterName As String = GetDefPrintName()
         SetDefPrinterName(strPrinterName)
-        If Me.PrintDialog1.ShowDialog() <> Windows.Forms.DialogResult.None Then
+        If Me.PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             strPrinterName = Me.PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(strPrinterName)
             Me.Text = "电子停车券    " & strPrinterName

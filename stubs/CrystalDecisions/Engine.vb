@@ -47,6 +47,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End If
         End Sub
 
+        ''' <summary>Unloads the report: the data it was given is let go.</summary>
+        Public Sub Close()
+            m_lstTables.Clear()
+        End Sub
+
         Public ReadOnly Property DataDefinition() As DataDefinition
             Get
                 Return m_objDataDefinition
