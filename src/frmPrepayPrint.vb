@@ -52,6 +52,23 @@ err_Renamed:
         Err.Clear()
     End Sub
 
+    Private Sub frmPrepayPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        On Error GoTo err_Renamed
+
+        Call CloseReport(CrystalReportViewer1.ReportSource)
+        Exit Sub
+err_Renamed:
+        Err.Clear()
+    End Sub
+
+    Private Sub CloseReport(ByVal p_oReport As Object)
+        Dim l_oRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(p_oReport, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If Not (l_oRpt Is Nothing) Then
+            l_oRpt.Close()
+            l_oRpt.Dispose()
+        End If
+    End Sub
+
     ''' <summary>
     ''' KeyPreview lets Esc and F1 reach the form first. They act only while their buttons are
     ''' enabled.
@@ -381,7 +398,9 @@ err_Renamed:
             rpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.DefaultPaperSize
         End If
 
+        Dim l_oOldReport As Object = CrystalReportViewer1.ReportSource
         CrystalReportViewer1.ReportSource = rpt
+        Call CloseReport(l_oOldReport)
 
         Exit Sub
 err_Renamed:
@@ -404,7 +423,7 @@ err_Renamed:
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Each click counts one print in TR_Consume_List, however many copies go out.
+        ' Each click on a consumption receipt counts one print in TR_Consume_List, however many copies go out.
         On Error GoTo err_Renamed
 
         Dim li As Integer
@@ -414,12 +433,13 @@ err_Renamed:
             CrystalReportViewer1.ReportSource.PrintToPrinter(1, True, 1, 200)
         Next
 
-        sqlstr = "UPDATE TR_Consume_List SET HavePrintTimes=HavePrintTimes+1 WHERE ListNo=" & Val(m_strItemListNo)
-        RunCommSql(sqlstr, True, False, False)
+        If m_blnIsCreditFlag = False Then
+            sqlstr = "UPDATE TR_Consume_List SET HavePrintTimes=HavePrintTimes+1 WHERE ListNo=" & Val(m_strItemListNo)
+            RunCommSql(sqlstr, True, False, False)
+        End If
 
-        ' Auto-close follows the stored setting, which Load copied from CheckBoxA2. A change to
-        ' the box takes effect only after the form closes.
-        If main_ParamList.m_blnPayForPrintAutoClose = True Then
+        ' Auto-close follows CheckBoxA2 as it is now.
+        If CheckBoxA2.Checked = True Then
             Me.Close()
         End If
         Exit Sub
@@ -582,9 +602,10 @@ err_Renamed:
         l_strNewPrinterName = PrintDialog1.PrinterSettings.PrinterName
         SetDefPrinterName(l_strNewPrinterName)
         Me.Text = "预付款凭证打印    " & l_strNewPrinterName
-        ' Only the stored name and the title change here. InitPrintData reads the stored name when
-        ' the report is next built.
+        ' The stored name is also applied to the report already shown. InitPrintData reads the
+        ' stored name when the report is next built.
         main_ParamList.m_strPrepayPrinterName = l_strNewPrinterName
+        CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = l_strNewPrinterName
 
         Exit Sub
 err_Renamed:
