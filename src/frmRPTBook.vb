@@ -382,6 +382,7 @@ MyErr:
             ' The choice is stored in the shared setting that InitPrintData reads when it sets the
             ' report's printer.
             main_ParamList.m_strChangeRoomPrinterName = strName
+            Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strName
         End If
         Exit Sub
 MyErr:
