@@ -21,6 +21,13 @@ Public Class frmRPTChangeRoom
             main_ParamList.m_blnChangeRoomAutoShowFlag = False
         End If
 
+        Dim t_rptDoc As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
+        If t_rptDoc IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            t_rptDoc.Close()
+            t_rptDoc.Dispose()
+        End If
+
 LbLz:
         Exit Sub
 
@@ -202,68 +209,100 @@ LbLa:
         ' empty.
         aRPTMainData.DataDefinition.ParameterFields("strListNo").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strOrderNo)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strCustomName)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strCustomName").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strRoomNoOld)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strRoomNoOld").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = m_sngRoomPriceOld
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("fltRoomPriceOld").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strRoomTypeOld)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strRoomTypeOld").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strRoomNoNew)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strRoomNoNew").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = m_sngRoomPriceNew
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("fltRoomPriceNew").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strRoomTypeNew)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strRoomTypeNew").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strRemarks)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strTradeTime)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strTradeMan)
         aParamVals.Add(aParamDisVal)
         ' The report's strUserName gets the operator who made the change; the current user goes to
         ' strPrintUser below.
         aRPTMainData.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strPrintUser)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strPrintUser").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strChainNo)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strChainName)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strChainTelNo)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(aParamVals)
 
+        aParamDisVal = New ParameterDiscreteValue
+        aParamVals = New ParameterValues
         aParamDisVal.Value = Trim(m_strPrintTime)
         aParamVals.Add(aParamDisVal)
         aRPTMainData.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(aParamVals)
@@ -481,7 +520,7 @@ LbLa:
         '整页
         On Error GoTo LbLa
 
-        CrystalReportViewer1.Zoom(100)
+        CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
 
 LbLZ:
@@ -510,6 +549,7 @@ LbLa:
 
             Me.Text = "换房确认单打印    " & t_strPrintName2
             main_ParamList.m_strChangeRoomPrinterName = t_strPrintName2
+            CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = t_strPrintName2
         End If
 LbLZ:
         Exit Sub
