@@ -14,6 +14,12 @@ Partial Public Class frmRPTCheckIn
         ' The copy count is kept in the shared parameters so the next slip opens with the same
         ' number.
         main_ParamList.m_intPrintCountRZDJD = CInt(PageCount.Value)
+        Dim rptOld As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
+        If Not (rptOld Is Nothing) Then
+            CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
         Exit Sub
 errHandle:
         Err.Clear()
@@ -258,6 +264,8 @@ errHandle:
         ' When no dataset comes back the method returns before ReportSource is set, so the viewer
         ' keeps whatever it showed before. A table with zero rows still goes on to the report.
         If Not m_blnCanPrint Then
+            rptDoc.Close()
+            rptDoc.Dispose()
             Exit Sub
         End If
 
@@ -269,43 +277,53 @@ errHandle:
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("fltSumPayFor").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strSumPayForDX)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strSumPayForDX").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strUserName)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strPrintTime)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(PVs)
 
 
+        PVs.Clear()
         PDV.Value = m_strChainNo
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strChainName)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strChainTelNo)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strChainAddress)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strAllRoomNos)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strAllRoomNos").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = Trim(m_strAllRoomPrice)
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("strAllRoomPrice").ApplyCurrentValues(PVs)
 
+        PVs.Clear()
         PDV.Value = m_fltSumCreditVal
         PVs.Add(PDV)
         rptDoc.DataDefinition.ParameterFields("fltSumCreditVal").ApplyCurrentValues(PVs)
@@ -327,7 +345,12 @@ errHandle:
             rptDoc.PrintOptions.PaperSize = PaperSize.DefaultPaperSize
         End If
 
+        Dim rptOld As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
         CrystalReportViewer1.ReportSource = rptDoc
+        If Not (rptOld Is Nothing) Then
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
         Exit Sub
 errHandle:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")

@@ -32,6 +32,10 @@ Namespace CrystalDecisions.Shared
             m_lstValues.Add(value)
         End Sub
 
+        Public Sub Clear()
+            m_lstValues.Clear()
+        End Sub
+
         Friend ReadOnly Property Items() As List(Of ParameterDiscreteValue)
             Get
                 Return m_lstValues
