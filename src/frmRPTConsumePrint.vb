@@ -333,7 +333,7 @@ errHandle:
         strPrinterName = GetDefPrintName()
         '20100323设置系统缺省打印机,否则，不会弹出“打印设置对话框“
         SetDefPrinterName(strPrinterName)
-        If PrintDialog1.ShowDialog(Me) <> System.Windows.Forms.DialogResult.None Then
+        If PrintDialog1.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 
             strPrinterName = PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(strPrinterName)
@@ -341,6 +341,9 @@ errHandle:
             Me.Text = "项目入账凭证打印    " & strPrinterName
             ' This name is the one InitPrintData uses for the voucher printer.
             main_ParamList.m_strScorePrinterName = strPrinterName
+            If Me.CrystalReportViewer1.ReportSource IsNot Nothing Then
+                Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrinterName
+            End If
         End If
 
         Exit Sub
