@@ -277,7 +277,7 @@ ErrHand:
         strDefPrint = GetDefPrintName()
         SetDefPrinterName(strDefPrint)
 
-        If PrintDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.None Then
+        If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             strPrintName = PrintDialog1.PrinterSettings.PrinterName
 
             SetDefPrinterName(strPrintName)
@@ -286,6 +286,7 @@ ErrHand:
             ' form loads.
             Me.Text = "协议客户回款凭证    " + strPrintName
             main_ParamList.m_strCustomPayPrinterName = strPrintName
+            If Me.CrystalReportViewer1.ReportSource IsNot Nothing Then Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrintName
         End If
 
         Exit Sub
