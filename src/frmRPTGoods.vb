@@ -267,6 +267,7 @@ Err:
             Me.Text = "物品寄存凭证    " & strPrinterName
             '保存默认的打印机
             main_ParamList.m_strPrepayPrinterName = strPrinterName
+            Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrinterName
         End If
 
         Exit Sub
