@@ -178,6 +178,7 @@ change_err:
         Exit Sub
 Err_Init:
         Err.Clear()
+        ComboBox1.Text = "<所有>"
     End Sub
 
     Private Sub RefreshItemAList()
@@ -226,6 +227,10 @@ Err_Init:
         ' 10:01:00 already counts as 1. The same line also joins c on Order_No; without it c would
         ' multiply every row.
         sqlstr = sqlstr & " And DATEDIFF(Minute,b.SelectRoomTime,b.Cancel_Date)>" & Trim(main_ParamList.m_intYCTJTimeReckonNoScore.ToString()) & " And a.Order_No = c.Order_No"
+
+        If Trim(ComboBox1.Text) <> "" AndAlso Trim(ComboBox1.Text) <> "<所有>" Then
+            sqlstr = sqlstr & " AND a.MadeMan='" & Replace(Trim(ComboBox1.Text), "'", "''") & "'"
+        End If
 
         sqlstr = sqlstr & " Order By a.Order_No,b.Room_No ASC"
 
