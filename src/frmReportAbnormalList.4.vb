@@ -174,8 +174,9 @@ Partial Public Class frmReportAbnormalList
         Exit Sub
 
 
-' Any error ends the refresh silently, and rows added before the error stay in the list.
+' Any error ends the refresh with a message, and rows added before the error stay in the list.
 Err_RefreshItemDList:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -206,7 +207,7 @@ Err_RefreshItemEList:
         Dim lvItem As ListViewItem
         Me.ListView6.Items.Clear()
 
-        Dim CheckDatetime As DateTime
+        Dim CheckDatetime As DateTime = main_ParamList.m_datCheckOutDefaultTime
 
         ' The cutoff is the default check-out time plus the allowed delay in minutes. With 12:00
         ' and a 30-minute delay it is 12:30.
@@ -385,6 +386,7 @@ Err_RefreshItemEList:
 
 
 Err_RefreshItemFList:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
