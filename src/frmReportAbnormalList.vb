@@ -58,8 +58,8 @@ Partial Public Class frmReportAbnormalList
 
     Private Sub frmReportAbnormalList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' Any error during load is cleared silently, and every step after the failing line is
-        ' skipped, including clearing m_blnIsFristRefresh.
+        ' Any error during load is shown to the user and then cleared, and every step after the
+        ' failing line is skipped, including clearing m_blnIsFristRefresh.
         On Error GoTo myerr
         Dim i As Integer
 
@@ -107,6 +107,7 @@ Partial Public Class frmReportAbnormalList
 
         Exit Sub
 myerr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
     ''' <summary>
