@@ -16,7 +16,7 @@ Public Class frmReportBillItemList
 
     Private Sub frmReportBillItemList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo Err_
-        If Trim(m_strBillType) = "已退房" Then
+        If m_strBillType = "已退房" Then
             Label1.Text = "已退房项目明细表..."
         Else
             Label1.Text = "临时账项目明细表..."
