@@ -1204,10 +1204,12 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
 
-        ' Marks the first two tabs stale so selecting them later re-runs their query with the
+        ' Marks all four tabs stale so selecting them later re-runs their query with the
         ' current search text. The selected tab is re-queried at once, whichever it is.
         TabControl1.Tabs(0).Tag = ""
         TabControl1.Tabs(1).Tag = ""
+        TabControl1.Tabs(2).Tag = ""
+        TabControl1.Tabs(3).Tag = ""
 
         Select Case TabControl1.SelectedTabIndex
             Case 0
