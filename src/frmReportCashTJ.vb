@@ -149,9 +149,9 @@ Err_:
         If CheckBox1.Checked = False Then
             sqlstr = sqlstr & " AND (a.Credit_Flag=0 OR a.Credit_Flag=2)"
         End If
-        ' This query only decides which payment columns exist and fills their Tags. It uses whole
-        ' calendar days, not the shifted business days of the row query.
-        sqlstr = sqlstr & " AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND a.TradeTime>='" & l_strStarTime & "' AND a.TradeTime<='" & l_strEndTime & " 23:59:59' GROUP BY a.PayFor_Type ORDER BY a.PayFor_Type ASC"
+        ' This query only decides which payment columns exist and fills their Tags. It uses the
+        ' same boundary-shifted business days as the row query.
+        sqlstr = sqlstr & " AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND a.TradeTime>='" & l_strStarTime & " " & l_objstr & "' AND a.TradeTime<'" & DateTime2.Value.AddDays(1).ToString("yyyy-MM-dd") & " " & l_objstr & "' GROUP BY a.PayFor_Type ORDER BY a.PayFor_Type ASC"
 
         If Not mds Is Nothing Then mds.Clear()
         mds = GetDateSet(sqlstr, True, False)
