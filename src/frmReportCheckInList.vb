@@ -532,6 +532,7 @@ PROC_ERR:
         ' The wait panel is hidden on the error path as well, so a failed query does not leave it
         ' on screen.
         UcWaiterFor1.Visible = False
+        MsgBox("刷新数据失败,列表可能不完整: " & Err.Description, MsgBoxStyle.Exclamation, Me.Text)
         Err.Clear()
         Resume PROC_EXIT
     End Sub
