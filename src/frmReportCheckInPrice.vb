@@ -365,6 +365,8 @@ Err_Handle:
 Err_Handle:
         ' The wait overlay is hidden on the error path too, otherwise it would stay over the list.
         UcWaiterFor1.Visible = False
+        ListView1.Items.Clear()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
