@@ -340,6 +340,7 @@ EndLine:
 ' The wait panel is hidden here as well, so an error does not leave it covering the list.
 Error_Handle:
         UcWaiterFor1.Visible = False
+        MsgBox("刷新数据出错:" + Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
 EndLine:
 
