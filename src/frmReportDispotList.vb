@@ -438,6 +438,7 @@ errElse:
 errElse:
         ' The wait panel must also close on the error path, or it stays on screen.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("查询失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -448,9 +449,9 @@ errElse:
 
         If Trim(ComboBox0.Text) = "结账时间" Then
             ' The subtitle names the same date basis the query used.
-            strHeader = "结账时间:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 类型:" & Trim(ComboBox1.Text)
+            strHeader = "结账时间:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 操作员:" & Trim(ComboBox1.Text) & ", 付款方式:" & Trim(ComboBox2.Text)
         Else
-            strHeader = "入账时间:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 类型:" & Trim(ComboBox1.Text)
+            strHeader = "入账时间:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 操作员:" & Trim(ComboBox1.Text) & ", 付款方式:" & Trim(ComboBox2.Text)
         End If
 
         Dim objPrint As New frmListViewPrintSet
