@@ -477,6 +477,8 @@ ErrHand:
 ErrHand:
         ' The wait overlay is also closed on the error path so it does not stay over the form.
         UcWaiterFor1.CloseWaitFor()
+        Me.ListView1.Items.Clear()
+        MessageBox.Show("刷新数据失败:" & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
     End Sub
 
