@@ -5,8 +5,8 @@ Partial Public Class frmReportHotelDayReport
     Inherits DevComponents.DotNetBar.OfficeForm
 
     Private Sub RefreshHotelAllSumTJ()
-        ' Any runtime error jumps to L0 and is cleared without a message, and rows already added
-        ' to ListView1 stay in the list.
+        ' Any runtime error jumps to L0, where its description is shown and it is cleared, and rows
+        ' already added to ListView1 stay in the list.
         On Error GoTo L0
 
         Dim MoneyValB As Double
@@ -506,6 +506,7 @@ Partial Public Class frmReportHotelDayReport
         End If
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
