@@ -184,7 +184,7 @@ Partial Public Class frmReportHotelDayReport
                                     ListView1.Items(curMainIndex).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                                     ListView1.Items(curMainIndex).SubItems(7).Text = Trim(tmpDoubleValD.ToString)
-                                    ListView1.Items(curMainIndex).SubItems(8).Text = Trim(tmpDoubleValE.ToString)
+                                    ListView1.Items(curMainIndex).SubItems(10).Text = Trim(tmpDoubleValE.ToString)
 
                                     If tmpDoubleValE = 0 Then
                                         tmpDoubleValConn = 100
@@ -479,7 +479,7 @@ Partial Public Class frmReportHotelDayReport
                             ListView1.Items(curMainIndex).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                             ListView1.Items(curMainIndex).SubItems(7).Text = Trim(tmpDoubleValD.ToString)
-                            ListView1.Items(curMainIndex).SubItems(8).Text = Trim(tmpDoubleValE.ToString)
+                            ListView1.Items(curMainIndex).SubItems(10).Text = Trim(tmpDoubleValE.ToString)
 
                             If tmpDoubleValE = 0 Then
                                 tmpDoubleValConn = 100
@@ -552,7 +552,7 @@ Partial Public Class frmReportHotelDayReport
                             ListView1.Items(curIndexMainItem).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                             ListView1.Items(curIndexMainItem).SubItems(7).Text = Trim(MainItemSum4.ToString)
-                            ListView1.Items(curIndexMainItem).SubItems(8).Text = Trim(MainItemSum5.ToString)
+                            ListView1.Items(curIndexMainItem).SubItems(10).Text = Trim(MainItemSum5.ToString)
 
                             If MainItemSum5 = 0 Then
                                 tmpDoubleValConn = 100
