@@ -266,10 +266,10 @@ Err_:
         sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND Room_No<>'已退房' AND Room_No<>'临时帐' GROUP BY Chain_No"
         sqlstr += " UNION SELECT Chain_No,0 AS RoomCount,COUNT(ListNo) AS TimeCount,0 AS FreeCount,0 AS WeiXCount,0 AS SumRoomVal,0 AS SumTelVal,0 AS SumFBVal,0 AS SumPCVal,0 AS SumVIPVal,0 AS SumOtherVal,0 AS SumAllVal"
         sqlstr += ",0 AS CZLVal,0 AS PJFJVal,0 AS AVPVal,0 AS RAPVal,0 AS SumPayFor"
-        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Sited_TimeFlag=1 AND Room_No<>'已退房' AND Room_No<>'临时帐' GROUP BY Chain_No"
+        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Sited_TimeFlag=1 AND Room_No<>'已退房' AND Room_No<>'临时帐' GROUP BY Chain_No"
         sqlstr += " UNION SELECT Chain_No,0 AS RoomCount,0 AS TimeCount,COUNT(ListNo) AS FreeCount,0 AS WeiXCount,0 AS SumRoomVal,0 AS SumTelVal,0 AS SumFBVal,0 AS SumPCVal,0 AS SumVIPVal,0 AS SumOtherVal,0 AS SumAllVal"
         sqlstr += ",0 AS CZLVal,0 AS PJFJVal,0 AS AVPVal,0 AS RAPVal,0 AS SumPayFor"
-        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Sited_FreeFlag=1 AND Room_No<>'已退房' AND Room_No<>'临时帐' GROUP BY Chain_No"
+        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND Sited_FreeFlag=1 AND Room_No<>'已退房' AND Room_No<>'临时帐' GROUP BY Chain_No"
 
         sqlstr += " UNION SELECT Chain_No,0 AS RoomCount,0 AS TimeCount,0 AS FreeCount,SUM(DayVal) AS WeiXCount,0 AS SumRoomVal,0 AS SumTelVal,0 AS SumFBVal,0 AS SumPCVal,0 AS SumVIPVal,0 AS SumOtherVal,0 AS SumAllVal"
         sqlstr += ",0 AS CZLVal,0 AS PJFJVal,0 AS AVPVal,0 AS RAPVal,0 AS SumPayFor"
@@ -292,7 +292,7 @@ Err_:
         ' condition is applied here, unlike the room counts above.
         sqlstr += " UNION SELECT Chain_No,0 AS RoomCount,0 AS TimeCount,0 AS FreeCount,0 AS WeiXCount,SUM(TJ_RoomVal)AS SumRoomVal,SUM(TJ_TelVal)AS SumTelVal,SUM(TJ_FBVal)AS SumFBVal,SUM(TJ_PCVal)AS SumPCVal,SUM(TJ_VIPVal)AS SumVIPVal,SUM(TJ_OtherVal)AS SumOtherVal,SUM(TJ_SumVal)AS SumAllVal"
         sqlstr += ",0 AS CZLVal,0 AS PJFJVal,0 AS AVPVal,0 AS RAPVal,0 AS SumPayFor"
-        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' GROUP BY Chain_No) t GROUP BY t.Chain_No ORDER BY t.Chain_No ASC"
+        sqlstr += " FROM TR_RepHotelDayList WHERE HotelDate>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND HotelDate<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' GROUP BY Chain_No) t GROUP BY t.Chain_No ORDER BY t.Chain_No ASC"
 
 
         mds = GetDateSet(sqlstr, True, False)
@@ -540,8 +540,8 @@ Err_:
                         Me.ListView1.Items.Add(itmX)
                     Next
 
-                    ' The totals row must stay the last item, because both chart builders stop one
-                    ' row short of the end to leave it out.
+                    ' The totals row is added last. The chart builders find it by its text to leave
+                    ' it out.
                     itmX = New ListViewItem
                     itmX.Text = "合计:"
                     itmX.SubItems.Add(Trim(lngSumRoom.ToString))
@@ -789,7 +789,7 @@ Err_:
                 Next
                 ' The final branch is only emitted here, because inside the loop a branch is added
                 ' only when the next one begins.
-                If itmX.Text.Length > 0 Then
+                If itmX.Tag.Length > 0 Then
                     itmX.SubItems(intColCount - 1).Text = Trim(dblBValue.ToString)
                     Me.ListViewC1.Items.Add(itmX)
                     lngSumT += dblBValue
@@ -1038,8 +1038,10 @@ Err_:
             mPoints.Add(curValue)
             mPointsT.Add("")
         Else
-            ' Stops at intLen - 2 so the totals row in the last position is not plotted.
-            For intC = 0 To intLen - 2
+            ' The totals row is found by its text wherever a column sort has put it, and is not
+            ' plotted.
+            For intC = 0 To intLen - 1
+                If Trim(Me.ListView1.Items(intC).Text) = "合计:" Then Continue For
                 curValue = main_ParamList.StringToDouble(Me.ListView1.Items(intC).SubItems(intIndex).Text)
                 mPoints.Add(curValue)
                 mPointsT.Add(Trim(Me.ListView1.Items(intC).Text))
@@ -1323,8 +1325,9 @@ Err_:
             mPoints.Add(curValue)
             mPointsT.Add("")
         Else
-            ' Skips the totals row in the last position.
-            For intC = 0 To intLen - 2
+            ' Skips the totals row, found by its text wherever a column sort has put it.
+            For intC = 0 To intLen - 1
+                If Trim(Me.ListViewC1.Items(intC).Text) = "合计:" Then Continue For
                 curValue = main_ParamList.StringToDouble(Me.ListViewC1.Items(intC).SubItems(intIndex).Text)
                 mPoints.Add(curValue)
                 mPointsT.Add(Trim(Me.ListViewC1.Items(intC).Text))
