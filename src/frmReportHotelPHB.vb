@@ -95,7 +95,7 @@ err_handle:
 
     ''' <summary>
     ''' Returns True when the name appears in the thrown-item list loaded into m_mds. The stored
-    ''' name is trimmed but the argument is not. If m_mds is missing, empty or not loaded, the
+    ''' name and the argument are both trimmed. If m_mds is missing, empty or not loaded, the
     ''' result is False, and it is also False after an error.
     ''' </summary>
     Private Function GetItemNameIsPaoDan(ByVal p_strItemName As String) As Boolean
@@ -110,7 +110,7 @@ err_handle:
                 Else
                     strItemName = ""
                 End If
-                If strItemName = p_strItemName Then
+                If strItemName = Trim(p_strItemName) Then
                     Return True
                 End If
             Next
