@@ -74,7 +74,7 @@ Public Class frmReportHotelPHBMonth
             DateTime0.Value = DateTime1.Value.AddDays(-1)
         Else
             ' Otherwise the window is the whole previous calendar day by the server date.
-            DateTime1.Value = main_ParamList.StringToDate(m_datServerTime.AddDays(-1.0).ToString("yyyy-MM-dd") & " 23:59:59")
+            DateTime1.Value = main_ParamList.StringToDate(m_datServerTime.ToString("yyyy-MM-dd") & " 00:00:00")
             DateTime0.Value = main_ParamList.StringToDate(m_datServerTime.AddDays(-1.0).ToString("yyyy-MM-dd") & " 00:00:00")
         End If
 
@@ -85,6 +85,8 @@ Public Class frmReportHotelPHBMonth
         Call RefreshRoomChangeList()
         Exit Sub
 L0:
+        m_blnIsFristRef = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -691,6 +693,8 @@ L0:
         Exit Sub
 L0:
         UcWaiterFor1.Visible = False
+        ListView1.Items.Clear()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -770,7 +774,7 @@ L0:
             DateTime1.Value = main_ParamList.StringToDate(m_datServerTime.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datNightCheckTime.ToString("HH:mm:ss"))
             DateTime0.Value = DateTime1.Value.AddDays(-1)
         Else
-            DateTime1.Value = main_ParamList.StringToDate(m_datServerTime.AddDays(-1.0).ToString("yyyy-MM-dd") & " 23:59:59")
+            DateTime1.Value = main_ParamList.StringToDate(m_datServerTime.ToString("yyyy-MM-dd") & " 00:00:00")
             DateTime0.Value = main_ParamList.StringToDate(m_datServerTime.AddDays(-1.0).ToString("yyyy-MM-dd") & " 00:00:00")
         End If
         Exit Sub
