@@ -379,10 +379,10 @@ errHandle:
         Me.UcWaiterFor1.Visible = False
 
         Exit Sub
-' Any failure hides the wait panel and is discarded, which can leave the list partly filled with
-' no message.
+' Any failure hides the wait panel and shows the error, since the list may be left partly filled.
 errHandle:
         Me.UcWaiterFor1.Visible = False
+        MsgBox("刷新数据失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
