@@ -472,7 +472,7 @@ pErr:
                         Me.ListView1.Items.Add(NewItem)
                     Next
                     ' The totals row is always added last, after every month row.
-                    ' GetRandomDataPoints relies on this to leave it out of the chart. Zero totals
+                    ' GetRandomDataPoints finds it by its text to leave it out of the chart. Zero totals
                     ' show as "0", not as a blank.
                     Dim objListViewItem As New ListViewItem
                     objListViewItem.Text = "合计:"
@@ -667,8 +667,10 @@ pErr:
             tempPoints.Add(dblValue)
             pointsT.Add("")
         Else
-            ' Stops at intJ - 2 so the totals row is not charted.
-            For intI = 0 To intJ - 2
+            ' The totals row is found by its text wherever a column sort has put it, and is not
+            ' charted.
+            For intI = 0 To intJ - 1
+                If Trim(ListView1.Items(intI).Text) = "合计:" Then Continue For
                 dblValue = main_ParamList.StringToDouble(ListView1.Items(intI).SubItems(intColumn).Text)
                 tempPoints.Add(dblValue)
                 pointsT.Add(Trim(ListView1.Items(intI).Text))
