@@ -179,10 +179,11 @@ ErrorHandler:
 
         Select Case Trim(ComboBox2.Text)
             Case "日租房"
-                ' Only the time and free flags are excluded here, so a row with Sited_LongFlag=1
-                ' and the other two flags at 0 still passes this filter.
+                ' The time, free and long flags are all excluded here, so only daily-rent rows
+                ' pass this filter.
                 sqlstr = sqlstr & " AND Sited_TimeFlag=0" & _
-                                  " AND Sited_FreeFlag=0"
+                                  " AND Sited_FreeFlag=0" & _
+                                  " AND Sited_LongFlag=0"
             Case "钟点房"
                 sqlstr = sqlstr & " AND Sited_TimeFlag=1"
             Case "免费房"
@@ -397,6 +398,7 @@ ErrorHandler:
         ' The wait panel is hidden here as well, so a failed query does not leave it covering the
         ' list.
         UcWaiterFor1.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, Me.Text)
         Err.Clear()
     End Sub
 
