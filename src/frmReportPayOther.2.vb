@@ -72,9 +72,14 @@ Partial Public Class frmReportPayOther
         End If
 
         Exit Sub
-' Any error here is swallowed, so a failed save leaves the form open without a message.
+' Any error here is shown to the user and the editor is disposed, leaving the form open.
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
+        If Not frmData Is Nothing Then
+            frmData.Dispose()
+            frmData = Nothing
+        End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -217,6 +222,7 @@ errProc:
 
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Err.Clear()
     End Sub
 
@@ -385,7 +391,6 @@ errProc:
 
         Exit Sub
 errProc:
-        ' Unlike the other handlers, a failure here is reported to the user.
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Err.Clear()
     End Sub
@@ -410,6 +415,7 @@ errProc:
         Next
         Exit Sub
 ErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Err.Clear()
     End Sub
 
@@ -436,6 +442,7 @@ ErrorHandle:
         Next
         Exit Sub
 ErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Err.Clear()
     End Sub
 
