@@ -256,14 +256,14 @@ Partial Public Class frmReportPayOther
                 If Len(strUserName) > 0 Then
                     ' Unlike the member query, the cashier-filtered form here orders by MRID
                     ' first. Every row has MRID 2, so that key does not change the order.
-                    sqlstr = sqlstr & " AND a.TradeMan='" & strUserName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY MRID,a.Sub_No ASC"
+                    sqlstr = sqlstr & " AND a.TradeMan='" & strUserName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY MRID,b.CustomNo ASC"
                 Else
-                    sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY a.Sub_No ASC"
+                    sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY b.CustomNo ASC"
                 End If
             Else
                 sqlstr = " SELECT 2 AS MRID,b.CustomNo AS Sub_No,b.CustomName AS Sub_Name,b.CustomType AS VIP_Type,b.Chain_No,SUM(a.PayForValue)AS SumPayFor,SUM(a.ScoreValue)AS SumScoreVal"
                 sqlstr = sqlstr & " FROM TR_Custom_Dubt_List a,TR_Custom_Inform b WHERE a.CustomListNo=b.ListNo AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND a.PayOtherListNo=" & strListNo
-                sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY a.Sub_No ASC"
+                sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY b.CustomNo ASC"
             End If
             If Not mds Is Nothing Then mds.Clear()
             mds = GetDateSet(sqlstr, True, False)
