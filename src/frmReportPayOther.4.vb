@@ -263,6 +263,7 @@ Partial Public Class frmReportPayOther
 l_exit0:
         Exit Sub
 l_err0:
+        MsgBox("查询付款数据失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         GoTo l_exit0
     End Sub
