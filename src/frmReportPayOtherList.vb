@@ -241,11 +241,12 @@ PROC_ERR:
                             li.SubItems.Add(" ")
                         End If
 
+                        dblCashVal = 0
                         If IsDBNull(mds.Tables(0).Rows(i).Item("PayLast_Cash")) = False Then
                             dblVal = CDbl(mds.Tables(0).Rows(i).Item("PayLast_Cash"))
-                            ' The received row total restarts from the cash value. Each following
-                            ' non-null payment type adds to it.
-                            dblCashVal = dblVal
+                            ' The received row total restarts from zero. The cash value and each
+                            ' following non-null payment type add to it.
+                            dblCashVal = dblCashVal + dblVal
 
                             dblPayLastVal(0) = dblPayLastVal(0) + dblVal
                             li.SubItems.Add(Trim(dblVal.ToString))
@@ -330,10 +331,11 @@ PROC_ERR:
                         dblPayLastVal(9) = dblPayLastVal(9) + dblCashVal
                         li.SubItems.Add(Trim(dblCashVal.ToString))
 
+                        dblCashVal = 0
                         If IsDBNull(mds.Tables(0).Rows(i).Item("PayUp_Cash")) = False Then
                             dblVal = CDbl(mds.Tables(0).Rows(i).Item("PayUp_Cash"))
-                            ' The handed-over row total restarts here from the handed-over cash.
-                            dblCashVal = dblVal
+                            ' The handed-over row total restarts from zero, then adds the handed-over cash.
+                            dblCashVal = dblCashVal + dblVal
                             dblPayUpVal(0) = dblPayUpVal(0) + dblVal
                             li.SubItems.Add(Trim(dblVal.ToString))
                         Else
