@@ -9,8 +9,8 @@ Partial Public Class frmReportPayUpA
     ''' filter.
     ''' </summary>
     Private Sub RefreshVIPAndHang()
-        ' Any runtime or database error jumps to ErrHandle, which clears the error and returns
-        ' silently. ListView3 then keeps whatever rows were added before the failure.
+        ' Any runtime or database error jumps to ErrHandle, which shows the error message, clears
+        ' the error and returns. ListView3 then keeps whatever rows were added before the failure.
         On Error GoTo ErrHandle
         Dim bolIsShow As Boolean
         Dim dblTempValue As Double
@@ -592,8 +592,9 @@ Partial Public Class frmReportPayUpA
 
         Exit Sub
 ErrHandle:
-        ' The error is discarded without notice, so a failed query shows up only as missing
-        ' sections.
+        ' The error message is shown before the error is cleared, so the user knows the list may
+        ' be missing sections.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
