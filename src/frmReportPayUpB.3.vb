@@ -61,7 +61,7 @@ Partial Public Class frmReportPayUpB
                         If Not IsDBNull(mds.Tables(0).Rows(vj).Item("Item_Name")) Then
                             strItemName = CType(mds.Tables(0).Rows(vj).Item("Item_Name"), String)
                         Else
-                            strItemName = 0
+                            strItemName = ""
                         End If
                         ' An empty name is shown as 其他, and in the Select below it falls into the
                         ' Other bucket.
