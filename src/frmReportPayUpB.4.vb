@@ -18,7 +18,7 @@ Partial Public Class frmReportPayUpB
     ''' </summary>
     Private Sub RefreshVIPAndHang()
         Dim blnFlag As Boolean
-        ' Any error jumps to ErrorHandle, which clears it and leaves quietly. The list then keeps
+        ' Any error jumps to ErrorHandle, which shows the error, clears it and leaves. The list then keeps
         ' only the rows added so far, and the old selection is not restored.
         On Error GoTo ErrorHandle
         Dim dblValue As Double
@@ -61,8 +61,8 @@ Partial Public Class frmReportPayUpB
                 sqlstr = sqlstr & " GROUP BY a.Sub_No,b.Sub_Name,c.VIP_Type,c.Chain_No ORDER BY a.Sub_No ASC"
             End If
             If mds IsNot Nothing Then mds.Clear()
-            ' blnFlag becomes True only when this member query returns rows. Both the member and
-            ' the contract payment-method blocks below depend on it.
+            ' blnFlag becomes True only when this member query returns rows. The member
+            ' payment-method block below depends on it.
             mds = GetDateSet(sqlstr, True, False)
             If mds IsNot Nothing Then
                 If mds.Tables.Count > 0 Then
@@ -247,6 +247,7 @@ Partial Public Class frmReportPayUpB
             End If
         End If
 
+        blnFlag = False
         If CheckBox4.Checked = True Then
             If (m_blnIsNewFlag = True) Then
                 ' The inner UNION builds two rows per customer, one from FreeFlag=0 rows and one
@@ -280,6 +281,7 @@ Partial Public Class frmReportPayUpB
                     If mds.Tables(0).Rows.Count > 0 Then
                         lngCount = mds.Tables(0).Rows.Count
                         MyLVItem = New ListViewItem
+                        blnFlag = True
                         MyLVItem.Text = "协议客户账目信息"
                         MyLVItem.Tag = "Not"
                         ' As in the member block, SumScoreVal goes under 消费金额, SumPayFor under
@@ -360,8 +362,8 @@ Partial Public Class frmReportPayUpB
             End If
         End If
 
-        ' blnFlag is set only by the member section. This block therefore runs only when CheckBox1
-        ' is checked and the member query returned rows, whatever the state of CheckBox4.
+        ' blnFlag is reset before the contract section. This block therefore runs only when CheckBox4
+        ' is checked and the contract query returned rows.
         If blnFlag = True Then
             ' dblSumPayFor totals repayments by PayForType, counting FreeFlag=0 rows only. Gift
             ' amounts (FreeFlag=1) never enter this total.
@@ -509,6 +511,7 @@ Partial Public Class frmReportPayUpB
 
         Exit Sub
 ErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
 
     End Sub
