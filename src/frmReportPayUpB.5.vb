@@ -3,8 +3,8 @@ Partial Public Class frmReportPayUpB
     Inherits DevComponents.DotNetBar.OfficeForm
 
     ''' <summary>
-    ''' Rebuilds ListView2 from the database. Any error jumps to the handler and is cleared quietly,
-    ''' so the list keeps whatever rows were already added and no message is shown.
+    ''' Rebuilds ListView2 from the database. Any error jumps to the handler, which empties the list
+    ''' and shows the error message.
     ''' </summary>
     Private Sub RefreshPayForList()
         On Error GoTo ErrorHandler
@@ -212,7 +212,10 @@ Partial Public Class frmReportPayUpB
         End If
         Return
 ErrorHandler:
+        Dim strErrText As String = Err.Description
         Err.Clear()
+        ListView2.Items.Clear()
+        MessageBox.Show(strErrText, "总台交款报表", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
