@@ -106,9 +106,10 @@ ErrorHandle:
     End Sub
 
     Private Sub frmReportPayUpC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any error jumps to the handler and is cleared, so the remaining steps, including the
-        ' flag resets, are silently skipped.
-        On Error GoTo ErrorHandle
+        ' A failed date lookup or parse leaves that step and the load goes on. Any later error
+        ' jumps to the handler and is cleared, so the remaining steps, including the flag resets,
+        ' are silently skipped.
+        On Error Resume Next
         If main_ParamList.m_intReportPayUpTypeID = 3 Then
             m_datServerTime = GetServerDate()
             Me.DateTime1.Value = m_datServerTime
@@ -119,6 +120,7 @@ ErrorHandle:
             m_datServerTime = m_datServerTime.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datNightCheckTime.ToString("HH:mm:ss")
             Me.DateTime1.Value = m_datServerTime
         End If
+        On Error GoTo ErrorHandle
         ' This sets only the start time. For an existing handover, the end time is replaced just
         ' below by m_datDefEndTime.
         Me.GetLastPayForTime()
