@@ -104,7 +104,7 @@ Partial Public Class frmReportPayUpC
 
                     sqlstr = sqlstr & "SELECT 3 AS MRID,PayFor_Type AS Item_Name,0 AS SumValue,SUM(PayFor_Value)AS SumPay FROM TR_Consume_List a,TR_Order_Inform b"
 
-                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=0 AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND b.ReckonTime<'" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & " GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Type ASC"
+                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=0 AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND b.ReckonTime<='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & " GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Name ASC"
 
                 Else
                     sqlstr = "SELECT 1 AS MRID,Item_Type AS Item_Name,SUM(Item_Value)AS SumValue,SUM(PayFor_Value) AS SumPay FROM TR_Consume_List a,TR_Order_Inform b"
@@ -114,7 +114,7 @@ Partial Public Class frmReportPayUpC
 
                     sqlstr = sqlstr & "SELECT 3 AS MRID,PayFor_Type AS Item_Name,0 AS SumValue,SUM(PayFor_Value)AS SumPay FROM TR_Consume_List a,TR_Order_Inform b"
 
-                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=" & Val(m_strDefListNo) & " AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Type ASC"
+                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=" & Val(m_strDefListNo) & " AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Name ASC"
                 End If
             Else
                 If m_blnIsNewFlag = True Then
@@ -125,7 +125,7 @@ Partial Public Class frmReportPayUpC
 
                     sqlstr = sqlstr & "SELECT 3 AS MRID,PayFor_Type AS Item_Name,0 AS SumValue,SUM(PayFor_Value)AS SumPay FROM TR_Consume_List a,TR_Order_Inform b"
 
-                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=0 AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND b.ReckonTime<'" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & " GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Name ASC"
+                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No AND b.Order_State=3 AND a.PayUpListNo=0 AND PayFor_Value<>0 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' AND b.ReckonTime<='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'" & " GROUP BY PayFor_Type ORDER BY MRID ASC,Item_Name ASC"
 
                 Else
                     sqlstr = "SELECT 1 AS MRID,Item_Name,SUM(Item_Value)AS SumValue,SUM(PayFor_Value) AS SumPay FROM TR_Consume_List a,TR_Order_Inform b"
