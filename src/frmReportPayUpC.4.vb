@@ -18,6 +18,7 @@ Partial Public Class frmReportPayUpC
         Dim TempDate As String
         Dim newItem As ListViewItem
         Dim blnHadVipInfo As Boolean
+        Dim blnHadCustomInfo As Boolean
         SelIndex = 0
         ' The selected position is saved before Clear so the same index can be reselected after
         ' the rebuild. It is restored by index, not by content, so it can land on a different row
@@ -264,6 +265,7 @@ Partial Public Class frmReportPayUpC
                 If mds.Tables.Count > 0 Then
                     If mds.Tables(0).Rows.Count > 0 Then
                         lngRowCount = mds.Tables(0).Rows.Count
+                        blnHadCustomInfo = True
                         newItem = New ListViewItem()
                         newItem.Text = "协议客户账目信息"
                         newItem.Tag = "Not"
@@ -347,7 +349,7 @@ Partial Public Class frmReportPayUpC
             End If
         End If
 
-        If blnHadVipInfo = True Then
+        If blnHadCustomInfo = True Then
             a4 = 0
             If m_blnIsNewFlag = True Then
                 ' Only FreeFlag=0 entries are included, with the same filters as the customer
