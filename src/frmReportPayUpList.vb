@@ -259,6 +259,7 @@ Err_size:
                             ' places, so 0.1 + 0.2 shows as 0.3 there.
                             itmX.SubItems.Add(Trim(dNum.ToString))
                         Else
+                            dSum = 0
                             itmX.SubItems.Add(" ")
                         End If
 
