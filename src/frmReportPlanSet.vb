@@ -205,6 +205,7 @@ L0:
 
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
     '显示本年完成
