@@ -36,7 +36,6 @@ err_err:
         '-------------------------------------------------------------------------------
         RefreshItemList()
         '-------------------------------------------------------------------------------
-        TabControl1.Tabs(0).Tag = "1"               '设置首此刷新
         TabControl1.Tabs(1).Tag = ""
         TabControl1.Tabs(2).Tag = ""
         '-------------------------------------------------------------------------------
@@ -251,7 +250,7 @@ err_err:
     '------------------------------------------------------------------------------- 
     Private Sub RefreshItemList()                            '首先刷新客源名称
         ' Any runtime error jumps to err_err and is cleared. A failing query therefore leaves the
-        ' list filled only as far as it got.
+        ' list empty and the tab marked for a fresh query.
         On Error GoTo err_err
         Dim l_strOrderNo As String
         Dim l_datReckonTime As Date
@@ -471,6 +470,8 @@ err_err:
         Exit Sub
 err_err:
         Err.Clear()
+        ListView1.Items.Clear()
+        TabControl1.Tabs(0).Tag = ""
     End Sub
     '-------------------------------------------------------------------------------
     Private Function GetOrderValueBill(ByVal p_strOrderNo As String, ByRef p_fltValue As Double, ByRef p_fltPayFor As Double) As Boolean
