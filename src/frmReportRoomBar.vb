@@ -33,7 +33,10 @@ Public Class frmReportRoomBar
         m_blnIsFristRefresh = False
         Exit Sub
 err_:
-        ' Any error here ends loading silently; everything set before it stays as it was.
+        ' Any error here is shown and ends loading; everything set before it stays as it was, and
+        ' tabs are queried when next shown.
+        m_blnIsFristRefresh = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
