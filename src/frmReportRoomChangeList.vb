@@ -242,6 +242,7 @@ InitBasicItem_Error:
 		Exit Sub
 RefreshRoomChangeList_Error:
 		UcWaiterFor1.Visible = False
+		MsgBox("刷新数据失败:" & Err.Description, MsgBoxStyle.Exclamation)
 		Err.Clear()
 	End Sub
 
