@@ -226,10 +226,10 @@ lProcError:
         Dim fltPrice As Double
         Dim fltSumRoomPrice As Double
         Dim lngSumItemCount As Long
-        Dim lngSumItemValue As Long
+        Dim lngSumItemValue As Double
         Dim lngSumMancount As Long
         Dim lngSumCount As Long
-        Dim lngItemValue As Long
+        Dim lngItemValue As Double
         Dim lngItemCount As Long
         Dim strOrderNo As String
         Dim strRoomNo As String
@@ -259,11 +259,11 @@ lProcError:
                     "(a.Room_BillState =2 OR a.Room_BillState=3) And c.Order_No=b.Order_No And c.BListNo=a.ListNo " & _
                     "And c.Item_Value<>0"
         ' A stay is included if it started before the range and its Cancel_Date is at or after the
-        ' range end. It is also included if it started after the range start and no later than the
+        ' range end. It is also included if it started at or after the range start and no later than the
         ' range end.
         sqlstr = sqlstr & " AND ((a.SelectRoomTime<'" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
                 "' And a.Cancel_Date>='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss")
-        sqlstr = sqlstr & "') OR (a.SelectRoomTime>'" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
+        sqlstr = sqlstr & "') OR (a.SelectRoomTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
                 "' And a.SelectRoomTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
                 "'))"
         sqlstr = sqlstr & " AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
@@ -271,7 +271,7 @@ lProcError:
         ' Every filter here must equal the one on the list query below. Otherwise rooms and their
         ' consumption sums are selected from different sets.
         If Trim(Me.ComboBox1.Text) <> "<所有>" Then
-            sqlstr = sqlstr & " AND b.Custom_Type='" & Trim(Me.ComboBox1.Text) & "'"
+            sqlstr = sqlstr & " AND b.Custom_Type='" & Replace(Trim(Me.ComboBox1.Text), "'", "''") & "'"
         End If
 
         Select Case Trim(Me.ComboBox2.Text)
@@ -330,12 +330,12 @@ lProcError:
                          "(a.Room_BillState =2 OR a.Room_BillState=3)"
         sqlstr = sqlstr & " AND ((a.SelectRoomTime<'" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
                  "' And a.Cancel_Date>='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss")
-        sqlstr = sqlstr & "') OR (a.SelectRoomTime>'" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
+        sqlstr = sqlstr & "') OR (a.SelectRoomTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & _
                  "' And a.SelectRoomTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'))"
         sqlstr = sqlstr & " AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
 
         If Trim(Me.ComboBox1.Text) <> "<所有>" Then
-            sqlstr = sqlstr & " AND b.Custom_Type='" & Trim(Me.ComboBox1.Text) & "'"
+            sqlstr = sqlstr & " AND b.Custom_Type='" & Replace(Trim(Me.ComboBox1.Text), "'", "''") & "'"
         End If
 
         Select Case Trim(Me.ComboBox2.Text)
@@ -636,9 +636,9 @@ lProcError:
                             lngListNo = 0
                         End If
 
-                        ' The Long variables are passed to Double ByRef parameters, so the values
-                        ' are converted back on return, and the sums shown are whole numbers.
-                        ' Example: a sum of 12.5 comes back as 12.
+                        ' The consumption sum is kept as a Double, so fractional amounts are
+                        ' shown and totalled as they are.
+                        ' Example: a sum of 12.5 is shown as 12.5.
                         If GetRoomValue(strOrderNo, lngListNo, strRoomNo, lngItemValue, lngItemCount) Then
                             ' A zero value or count is shown as a blank cell.
                             If lngItemValue = 0 Then
@@ -804,6 +804,7 @@ lProcError:
 lProcError:
         ' The wait panel must also be hidden on failure, or it stays over the list.
         Me.UcWaiterFor1.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         Exit Sub
 
