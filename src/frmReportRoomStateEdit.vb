@@ -167,8 +167,8 @@ ErrorHandler:
         m_intNewDoType = intMinus
 
         ' Rejects a change that keeps both the cleaner and the cleaning type; m_strUserName is
-        ' compared untrimmed.
-        If strCleanMan = m_strUserName And m_intNewDoType = m_intOldDoType Then
+        ' compared trimmed.
+        If strCleanMan = Trim(m_strUserName) And m_intNewDoType = m_intOldDoType Then
             ShowTostMessage(Me, "请选择新清扫人员！", 1200, True)
             Exit Sub
         End If
@@ -192,7 +192,7 @@ ErrorHandler:
     End Sub
 
     ''' <summary>
-    ''' Returns 0 when there is no matching room row, the column is null, or any error occurs.
+    ''' Returns 0 when there is no matching room row or the column is null; errors are passed to the caller.
     ''' </summary>
     Private Function GetRoomClearValue(ByVal p_intTypeID As Integer) As Double
         On Error GoTo ErrorHandler
@@ -227,7 +227,7 @@ ErrorHandler:
 
         Exit Function
 ErrorHandler:
-        Err.Clear()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Function
 End Class
