@@ -446,7 +446,7 @@ err_:
                         End If
 
                         '取房态名称
-                        Select Case mds.Tables(0).Rows(l_j).Item("DoType")            '清扫类型 0:系统自动,1:房间清扫,2:更改房态,3:续住清扫,4:钟点清扫,5:抹尘清扫
+                        Select Case l_intDoType            '清扫类型 0:系统自动,1:房间清扫,2:更改房态,3:续住清扫,4:钟点清扫,5:抹尘清扫
                             Case 0
                                 l_strDoTypeName = "系统自动"
                             Case 1
@@ -965,7 +965,7 @@ err_:
                         Call RefreshReport()
                         WriteUsedInform("清扫调整:清扫员 " & l_strOldUserName & "->" & l_strNewUserName & _
                                         ",房号:" & l_strRoomNo & ",方式:" & GetDoTypeName(l_intOldDoType) & "->" & GetDoTypeName(l_intNewDoType) & _
-                                        ",金额:" & ",清扫时间:" & l_strTradeTime)
+                                        ",金额:" & Trim(l_fltOldValue.ToString()) & "->" & Trim(l_fltNewValue.ToString()) & ",清扫时间:" & l_strTradeTime)
                     End If
 
                 End If
