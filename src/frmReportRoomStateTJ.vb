@@ -214,8 +214,8 @@ e1:
         End If
 
         ListView1.Items.Clear()
-        ' The grid tab is marked current before querying. Any runtime error jumps to e1 and is
-        ' discarded, which leaves "1" set and the list holding only the rows added so far.
+        ' The grid tab is marked current before querying. Any runtime error jumps to e1, which
+        ' clears the mark so the partial list is rebuilt the next time it is requested.
         TabControl1.Tabs.Item(0).Tag = "1"
         blnIsBuilding = True
         ' 刷新房态表
@@ -568,6 +568,7 @@ e1:
                     ' 检查是否还有另一组数据(换组数据提示)
                     cnt = cnt - 1
                     lngOldColumn = 0
+                    strRoomNoA = ""
                     ' 检测楼层是否发生变化
                     If IsDBNull(mds.Tables(0).Rows(0).Item("Room_Floor")) = False Then
                         lngFloorNoA = mds.Tables(0).Rows(0).Item("Room_Floor")
@@ -677,6 +678,7 @@ e1:
         Exit Sub
 e1:
         Err.Clear()
+        TabControl1.Tabs.Item(0).Tag = ""
     End Sub
     ''' <summary>
     ''' Builds the summary into two lists at once. ListView2 is for the screen and normal printing,
