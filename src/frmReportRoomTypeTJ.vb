@@ -551,9 +551,9 @@ line_error:
             M02.Add(dblDF)
             M02T.Add("")
         Else
-            ' The last row is treated as the totals row and left out; this only holds while it
-            ' stays last, and a header sort can move it.
-            For i = 0 To lngCount - 2
+            ' The totals row is found by its text and left out, wherever a header sort puts it.
+            For i = 0 To lngCount - 1
+                If Trim(ListView1.Items(i).Text) = "合计：" Then Continue For
                 ' Rows with this type name are left out of both the chart and ListView2.
                 If Trim(ListView1.Items(i).Text) = "已退房/临时账" Then Continue For '排除
                 dblDF = main_ParamList.StringToDouble(ListView1.Items(i).SubItems(intIndex).Text)
