@@ -414,7 +414,7 @@ ERROR1:
                             objItem.SubItems.Add(" ")
                         End If
                         objItem.Tag = Trim(strOperateNo)
-                        If Not IsDBNull(mds.Tables(0).Rows(intI)("Custom_Type")) Then
+                        If Not IsDBNull(mds.Tables(0).Rows(intI)("BListNo")) Then
                             ' SubItems(1).Tag holds BListNo (0 for the summary row) and Button4
                             ' passes it to ShowOrderConsume as the guest number.
                             objItem.SubItems(1).Tag = Trim(mds.Tables(0).Rows(intI)("BListNo").ToString)
