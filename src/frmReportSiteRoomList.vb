@@ -467,6 +467,8 @@ errH:
 
 errH:
         Me.UcWaiterFor1.Visible = False
+        Me.ListView1.Items.Clear()
+        MsgBox("刷新数据失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 #End Region
