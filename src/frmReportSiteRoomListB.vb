@@ -163,11 +163,10 @@ err:
             End If
         End If
         strSelectStayWay = ""
-        ' Free beats hourly in the row label. 日租房 excludes only the hourly and free flags, so a
-        ' long-term stay with both clear also matches it.
+        ' Free beats hourly in the row label. 日租房 excludes the hourly, free and long-term flags.
         Select Case Trim(Me.ComboBox2.Text)
             Case "日租房"
-                strSelectStayWay = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0)"
+                strSelectStayWay = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND ISNULL(Sited_LongFlag,0)=0)"
             Case "钟点房"
                 strSelectStayWay = "Sited_TimeFlag=1"
             Case "免费房"
