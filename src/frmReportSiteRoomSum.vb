@@ -311,9 +311,9 @@ ErrorHandler:
                         End If
 
                         ' Other income is derived as total minus room fee minus bar. For example,
-                        ' 500 - 400 - 30 = 70. It is shown blank when the result is 0 and is not
-                        ' rounded here. The total row rounds the same difference to 2 decimals.
-                        dblSumCount = dblOtherCount - dblSumCount - dblSumBarCount
+                        ' 500 - 400 - 30 = 70. It is shown blank when the result is 0 and is
+                        ' rounded to 2 decimals, as the total row rounds the same difference.
+                        dblSumCount = Math.Round(dblOtherCount - dblSumCount - dblSumBarCount, 2)
 
                         If dblSumCount = 0 Then
                             itmX.SubItems.Add(" ")
