@@ -30,8 +30,8 @@ L0:
 
     Private Sub frmReportUserJobTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' An error at any step jumps to L0 and is cleared, which skips every later step, including
-        ' the tab tags and resetting m_blnIsFristRefresh.
+        ' An error at any step jumps to L0, is shown, and loading resumes at the next step, so the
+        ' tab tags and m_blnIsFristRefresh are still set.
         On Error GoTo L0
 
         m_datServerTime = GetServerDate()
@@ -76,7 +76,8 @@ L0:
         m_blnIsFristRefresh = False
         Exit Sub
 L0:
-        Err.Clear()
+        MsgBox(Err.Description)
+        Resume Next
     End Sub
 
 End Class
