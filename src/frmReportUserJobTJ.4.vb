@@ -14,7 +14,7 @@ Partial Public Class frmReportUserJobTJ
     ''' rooms. A totals row is appended at the end, and the previous selection position is restored.
     ''' </summary>
     Private Sub RefreshItemList()
-        ' Any failure jumps to ErrorHandler, which clears the error and returns without a message.
+        ' Any failure jumps to ErrorHandler, which shows the error message, clears the error and returns.
         ' The list keeps whatever rows were already added.
         On Error GoTo ErrorHandler
         Dim NewGrp As Boolean
@@ -293,7 +293,7 @@ Partial Public Class frmReportUserJobTJ
                             ' Tag keeps the order number, and SubItems(1).Tag keeps BListNo as
                             ' text.
                             ItemX.Tag = Trim(CurrentOrderNo)
-                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("Custom_Type")) Then
+                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("BListNo")) Then
                                 ItemX.SubItems(1).Tag = Trim(mds.Tables(0).Rows(iRowCount).Item("BListNo").ToString)
                             Else
                                 ItemX.SubItems(1).Tag = "0"
@@ -431,7 +431,7 @@ Partial Public Class frmReportUserJobTJ
                             ItemX.BackColor = Color.Linen '设置行的风格
 
                             ItemX.Tag = Trim(CurrentOrderNo)
-                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("Custom_Type")) Then
+                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("BListNo")) Then
                                 ItemX.SubItems(1).Tag = Trim(mds.Tables(0).Rows(iRowCount).Item("BListNo").ToString)
                             Else
                                 ItemX.SubItems(1).Tag = "0"
@@ -593,7 +593,7 @@ Partial Public Class frmReportUserJobTJ
                             End If
 
                             ItemX.Tag = Trim(CurrentOrderNo)
-                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("Custom_Type")) Then
+                            If Not IsDBNull(mds.Tables(0).Rows(iRowCount).Item("BListNo")) Then
                                 ItemX.SubItems(1).Tag = Trim(mds.Tables(0).Rows(iRowCount).Item("BListNo").ToString)
                             Else
                                 ItemX.SubItems(1).Tag = "0"
@@ -632,6 +632,7 @@ Partial Public Class frmReportUserJobTJ
         End If
         Exit Sub
 ErrorHandler:
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
