@@ -242,7 +242,7 @@ Partial Public Class frmReportUserJobTJ
             End If
 
             '短犯床需注意：这里ROOM_BillState的值不能含0和1， 因为住房业务撤消后，此值依然不变
-            sqlstr = sqlstr & " UNION SELECT 0 AS MRID,'住房天数' AS Item_Name,SUM(b.Sited_Days)AS SumCount,0 AS SumValue FROM " & _
+            sqlstr = sqlstr & " UNION SELECT 0 AS MRID,'住房天数' AS Item_Name,SUM(b.Sited_Days)AS SumCount,-1 AS SumValue FROM " & _
             "TR_Order_Inform a,TR_Order_Room_List b WHERE a.Order_No=b.Order_No"
             If CheckBoxX1.Checked Then
                 sqlstr = sqlstr & " AND a.Order_State=3 AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'" & _
@@ -265,7 +265,7 @@ Partial Public Class frmReportUserJobTJ
                 End If
             End If
 
-            ' The room-count rows all have MRID 0, and their SumValue is a constant 3, 2, 1 or 0
+            ' The room-count rows all have MRID 0, and their SumValue is a constant 3, 2, 1, 0 or -1
             ' that works as a sort key, not an amount. With SumValue DESC, 住房次数 comes first, then
             ' 免费房数 and 钟点房数. That is also why MRID 0 rows show a blank value column.
             sqlstr = sqlstr & " ORDER BY MRID ASC,SumValue DESC"
