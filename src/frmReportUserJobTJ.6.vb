@@ -343,7 +343,7 @@ errProc:
         End If
 
         ' Both ends of the range are inclusive and compared to the second.
-        mdlDataBase.sqlstr = mdlDataBase.sqlstr & " AND a.CheckInTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND a.CheckInTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        mdlDataBase.sqlstr = mdlDataBase.sqlstr & " AND " & If(Me.CheckBoxX1.Checked, "a.ReckonTime", "a.CheckInTime") & ">='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "' AND " & If(Me.CheckBoxX1.Checked, "a.ReckonTime", "a.CheckInTime") & "<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         ' "其他" matches items with an empty type as well as those typed "其他", matching how
         ' InitChartType folds blanks into "其他".
