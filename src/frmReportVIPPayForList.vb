@@ -390,7 +390,7 @@ InitErr:
                 sqlstr = sqlstr + " And a.PayMent_Type='" + Replace(Trim(Me.ComboBox4.Text), "'", "''") + "'"
             End If
             If Trim(Me.TextBox1.Text) <> "" Then
-                sqlstr = sqlstr + " And (a.Sub_No='" + Replace(Trim(Me.TextBox1.Text), "'", "''") + "' Or a.VIP_No='" + Replace(Trim(Me.TextBox1.Text), "'", "''") + "')"
+                sqlstr = sqlstr + " And (a.Sub_No='" + Replace(Trim(Me.TextBox1.Text), "'", "''") + "' Or a.VIP_No='" + Replace(Trim(Me.TextBox1.Text), "'", "''") + "' Or a.List_No=" + Trim(IListNo.ToString) + ")"
             End If
             sqlstr = sqlstr + " Group By a.PayMent_Type"
             mds = GetDateSet(sqlstr, False, False)
