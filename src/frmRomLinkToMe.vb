@@ -82,9 +82,9 @@ Public Class frmRomLinkToMe
 
         '逐个房间执行联房
         For intI As Integer = 0 To intCount - 1 Step 1
-            ' A row tagged "1" already failed in an earlier pass and is skipped on every later
-            ' press. Its own failure branch is the only place that sets the tag.
-            If Trim(Me.ListView2.Items(intI).SubItems(3).Tag) <> "1" Then
+            ' A row tagged "2" was already linked in an earlier pass and is skipped on every later
+            ' press. A row tagged "1" failed earlier and is tried again.
+            If Trim(Me.ListView2.Items(intI).SubItems(3).Tag) <> "2" Then
                 strOrderNo = Trim(Me.ListView2.Items(intI).Text)
                 strRoomNo = Trim(Me.ListView2.Items(intI).SubItems(1).Text)
                 strListNo = Trim(Me.ListView2.Items(intI).Tag)
@@ -99,6 +99,8 @@ Public Class frmRomLinkToMe
                 ' success.
                 If RunCommSql(sqlstr, True, False, False) = True Then
                     intSucessCount = intSucessCount + 1
+                    Me.ListView2.Items(intI).SubItems(3).Tag = "2"
+                    Me.m_blnUpdateFlag = True
                     '写入操作记录
                     WriteUsedInform("联房:" & strRoomNo & "|" & strOrderNo & "联入:" & Trim(Me.LabelT1.Text) & "|" & m_strOrderNo)
                 Else
@@ -108,6 +110,8 @@ Public Class frmRomLinkToMe
                     Me.ListView2.Items(intI).BackColor = Color.Tan
                     Me.ListView2.Items(intI).UseItemStyleForSubItems = True
                 End If
+            Else
+                intSucessCount = intSucessCount + 1
             End If
 
             ' Setting Value above Maximum throws. The error would jump to SubExit and abandon the
@@ -121,7 +125,7 @@ Public Class frmRomLinkToMe
         If intSucessCount = intCount Then
             '全部成功，完成处理
             Me.m_blnUpdateFlag = True
-            ' m_blnUpdateFlag is set True only on this full-success path, so the caller can tell
+            ' m_blnUpdateFlag is set True as soon as any room links, so the caller can tell
             ' whether anything changed.
             Me.Close()
             Exit Sub
@@ -219,7 +223,7 @@ SubExit:
         ' Cleared only after load, so later checkbox changes reload the list.
         m_blnFristRefresh = False
 
-        ' Reset on every load. Only a fully successful link sets it True.
+        ' Reset on every load. Any successful link sets it True.
         Me.m_blnUpdateFlag = False
         Exit Sub
 
