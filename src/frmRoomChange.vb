@@ -46,6 +46,8 @@ Public Class frmRoomChange
             Exit Sub
         End If
 
+        If Trim(CStr(Me.TextBox1.Tag)) = "1" Then Call GetRoomInform(strNewRoomNo)
+
         ' The new room must differ from the room on the current stay.
         If strNewRoomNo = Trim(Me.LabelA3.Text) Then
             MsgBox("换房前后房号不能一样,请选择或输入要换入的房号！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
