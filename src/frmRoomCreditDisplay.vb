@@ -237,6 +237,7 @@ Public Class frmRoomCreditDisplay
         End If
 Exit Sub
 err_Event:
+        m_blnIsFristRef = False
         Err.Clear()
 
     End Sub
@@ -495,6 +496,8 @@ err_Event:
                             '更新
                             Call RefreshRoomCreditList()
                         End If
+                        frm.Dispose()
+                        frm = Nothing
                     End If
                 Else
                     MsgBox("该记录已 " & strstate & " 不能继续！", vbExclamation + vbOKOnly, "提示")
