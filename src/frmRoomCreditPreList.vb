@@ -211,6 +211,8 @@ L0:
         Else
             If p_blnAutoFlag Then
                 Call RefreshCreditMaxDay(True)
+                '//已切换为超期模式并已刷新
+                If Me.CheckBox1.Checked Then Exit Sub
             End If
             sqlstr = "SELECT * FROM TR_RoomCreditPre_List"
             ' The start value includes seconds and the end value is sent as the last second of its
