@@ -29,7 +29,9 @@ Public Class frmRoomFaultEdit
         If (e.KeyCode = Keys.Escape) Then
             Button1_Click(sender, e)
         ElseIf (e.KeyCode = Keys.F1) Then
-            Button2_Click(sender, e)
+            If Button2.Enabled Then
+                Button2_Click(sender, e)
+            End If
         End If
     End Sub
 
