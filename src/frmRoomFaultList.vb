@@ -234,6 +234,7 @@ ErrorHand:
         ' The wait panel is closed on the error path too, so a failed query does not leave it
         ' covering the list.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
