@@ -155,8 +155,8 @@ errHand:
 
         strkey = Trim$(TextBox1.Text)       '房号前缀
 
-        ' Empty or non-numeric text makes Convert.ToInt32 throw. ErrHand then clears the error
-        ' silently, leaving the list already emptied.
+        ' Empty or non-numeric text makes Convert.ToInt32 throw. ErrHand then shows the error
+        ' message and clears it, leaving the list already emptied.
         lngStartFloor = Convert.ToInt32(Trim$(TextBox2.Text))   '起始楼层
         lngEndFloor = Convert.ToInt32(Trim$(TextBox3.Text))     '终止楼层
         lngfloorlen = Convert.ToInt32(Trim$(TextBox4.Text))     '楼层号有效长度。位数不足前面补0
@@ -222,6 +222,7 @@ errHand:
         Exit Sub
 
 ErrHand:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
