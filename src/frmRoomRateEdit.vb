@@ -165,7 +165,7 @@ PROC_ERR:
         If m_blnIsNewFlag = False Then Call InitRoomRateInform()
         TextBox3.Enabled = True
         ' Cell 1 of a room-type node holds its door price.
-        TextBox4.Text = Trim(ComboTree1.SelectedNode.Cells(1).Text)
+        If Not (ComboTree1.SelectedNode Is Nothing) Then TextBox4.Text = Trim(ComboTree1.SelectedNode.Cells(1).Text)
         ' The SelectedIndexChanged handler ignores events until this point, so filling the tree
         ' and loading the record cannot change the price boxes.
         m_blnFristRefresh = False
@@ -314,10 +314,15 @@ PROC_ERR:
                         TextBox3.Text = ""
                     End If
 
-                    If Not (IsDBNull(mds.Tables(0).Rows(0)("Room_Type"))) Then
+                    If Not (IsDBNull(mds.Tables(0).Rows(0)("Room_Type"))) AndAlso Trim(mds.Tables(0).Rows(0)("Room_Type")).Length > 0 Then
                         ComboTree1.Text = Trim(mds.Tables(0).Rows(0)("Room_Type"))
                     Else
-                        ComboTree1.Text = ""
+                        ' An empty Room_Type is the "<所有房型>" choice. The room-type list holds no
+                        ' node for it, so one is added with an empty door price before it is shown.
+                        Dim m_AllNode As New DevComponents.AdvTree.Node("<所有房型>")
+                        m_AllNode.Cells.Add(New DevComponents.AdvTree.Cell(""))
+                        ComboTree1.Nodes.Add(m_AllNode)
+                        ComboTree1.Text = "<所有房型>"
                     End If
 
                     If Not (IsDBNull(mds.Tables(0).Rows(0)("NoShow"))) Then
