@@ -430,7 +430,7 @@ Err_Handle:
         ' The time part is dropped so that the exact match in GetSelDayPrice can hit RateDay
         ' values stored as plain dates.
         datStart = p_datStartDay.Date
-        intDay = 0
+        intDay = datStart.DayOfWeek
         intLent = PanelRate.Controls.Count
         ' DayOfWeek gives Sunday = 0, so each row runs Sunday to Saturday. For example, a
         ' Wednesday start gives 3. Cells 0 to 2 are cleared but kept visible as blanks, and cell 3
