@@ -17,11 +17,11 @@ Public Class frmRoomSetLock
     ''' </summary>
     Private Sub frmRoomSetLock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
-            Button2_Click(sender, e)
+            If Me.Button2.Enabled Then Button2_Click(sender, e)
         ElseIf e.KeyCode = Keys.Escape Then
             Button1_Click(sender, e)
         ElseIf e.KeyCode = Keys.F4 Then
-            Button3_Click(sender, e)
+            If Me.Button3.Visible And Me.Button3.Enabled Then Button3_Click(sender, e)
         End If
     End Sub
     Private Sub frmRoomSetLock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
