@@ -533,9 +533,9 @@ ErrorHand:
         ' not on the names.
         strSelectStat = RoomView1.GetSelectRoomNo(strSelectStateSort, strError, strSelectOtherStr)
         blnRefreshFlag = False
-        ' All four values must be non-empty before a record is opened. Otherwise only the clash
-        ' check below runs.
-        If strSelectStat.Length > 0 And strSelectStateSort.Length > 0 And strSelectOtherStr.Length > 0 And strError.Length > 0 Then
+        ' All four values must be non-empty, and the room must not be in the clash case, before a
+        ' record is opened. Otherwise only the clash check below runs.
+        If strSelectStat.Length > 0 And strSelectStateSort.Length > 0 And strSelectOtherStr.Length > 0 And strError.Length > 0 And Not (strSelectOtherStr.Length < 5 And strError = "0") Then
             Select Case Trim(strSelectStateSort)
                 Case "预订房"
                     frmEdit = New frmBookEdit("", "", "", "", "")
