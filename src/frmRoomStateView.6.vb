@@ -584,9 +584,40 @@ ErrorHandle:
                         设置为脏房MenuItem.Enabled = False
                     End If
 
-                ' This case has no body, so every item stays visible as set at the top and Enabled
-                ' keeps its last value. Any state string not listed behaves the same way.
+                ' A state string not listed has no case, so every item stays visible as set at the
+                ' top and Enabled keeps its last value.
                 Case "自用房"
+                    预订登记MenuItem.Visible = False
+                    LineMenuItem0.Visible = False
+                    入住登记MenuItem.Visible = False
+                    会员入住MenuItem.Visible = False
+                    临时锁房MenuItem.Visible = False
+                    LineMenuItem1.Visible = False
+                    单据资料MenuItem.Visible = False
+                    账务处理MenuItem.Visible = False
+                    LineMenuItem2.Visible = False
+                    宾客续住MenuItem.Visible = False
+                    If m_blnCanInputRoomNoLock Then
+                        制宾客卡MenuItem.Visible = True
+                        LineMenuItem3.Visible = True
+                    Else
+                        制宾客卡MenuItem.Visible = False
+                        LineMenuItem3.Visible = False
+                    End If
+                    宾客换房MenuItem.Visible = False
+                    宾客联房MenuItem.Visible = False
+                    客房留言MenuItem.Visible = False
+                    LineMenuItem4.Visible = False
+                    If Not blnSetFlag Then 清扫完成MenuItem.Visible = False
+                    房吧入账MenuItem.Visible = False
+                    物品出租MenuItem.Visible = False
+                    LineMenuItemD.Visible = False
+                    设置为脏房MenuItem.Visible = False
+                    LineMenuItem7.Visible = False
+                    发送退房请求MenuItem.Visible = False
+                    清扫完成MenuItem.Enabled = m_blnCanSetRoomOk
+                    批量清扫MenuItem.Enabled = m_blnCanSetRoomOkGroup
+                    设置维修房MenuItem.Enabled = m_blnCanWeiXiuFlag
 
             End Select
             ' This runs for every state, including "自用房" and unlisted ones, but only when a room
