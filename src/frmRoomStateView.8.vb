@@ -30,7 +30,7 @@ Partial Public Class frmRoomStateView
         ' The selected index is saved in Tag before the list is cleared, so the selection can be
         ' restored after the rebuild.
         If p_intViewType = 0 Or p_intViewType = 1 Then
-            Me.ListViewT1.Tag = "0"
+            Me.ListViewT1.Tag = ""
             If Me.ListViewT1.Items.Count > 0 AndAlso Me.ListViewT1.SelectedItems.Count > 0 Then
                 Me.ListViewT1.Tag = Trim(Me.ListViewT1.SelectedItems(0).Index.ToString)
             End If
@@ -120,9 +120,8 @@ Partial Public Class frmRoomStateView
                             Me.ListViewT1.Items.Add(L_listViewItem)
                         Next
                         L_intIndex = CInt(main_ParamList.StringToLong(CStr(Me.ListViewT1.Tag)))
-                        ' Only an index above zero is restored, so a selected first row comes back
-                        ' unselected.
-                        If Me.ListViewT1.Items.Count > L_intIndex And L_intIndex > 0 Then
+                        ' The saved index is restored only when a row was selected before.
+                        If Me.ListViewT1.Items.Count > L_intIndex And L_intIndex >= 0 And CStr(Me.ListViewT1.Tag).Length > 0 Then
                             Me.ListViewT1.Items(L_intIndex).Selected = True
                         End If
                     End If
@@ -151,7 +150,7 @@ Partial Public Class frmRoomStateView
             End If
         End If
         If p_intViewType = 0 Or p_intViewType = 2 Then
-            Me.ListViewT2.Tag = "0"
+            Me.ListViewT2.Tag = ""
             If Me.ListViewT2.Items.Count > 0 AndAlso Me.ListViewT2.SelectedItems.Count > 0 Then
                 Me.ListViewT2.Tag = Trim(Me.ListViewT2.SelectedItems(0).Index.ToString)
             End If
@@ -236,7 +235,7 @@ Partial Public Class frmRoomStateView
                             ElseIf Not IsDBNull(m_mds.Tables(0).Rows(L_intRow).Item("LeaveTime")) Then
                                 L_datMsgTime = CDate(m_mds.Tables(0).Rows(L_intRow).Item("LeaveTime"))
                                 l_lonMinutes = CLng(L_datMsgTime.Minute + Math.Round(L_datMsgTime.Second / 56, 0))
-                                L_intHour = L_datMsgTime.Hour
+                                L_intHour = L_datMsgTime.Hour + 24 * (L_datMsgTime.Date - New Date(1900, 1, 1)).Days
                                 L_strViewDayTime = "已过" & L_intHour.ToString("00") & ":" & l_lonMinutes.ToString("00")
                                 L_listViewItem.SubItems.Add(L_strViewDayTime)
                             Else
@@ -270,7 +269,7 @@ Partial Public Class frmRoomStateView
                             Me.ListViewT2.Items.Add(L_listViewItem)
                         Next
                         L_intIndex = CInt(main_ParamList.StringToLong(CStr(Me.ListViewT2.Tag)))
-                        If Me.ListViewT2.Items.Count > L_intIndex And L_intIndex > 0 Then
+                        If Me.ListViewT2.Items.Count > L_intIndex And L_intIndex >= 0 And CStr(Me.ListViewT2.Tag).Length > 0 Then
                             Me.ListViewT2.Items(L_intIndex).Selected = True
                         End If
                     End If
@@ -444,6 +443,9 @@ L0:
                 L_frmRoomSendCancel = Nothing
             End If
         End If
+        If L_blnRefresh Then
+            RefreshAutoDisplayMsg(1)
+        End If
         Exit Sub
 L0:
         Err.Clear()
@@ -460,7 +462,10 @@ L0:
         Me.m_blnAutoScanFlag = True
         If Not Me.m_blnExitAppSystemFlag Then
             If Me.m_blnAutoScanFlag Then
-                If Me.BackgroundWorker1.IsBusy Then Return False
+                If Me.BackgroundWorker1.IsBusy Then
+                    Me.m_blnAutoScanFlag = False
+                    Return False
+                End If
                 Me.BackgroundWorker1.RunWorkerAsync()
                 ' Pumps messages so the form stays responsive while the worker runs. The loop ends
                 ' early once the exit flag is set.
