@@ -96,15 +96,19 @@ Partial Public Class frmRoomStateView
                         sqlstr = sqlstr & ",0,0,0," & Trim(p_intStockFlag.ToString) & "," & Trim(p_intVip_Flag.ToString) & ",0,0,0,0,'',"
                         sqlstr = sqlstr & Trim(p_intRoomBar.ToString) & ",'')"
                         ' The usage log is written only when the insert reports success.
-                        If RunCommSql(sqlstr, True, False, False) Then _
+                        If RunCommSql(sqlstr, True, False, False) Then
                             WriteUsedInform("前台登记会员卡,会员卡入账！")
+                        Else
+                            MessageBox.Show("会员卡已登记，但入账失败！")
+                        End If
                     End If
                 End If
             End If
         End If
         Exit Sub
-' Every error in this handler is cleared here without any message to the user.
+' Every error in this handler is cleared here. Once a card is registered, the user is told that no charge was posted.
 salfkllsl:
+        If p_blnUpdateFlag Then MessageBox.Show("会员卡已登记，但入账失败！")
         Err.Clear()
     End Sub
 
@@ -136,7 +140,7 @@ salfkllsl:
                 End If
                 p_dsenden.Clear()
             End If
-            p_dsenden.Dispose()
+            If p_dsenden IsNot Nothing Then p_dsenden.Dispose()
             p_dsenden = Nothing
         End If
         ' This also runs on a query pass: after a reset to 0 the counter holds 1, and after a
