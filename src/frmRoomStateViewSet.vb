@@ -47,36 +47,36 @@ Public Class frmRoomStateViewSet
     End Sub
 
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
-        ' Any error drops the remaining steps silently and leaves the dialog open with
+        ' Any error stops the remaining steps, is reported, and leaves the dialog open with
         ' m_blnUpdateFlag False. Parameters set before the error stay changed.
         On Error GoTo errH
-        Dim l_intVal As Integer
+        Dim l_intVal As Long
         Dim No01 As Integer
         Dim No02 As Integer
         Dim No03 As Integer
         Dim No04 As Integer
 
         ' Height and width are clamped to 10..1000, so "5" becomes 10 and "1500" becomes 1000.
-        l_intVal = CInt(main_ParamList.StringToLong(Me.TextBoxItem1.Text))
+        l_intVal = main_ParamList.StringToLong(Me.TextBoxItem1.Text)
         If l_intVal < 10 Then l_intVal = 10
         If l_intVal > 1000 Then l_intVal = 1000
-        No01 = l_intVal
+        No01 = CInt(l_intVal)
 
-        l_intVal = CInt(main_ParamList.StringToLong(Me.TextBoxItem2.Text))
+        l_intVal = main_ParamList.StringToLong(Me.TextBoxItem2.Text)
         If l_intVal < 10 Then l_intVal = 10
         If l_intVal > 1000 Then l_intVal = 1000
-        No02 = l_intVal
+        No02 = CInt(l_intVal)
 
         ' Spacings may be 0 and are clamped to 0..1000.
-        l_intVal = CInt(main_ParamList.StringToLong(Me.TextBoxItem3.Text))
+        l_intVal = main_ParamList.StringToLong(Me.TextBoxItem3.Text)
         If l_intVal < 0 Then l_intVal = 0
         If l_intVal > 1000 Then l_intVal = 1000
-        No03 = l_intVal
+        No03 = CInt(l_intVal)
 
-        l_intVal = CInt(main_ParamList.StringToLong(Me.TextBoxItem4.Text))
+        l_intVal = main_ParamList.StringToLong(Me.TextBoxItem4.Text)
         If l_intVal < 0 Then l_intVal = 0
         If l_intVal > 1000 Then l_intVal = 1000
-        No04 = l_intVal
+        No04 = CInt(l_intVal)
 
 
         main_ParamList.m_blnRoomVieShowTogether = CheckBoxItem8.Checked
@@ -174,6 +174,7 @@ Public Class frmRoomStateViewSet
         Me.Close()
         Exit Sub
 errH:
+        MsgBox(Err.Description, vbExclamation, "提示")
         Call Err.Clear()
     End Sub
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
