@@ -183,6 +183,7 @@ Err_Handle:
         Exit Function
 
 Err_Handle:
+        ShowTostMessage(Me, "保存失败：" + Err.Description, 1200, True)
         Err.Clear()
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
