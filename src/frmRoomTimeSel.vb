@@ -129,8 +129,9 @@ Public Class frmRoomTimeSel
         End If
         Exit Sub
 
-' Errors are swallowed, so the list can end up empty or partly filled.
+' Errors are reported to the user; the list can still end up empty or partly filled.
 PROC_ERR:
+        MessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Err.Clear()
     End Sub
     '=======================================================================================
