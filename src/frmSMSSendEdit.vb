@@ -155,7 +155,7 @@ lErrorHandler:
                         ' Single quotes are doubled because every value is placed inside a SQL
                         ' string literal.
                         sqlstr = sqlstr & "Values(GetDate(),0,'" & Trim(strManTelNo).Replace("'", "''") & "','" & Trim(strNewSMSText).Replace("'", "''") & "',GetDate(),'" & Trim(main_ParamList.m_strSelChainNo).Replace("'", "''") & "','"
-                        sqlstr = sqlstr & Trim(strVIPSubNo).Replace("'", "''") & "','" & Trim(strVIPSubName).Replace("'", "''") & "','" & varLastBillNo1 & "','',0,'','','',0,1)"
+                        sqlstr = sqlstr & Trim(strVIPSubNo).Replace("'", "''") & "','" & Trim(strVIPSubName).Replace("'", "''") & "','" & varLastBillNo1 & "','" & varLastBillNo2 & "',0,'','','',0,1)"
                         ' The row is marked as queued only when the insert succeeds, so failed
                         ' rows stay eligible for the next click.
                         If (RunCommSql(sqlstr, True, False, False)) Then
