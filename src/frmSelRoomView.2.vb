@@ -445,7 +445,7 @@ FuncErr:
         If intMaxIndex < 0 Then
             If m_intNowRoomCount < m_intSumRoomCount Then
                 intMaxIndex = m_intSumRoomCount - 1
-                For ColNo = m_intNowRoomCount To m_intSumRoomCount
+                For ColNo = m_intNowRoomCount To m_intSumRoomCount - 1
                     RoomSuit1 = CType(Me.RoomView.Controls.Item(ColNo), HotelRoomT6.RoomSuit)
                     RoomSuit1.ClearAll(False)
                     RoomSuit1.Visible = False
@@ -501,7 +501,7 @@ FuncErr:
 
         If m_intNowRoomCount < m_intSumRoomCount Then
             intMaxIndex = m_intSumRoomCount - 1
-            For ColNo = m_intNowRoomCount To m_intSumRoomCount
+            For ColNo = m_intNowRoomCount To m_intSumRoomCount - 1
                 RoomSuit1 = CType(Me.RoomView.Controls.Item(ColNo), HotelRoomT6.RoomSuit)
                 RoomSuit1.ClearAll(False)
                 RoomSuit1.Visible = False
@@ -540,7 +540,7 @@ FuncErr:
         If intMaxIndex < 0 Then
             If m_intNowRoomCount < m_intSumRoomCount Then
                 intMaxIndex = m_intSumRoomCount - 1
-                For ColNo = m_intNowRoomCount To m_intSumRoomCount
+                For ColNo = m_intNowRoomCount To m_intSumRoomCount - 1
                     RoomSuit1 = CType(Me.RoomView.Controls.Item(ColNo), HotelRoomT6.RoomSuit)
                     RoomSuit1.ClearAll(False)
                     RoomSuit1.Visible = False
@@ -562,14 +562,13 @@ FuncErr:
         lngMaxLeft = lngSuitWidth
         lngMaxTop = lngSuitHeight
 
-        ' CInt rounds to the nearest whole number rather than truncating, so the column count can
-        ' come out one too many. For example, a 710 px Panel1 with an 80 px suit (82 px pitch)
-        ' gives 690/82 = 8.41, so 8. An 800 px panel gives 780/82 = 9.51, which rounds to 10, so
-        ' the check below can drop it back by one. RoomView.Width there is still the width from
-        ' the previous layout.
-        intColCount = CInt((Me.Panel1.Width - 20) / (lngSuitWidth))
+        ' Integer division truncates, so the column count never exceeds what fits. For example, a
+        ' 710 px Panel1 with an 80 px suit (82 px pitch) gives 690/82 = 8.41, so 8. An 800 px
+        ' panel gives 780/82 = 9.51, so 9. The check below compares against the usable width of
+        ' Panel1.
+        intColCount = (Me.Panel1.Width - 20) \ (lngSuitWidth)
         If intColCount > 0 Then
-            If (intColCount) * lngSuitWidth > Me.RoomView.Width Then
+            If (intColCount) * lngSuitWidth > Me.Panel1.Width - 20 Then
                 intColCount = intColCount - 1
             End If
         End If
@@ -614,7 +613,7 @@ FuncErr:
 
         If m_intNowRoomCount < m_intSumRoomCount Then
             intMaxIndex = m_intSumRoomCount - 1
-            For ColNo = m_intNowRoomCount To m_intSumRoomCount
+            For ColNo = m_intNowRoomCount To m_intSumRoomCount - 1
                 RoomSuit1 = CType(Me.RoomView.Controls.Item(ColNo), HotelRoomT6.RoomSuit)
                 RoomSuit1.ClearAll(False)
                 RoomSuit1.Visible = False
@@ -707,7 +706,7 @@ FuncErr:
                         ElseIf lngID = 4 Then
                             ComboBox2.Items.Add(strName)
 
-                            If strRoomViewDefBuildListNo.Length < 1 AndAlso main_ParamList.m_strRoomViewDefBuildListNo.Length > 0 Then
+                            If strRoomViewDefBuildListNo.Length < 1 AndAlso main_ParamList.m_strRoomViewDefBuildListNo.Length > 0 AndAlso strName.StartsWith(Trim(main_ParamList.m_strRoomViewDefBuildListNo) & "|") Then
                                 strRoomViewDefBuildListNo = strName
                             End If
                         End If
