@@ -284,7 +284,9 @@ L0:
     Private Sub ReLoadPicturePic(ByVal p_picBox As PictureBox)
         On Error GoTo L0
         Dim p_strPicFileName As String = main_ParamList.m_strAppPath + "\RoomImages\客显界面\price.jpg"
-        Dim p_Img As Bitmap = Image.FromFile(p_strPicFileName)
+        Dim p_tmpPriceImg As Image = Image.FromFile(p_strPicFileName)
+        Dim p_Img As Bitmap = New Bitmap(p_tmpPriceImg)
+        p_tmpPriceImg.Dispose()
         Dim p_ImgG As Graphics = Graphics.FromImage(p_Img)
         Dim p_intPrevX, p_intNextX As Integer
         Dim p_intPrevY, p_intNextY, p_intPerRowY As Integer
@@ -357,6 +359,7 @@ L0:
                 End If
             End If
         End If
+        p_ImgG.Dispose()
         p_picBox.Image = p_Img
         Exit Sub
 L0:
@@ -547,8 +550,10 @@ L0:
                 p_tmpImg = Image.FromFile(p_strPicFileName)
                 p_Img = New Bitmap(p_tmpImg)
                 p_tmpImg.Dispose()
+                Dim p_oldImg As Image = Me.PicRoom.Image
                 Me.PicRoom.Image = Nothing
                 Me.PicRoom.Image = p_Img
+                If p_oldImg IsNot Nothing Then p_oldImg.Dispose()
             End If
         End If
         Exit Sub
