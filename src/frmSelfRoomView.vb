@@ -602,6 +602,7 @@ err_handle:
             Dim mystr2 As String = ""
             Dim strRoomNo As String = RoomView1.GetSelectRoomNo(mystr, mystr1, mystr2)
             ShowRoomInform(strRoomNo)
+            If strRoomType.Length = 0 Then strRoomType = Trim(Mid(Trim(LabelR2.Text), 4))
             ReLoadPicture(strRoomNo, strRoomType)
         End If
         Exit Sub
@@ -664,7 +665,9 @@ err_handle:
         ' The picture is cleared before loading. When neither the room image nor 01.jpg can be
         ' opened, the error is swallowed and the box stays blank instead of showing the previous
         ' room.
+        Dim oldImage As Image = PictureBox1.BackgroundImage
         PictureBox1.BackgroundImage = Nothing
+        If Not oldImage Is Nothing Then oldImage.Dispose()
         PictureBox1.BackgroundImage = Image.FromFile(mystr)
         Exit Sub
 err_handle:
