@@ -77,27 +77,33 @@ err_Renamed:
                 If m_intSelImgIndex < ListBox1.Items.Count - 1 Then
                     m_intSelImgIndex += 1
                     strFileFullname = Trim(ListBox1.Items(m_intSelImgIndex).ToString)
-                    PictureBox1.BackgroundImage = Image.FromFile(strFileFullname)
+                    ShowPicture(strFileFullname)
                 Else
                     m_intSelImgIndex = 0
                     strFileFullname = Trim(ListBox1.Items(m_intSelImgIndex).ToString)
-                    PictureBox1.BackgroundImage = Image.FromFile(strFileFullname)
+                    ShowPicture(strFileFullname)
                 End If
             Else
                 If m_intSelImgIndex > 0 Then
                     m_intSelImgIndex -= 1
                     strFileFullname = Trim(ListBox1.Items(m_intSelImgIndex).ToString)
-                    PictureBox1.BackgroundImage = Image.FromFile(strFileFullname)
+                    ShowPicture(strFileFullname)
                 Else
                     m_intSelImgIndex = ListBox1.Items.Count - 1
                     strFileFullname = Trim(ListBox1.Items(m_intSelImgIndex).ToString)
-                    PictureBox1.BackgroundImage = Image.FromFile(strFileFullname)
+                    ShowPicture(strFileFullname)
                 End If
             End If
         End If
         Exit Sub
 err_Renamed:
         Err.Clear()
+    End Sub
+
+    Private Sub ShowPicture(ByVal p_strFileFullname As String)
+        Dim imgOld As Image = PictureBox1.BackgroundImage
+        PictureBox1.BackgroundImage = Image.FromFile(p_strFileFullname)
+        If imgOld IsNot Nothing Then imgOld.Dispose()
     End Sub
 
     Private Sub ButtonL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonL.Click
