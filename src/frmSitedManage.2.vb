@@ -13,7 +13,7 @@ Partial Public Class frmSitedManage
     ''' </summary>
     Private Sub RefreshOrderAll()
 
-        ' Any failure jumps to the handler, which closes the wait panel and drops the error. The
+        ' Any failure jumps to the handler, which closes the wait panel and reports the error. The
         ' list may then stay partly filled, and m_blnHaveRef(0) is not set.
         On Error GoTo err_RefreshOrderAll
 
@@ -353,6 +353,7 @@ Partial Public Class frmSitedManage
 err_RefreshOrderAll:
         ' The wait panel must be closed on this path too, or it stays open after a failed load.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("刷新订单列表失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
