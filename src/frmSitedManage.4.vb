@@ -470,14 +470,16 @@ Partial Public Class frmSitedManage
         m_blnHaveRef(2) = True
         Exit Sub
 
-' Any runtime error in the method lands here. The wait window is closed and the error is cleared
-' with no message, and m_blnHaveRef(2) stays unset, so the list can be left empty or only partly
+' Any runtime error in the method lands here. The wait window is closed, the error is shown to the
+' user and then cleared, and m_blnHaveRef(2) stays unset, so the list can be left empty or only partly
 ' filled.
 RefreshOrderTemp_1:
 
 
         '隐藏等待窗口
         UcWaiterFor1.CloseWaitFor()
+
+        MsgBox("刷新订单失败:" & Err.Description, MsgBoxStyle.Exclamation)
 
         Err.Clear()
     End Sub
