@@ -52,9 +52,9 @@ Partial Public Class frmSitedManage
         ' Only these two choices add a date range; any other ComboBox3 text leaves dates
         ' unfiltered.
         If strNumb = "入住时间" Then
-            strSQL1 = strSQL1 & " AND a.SelectRoomTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.SelectRoomTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & "'"
+            strSQL1 = strSQL1 & " AND a.SelectRoomTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.SelectRoomTime<'" & DateTime2.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
         ElseIf strNumb = "退房时间" Then
-            strSQL1 = strSQL1 & " AND a.Cancel_Date>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.Cancel_Date<='" & DateTime2.Value.ToString("yyyy-MM-dd") & "'"
+            strSQL1 = strSQL1 & " AND a.Cancel_Date>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.Cancel_Date<'" & DateTime2.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
         End If
         ' This is an inner join with TR_Consume_List, so a room with no consumption lines has no
         ' row here. Grouping by Order_No and ListNo gives one sum pair per room line.
@@ -62,9 +62,9 @@ Partial Public Class frmSitedManage
         strSQL2 = strSQL2 & " TR_Consume_List c WHERE a.Order_No=b.Order_No AND (b.Order_State=0 OR b.Order_State=1) AND b.SelRoomState=2 AND b.TempFlag=0 AND (a.Room_BillState=2 OR a.Room_BillState=3)"
         strSQL2 = strSQL2 & " AND a.ListNo=c.BListNo AND c.Order_No=b.Order_No AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
         If strNumb = "入住时间" Then
-            strSQL2 = strSQL2 & " AND a.SelectRoomTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.SelectRoomTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & "'"
+            strSQL2 = strSQL2 & " AND a.SelectRoomTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.SelectRoomTime<'" & DateTime2.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
         ElseIf strNumb = "退房时间" Then
-            strSQL2 = strSQL2 & " AND a.Cancel_Date>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.Cancel_Date<='" & DateTime2.Value.ToString("yyyy-MM-dd") & "'"
+            strSQL2 = strSQL2 & " AND a.Cancel_Date>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "' AND a.Cancel_Date<'" & DateTime2.Value.AddDays(1).ToString("yyyy-MM-dd") & "'"
         End If
         ' sqlstr is not declared in this method. It is reset here so filters from an earlier
         ' refresh do not pile up before the same text is appended to both queries.
