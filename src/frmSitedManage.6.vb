@@ -5,7 +5,7 @@ Partial Public Class frmSitedManage
 
     '刷新离未结账户
     Private Sub RefreshOrderLWJBill()
-        ' On any failure the wait indicator is closed and the error is swallowed. m_blnHaveRef(4)
+        ' On any failure the wait indicator is closed and the error is shown to the user. m_blnHaveRef(4)
         ' then stays False, so the next visit to this tab retries.
         On Error GoTo L2
         UcWaiterFor1.ShowWaitFor("正在连接远程服务,请稍后...", 0)
@@ -327,6 +327,7 @@ Partial Public Class frmSitedManage
         Exit Sub
 L2:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
