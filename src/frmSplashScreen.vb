@@ -50,6 +50,7 @@ ErrHand:
         strReadFromFile = Me.LoadConfigPath + "splash.jpg"
         ' Without the file, the built-in background image stays.
         If Me.JugedFileExists(strReadFromFile) Then
+            On Error GoTo ImgErr
             imgReadFromFile = Image.FromFile(strReadFromFile)
             ' Copy into a new bitmap and dispose the loaded image so splash.jpg is not kept locked
             ' while it is shown.
@@ -57,6 +58,8 @@ ErrHand:
             imgReadFromFile.Dispose()
             Me.Panel1.BackgroundImage = imgResult
         End If
+ImgDone:
+        On Error GoTo ErrHand
 
         ' Set up the dialog text at runtime according to the application's assembly information.  
 
@@ -75,8 +78,12 @@ ErrHand:
             main_ParamList.LoadParamInfor()
         End If
         Exit Sub
+ImgErr:
+        Err.Clear()
+        Resume ImgDone
 ErrHand:
         Err.Clear()
+        Resume Next
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
