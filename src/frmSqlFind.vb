@@ -189,13 +189,14 @@ DefaultErr:
         If m_Rst IsNot Nothing Then
             ' Only the first result table is shown. When a statement returns several tables, the
             ' others stay in m_Rst and are not displayed. If the set holds no table, Tables(0)
-            ' raises, the handler exits, and the grid keeps its earlier binding.
+            ' raises, the handler shows the error, and the grid keeps its earlier binding.
             DataGridView1.DataSource = m_Rst.Tables(0)
         Else
             DataGridView1.DataSource = Nothing
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -231,6 +232,7 @@ DefaultErr:
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -266,6 +268,7 @@ DefaultErr:
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -301,6 +304,7 @@ DefaultErr:
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -336,6 +340,7 @@ DefaultErr:
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -371,6 +376,7 @@ DefaultErr:
         End If
         Return
 DefaultErr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 End Class
