@@ -105,6 +105,9 @@ ErrHand:
             If MsgBox("单据有更改,是否保存？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示——保存") = MsgBoxResult.Yes Then
                 If Button5.Enabled = True Then
                     Call Button5_Click(sender, e)
+                    If m_blnModifyFlg = True Then
+                        e.Cancel = True
+                    End If
                 End If
             End If
         End If
@@ -635,7 +638,10 @@ Err_Handle:  '出错处理
                     sqlstr = sqlstr & Trim(Val(Trim(ListView1.Items.Item(lngLPCount).SubItems(5).Text)).ToString) & ","
                     sqlstr = sqlstr & "0,0,'','" & GetSqlString(Trim(ListView1.Items.Item(lngLPCount).SubItems(1).Tag)) & "')"
                     If RunCommSql(sqlstr, True, False, False) = True Then
-                        ListView1.Items.Item(lngLPCount).Tag = "1"
+                        ListView1.Items.Item(lngLPCount).Tag = GetBillItemMaxListNo()
+                    Else
+                        MsgBox("保存数据失败！", MsgBoxStyle.Exclamation, "失败")
+                        Exit Function
                     End If
                 End If
             Next
@@ -645,6 +651,25 @@ Err_Handle:  '出错处理
 Err_Handle:  '出错处理
         Err.Clear()
         Exit Function
+    End Function
+    Private Function GetBillItemMaxListNo() As String
+        On Error GoTo Err_Handle
+        GetBillItemMaxListNo = ""
+        sqlstr = "Select Max(ListNo) As ListNo From TR_Stock_Bill_Item WHERE Bill_No='" & GetSqlString(Trim(m_strBillNo)) & "'"
+        mds = GetDateSet(sqlstr, True, False)
+        If Not mds Is Nothing Then
+            If mds.Tables.Count > 0 Then
+                If mds.Tables(0).Rows.Count > 0 Then
+                    If IsDBNull(mds.Tables(0).Rows(0).Item("ListNo")) = False Then
+                        GetBillItemMaxListNo = Trim(mds.Tables(0).Rows(0).Item("ListNo").ToString)
+                    End If
+                End If
+            End If
+            mds.Clear()
+        End If
+        Exit Function
+Err_Handle:  '出错处理
+        Err.Clear()
     End Function
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error GoTo Err_Handle
@@ -760,7 +785,7 @@ Err_Handle:  '出错处理
         sngValue = Val(TextBox5.Text) '总价
         If MsgBox("确实要将该单据审核通过吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
             Dim strCurDateTime As String
-            strCurDateTime = m_datServerDateTime.ToString("yyyy-MM-dd HH:mm")
+            strCurDateTime = GetServerDate().ToString("yyyy-MM-dd HH:mm")
             sqlstr = "Update TR_Stock_Bill Set CheckFlag=1,CheckTime=GetDate(),CheckMan='" & GetSqlString(Trim(main_ParamList.m_strUserName)) & "'"
             sqlstr = sqlstr & ",ItemCount=" & Trim(lngCatCount.ToString)
             sqlstr = sqlstr & ",ItemValue=" & Trim(sngValue.ToString)
@@ -899,6 +924,8 @@ Err_Handle:  '出错处理
         m_strNewBillNo = ""
         m_datServerDateTime = GetServerDate() '获得服务器当前时间
         m_blnHaveCheckFlag = False
+        m_blnReadOnly = False
+        LabelCD.Visible = False
         Label14.Text = "制单: " & Trim(main_ParamList.m_strUserName) '开单人
         TextBox1.Text = "" '备注
         TextBox2.Text = strOldTempNo '单号
@@ -911,6 +938,11 @@ Err_Handle:  '出错处理
         ListView1.Items.Clear()
         TextBox2.SelectAll()
         TextBox2.Focus()
+        Call RefreshButtonEnabled()
+        Button1.Enabled = True
+        Button2.Enabled = True
+        Button3.Enabled = True
+        Button5.Enabled = True
         Button12.Enabled = False
         m_blnModifyFlg = False
         m_blnFristRef = False
@@ -1032,6 +1064,8 @@ Err_Handle:  '出错处理
         m_strBillNo = strSelBillNo
         m_blnNewFlag = False
         m_blnReadOnly = blnReadFlag
+        LabelCD.Visible = False
+        LabelCD.Text = ""
         m_blnFristRef = True
         m_blnIsNewModle = m_blnNewFlag
 
@@ -1198,6 +1232,7 @@ Err_Handle:  '出错处理
                             fltValue = CDbl(mds.Tables(0).Rows(lngLPCount2).Item("Item_Price"))
                             itmX.SubItems.Add(Trim(fltValue.ToString))
                         Else
+                            fltValue = 0
                             itmX.SubItems.Add(" ")
                         End If
                         itmX.SubItems(3).Tag = Trim(fltValue.ToString)
