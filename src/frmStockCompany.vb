@@ -174,9 +174,10 @@ errHand:
         UcWaiterFor1.CloseWaitFor()
 
         Exit Sub
-' On any error the wait panel is closed and the error discarded. The list may stay empty.
+' On any error the wait panel is closed and the error message is shown. The list may stay empty.
 errHand:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
 
     End Sub
