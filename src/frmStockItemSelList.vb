@@ -137,8 +137,8 @@ L0:
         ListView1.Items.Clear()
         sqlstr = "SELECT a.Item_No,a.Item_Name,a.Item_Unite,a.Item_Spell,a.TypeListNo,b.Item_Type,a.Item_Spec"
         sqlstr = sqlstr & " FROM TR_Item_List a,TR_Item_Type b WHERE a.TypeListNo=b.ListNo"
-        ' Only items with StockFlag=1 that belong to the current chain are listed.
-        sqlstr = sqlstr & " AND a.StockFlag=1 AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
+        ' Only items with StockFlag=1 whose type belongs to the current chain or has an empty Chain_No are listed.
+        sqlstr = sqlstr & " AND a.StockFlag=1 AND (b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "' OR b.Chain_No='')"
         If l_strTypeName.Length > 0 Then
             sqlstr = sqlstr & " And b.Item_Type='" & Replace(l_strTypeName, "'", "''") & "'"
         End If
