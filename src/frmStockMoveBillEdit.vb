@@ -103,6 +103,7 @@ InitBasicErr:
             If MsgBox("单据有更改,是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示——保存") = MsgBoxResult.Yes Then
                 If Button5.Enabled Then
                     Button5_Click(sender, e)
+                    If m_blnModifyFlg Then e.Cancel = True
                 End If
             End If
         End If
@@ -598,6 +599,7 @@ RefreshSumTotleErr:
         On Error GoTo SaveBillItemListErr
         Dim p_blnOK As Boolean, p_sngPrice As Double, i As Integer
         Dim p_blnSaveOK As Boolean = False
+        Dim p_blnAllOK As Boolean = True
         Dim p_strItemType As String
         p_blnSaveOK = False
         Dim p_strOutStock As String
@@ -629,11 +631,13 @@ RefreshSumTotleErr:
                     sqlstr = sqlstr & Trim(ListView1.Items(i).SubItems(5).Text) & ",'','" & SqlText(Trim(ListView1.Items(i).SubItems(1).Tag)) & "')"
                     If RunCommSql(sqlstr, True, False, False) Then
                         ListView1.Items(i).Tag = "1"
+                    Else
+                        p_blnAllOK = False
                     End If
                 End If
             Next 'i
         End If
-        Return True
+        Return p_blnAllOK
 SaveBillItemListErr:
         Err.Clear()
         Return p_blnSaveOK
@@ -820,7 +824,7 @@ Button2_Click_Err:
             Exit Sub
         End If
         Dim strDate As String
-        strDate = m_datServerDateTime.ToString("yyyy-MM-dd HH:mm")
+        strDate = GetServerDate().ToString("yyyy-MM-dd HH:mm")
         sqlstr = "Update TR_MoveTo_Bill Set Check_Flag=1,Check_Date=GetDate(),Check_Man='" & SqlText(Trim(main_ParamList.m_strUserName)) & "'"
         sqlstr = sqlstr & ",Item_Count=" & Trim(sngItemA.ToString)
         sqlstr = sqlstr & ",Item_Value=" & Trim(sngItemB.ToString)
@@ -831,6 +835,9 @@ Button2_Click_Err:
                 MsgBox("处理移库单数据成功！", MsgBoxStyle.Information, "提示")
             Else
                 MsgBox("处理移库单数据错误！", MsgBoxStyle.Exclamation, "提示")
+                sqlstr = "Update TR_MoveTo_Bill Set Check_Flag=0,Check_Man='' Where Bill_No='" & SqlText(Trim(m_strBillNo)) & "'"
+                RunCommSql(sqlstr, True, False, False)
+                Exit Sub
             End If
 
             '刷新数据
@@ -860,6 +867,7 @@ Button7_Click_Err:
         e.Graphics.DrawLine(p, 40, 80, 60, 40)
         e.Graphics.DrawLine(p, 40, 1, 40, 20)
         e.Graphics.DrawLine(p, 40, 80, 40, 60)
+        p.Dispose()
     End Sub
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         If e.KeyCode = Keys.Enter Then
@@ -1012,6 +1020,14 @@ Button8_Err:
         m_strBillNo = ""
         m_strNewBillNo = ""
         m_datServerDateTime = GetServerDate()
+        If m_blnHaveCheckFlag Then
+            m_blnReadOnly = False
+            LabelCD.Visible = False
+            Button1.Enabled = True
+            Button2.Enabled = True
+            Button3.Enabled = True
+            Button5.Enabled = True
+        End If
         m_blnHaveCheckFlag = False
         Label14.Text = "制单: " & Trim(main_ParamList.m_strUserName)
         TextBox1.Text = "" '备注
