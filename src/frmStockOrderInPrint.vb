@@ -141,6 +141,8 @@ ErrorHandler:
         ' If the item query fails, the header values are dropped and the viewer stays empty, with
         ' no message.
         If blnReadOK = False Then
+            MyReports.Close()
+            MyReports.Dispose()
             Exit Sub
         End If
 
@@ -231,7 +233,19 @@ ErrorHandler:
 ErrorHandler:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
+        If Not MyReports Is Nothing And Not MyReports Is CrystalReportViewer1.ReportSource Then
+            MyReports.Close()
+            MyReports.Dispose()
+        End If
         Exit Sub
+    End Sub
+    Private Sub frmStockOrderInPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim objReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        CrystalReportViewer1.ReportSource = Nothing
+        If Not objReport Is Nothing Then
+            objReport.Close()
+            objReport.Dispose()
+        End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
@@ -374,6 +388,9 @@ ErrorHandler:
             ' The chosen printer is stored in the shared settings, which Load and InitPrintData
             ' read for the title and the report's printer.
             main_ParamList.m_strStockInPrinterName = strPrint
+            If Not CrystalReportViewer1.ReportSource Is Nothing Then
+                CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrint
+            End If
         End If
         Exit Sub
 ErrorHandler:
