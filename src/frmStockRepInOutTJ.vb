@@ -17,7 +17,7 @@ Public Class frmStockRepInOutTJ
         DateTime1.Value = m_dat
         ' The end defaults to 23.9999 hours after the start, which is 86399.64 seconds, just under
         ' one day. With a night check time of 04:00:00 on day D, the end becomes day D+1 03:59:59.
-        ' Because the query uses only dates, this shift is what moves the range onto the next day.
+        ' The query uses these times, so the range covers one day starting at the night check time.
         DateTime2.Value = m_dat.AddHours(23.9999)
 
         TextBox1.Text = "" '默认查询内容(可以记入配置文件中)
@@ -240,10 +240,9 @@ Err_Lab:
         sqlstr = "Select Item_No,Item_Name,Item_Type,Item_Unite,Sum(SumCountA)As SumCountSA,Sum(SumValueA)As SumValueSA,"
         sqlstr = sqlstr & "Sum(SumCountB)As SumCountSB,Sum(SumValueB)As SumValueSB,Sum(SumCountC)As SumCountSC,Sum(SumValueC)As SumValueSC"
 
-        ' Only the date parts of the pickers reach the query. DateTime1 is sent as a bare date,
-        ' and DateTime2 as its date plus 23:59:59, so the time of day shown in the pickers does
-        ' not narrow the range. The printed subtitle still shows those times.
-        sqlstr = sqlstr & " From dbo.TR_GetReportStockInOut('" & Me.DateTime1.Value.ToString("yyyy-MM-dd") & "','" & Me.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        ' Both pickers reach the query with their date and time of day, so the range matches
+        ' the times shown in the pickers. The printed subtitle shows those times too.
+        sqlstr = sqlstr & " From dbo.TR_GetReportStockInOut('" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         If (m_str_Area.Length > 0) Then
             sqlstr = sqlstr & ",'" & Replace(m_str_Area, "'", "''") & "'"
         Else
@@ -482,7 +481,7 @@ Err_Lab:
         sqlstr = "Select Item_Type,Sum(SumCountA)As SumCountSA,Sum(SumValueA)As SumValueSA,"
         sqlstr = sqlstr & "Sum(SumCountB)As SumCountSB,Sum(SumValueB)As SumValueSB,Sum(SumCountC)As SumCountSC,Sum(SumValueC)As SumValueSC"
 
-        sqlstr = sqlstr & " From dbo.TR_GetReportStockInOut('" & Me.DateTime1.Value.ToString("yyyy-MM-dd") & "','" & Me.DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr = sqlstr & " From dbo.TR_GetReportStockInOut('" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         If (m_str_Area.Length > 0) Then
             sqlstr = sqlstr & ",'" & Replace(m_str_Area, "'", "''") & "'"
         Else
@@ -663,7 +662,7 @@ Err_Lab:
         With frmLvInform
 
             ' The subtitle records the filters exactly as shown on screen, including the "<所有>"
-            ' text and the picker times that the query ignores.
+            ' text and the picker times.
             .m_strReportSubTitle = "日期:" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 仓库:" & Trim(Me.ComboBox1.Text) & ",类型:" & Trim(Me.ComboBox2.Text) & ", 查找:" & Trim(Me.TextBox1.Text) & ",打印:" & Trim(main_ParamList.m_strUserName) & ",时间:" & Now()
 
             Select Case Me.TabControl1.SelectedTabIndex
