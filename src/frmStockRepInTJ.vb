@@ -387,8 +387,8 @@ errProc:
 
 
         ' This tab takes TradeType 0, 2 or null, and does not require CheckFlag>0 unless the
-        ' status filter asks for it. The other four tabs always require CheckFlag>0 and exclude a
-        ' null TradeType.
+        ' status filter asks for it. The other four tabs require CheckFlag>0 unless the status
+        ' filter asks for unapproved bills, and exclude a null TradeType.
         sqlstr = "Select a.* From TR_Stock_Bill a WHERE (a.TradeType=0 Or a.TradeType=2 Or a.TradeType Is Null) And a.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
         ' This tab compares against the full date and time of both pickers. Tabs two to five use
         ' only the date part, from 00:00:00 on the start date to 23:59:59 on the end date.
@@ -603,7 +603,7 @@ errProc:
         ' The price is rounded to 2 places in SQL, before it reaches the list.
         sqlstr = "Select a.Bill_No,b.TradeTime,a.Item_No,a.Item_Name,a.Item_Unite,a.Item_Type,Round(a.Item_Price,2)As Item_Price,"
         sqlstr = sqlstr & "a.Item_CountIn As SumCount,a.Item_ValueIn As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
-        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And b.CheckFlag>0 And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
+        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
         ' Only the date part of each picker is used here. Pickers set to 04:00 on day D and 03:59
         ' on day D+1 give a query from D 00:00:00 through D+1 23:59:59.
         sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
@@ -617,7 +617,7 @@ errProc:
         If strSelInCompNo.Length > 0 Then
             sqlstr = sqlstr & " And b.InCompNo='" & SqlText(Trim(strSelInCompNo)) & "'"
         End If
-        If Trim(ComboBox4.Text) = "已审核" Then
+        If Trim(ComboBox4.Text) <> "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag>0"
         ElseIf Trim(ComboBox4.Text) = "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag=0"
@@ -779,7 +779,7 @@ errProc:
         ' or unit differs between lines therefore appears on more than one row.
         sqlstr = "Select a.Item_No,a.Item_Name,a.Item_Unite,a.Item_Type,"
         sqlstr = sqlstr & "Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
-        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And b.CheckFlag>0 And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
+        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
         sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
         sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
 
@@ -792,7 +792,7 @@ errProc:
         If strSelInCompNo.Length > 0 Then
             sqlstr = sqlstr & " And b.InCompNo='" & SqlText(Trim(strSelInCompNo)) & "'"
         End If
-        If Trim(ComboBox4.Text) = "已审核" Then
+        If Trim(ComboBox4.Text) <> "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag>0"
         ElseIf Trim(ComboBox4.Text) = "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag=0"
@@ -937,7 +937,7 @@ errProc:
         ' Rows are grouped by supplier number and name together, so one number stored with two
         ' different names gives two rows.
         sqlstr = "Select b.InCompNo,b.InCompName,Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
-        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And b.CheckFlag>0 And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
+        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
         sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
         sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
 
@@ -950,7 +950,7 @@ errProc:
         If strSelInCompNo.Length > 0 Then
             sqlstr = sqlstr & " And b.InCompNo='" & SqlText(Trim(strSelInCompNo)) & "'"
         End If
-        If Trim(ComboBox4.Text) = "已审核" Then
+        If Trim(ComboBox4.Text) <> "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag>0"
         ElseIf Trim(ComboBox4.Text) = "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag=0"
@@ -1076,7 +1076,7 @@ errProc:
 
         sqlstr = "Select a.Item_Type,"
         sqlstr = sqlstr & "Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
-        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And b.CheckFlag>0 And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
+        sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
         sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
         sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
 
@@ -1089,7 +1089,7 @@ errProc:
         If strSelInCompNo.Length > 0 Then
             sqlstr = sqlstr & " And b.InCompNo='" & SqlText(Trim(strSelInCompNo)) & "'"
         End If
-        If Trim(ComboBox4.Text) = "已审核" Then
+        If Trim(ComboBox4.Text) <> "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag>0"
         ElseIf Trim(ComboBox4.Text) = "未审核" Then
             sqlstr = sqlstr & " AND b.CheckFlag=0"
