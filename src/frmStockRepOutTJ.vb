@@ -356,8 +356,8 @@ EntryErr:
     End Sub
 
     Private Sub RefreshStockBill1()
-        ' Any runtime error jumps to EntryErr, which keeps only the message in ErrInfo. Rows added
-        ' before the error stay in the list, and no totals row is added.
+        ' Any runtime error jumps to EntryErr, which keeps the message in ErrInfo, empties the
+        ' list and shows the message to the user.
         On Error GoTo EntryErr
 
         Dim datTime1 As Date
@@ -559,6 +559,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView1.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill2()
@@ -769,6 +771,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView2.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill3()
@@ -937,6 +941,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView3.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill4()
@@ -1072,6 +1078,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView4.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill5()
@@ -1206,6 +1214,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView5.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
