@@ -350,6 +350,7 @@ ErrorHandler:
 ErrorHandler:
         ' The wait panel must also close on the error path, or it stays on screen.
         UcWaiterFor1.CloseWaitFor()
+        MsgBox("查询失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
