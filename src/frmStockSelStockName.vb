@@ -78,7 +78,8 @@ Public Class frmStockSelStockName
 
         Exit Sub
 ErrorHandle:
-        ' Any load error is dropped without a message and may leave the lists partly filled.
+        ' Any load error is reported to the user and may leave the lists partly filled.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
