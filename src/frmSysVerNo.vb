@@ -41,7 +41,7 @@ Public Class frmSysVerNo
             sqlstr = "Update VIP_Config Set HotelRoomVerNo=" & Trim(lngVerNo2.ToString()) & ",AutoUpdateAppID=" & Trim(LIngVerNo3.ToString()) & ",IsOwnerMode=" & Trim(intSysOwnerMode.ToString()) & " WHERE ListNo=1"
         End If
 
-        RunCommSql(sqlstr, True, False, False)
+        If RunCommSql(sqlstr, True, False, False) = False Then Exit Function
         main_ParamList.m_lngVIPAppNewVerListNo = lngVerNo2
         main_ParamList.m_lngAutoUpdateAppIDWeb = LIngVerNo3
 
@@ -53,6 +53,7 @@ Public Class frmSysVerNo
         SaveSysVerNo = True
         Exit Function
 L0:
+        MsgBox("保存失败！" & Err.Description, vbExclamation, "提示")
         Err.Clear()
         Exit Function
     End Function
@@ -89,7 +90,7 @@ L0:
         strTmp1 = Trim(TextBox3.Text)
         If strTmp1 = "<SQL_CONSOLE_CODE>" Then
             Dim frmSF As New frmSqlFind
-            frmSqlFind.ShowDialog()
+            frmSF.ShowDialog()
             frmSF.Dispose()
             frmSF = Nothing
         Else
