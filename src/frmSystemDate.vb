@@ -55,6 +55,8 @@ Public Class frmSystemDate
         CheckBox1.Checked = main_ParamList.m_blnNightCheckAutoFlag
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
+        Button1.Enabled = False
         Err.Clear()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -68,12 +70,10 @@ L0:
         ' Only the time of day is kept; it is stored on a fixed date part, so 23:30:00 becomes
         ' "2010-01-01 23:30:00".
         datTemp = "2010-01-01 " & DateTime2.Value.ToString("HH:mm:ss")
-        main_ParamList.m_datNightCheckTime = datTemp
-        main_ParamList.m_blnNightCheckAutoFlag = CheckBox1.Checked
 
         strOldHotelDay = m_datOldHotelDay
         ' Only a backward move runs TR_ReSetHotelDate. Answering No returns before any database
-        ' write, though the audit time and flag above are already set in main_ParamList.
+        ' write, and before the audit time and flag are set in main_ParamList.
         If strNewHotelDay < strOldHotelDay Then
             If MsgBox("确实要将酒店日期更改为 " & strNewHotelDay.ToString("yyyy-MM-dd") & " 吗,一旦更改," & strNewHotelDay.ToString("yyyy-MM-dd") & "以后的自动稽核房费和相关报表将自动删除！", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                 sqlstr = "EXECUTE TR_ReSetHotelDate '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & strNewHotelDay.ToString("yyyy-MM-dd") & "'"
@@ -83,7 +83,7 @@ L0:
             End If
         End If
 
-        If main_ParamList.m_blnNightCheckAutoFlag = True Then
+        If CheckBox1.Checked = True Then
             sqlstr = "UPDATE Chain_Infor SET NightCheckFlag=1,NightCheckTime='" _
             & datTemp.ToString("yyyy-MM-dd HH:mm:ss") _
             & "' WHERE Chain_No='" & Replace(Trim(Trim(main_ParamList.m_strCurrentChainNo)), "'", "''") & "'"
@@ -92,7 +92,10 @@ L0:
             & datTemp.ToString("yyyy-MM-dd HH:mm:ss") _
             & "' WHERE Chain_No='" & Replace(Trim(Trim(main_ParamList.m_strCurrentChainNo)), "'", "''") & "'"
         End If
-        RunCommSql(sqlstr, True, False, False)
+        If RunCommSql(sqlstr, True, False, False) = True Then
+            main_ParamList.m_datNightCheckTime = datTemp
+            main_ParamList.m_blnNightCheckAutoFlag = CheckBox1.Checked
+        End If
 
         ' Updates the row whose ListNo was read at load, or inserts one when the chain has none,
         ' so a ListNo of "0" is only used when a row exists.
@@ -111,6 +114,7 @@ L0:
         Me.Close()
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
