@@ -308,6 +308,7 @@ Labl_RefreshReport_Error:
         ' The wait indicator is closed on the error path too, so a failed query does not leave it
         ' showing.
         UcWaiterFor1.CloseWaitFor()
+        MessageBox.Show("刷新失败:" & Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Err.Clear()
 
     End Sub
