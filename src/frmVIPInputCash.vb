@@ -352,8 +352,6 @@ GetErr:
         End If
         ' No pay type is preselected, so the save refuses until one is chosen.
         ComboBox1.Text = ""
-
-        ComboBox2.Items.Add("")
         Exit Sub
 NextProcess:
         Err.Clear()
@@ -430,6 +428,10 @@ NextProcess:
         m_fltNewPayFor = l_dblPayFor + l_dblPayFree
 
         SavePayForItem = RunCommSql(sqlstr, True, False, False)
+        If Not SavePayForItem Then
+            m_fltNewPayFor = 0
+            Exit Function
+        End If
         ' The booking command does not return its list number. It is recovered as the newest
         ' top-up by the same chain, member, sub-account and user within the last hour of server
         ' time.
@@ -611,7 +613,7 @@ NextProcess:
                                                         If Not IsDBNull(m_CMds2.Tables(0).Rows(l_intNum)("Chain_No")) Then
                                                             l_strChainNo = m_CMds2.Tables(0).Rows(l_intNum)("Chain_No")
                                                         Else
-                                                            l_strChainNo = 0
+                                                            l_strChainNo = ""
                                                         End If
                                                         If l_intSendCount > 0 And l_fltFValue > 0 Then
                                                             l_intSCount = l_intSCount + 1
