@@ -250,6 +250,7 @@ err_Handle:
         '*-----
         m_fltNewIntegral = m_fltOldIntegral + fltUpdateValue
         SavePayForItem = RunCommSql(sqlstr, True, False, False)
+        If SavePayForItem = False Then Exit Function
         ' Must run before PrintInteDuiHun, because the voucher shows m_strListNo. The lookup takes
         ' the highest List_No from the last hour for this chain, member and user.
         m_strListNo = GetNowMaxListNo(strSelChainNo, m_strVIPNo, Trim(main_ParamList.m_strUserName))
