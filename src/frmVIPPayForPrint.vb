@@ -209,7 +209,7 @@ Err_Handle:
 
         strPrinterName = main_ParamList.m_strVIPInputPayForPrinter
         ' The printer comes from the shared setting. Picking a printer later in ButtonX4 updates
-        ' that setting and the dialog, not this report's PrintOptions.
+        ' that setting, the dialog and this report's PrintOptions.
         oRpt.PrintOptions.PrinterName = strPrinterName
         ' The paper size is forced to the printer default only when that option is on. Otherwise
         ' the size saved in the .rpt is kept.
@@ -384,6 +384,7 @@ Err_Handle:
         If lngResult = System.Windows.Forms.DialogResult.OK Then
             strDefPrinterName = PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(strDefPrinterName)
+            CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strDefPrinterName
             Me.Text = "会员充值凭证   " + strDefPrinterName
             main_ParamList.m_strVIPInputPayForPrinter = strDefPrinterName
         End If
