@@ -169,10 +169,10 @@ ErrorHand:
             sqlstr = "SELECT TOP 1 1 AS MRID,a.Sub_No,a.VIP_No FROM VIP_Item a,VIP_MaIn b,dbo.TR_GetVIPTypeOfChain('" & Trim(main_ParamList.m_strCurrentChainNo) & "') c"
             sqlstr = sqlstr & " WHERE a.VIP_No=b.VIP_No AND b.VIP_Type=c.Type_Name AND a.Card_Rom='" & Replace(var_strText2, "'", "''") & "'"
         ElseIf var_strText3.Length > 0 Then
-            sqlstr = "SELECT TOP 1 1 AS MRID,a.Sub_No,a.VIP_No FROM VIP_Item a,VIP_MaIn b,dbo.TR_GetVIPTypeOfChain('" & Trim(main_ParamList.m_strCurrentChainNo) & "') c"
+            sqlstr = "SELECT 3 AS MRID,a.Sub_No,a.VIP_No FROM VIP_Item a,VIP_MaIn b,dbo.TR_GetVIPTypeOfChain('" & Trim(main_ParamList.m_strCurrentChainNo) & "') c"
             sqlstr = sqlstr & " WHERE a.VIP_No=b.VIP_No AND b.VIP_Type=c.Type_Name AND a.Sub_TelNo='" & Replace(var_strText3, "'", "''") & "'"
         ElseIf var_strText4.Length > 0 Then
-            sqlstr = "SELECT TOP 1 1 AS MRID,a.Sub_No,a.VIP_No FROM VIP_Item a,VIP_MaIn b,dbo.TR_GetVIPTypeOfChain('" & Trim(main_ParamList.m_strCurrentChainNo) & "') c"
+            sqlstr = "SELECT 4 AS MRID,a.Sub_No,a.VIP_No FROM VIP_Item a,VIP_MaIn b,dbo.TR_GetVIPTypeOfChain('" & Trim(main_ParamList.m_strCurrentChainNo) & "') c"
             sqlstr = sqlstr & " WHERE a.VIP_No=b.VIP_No AND b.VIP_Type=c.Type_Name AND a.Sub_IDNo='" & Replace(var_strText4, "'", "''") & "'"
         End If
 
