@@ -24,8 +24,8 @@ Public Class frmVIPRoomCancelListEdit
     End Sub
 
     Private Sub InitInform()
-        ' Any runtime error jumps to L0 and is cleared, so already filled labels stay and Button2
-        ' keeps its previous Enabled state.
+        ' Any runtime error jumps to L0 and is reported and cleared, so already filled labels stay
+        ' and Button2 keeps its previous Enabled state.
         On Error GoTo L0
         LabelT1.Text = "" '入住房号
         LabelT2.Text = "" '宾客名称
@@ -137,6 +137,7 @@ Public Class frmVIPRoomCancelListEdit
         Exit Sub
 
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -159,6 +160,7 @@ L0:
 
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
