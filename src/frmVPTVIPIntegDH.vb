@@ -91,74 +91,106 @@ Error_Handle:
         rptdoc.DataDefinition.ParameterFields("strHotelName").ApplyCurrentValues(parameterValues)
         '设置传入值
         '-------
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(strChainTelNo)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strHotelTelNo").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(strChainAddres)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strHotelAddress").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(strUserName)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(parameterValues)
         '设置传入值 m_strVIPNo As String
         '-------
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strVIPNo)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strVIPNo").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strVIPName)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strVIPName").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strVIPSubNo)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strSubNo").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strVIPSubName)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strSubName").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strVIPType)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strVIPType").ApplyCurrentValues(parameterValues)
 
         ' This is the points balance before the redemption.
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = m_fltLastLeaveVal
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("fltIntegralVal1").ApplyCurrentValues(parameterValues)
 
         ' The balance after redemption is the old balance minus the points spent, rounded to two
         ' places: 1250.5 - 300 gives 950.5.
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Math.Round(m_fltLastLeaveVal - m_fltDowithValue, 2)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("fltIntegralVal2").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = m_strDowithName
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strIntegralItem").ApplyCurrentValues(parameterValues)
 
         ' The points spent are passed as text through CStr, so they follow the current culture's
         ' number format rather than a numeric report format.
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(CStr(m_fltDowithValue))
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("fltIntegralVal").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strDowithRemarks)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strIntegralText").ApplyCurrentValues(parameterValues)
 
         ' The print time comes from a fresh call to Now, taken separately from the trade time
         ' passed in by the caller.
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Now
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("datPrintTime").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = m_datPayForDate                              '交易时间
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("datTradeTime").ApplyCurrentValues(parameterValues)
 
+        pdv = New ParameterDiscreteValue
+        parameterValues = New ParameterValues
         pdv.Value = Trim(m_strListNo)
         parameterValues.Add(pdv)
         rptdoc.DataDefinition.ParameterFields("strIntegralListNo").ApplyCurrentValues(parameterValues)
@@ -180,7 +212,26 @@ Error_Handle:
         ' that the viewer may have no report source.
         MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "错误")
         Call Err.Clear()
+        If rptdoc IsNot Nothing AndAlso Me.CrystalReportViewer1.ReportSource IsNot rptdoc Then
+            rptdoc.Close()
+            rptdoc.Dispose()
+        End If
         '-------------------------
+    End Sub
+
+    Private Sub frmVPTVIPIntegDH_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        On Error GoTo Error_Handle
+        Dim objReport As Object
+        objReport = Me.CrystalReportViewer1.ReportSource
+        Me.CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then
+            objReport.Close()
+            objReport.Dispose()
+        End If
+        Exit Sub
+        '--------------------------
+Error_Handle:
+        Call Err.Clear()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -338,7 +389,7 @@ Error_Handle:
         l_strOldPrinter = GetDefPrintName()
         Call SetDefPrinterName(l_strOldPrinter)
         objResult = Me.PrintDialog1.ShowDialog()
-        If objResult <> DialogResult.None Then
+        If objResult = DialogResult.OK Then
             l_strOldPrinter = Me.PrintDialog1.PrinterSettings.PrinterName
             Call SetDefPrinterName(l_strOldPrinter)
             Me.Text = "会员积分兑换   " & l_strOldPrinter
