@@ -370,6 +370,10 @@ err_:
 
         ' This removes only the VIP_Type_List row that links the type to its code. This statement
         ' leaves TR_Room_Rate_List rows alone.
+        If Trim(LabelT1.Tag) = "" Then
+            MsgBox("该会员类型没有价格代码项目！", MsgBoxStyle.Exclamation, "提示")
+            Exit Sub
+        End If
         sqlstr = "DELETE VIP_Type_List WHERE List_No=" & Trim(LabelT1.Tag)
         If RunCommSql(sqlstr, True, False, False) Then
             ' The action is logged only when the delete command succeeds.
@@ -388,7 +392,10 @@ err_:
         ButtonX1.Enabled = False
         ' The user is warned that the conversion overwrites any existing price codes with the same
         ' name.
-        If MsgBox("确实要将原有会员类型的房价信息转为价格代码信息吗？" & vbNewLine & vbNewLine & "一旦转入成功，已经存在的同名的价格代码信息将自动覆盖！", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox("确实要将原有会员类型的房价信息转为价格代码信息吗？" & vbNewLine & vbNewLine & "一旦转入成功，已经存在的同名的价格代码信息将自动覆盖！", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then
+            ButtonX1.Enabled = True
+            Exit Sub
+        End If
 
         ' The whole conversion for the current chain runs in one stored procedure call.
         sqlstr = "EXECUTE TRTS_VIPRoomPriceToPriceCode '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'"
@@ -397,8 +404,10 @@ err_:
             Call RefreshRoomTypePrice()
             ShowTostMessage(Me, "已经转换完成！", 1000, True)
         End If
+        ButtonX1.Enabled = True
         Exit Sub
 err_:
+        ButtonX1.Enabled = True
         Err.Clear()
     End Sub
 End Class
