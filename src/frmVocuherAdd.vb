@@ -186,6 +186,9 @@ L0:
             l_Littem.SubItems.Add(Trim(l_dou.ToString))
             l_Littem.SubItems.Add(Trim(l_day.ToString))
             l_Littem.SubItems(1).Tag = Trim(l_strChain)
+            l_Littem.SubItems(2).Tag = Trim(CType(Me.LabelT3.Tag, String))
+            l_Littem.SubItems(3).Tag = m_datTime1
+            l_Littem.Tag = m_datTime2
             Me.ListView1.Items.Add(l_Littem)
         Next
 
@@ -250,7 +253,7 @@ L0:
                     End If
                 End If
             Next
-            If l_day > 0 AndAlso JudegeItemNoIsUsed(ls_no) Then
+            If l_lm AndAlso l_day > 0 AndAlso JudegeItemNoIsUsed(ls_no) Then
                 l_lm = False
             End If
 
@@ -269,6 +272,8 @@ L0:
                 l_str = Trim(Me.ListView1.Items(i).Text)
                 l_dou = Val(Me.ListView1.Items(i).SubItems(2).Text)
                 l_day = Val(Me.ListView1.Items(i).SubItems(3).Text)
+                ls_strType = Trim(CType(Me.ListView1.Items(i).SubItems(2).Tag, String))
+                ls_strChain = Trim(CType(Me.ListView1.Items(i).SubItems(1).Tag, String))
 
                 sqlstr = "IF NOT EXISTS(SELECT ListNo From TR_Vouchers_Item WHERE Item_No='" & Replace(l_str, "'", "''") & "')"
                 sqlstr &= " INSERT INTO TR_Vouchers_Item(Item_No,Item_Type,Item_Value,Item_Days,Item_State,"
@@ -276,8 +281,8 @@ L0:
                 sqlstr &= " VALUES('" & Replace(l_str, "'", "''") & "','" & Replace(Trim(Me.ListView1.Items(i).SubItems(1).Text), "'", "''") & "'"
                 sqlstr &= "," & Trim(l_dou.ToString) & "," & Trim(l_day.ToString) & ",0,GetDate(),'" & Replace(main_ParamList.m_strUserName, "'", "''") & "'"
 
-                sqlstr &= ",'1900-01-01','','1900-01-01','1900-01-01','','" & Replace(ls_strType, "'", "''") & "','" & Replace(Trim(ls_strChain), "'", "''") & "','" & Me.m_datTime1.ToString("yyyy-MM-dd HH:mm")
-                sqlstr &= "','" & Me.m_datTime2.ToString("yyyy-MM-dd HH:mm") & "')"
+                sqlstr &= ",'1900-01-01','','1900-01-01','1900-01-01','','" & Replace(ls_strType, "'", "''") & "','" & Replace(Trim(ls_strChain), "'", "''") & "','" & CType(Me.ListView1.Items(i).SubItems(3).Tag, DateTime).ToString("yyyy-MM-dd HH:mm")
+                sqlstr &= "','" & CType(Me.ListView1.Items(i).Tag, DateTime).ToString("yyyy-MM-dd HH:mm") & "')"
 
                 Call RunCommSql(sqlstr, True, False, False)
                 Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
