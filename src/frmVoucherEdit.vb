@@ -288,6 +288,7 @@ errProc:
                     '修改状态
                     sqlstr = "UPDATE TR_Vouchers_Item SET Item_State=4 WHERE ListNo=" & Trim(m_strListNo) & " AND Item_State=1"
                     Call RunCommSql(sqlstr, True, False, False)
+                    m_blnUpdateFlag = True
                     MsgBox("该电子券已过期，不能继续使用！", MsgBoxStyle.Exclamation, "提示")
                     Exit Sub
                 Else
