@@ -79,7 +79,7 @@ Public Class frmVoucherTypeEdit
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Any runtime error is cleared at L0, leaving the dialog open and m_blnUpdateFlag False.
+        ' Any runtime error is shown and cleared at L0, leaving the dialog open and m_blnUpdateFlag False.
         On Error GoTo L0
         m_strItemType = Trim(TextBox1.Text)
         ' Val takes the leading number only, so "12abc" gives 12 and an empty box gives 0.
@@ -134,6 +134,7 @@ Public Class frmVoucherTypeEdit
         End If
         Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
