@@ -113,13 +113,13 @@ err_Form:
             sqlstr = sqlstr & " And (Right(convert(varchar(10),a.Sub_Borth,120),5) Between '" & l_strDate2 & "' and '" & l_strDate3 & "')"
         End If
         If Trim(ComboBox1.Text) <> "<所有>" Then
-            sqlstr = sqlstr & " And a.Sub_Sex='" & Trim(ComboBox1.Text) & "'"
+            sqlstr = sqlstr & " And a.Sub_Sex='" & Replace(Trim(ComboBox1.Text), "'", "''") & "'"
         End If
         If CheckBox2.Checked = True Then
             ' Datediff(year) counts calendar year boundaries crossed, not full years lived:
             ' someone born 2000-12-31 counts as 1 on 2001-01-01. Both ends are inclusive, and a
             ' lower bound above the upper one matches no one.
-            sqlstr = sqlstr & " And (datediff(year,Sub_Borth,GetDate())>=" & Trim(ComboBox3.Text) & " And datediff(year,Sub_Borth,GetDate())<=" & Trim(ComboBox4.Text) & ")"
+            sqlstr = sqlstr & " And (datediff(year,Sub_Borth,GetDate())>=" & CLng(Val(Trim(ComboBox3.Text))) & " And datediff(year,Sub_Borth,GetDate())<=" & CLng(Val(Trim(ComboBox4.Text))) & ")"
         End If
         If CheckBox3.Checked = True Then
             ' Strictly more than the given days. A member with no LastTime gives a NULL difference
@@ -285,7 +285,7 @@ err_Form:
                 If ListView2.Items(l_i).Checked = True Then
                     l_strSubNo = Trim(ListView2.Items(l_i).Text)
                     l_strSubName = Trim(ListView2.Items(l_i).SubItems(1).Text)
-                    l_strSex = Trim(ListView2.Items(l_i).SubItems(2).Text)
+                    l_strSex = Trim(ListView2.Items(l_i).SubItems(5).Text)
                     l_strBorth = Trim(ListView2.Items(l_i).SubItems(3).Text)
                     ' Members already present are skipped but still count as chosen below, so the
                     ' dialog closes even if every checked member was already in the list.
@@ -329,7 +329,7 @@ err_Form:
         l_iCount = m_objListView.Items.Count
         If l_iCount > 0 Then
             For l_i = 0 To l_iCount - 1
-                If Trim(m_objListView.Items(l_i).SubItems(2).Text) = l_strTemp Then
+                If Trim(CStr(m_objListView.Items(l_i).SubItems(1).Tag)) = l_strTemp Then
                     JudgeBySubNo = True
                     Exit Function
                 End If
