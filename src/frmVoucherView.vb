@@ -269,6 +269,7 @@ LineErr:
 
         Exit Sub
 LineErr:
+        MsgBox(Err.Description, vbOKOnly + vbExclamation, "提示")
         Err.Clear()
     End Sub
 
