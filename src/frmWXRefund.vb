@@ -55,8 +55,8 @@ Timer1_Tick_Error:
             Application.DoEvents()
         Loop
 
-        BackgroundWorker1.CancelAsync()
         ThreadProcSub = True
+        BackgroundWorker1.CancelAsync()
         Exit Function
 ThreadProcSub_Error:
         Err.Clear()
@@ -147,10 +147,13 @@ BackgroundWorker1_RunWorkerCompleted_Error:
         Dim retSource As String = reader.ReadToEnd
         reader.Close()
         ReceiveStream.Close()
+        respons.Close()
 
         GetHttpPostRet = retSource
         Exit Function
 GetHttpPostRet_Error:
         Err.Clear()
+        If Not reader Is Nothing Then reader.Close()
+        If Not respons Is Nothing Then respons.Close()
     End Function
 End Class
