@@ -122,8 +122,9 @@ Partial Public Class frmWXReportItemTJ
         If ListView4.Items.Count > intSelectIndex Then ListView4.Items(intSelectIndex).Selected = True
         lvi = Nothing
         Exit Sub
-' Any runtime error ends the refresh silently and leaves whatever rows were already added.
-RefreshReportD_Error: lvi = Nothing : Err.Clear()
+' Any runtime error ends the refresh, shows the error text and leaves whatever rows were already added.
+' The tab's mark is cleared so the tab loads again on its next visit.
+RefreshReportD_Error: lvi = Nothing : TabControl1.Tabs(4).Tag = "" : MsgBox(Err.Description, MsgBoxStyle.Exclamation) : Err.Clear()
     End Sub
 
     ''' <summary>
@@ -262,7 +263,7 @@ RefreshReportD_Error: lvi = Nothing : Err.Clear()
         If ListView5.Items.Count > intSelectIndex Then ListView5.Items(intSelectIndex).Selected = True
         lvi = Nothing
         Exit Sub
-RefreshReportD_Error: lvi = Nothing : Err.Clear()
+RefreshReportD_Error: lvi = Nothing : TabControl1.Tabs(0).Tag = "" : MsgBox(Err.Description, MsgBoxStyle.Exclamation) : Err.Clear()
     End Sub
 
 End Class
