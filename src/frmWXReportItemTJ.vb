@@ -80,9 +80,9 @@ errProc:
         For intJ = 0 To 1
             dblSumA(intJ) = 0
         Next intJ
-        ' The tab is marked as loaded before the query runs. If no status is ticked, or an error
-        ' occurs, it stays marked with an empty or partial list, and it will not reload when the
-        ' tab is shown again.
+        ' The tab is marked as loaded before the query runs. If no status is ticked, it stays
+        ' marked with an empty list, and it will not reload when the tab is shown again. On an
+        ' error the mark is cleared so the tab loads again on its next visit.
         TabControl1.Tabs(1).Tag = "1"
 
         '-----------订单状态-----------------------
@@ -191,6 +191,8 @@ errProc:
         Exit Sub
 errProc:
         lstItem = Nothing
+        TabControl1.Tabs(1).Tag = ""
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -321,6 +323,8 @@ errProc:
         Exit Sub
 errProc:
         lstItem = Nothing
+        TabControl1.Tabs(2).Tag = ""
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -490,6 +494,8 @@ errProc:
         Exit Sub
 errProc:
         lstItem = Nothing
+        TabControl1.Tabs(3).Tag = ""
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
