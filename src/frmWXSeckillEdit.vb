@@ -188,7 +188,7 @@ errshow:
 
     ''' <summary>
     ''' Inserts or updates the campaign header, then logs the action. Returns False when the title
-    ''' is empty or an error is raised.
+    ''' is empty, the insert fails or an error is raised.
     ''' </summary>
     Private Function SaveMain() As Boolean
         On Error GoTo errshow
@@ -228,6 +228,8 @@ errshow:
                     End If
                     mds.Clear()
                 End If
+            Else
+                Exit Function
             End If
             ' The flag is cleared so the next save updates this row instead of inserting another.
             SaveMain = True
@@ -310,6 +312,7 @@ errshow:
         objselitem.ShowDialog()
         ' The list is reloaded only when the selection form reports a change.
         If objselitem.m_blnUpdateFlag Then
+            m_blnUpdateFlag = True
             Call RefreshItemList()
         End If
         objselitem.Dispose()
@@ -337,6 +340,7 @@ errshow:
                 End If
                 sqlstr = "Delete WX_Seckill_Item Where ListNo=" & Trim(lngListNo.ToString)
                 If RunCommSql(sqlstr, True, False, False) Then
+                    m_blnUpdateFlag = True
                     Call RefreshItemList()
                 End If
             Else
@@ -388,6 +392,7 @@ errshow:
                     sqlstr = "Update WX_Seckill_Item Set ItemCount=" & Trim(dblItemCount.ToString) & ",NowCount=" & Trim(dblItemCount.ToString)
                     sqlstr = sqlstr & ",ItemPrice=" & Trim(dblPrice.ToString) & " Where ListNo=" & Trim(lngListNo.ToString)
                     If RunCommSql(sqlstr, True, False, False) Then
+                        m_blnUpdateFlag = True
                         Call RefreshItemList()
                     End If
                     ListView1.Focus()
