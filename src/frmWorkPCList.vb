@@ -4,6 +4,7 @@ Public Class frmWorkPCList
     ''' does not trigger the focus change.
     ''' </summary>
     Dim m_blnIsFristRef As Boolean = True
+    Dim m_blnSortAscending As Boolean = False
 
     Private Sub frmWorkPCList_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo ErrorHandler
@@ -53,17 +54,19 @@ ErrorHandler:
     Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo ErrorHandler
         Dim Sorter As New clsListViewSort(e.Column)
-        ' The current Sorting value is the only record of direction between clicks, so it is read
-        ' before being toggled.
-        Sorter.bAscending = ListView1.Sorting = SortOrder.Ascending
+        ' m_blnSortAscending records the direction between clicks, so it is read before being
+        ' toggled.
+        Sorter.bAscending = m_blnSortAscending
+        m_blnSortAscending = Not m_blnSortAscending
         If Sorter.bAscending = True Then
             ListView1.Sorting = SortOrder.Descending
         Else
             ListView1.Sorting = SortOrder.Ascending
         End If
         ListView1.ListViewItemSorter = Sorter
-        ' Assigning the sorter sorts once. Clearing it stops later Items.Add calls from
-        ' re-sorting, so a refresh shows rows in query order again.
+        ' Assigning the sorter sorts once. Resetting Sorting and clearing the sorter stops later
+        ' Items.Add calls from re-sorting, so a refresh shows rows in query order again.
+        ListView1.Sorting = SortOrder.None
         ListView1.ListViewItemSorter = Nothing
         Exit Sub
 ErrorHandler:
