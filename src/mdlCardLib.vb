@@ -442,7 +442,8 @@ ErrHandler:
     Public Function OpenD3Reader() As Boolean
         On Error GoTo ErrHandler
         OpenD3Reader = False
-        ' Forces OpenDevice to call dc_init again even if an earlier handle is still held.
+        ' Closes any earlier handle still held, so OpenDevice calls dc_init again.
+        CloseDevice()
         icdev = -1 '解决关闭端口问题
         If Not OpenDevice() Then Exit Function
         If Not SetDevicePswd() Then Exit Function
