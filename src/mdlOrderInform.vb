@@ -385,6 +385,7 @@ L0:
                     Else
                         DisplayRoomUseInform = 0
                     End If
+                    fromDisplayUsed.Dispose()
 
                 End If
 
@@ -442,6 +443,7 @@ L0:
                     Else
                         DisplayManNameBookInform = 0
                     End If
+                    fromDisplayBook.Dispose()
 
 
                 End If
