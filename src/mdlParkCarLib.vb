@@ -391,7 +391,8 @@ Err_:
         Dim nRet As Boolean
         nRet = False
 
-        ' Discards any earlier handle, so OpenDevice always initialises the port.
+        ' Closes and discards any earlier handle, so OpenDevice always initialises the port.
+        Call CloseDevice()
         icdev = -1
 
         If OpenDevice() = False Then
@@ -399,6 +400,7 @@ Err_:
         End If
 
         If SetDevicePswd() = False Then
+            Call CloseDevice()
             Exit Function
         End If
 
