@@ -114,6 +114,7 @@ err_init:
 
         End If
 
+        SetRoomViewStateColor = True
         Exit Function
 err_init:
         Err.Clear()
