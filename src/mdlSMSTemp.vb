@@ -663,7 +663,7 @@ L0:
             sqlstr = sqlstr & "VIP_SubNo,VIP_SubName,Remarks,BillListNo,SMS_Retry,SMS_GRP,SMS_AcconutNo,SMS_Result,SMS_IsGroup)"
             sqlstr = sqlstr & "Values(" & "GetDate(),0,'" & SqlQuote(Trim(p_strTelNoB)) & "','" & SqlQuote(Trim(strSqlStr)) & "',GetDate(),'" & SqlQuote(Trim(main_ParamList.m_strLocalChainNo)) & "','"
             sqlstr = sqlstr & SqlQuote(Trim(p_strSubNo)) & "','" & SqlQuote(Trim(strVIPName)) & "','信息电话','',0,'','','',1)"
-            Return RunCommSql(sqlstr, False, False, False)
+            Return RunCommSql(sqlstr, False, False, False) AndAlso (p_strTelNoA.Length <= 10 OrElse SMS_SendTextF)
         End If
         Return SMS_SendTextF
 L0:
