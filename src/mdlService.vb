@@ -52,6 +52,8 @@ Module mdlService
         ConnectWebService = False
         main_blnHadLinkServer = False
         main_strWebAuthIdTemp = ""
+        If webGXIFService Is Nothing Then webGXIFService = New ZennoLio.ZennoLioSoapClient
+        If webGXIFServiceB Is Nothing Then webGXIFServiceB = New ZennoLio.ZennoLioSoapClient
 
         Dim tmp_strTemp As String
         '先获取WCF地址
@@ -76,8 +78,25 @@ ErrorHandler:
     ''' <remarks></remarks>
     Public Sub DisposeWebService()
         If Not (webGXIFService Is Nothing) Then
+            CloseServiceClient(webGXIFService)
             webGXIFService = Nothing
         End If
+        If Not (webGXIFServiceB Is Nothing) Then
+            CloseServiceClient(webGXIFServiceB)
+            webGXIFServiceB = Nothing
+        End If
+    End Sub
+
+    Private Sub CloseServiceClient(ByVal p_objClient As ZennoLio.ZennoLioSoapClient)
+        Try
+            If p_objClient.State = CommunicationState.Faulted Then
+                p_objClient.Abort()
+            Else
+                p_objClient.Close()
+            End If
+        Catch
+            p_objClient.Abort()
+        End Try
     End Sub
 
     ''' <summary>
