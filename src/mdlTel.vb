@@ -75,7 +75,7 @@ L0:
         Err.Clear()
     End Sub
     ''' <summary>
-    ''' Returns the caller's number with NUL characters removed. Returns "" when there are no lines
+    ''' Returns the caller's number, cut at its first NUL character. Returns "" when there are no lines
     ''' or no number is waiting, and text starting "ERR:" on failure. The device is freed before
     ''' every return.
     ''' </summary>
@@ -107,7 +107,7 @@ L0:
 
                 Else
                     m_strTelNo = buf
-                    m_strTelNo = m_strTelNo.Replace(vbNullChar, "")
+                    m_strTelNo = Split(m_strTelNo, vbNullChar)(0)
                     strMsg = m_strTelNo
                 End If
             Else
@@ -126,7 +126,7 @@ L0:
 
                     Else
                         m_strTelNo = buf
-                        m_strTelNo = m_strTelNo.Replace(vbNullChar, "")
+                        m_strTelNo = Split(m_strTelNo, vbNullChar)(0)
                         strMsg = m_strTelNo
                         Exit For
                     End If
