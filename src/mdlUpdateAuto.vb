@@ -29,7 +29,7 @@ Module mdlUpdateAuto
         Dim blnReturn As Boolean = False
         Dim strTempSQL As String = ""
 
-        strTempSQL = main_ParamList.m_strAppPath & "AutoUpdate.exe tyvipaud " & Trim(main_ParamList.m_strAutoUpdateWebUrl) & " HotelRoomT6 酒店管理系统"
+        strTempSQL = Chr(34) & main_ParamList.m_strAppPath & "AutoUpdate.exe" & Chr(34) & " tyvipaud " & Trim(main_ParamList.m_strAutoUpdateWebUrl) & " HotelRoomT6 酒店管理系统"
         intReturn = Shell(strTempSQL, AppWinStyle.NormalFocus, False, -1)
         If intReturn > 0 Then
             blnReturn = True
@@ -87,11 +87,12 @@ L0:
             Thread.Sleep(100)
             If CopyFileToFile(strSetupNameYet, strSetupNameYet1) = True Then
                 DeleteTempFile(strSetupNameYet)
+                blnReturn = True
             Else
                 CopyFileToFile(strSetupNameYet2, strSetupNameYet1)
             End If
             DeleteTempFile(strSetupNameYet2)
-            Return True
+            Return blnReturn
         Else
             Return blnReturn
         End If
