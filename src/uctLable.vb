@@ -125,6 +125,7 @@ err_Refresh:
         End If
 
         Me.BackgroundImage = newBitmap
+        new_Graphic.Dispose()
         new_Pen.Dispose()
         new_Brush.Dispose()
         a_Font.Dispose()
