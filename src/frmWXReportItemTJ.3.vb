@@ -221,9 +221,12 @@ Partial Public Class frmWXReportItemTJ
         objItem = Nothing
         Exit Sub
 
-' Any error ends the refresh without a message and leaves whatever rows were already added.
+' Any error ends the refresh, shows the error text and leaves whatever rows were already added.
+' The tab's mark is cleared so the tab loads again on its next visit.
 RefreshReportFErr:
         objItem = Nothing
+        TabControl1.Tabs(5).Tag = ""
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -345,9 +348,12 @@ RefreshReportFErr:
         objItem = Nothing
         Exit Sub
 
-' As in RefreshReportF, an error leaves the rows added so far and shows no message.
+' As in RefreshReportF, an error leaves the rows added so far, shows the error text and clears the
+' tab's mark.
 RefreshReportGErr:
         objItem = Nothing
+        TabControl1.Tabs(6).Tag = ""
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
