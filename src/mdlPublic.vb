@@ -729,8 +729,14 @@ PROC_ERR:
         myEncoderParameters.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 70L)
         img = Image.FromStream(Mst)
         img.Save(main_ParamList.m_strAppPath & "zipimg.jpg", jgEncoder, myEncoderParameters)
+        img.Dispose()
+        Mst.Dispose()
         img = GetPhotoImgFromFile(main_ParamList.m_strAppPath & "zipimg.jpg")
-        If img IsNot Nothing Then Return WriteImage(img)
+        If img IsNot Nothing Then
+            ZipImageByt = WriteImage(img)
+            img.Dispose()
+            Return ZipImageByt
+        End If
 
 PROC_ERR:
         Err.Clear()
