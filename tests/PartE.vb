@@ -831,6 +831,34 @@ Public Class PartETests
         Assert.Equal(4, CInt(Rows("SELECT Item_State FROM TR_Vouchers_Item WHERE ListNo=" & strListNo)(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub VoucherSMS_MemberTakenTwiceFromTheMemberListIsListedOnceWithItsSex()
+        Dim strNo As String = "G9" & Now.ToString("mmssfff")
+        NewMemberCard(strNo, "钱九")
+        Assert.True(RunCommSql("UPDATE VIP_Item SET Sub_Sex='女' WHERE Sub_No='" & strNo & "'", True, False, False))
+        ' 电子券管理 → 发送 (frmVoucherSMS): the same member taken twice from the member list (frmVoucherVIPList)
+        Dim lstRows As New List(Of String)
+        WhenShown(Of frmVoucherSMS)(
+            Sub(s)
+                For i As Integer = 1 To 2
+                    WhenShown(Of frmVoucherVIPList)(
+                        Sub(p)
+                            p.ListView2.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = strNo).Checked = True
+                            ProgramSession.MessageAnswer = DialogResult.Yes
+                            p.Button2.PerformClick()
+                            ProgramSession.MessageAnswer = DialogResult.OK
+                        End Sub)
+                    s.ButtonX3.PerformClick()
+                Next
+                lstRows.AddRange(s.ListView2.Items.Cast(Of ListViewItem)().Select(Function(x) x.SubItems(3).Text))
+                s.Close()
+            End Sub)
+        Dim frmL As frmVoucherList = CType(OpenFromMenu(GetType(frmVoucherList)), frmVoucherList)
+        CallMember(frmL, "ButtonX2_Click", frmL.ButtonX2, EventArgs.Empty)
+        frmL.Close()
+        Assert.Equal({"女:" & strNo}, lstRows)
+    End Sub
+
     ''' <summary>A room of a new type in a new building, and a walk-in guest in it; gives the stay's room line.</summary>
     Private Shared Function G8Stay(ByVal p_prefix As String, ByVal p_guest As String) As String
         ProgramSession.Start()
