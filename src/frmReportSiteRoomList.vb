@@ -189,9 +189,8 @@ errH:
         strTimeType = ""
         Select Case Trim(Me.ComboBox2.Text)
             Case "日租房"
-                ' This filter only excludes hourly and free stays. A long-stay row whose other two
-                ' flags are 0 also matches it.
-                strTimeType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0)" 'Sited_TimeFlag
+                ' This filter excludes hourly, free and long-stay rows.
+                strTimeType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND ISNULL(Sited_LongFlag,0)=0)" 'Sited_TimeFlag
             Case "钟点房"
                 strTimeType = "Sited_TimeFlag=1"
             Case "免费房"
