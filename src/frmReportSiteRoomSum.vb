@@ -156,9 +156,8 @@ ErrorHandler:
         strDateType = ""
         Select Case Trim(Me.ComboBox2.Text)
             Case "日租房"
-                ' Day-rent stays are those with neither the hourly flag nor the free flag.
-                ' Sited_LongFlag is not tested, so long-stay rows can match here too.
-                strDateType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0)"
+                ' Day-rent stays are those with neither the hourly, the free nor the long-stay flag.
+                strDateType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND ISNULL(Sited_LongFlag,0)=0)"
             Case "钟点房"
                 strDateType = "Sited_TimeFlag=1"
             Case "免费房"
