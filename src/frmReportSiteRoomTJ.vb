@@ -140,8 +140,8 @@ errHand:
         ' The case labels must match the ComboBox2 items added in InitBasicItem.
         Select Case Trim(ComboBox2.Text)
             Case "日租房"
-                ' Day-rent means neither hourly nor free. The long-stay flag is not checked.
-                strFilter = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0)"
+                ' Day-rent means neither hourly, free nor long-stay.
+                strFilter = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND ISNULL(Sited_LongFlag,0)=0)"
             Case "钟点房"
                 strFilter = "Sited_TimeFlag=1"
             Case "免费房"
