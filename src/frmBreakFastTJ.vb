@@ -202,9 +202,8 @@ err_Renamed:
 
         Select Case Trim(ComboBox2.Text)
             Case "日租房"
-                ' A day stay means neither hourly nor free. The long-stay flag is not checked, so
-                ' long stays can appear here as well.
-                sqlstr = sqlstr & " AND a.Sited_TimeFlag=0 AND a.Sited_FreeFlag=0"
+                ' A day stay means neither hourly, free nor long-stay.
+                sqlstr = sqlstr & " AND a.Sited_TimeFlag=0 AND a.Sited_FreeFlag=0 AND ISNULL(a.Sited_LongFlag,0)=0"
             Case "钟点房"
                 sqlstr = sqlstr & " AND a.Sited_TimeFlag=1"
             Case "免费房"
