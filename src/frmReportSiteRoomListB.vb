@@ -404,6 +404,8 @@ err:
 err:
         ' The wait overlay is hidden on the error path too, otherwise it would stay over the list.
         UcWaiterFor1.Visible = False
+        Me.ListView1.Items.Clear()
+        MsgBox("刷新数据失败:" & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
