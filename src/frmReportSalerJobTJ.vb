@@ -57,12 +57,13 @@ ERROR1:
         ReSetListViewOrder()
 
         ' Until here the flag stops the tab and combo handlers from querying while Load fills the
-        ' controls. If a step above fails, the jump to ERROR1 skips this line and those handlers
-        ' stay inert for the life of the form.
+        ' controls. If a step above fails, the error is shown and loading resumes at the next
+        ' step, so this line still runs.
         m_blnIsFristRefresh = False
         Exit Sub
 ERROR1:
-        Err.Clear()
+        MsgBox(Err.Description)
+        Resume Next
     End Sub
     Private Sub ReSetListViewOrder()
         ' Headers are clickable, and so column sorting works, only when ReadReportConfigSub
@@ -459,7 +460,7 @@ ERROR1:
 
         Exit Sub
 ERROR1:
-
+        MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
