@@ -1302,6 +1302,29 @@ Public Class PartATests
         Assert.True(blnSlip)
     End Sub
 
+    ' The new room typed and saved at once (no Enter, no leaving the box), the price dialog left
+    ' without confirming: the stay takes the new room's price, not 0.
+    <Fact>
+    Public Sub RoomChange_SavedRightAfterTypingTheRoomTakesItsPrice()
+        EnsureMoreStayRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='M801'").Count = 0 Then
+            PartFTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
+        End If
+        InStay("M801", NewGuest("留"), Nothing,
+            Sub(f)
+                WhenShown(Of frmRoomChange)(
+                    Sub(d)
+                        d.TextBox1.Text = "L802"
+                        d.ComboBox1.Text = "客人要求"
+                        WhenShown(Of frmRoomChangeEdit)(Sub(e) e.Close())
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        If d.Visible Then d.Close()
+                    End Sub)
+                CallMember(f, "ButtonR4_Click", f.ButtonR4, EventArgs.Empty)
+            End Sub)
+        Assert.Equal(300.0, CDbl(StayRow("L802")("RoomPrice")))
+    End Sub
+
     <Fact>
     Public Sub RoomChange_AtAnotherPriceIsInThePriceChangeReportAndTheStayTakesTheTypesRackPrice()
         EnsureMoreStayRooms()
