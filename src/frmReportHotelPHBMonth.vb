@@ -142,7 +142,7 @@ L0:
                         Else
                             strItemName = ""
                         End If
-                        If strItemName = p_strItemName Then
+                        If strItemName = Trim(p_strItemName) Then
                             Return True
                         End If
                     Next
