@@ -320,7 +320,7 @@ err_head:
                         Else
                             dblSumValue = 0
                         End If
-                        If dblRoomScore = 0 Then
+                        If dblSumValue = 0 Then
                             lvwTmp.SubItems.Add(" ")
                         Else
                             lvwTmp.SubItems.Add(Trim(dblSumValue.ToString))
@@ -408,7 +408,7 @@ err_head:
                     Else
                         dblSumValue = 0
                     End If
-                    If dblRoomScore = 0 Then
+                    If dblSumValue = 0 Then
                         lvwTmp.SubItems.Add(" ")
                     Else
                         lvwTmp.SubItems.Add(Trim(dblSumValue.ToString))
