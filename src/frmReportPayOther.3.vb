@@ -17,8 +17,8 @@ Partial Public Class frmReportPayOther
     ''' already tied to settlement m_strDefListNo.
     ''' </summary>
     Private Sub RefreshVIPAndHang()
-        ' Any error jumps to the handler, which clears it and leaves silently. The list can then
-        ' stay partly filled and the old selection is not restored.
+        ' Any error jumps to the handler, which shows and clears it. The list can then stay partly
+        ' filled and the old selection is not restored.
         On Error GoTo ErrorHandle
         On Error GoTo ErrorHandle
         Dim intAllMin As Integer
@@ -339,6 +339,7 @@ Partial Public Class frmReportPayOther
 
         Exit Sub
 ErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Call Err.Clear()
     End Sub
 
