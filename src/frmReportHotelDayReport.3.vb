@@ -56,7 +56,7 @@ err_:
 
     ''' <summary>
     ''' Rebuilds the whole report from TR_RepHotelDayReport for the date in DateTime1. Any error
-    ''' skips the rest of the refresh without a message.
+    ''' skips the rest of the refresh and shows its description.
     ''' </summary>
     Private Sub RefreshHotelReport() '刷新宾馆全部统计
         On Error GoTo err_
@@ -442,6 +442,7 @@ err_:
         ' Hides the wait panel on error too. Otherwise it would stay on screen after a failed
         ' refresh.
         UcWaiterFor1.Visible = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
