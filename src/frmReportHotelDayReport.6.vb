@@ -522,6 +522,7 @@ err_:
         Exit Sub
 
 err_:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
