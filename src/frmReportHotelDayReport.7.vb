@@ -16,8 +16,8 @@ Partial Public Class frmReportHotelDayReport
     ''' header and the grand total are filled in after their rows have been added.
     ''' </summary>
     Private Sub RefreshHotelAllItemTJ(ByVal p_intTypeID As Integer)
-        ' Any runtime error ends the method silently. Rows already added stay in ListView1, and
-        ' header rows may keep their blank placeholders.
+        ' Any runtime error ends the method with its description shown. Rows already added stay in
+        ' ListView1, and header rows may keep their blank placeholders.
         On Error GoTo err_Renamed
         Dim lvw As ListViewItem
         Dim i As Integer, max As Integer, tstr As String
@@ -617,6 +617,7 @@ Partial Public Class frmReportHotelDayReport
 
         Exit Sub
 err_Renamed:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
