@@ -139,9 +139,8 @@ EndLine:
 
         Select Case Trim(ComboBox2.Text)
             Case "日租房"
-                ' Daily rooms are rows with neither the hourly flag nor the free flag set, so
-                ' long-stay rows also appear under this filter.
-                sqlstr += " AND a.Sited_TimeFlag=0 AND a.Sited_FreeFlag=0"
+                ' Daily rooms are rows with none of the hourly, free and long-stay flags set.
+                sqlstr += " AND a.Sited_TimeFlag=0 AND a.Sited_FreeFlag=0 AND a.Sited_LongFlag=0"
             Case "钟点房"
                 sqlstr += " AND a.Sited_TimeFlag=1"
             Case "免费房"
