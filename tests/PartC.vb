@@ -539,6 +539,33 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' 酒店平衡表(月) by calendar day opens on the whole of yesterday: a charge made in its last second is in it.
+    <Fact>
+    Public Sub HotelPHBMonth_CalendarDayTakesItsLastSecond()
+        ' a stay of its own: the shared walk-in's figures stay as the other reports expect them
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strRoom As String = "K" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType("末" & strTag, 100)
+        PartFTests.AddBuilding("末楼" & strTag)
+        PartFTests.AddRooms("末楼" & strTag, "末" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "末客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Dim strItem As String = "末秒" & strTag
+        G5Charge(CStr(Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0)), "", "", strItem, 17)
+        Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 23:59:59' WHERE Item_Name='" & strItem & "'", False))
+        Dim intKeep As Integer = main_ParamList.m_intReportOrderByID(7)
+        main_ParamList.m_intReportOrderByID(7) = 0
+        Dim frm As frmReportHotelPHBMonth = OpenReport(Of frmReportHotelPHBMonth)()
+        Try
+            Dim row As String() = RowWith(frm.ListView1, strItem)
+            Assert.True(row IsNot Nothing, G5Dump(frm.ListView1))
+            Assert.Contains("17", row)
+        Finally
+            frm.Close()
+            main_ParamList.m_intReportOrderByID(7) = intKeep
+        End Try
+    End Sub
+
     Private Shared Function G5Dump(ByVal p_lv As ListView) As String
         Return String.Join(" | ", p_lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()))))
     End Function
