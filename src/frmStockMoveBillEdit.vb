@@ -630,7 +630,7 @@ RefreshSumTotleErr:
                     sqlstr = sqlstr & Trim(p_sngPrice.ToString) & "," & Trim(ListView1.Items(i).SubItems(4).Text) & ","
                     sqlstr = sqlstr & Trim(ListView1.Items(i).SubItems(5).Text) & ",'','" & SqlText(Trim(ListView1.Items(i).SubItems(1).Tag)) & "')"
                     If RunCommSql(sqlstr, True, False, False) Then
-                        ListView1.Items(i).Tag = "1"
+                        ListView1.Items(i).Tag = GetBillItemMaxListNo()
                     Else
                         p_blnAllOK = False
                     End If
@@ -641,6 +641,25 @@ RefreshSumTotleErr:
 SaveBillItemListErr:
         Err.Clear()
         Return p_blnSaveOK
+    End Function
+    Private Function GetBillItemMaxListNo() As String
+        On Error GoTo GetBillItemMaxListNoErr
+        GetBillItemMaxListNo = ""
+        sqlstr = "Select Max(List_No) As List_No From TR_MoveTo_Bill_Item Where Bill_No='" & SqlText(Trim(m_strBillNo)) & "'"
+        mds = GetDateSet(sqlstr, True, False)
+        If mds IsNot Nothing Then
+            If mds.Tables.Count > 0 Then
+                If mds.Tables(0).Rows.Count > 0 Then
+                    If mds.Tables(0).Rows(0).Item("List_No") IsNot System.DBNull.Value Then
+                        GetBillItemMaxListNo = Trim(mds.Tables(0).Rows(0).Item("List_No").ToString)
+                    End If
+                End If
+            End If
+            mds.Clear()
+        End If
+        Exit Function
+GetBillItemMaxListNoErr:
+        Err.Clear()
     End Function
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error GoTo Button3_Click_Err
