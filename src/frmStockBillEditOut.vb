@@ -99,6 +99,7 @@ Err_Handle:
         If m_blnModifyFlg = True And m_blnReadOnly = False And Button5.Enabled = True Then
             If MsgBox("单据有更改,是否保存？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示——保存") = MsgBoxResult.Yes Then
                 Call Button5_Click(sender, e)
+                If m_blnModifyFlg = True Then e.Cancel = True
             End If
         End If
         Exit Sub
