@@ -341,10 +341,11 @@ Partial Public Class frmSitedManage
         ' The refresh flag is set only on the success path. An error jumps past it.
         m_blnHaveRef(1) = True
         Exit Sub
-' Errors are swallowed. The list may be left partly filled, with no totals row, and the refresh
+' Errors are shown to the user. The list may be left partly filled, with no totals row, and the refresh
 ' flag stays unset.
 ErrorHandler:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
