@@ -366,10 +366,11 @@ Partial Public Class frmSitedManage
         ' ErrorHandle.
         m_blnHaveRef(3) = True      '久未结帐
         Exit Sub
-' Any runtime error ends the refresh silently. The list keeps whatever rows were added before the
+' Any runtime error ends the refresh with a message. The list keeps whatever rows were added before the
 ' error, and m_mds is not cleared.
 ErrorHandle:
         UcWaiterFor1.CloseWaitFor()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
