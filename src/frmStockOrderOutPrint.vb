@@ -32,6 +32,21 @@ L0:
         Err.Clear()
     End Sub
 
+    Private Sub frmStockOrderOutPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        On Error GoTo L0
+        Dim mobjOB As Object
+
+        mobjOB = Me.CrystalReportViewer1.ReportSource
+        If Not mobjOB Is Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            mobjOB.Close()
+            mobjOB.Dispose()
+        End If
+        Exit Sub
+L0:
+        Err.Clear()
+    End Sub
+
     Private Sub frmStockOrderOutPrint_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo L0
 
@@ -130,7 +145,11 @@ L0:
 
         ' If the detail query returns no table, the viewer gets no report source, and the print
         ' button then fails into its error message.
-        If Not mblnOK Then Exit Sub
+        If Not mblnOK Then
+            mrpt.Close()
+            mrpt.Dispose()
+            Exit Sub
+        End If
 
         ' Only the detail lines, ordered by Item_No, feed the report body. Header values travel as
         ' parameters instead.
@@ -354,6 +373,9 @@ L0:
         If Me.PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             mstrPrinterName = Me.PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(mstrPrinterName)
+            If Not Me.CrystalReportViewer1.ReportSource Is Nothing Then
+                Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = mstrPrinterName
+            End If
 
             Me.Text = "出库单打印    " & mstrPrinterName
             ' The chosen printer is stored in the shared parameter list and shown in the title
