@@ -390,8 +390,7 @@ errProc:
         ' status filter asks for it. The other four tabs require CheckFlag>0 unless the status
         ' filter asks for unapproved bills, and exclude a null TradeType.
         sqlstr = "Select a.* From TR_Stock_Bill a WHERE (a.TradeType=0 Or a.TradeType=2 Or a.TradeType Is Null) And a.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        ' This tab compares against the full date and time of both pickers. Tabs two to five use
-        ' only the date part, from 00:00:00 on the start date to 23:59:59 on the end date.
+        ' All five tabs compare against the full date and time of both pickers.
         sqlstr = sqlstr & " And a.TradeTime>='" & Trim(DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         sqlstr = sqlstr & " And a.TradeTime<='" & Trim(DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         If (strSelStockName <> "") And (strSelStockName <> "<所有>") Then
@@ -604,10 +603,8 @@ errProc:
         sqlstr = "Select a.Bill_No,b.TradeTime,a.Item_No,a.Item_Name,a.Item_Unite,a.Item_Type,Round(a.Item_Price,2)As Item_Price,"
         sqlstr = sqlstr & "a.Item_CountIn As SumCount,a.Item_ValueIn As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        ' Only the date part of each picker is used here. Pickers set to 04:00 on day D and 03:59
-        ' on day D+1 give a query from D 00:00:00 through D+1 23:59:59.
-        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         If (strSelStockName <> "") And (strSelStockName <> "<所有>") Then
             sqlstr = sqlstr & " And b.StockName='" & SqlText(Trim(strSelStockName)) & "'"
         End If
@@ -780,8 +777,8 @@ errProc:
         sqlstr = "Select a.Item_No,a.Item_Name,a.Item_Unite,a.Item_Type,"
         sqlstr = sqlstr & "Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If (strSelStockName <> "") And (strSelStockName <> "<所有>") Then
             sqlstr = sqlstr & " And b.StockName='" & SqlText(Trim(strSelStockName)) & "'"
@@ -938,8 +935,8 @@ errProc:
         ' different names gives two rows.
         sqlstr = "Select b.InCompNo,b.InCompName,Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If (strSelStockName <> "") And (strSelStockName <> "<所有>") Then
             sqlstr = sqlstr & " And b.StockName='" & SqlText(Trim(strSelStockName)) & "'"
@@ -1077,8 +1074,8 @@ errProc:
         sqlstr = "Select a.Item_Type,"
         sqlstr = sqlstr & "Sum(a.Item_CountIn)As SumCount,Sum(a.Item_ValueIn)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr = sqlstr & " WHERE a.Bill_No=b.Bill_No And (b.TradeType=0 Or b.TradeType=2) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr = sqlstr & " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr = sqlstr & " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If (strSelStockName <> "") And (strSelStockName <> "<所有>") Then
             sqlstr = sqlstr & " And b.StockName='" & SqlText(Trim(strSelStockName)) & "'"
