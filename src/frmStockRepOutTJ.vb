@@ -392,9 +392,7 @@ EntryErr:
 
         sqlstr = "Select a.* From TR_Stock_Bill a " & _
                  "WHERE (a.TradeType=1 Or a.TradeType=3 Or a.TradeType Is Null) And a.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        ' This tab uses the full date and time of both pickers, to the second. Tabs two to five
-        ' use only the dates. With the default 04:00 start they cover day D 00:00:00 through D+1
-        ' 23:59:59, so they take in more than this tab shows.
+        ' All five tabs use the full date and time of both pickers, to the second.
         sqlstr += " And a.TradeTime>='" & Trim(DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         sqlstr += " And a.TradeTime<='" & Trim(DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And a.StockName='" & SqlText(Trim(StrStockName)) & "'"
@@ -608,10 +606,8 @@ EntryErr:
         sqlstr += "a.Item_CountOut As SumCount,a.Item_ValueOut As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        ' Only the date part of each picker is used here. The range runs from midnight of
-        ' DateTime1's day to 23:59:59 of DateTime2's day, whatever times the pickers hold.
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -815,8 +811,8 @@ EntryErr:
         ' chain.
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -982,8 +978,8 @@ EntryErr:
         sqlstr = "Select b.OutDepartName,Sum(a.Item_CountOut)As SumCount,Sum(a.Item_ValueOut)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -1121,8 +1117,8 @@ EntryErr:
         sqlstr += "Sum(a.Item_CountOut)As SumCount,Sum(a.Item_ValueOut)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
