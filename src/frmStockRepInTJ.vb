@@ -557,6 +557,7 @@ errProc:
         If ListView1.Items.Count > intIndex Then ListView1.Items(intIndex).Selected = True
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
     
@@ -738,6 +739,7 @@ errProc:
         If ListView2.Items.Count > intIndex Then ListView2.Items(intIndex).Selected = True
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
     
@@ -897,6 +899,7 @@ errProc:
         If ListView3.Items.Count > intIndex Then ListView3.Items(intIndex).Selected = True
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -1037,6 +1040,7 @@ errProc:
         If ListView4.Items.Count > intIndex Then ListView4.Items(intIndex).Selected = True
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -1161,6 +1165,7 @@ errProc:
         If ListView5.Items.Count > intIndex Then ListView5.Items(intIndex).Selected = True
         Exit Sub
 errProc:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
