@@ -429,6 +429,7 @@ Err_Lab:
         End If
         Exit Sub
 Err_Lab:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
@@ -627,6 +628,7 @@ Err_Lab:
         End If
         Exit Sub
 Err_Lab:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "提示")
         Err.Clear()
     End Sub
 
