@@ -398,6 +398,40 @@ Public Class PartDTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub GoodsInBillLineJustSavedIsDeletedFromThatBill()
+        ProgramSession.Start()
+        Dim strStock As String = NewNo("仓")
+        BasicItem("仓库名称", strStock)
+        BasicItem("仓库采购员", "张三")
+        Dim strComp As String = NewNo("S")
+        Assert.True(RunCommSql("INSERT INTO TR_Stock_Company(Chain_No,Comp_No,Comp_Name) VALUES('" & Chain & "','" & strComp & "','" & strComp & "公司')", False))
+        Dim strOther As String = InBill(strStock, NewNo("I"), 1, 2, 0, "", Now)
+        Dim frm As frmStockBillEditIn = Shown(New frmStockBillEditIn With {.m_blnNewFlag = True, .m_strBillNo = ""})
+        frm.ComboBox1.Text = strComp & "|" & strComp & "公司"
+        frm.ComboBox2.Text = strStock
+        frm.ComboBox3.Text = "张三"
+        frm.TextBox2.Text = NewNo("Y")
+        Dim itm As New ListViewItem(New String() {NewNo("I"), "毛巾", "条", "2.00", "3", "6", "布草", "MJ"})
+        itm.SubItems(3).Tag = "2"
+        itm.SubItems(1).Tag = ""
+        itm.Tag = "0"
+        frm.ListView1.Items.Add(itm)
+        frm.Button5.PerformClick()
+        ProgramSession.Pump()
+        Dim strBill As String = frm.m_strBillNo
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill_Item WHERE Bill_No='" & strBill & "'")))
+        ' the saved line deleted at once, the bill not reloaded
+        frm.ListView1.Items(0).Selected = True
+        ProgramSession.MessageAnswer = DialogResult.Yes
+        frm.Button3.PerformClick()
+        ProgramSession.Pump()
+        ProgramSession.MessageAnswer = DialogResult.OK
+        frm.Close()
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill_Item WHERE Bill_No='" & strBill & "'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TR_Stock_Bill_Item WHERE Bill_No='" & strOther & "'")))
+    End Sub
+
     Private Shared Function NewTransfer(ByVal strFrom As String, ByVal strTo As String, ByVal strItem As String, ByVal fltCount As Double) As String
         Dim strBill As String = GetNewStockBillNo(5)
         Assert.True(RunCommSql("INSERT INTO TR_MoveTo_Bill(Bill_No,Chain_No,MadeTime,Trade_Date,Trade_Man,Check_Flag,Check_Man,Remarks,Item_Count,Item_Value,OutStock_Name,OutBill_No,OutDepart_Name,OutReci_Man,InStock_Name,InBill_No,InComp_No,InComp_Name) VALUES('" &
