@@ -8,8 +8,8 @@ Partial Public Class frmReportPayUpC
     ''' share the same six columns.
     ''' </summary>
     Private Sub RefreshVIPAndHang()
-        ' Any error jumps to Err1 and ends the refresh quietly. The list keeps whatever rows were
-        ' added before the failure, and the earlier selection is not restored.
+        ' Any error jumps to Err1, which shows it and ends the refresh. The list keeps whatever rows
+        ' were added before the failure, and the earlier selection is not restored.
         On Error GoTo Err1
         Dim dblCount As Double, lngRowCount As Integer, lngSubCount As Integer
         Dim m_MRId As Integer, SelIndex As Integer
@@ -487,8 +487,9 @@ Partial Public Class frmReportPayUpC
         If ListView3.Items.Count > SelIndex Then ListView3.Items(SelIndex).Selected = True
         Exit Sub
 Err1:
-        ' Clearing the error hides the failure from the caller. The list stays partially filled
-        ' and the selection is not restored.
+        ' The error is shown before it is cleared, so the user knows the list may be missing
+        ' sections. The selection is not restored.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
