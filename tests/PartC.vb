@@ -713,6 +713,34 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' The stay report (住房明细查询表) shows a stay's charges with their cents, as posted.
+    <Fact>
+    Public Sub StayReport_ShowsAChargeWithItsCents()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strRoom As String = "J" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType("角" & strTag, 100)
+        PartFTests.AddBuilding("角楼" & strTag)
+        PartFTests.AddRooms("角楼" & strTag, "角" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "角客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)
+        Dim dblBefore As Double = CDbl(Sql("SELECT ifnull(SUM(Item_Value),0) FROM TR_Consume_List WHERE BListNo=" & row("ListNo").ToString).Rows(0)(0))
+        G5Charge(row("Order_No").ToString, strRoom, row("ListNo").ToString, "角水" & strTag, 12.5)
+        Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmReportRoomSitedList))
+        Try
+            Ctl(frm, "DateTime1").Value = Now.Date
+            Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim cells As String() = RowWith(lv, strRoom)
+            Assert.True(cells IsNot Nothing, Dump(lv))
+            Assert.Equal((dblBefore + 12.5).ToString, cells(Array.IndexOf(Headers(lv), "消费金额")))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' An outlet's bill of yesterday, as the outlet's own system writes it: p_intPersons guests, p_dblValue paid in cash.
     Private Shared Sub WriteOutletBill(ByVal p_strOutlet As String, ByVal p_strBill As String, ByVal p_strRuns As String, ByVal p_intPersons As Integer, ByVal p_dblValue As Double)
         Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
