@@ -11,8 +11,8 @@ Partial Public Class frmReportAbnormalList
     Inherits DevComponents.DotNetBar.OfficeForm
 
     Private Sub RefreshItemBList()
-        ' Any failure from the query or a cast jumps to the handler, which clears the error
-        ' silently. Rows added before the failure stay in the list, and the selection is not
+        ' Any failure from the query or a cast jumps to the handler, which shows the error and
+        ' clears it. Rows added before the failure stay in the list, and the selection is not
         ' restored.
         On Error GoTo err_RefreshList
 
@@ -238,6 +238,7 @@ Partial Public Class frmReportAbnormalList
         End If
         Exit Sub
 err_RefreshList:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
@@ -395,6 +396,7 @@ err_RefreshList:
         End If
         Exit Sub
 err_RefreshList:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 End Class
