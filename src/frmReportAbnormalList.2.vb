@@ -360,8 +360,10 @@ Err_Init:
 
         Exit Sub
 
-' Any error ends the load silently, and rows already added stay in the list.
-ItemAList_Err: Err.Clear()
+' Any error ends the load with a message, and rows already added stay in the list.
+ItemAList_Err:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+        Err.Clear()
     End Sub
 
 #End Region
