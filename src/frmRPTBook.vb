@@ -37,6 +37,14 @@ Public Class frmRPTBook
 MyErr:
         Err.Clear()
     End Sub
+    Private Sub frmRPTBook_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim rptOld As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
+    End Sub
     Private Sub frmRPTBook_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo MyErr
         ' The viewer is stretched to fill the form below the toolbar, keeping fixed right and
@@ -164,60 +172,79 @@ MyErr:
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strCheckInDay)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strCheckInDay").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strCheckOutDay)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strCheckOutDay").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strKeepTime)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strKeepTime").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strBookMan)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strBookMan").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strTelNo)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strTelNo").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strCompany)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strCompany").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strSaler)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strSaler").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strBookType)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strBookType").ApplyCurrentValues(PValues)
         PDV.Value = p_intManCount
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("intManCount").ApplyCurrentValues(PValues)
         PDV.Value = p_intLadyCount
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("intLadyCount").ApplyCurrentValues(PValues)
         PDV.Value = p_intDays
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("intDays").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strRemarks)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strUserName)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strPrintTime)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strChainNo)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strChainName)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strChainTelNo)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strChainAddress)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(PValues)
         PDV.Value = Trim(p_strCustomName)
+        PValues.Clear()
         PValues.Add(PDV)
         obj_RPT.DataDefinition.ParameterFields("strCustomName").ApplyCurrentValues(PValues)
         Dim strPrinterName As String
@@ -354,7 +381,7 @@ MyErr:
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo MyErr
-        CrystalReportViewer1.Zoom(100)
+        CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 MyErr:
