@@ -20,6 +20,12 @@ Public Class frmRPTConsumePrint
         End If
         main_ParamList.m_intPrintCountXFRZ = CInt(PageCount.Value)
 
+        Dim rptOld As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
         Exit Sub
 errHandle:
         Err.Clear()
@@ -123,28 +129,34 @@ Err_Handle:
         MyObj.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(myValues)
 
         myDvalue.Value = Trim$(m_strRoomNo)
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("strRoomNo").ApplyCurrentValues(myValues)
 
         myDvalue.Value = Trim$(main_ParamList.m_strUserName)
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(myValues)
 
         myDvalue.Value = Trim$(m_strBillNo)
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("strBillNo").ApplyCurrentValues(myValues)
 
         '酒店名称
         myDvalue.Value = Trim$(main_ParamList.m_strCurrentChainName)
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("strHotelName").ApplyCurrentValues(myValues)
 
         '打印时间
         myDvalue.Value = Now.ToString("yyyy-MM-dd HH:mm")
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(myValues)
 
         myDvalue.Value = 0
+        myValues.Clear()
         myValues.Add(myDvalue)
         MyObj.DataDefinition.ParameterFields("intGroupFlag").ApplyCurrentValues(myValues)
 
@@ -317,7 +329,7 @@ errHandle:
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo errHandle
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 errHandle:
