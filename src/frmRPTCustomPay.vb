@@ -18,6 +18,13 @@ Public Class frmRPTCustomPay
         Else
             main_ParamList.m_blnCustomPayAutoShowFlag = False
         End If
+
+        Dim rptOld As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
         Exit Sub
 ErrHand:
         Err.Clear()
@@ -106,14 +113,17 @@ ErrHand:
         crReportDocument.DataDefinition.ParameterFields("strHotelName").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strCurrentChainAddres)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strHotelAddress").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strHotelTelNo").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strUserName)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(crPValues)
 
@@ -256,11 +266,11 @@ ErrHand:
     End Sub
 
     ''' <summary>
-    ''' The full-page item applies 100% zoom and shows "100%", which keeps the caption parseable.
+    ''' The full-page item fits the whole page and shows "100%", which keeps the caption parseable.
     ''' </summary>
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo ErrHand
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 ErrHand:
