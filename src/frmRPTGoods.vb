@@ -40,6 +40,15 @@ Err:
         Err.Clear()
     End Sub
 
+    Private Sub frmRPTGoods_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim rptOld As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
+    End Sub
+
     Private Sub frmRPTGoods_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo Err
         ' Resizes the viewer and toolbar panel to fill the form. Errors are ignored, so a resize
@@ -70,35 +79,45 @@ Err:
         ' set and the preview stays empty.
         test.DataDefinition.ParameterFields("strListNo").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strManName)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strManName").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strRoomNo)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strRoomNo").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strJBNo)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strJBNo").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strUserName)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strTradeTime)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(Me.m_strRemarks)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(parameterValues)
 
         '当前连锁的信息
         myDiscreteValue.Value = Trim(main_ParamList.m_strCurrentChainNo)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(main_ParamList.m_strCurrentChainName)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(parameterValues)
         myDiscreteValue.Value = Trim(main_ParamList.m_strCurrentChainAddres)
+        parameterValues.Clear()
         parameterValues.Add(myDiscreteValue)
         test.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(parameterValues)
 
@@ -240,7 +259,7 @@ Err:
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo Err
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 Err:
@@ -257,7 +276,7 @@ Err:
         SetDefPrinterName(strPrinterName)
 
         '选择印表机
-        If Me.PrintDialog1.ShowDialog <> 0 Then
+        If Me.PrintDialog1.ShowDialog = DialogResult.OK Then
             '取出印表机名称
             strPrinterName = Me.PrintDialog1.PrinterSettings.PrinterName
 
