@@ -359,27 +359,33 @@ err_Renamed:
         rpt.DataDefinition.ParameterFields("mpHotelName").ApplyCurrentValues(l_pvParam)
 
         l_dvParam.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         rpt.DataDefinition.ParameterFields("mpHotelTel").ApplyCurrentValues(l_pvParam)
 
         l_dvParam.Value = Trim(main_ParamList.m_strCurrentChainAddres)
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         rpt.DataDefinition.ParameterFields("mpHotelAddress").ApplyCurrentValues(l_pvParam)
 
         l_dvParam.Value = m_strOrderRoomNos
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         rpt.DataDefinition.ParameterFields("mpRoomNos").ApplyCurrentValues(l_pvParam)
 
         l_dvParam.Value = Trim(main_ParamList.m_strUserName)
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         rpt.DataDefinition.ParameterFields("mpUserName").ApplyCurrentValues(l_pvParam)
 
         l_strDollarDX = NumToDaXie(m_fltPayForValue)
         l_dvParam.Value = l_strDollarDX
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         rpt.DataDefinition.ParameterFields("mpPayValDX").ApplyCurrentValues(l_pvParam)
 
         l_dvParam.Value = Trim(m_strRoomPriceTXT)
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         ' These two parameters go through AddNewReportParamet, which swallows errors, so a report
         ' file without them still loads. A missing parameter among the earlier ones ends
@@ -387,6 +393,7 @@ err_Renamed:
         Call AddNewReportParamet(rpt, l_pvParam, "mpRoomPriceTXT")
 
         l_dvParam.Value = Trim(m_strCustomName)
+        l_pvParam.Clear()
         l_pvParam.Add(l_dvParam)
         Call AddNewReportParamet(rpt, l_pvParam, "mpCustomName")
 
@@ -578,8 +585,8 @@ err_Renamed:
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo err_Renamed
 
-        ' The whole-page item maps to 100%.
-        CrystalReportViewer1.Zoom(100)
+        ' The whole-page item fits the page; the button text shows 100%.
+        CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
 
         Exit Sub
