@@ -258,6 +258,7 @@ errProc:
         rpt.DataDefinition.ParameterFields("m_strHotelName").ApplyCurrentValues(pvs)
         '
         pdv.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strHotelTel").ApplyCurrentValues(pvs)
         '
@@ -268,54 +269,67 @@ errProc:
             ' zero-padded to 10 digits.
             pdv.Value = "No." & m_strCListNo.PadLeft(10, "0"c) & "-" & Trim(m_intPrintTimes.ToString)
         End If
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strListNo").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strSelOrderNo
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strOrderNo").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strSelRoomNo
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strRoomNo").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strSelManName
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strManName").ApplyCurrentValues(pvs)
         '
         pdv.Value = "¥" & main_ParamList.m_strCarParkingPrice
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strPrice").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strSelHotelDay
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strValidDay").ApplyCurrentValues(pvs)
         '
         pdv.Value = main_ParamList.m_strCarParkingAddress
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strAddress").ApplyCurrentValues(pvs)
         '
         pdv.Value = main_ParamList.m_strCarParkingTime
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strDiningTime").ApplyCurrentValues(pvs)
         '
         pdv.Value = main_ParamList.m_strCarParkingTelNo
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strRestaurantTel").ApplyCurrentValues(pvs)
         '
         pdv.Value = Trim(main_ParamList.m_strUserName)
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strUserName").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strUsedUser
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strCheckInUser").ApplyCurrentValues(pvs)
         '
         pdv.Value = m_strCarNo
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strCarNo").ApplyCurrentValues(pvs)
         '
         pdv.Value = Now.ToString("yyyy-MM-dd HH:mm")
+        pvs.Clear()
         pvs.Add(pdv)
         rpt.DataDefinition.ParameterFields("m_strPrintTime").ApplyCurrentValues(pvs)
         strPrinterName = main_ParamList.m_strCarParkingPrinter
