@@ -515,7 +515,7 @@ errHandle:
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo errHandle
-        CrystalReportViewer1.Zoom(100)
+        CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 errHandle:
@@ -537,8 +537,9 @@ errHandle:
             SetDefPrinterName(m_strPrinterName)
             Me.Text = "入住登记单    " & m_strPrinterName
             ' The choice is stored in the shared parameters, where InitPrintData reads it the next
-            ' time the report is built.
+            ' time the report is built, and is applied to the report shown.
             main_ParamList.m_strCheckInPrinterName = m_strPrinterName
+            CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = m_strPrinterName
         End If
 
         Exit Sub
