@@ -39,7 +39,7 @@ Public Class PartBTests
         Return frm
     End Function
 
-    Private Shared Function PayDeposit(ByVal strOrderNo As String, ByVal fltValue As Double) As frmConsumeEditB
+    Private Shared Function PayDeposit(ByVal strOrderNo As String, ByVal fltValue As Double, Optional ByVal strWay As String = "现金") As frmConsumeEditB
         Dim frm As New frmConsumeEditB
         frm.m_strOrderNo = strOrderNo
         frm.m_strRoomNo = "8101"
@@ -49,7 +49,7 @@ Public Class PartBTests
         frm.m_strItemName = "预付款"
         ShowDialogOf(frm)
         frm.TextBox1.Text = fltValue.ToString
-        frm.ComboBox1.Text = "现金"
+        frm.ComboBox1.Text = strWay
         frm.Button1.PerformClick()
         ProgramSession.Pump()
         Return frm
@@ -696,6 +696,36 @@ Public Class PartBTests
         Assert.Equal("现金", frm.ListView1.Columns(1).Text)
         Assert.Equal(fltBefore + 77, main_ParamList.StringToDouble(CStr(frm.ListView1.Columns(1).Tag)))
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Cash_report_gives_a_column_to_a_pay_type_paid_before_the_day_boundary()
+        ' With the day boundary at 23:59:59, a deposit made today by a new pay type belongs to
+        ' yesterday's business day, so the report of yesterday lists it in a column of its own.
+        ProgramSession.Start()
+        Dim strWay As String = NewNo("转账")
+        Dim frmType As New frmBasicTypeEdit With {.m_blnNewFlag = True, .m_strItemType = "付款方式", .m_strChainNo = main_ParamList.m_strCurrentChainNo,
+                                                  .m_strItemName = "", .m_strItemText = "", .m_strListNo = "", .m_blnReadOnly = False}
+        ShowDialogOf(frmType)
+        frmType.TextBoxX3.Text = strWay
+        frmType.Button1.PerformClick()
+        ProgramSession.Pump()
+        Dim datKeep As Date = main_ParamList.m_datNightCheckTime
+        main_ParamList.m_datNightCheckTime = CDate("2010-01-01 23:59:59")
+        Try
+            PayDeposit(NewOrder(0), 66, strWay)
+            Dim frm As frmReportCashTJ = CType(ProgramSession.OpenFromMenu(GetType(frmReportCashTJ)), frmReportCashTJ)
+            frm.DateTime1.Value = Today.AddDays(-1)
+            frm.DateTime2.Value = Today.AddDays(-1).AddHours(23.9999)
+            Handler(frm, "ButtonX1_Click")
+            Dim intCol As Integer = frm.ListView1.Columns.Cast(Of ColumnHeader).ToList().FindIndex(Function(c) c.Text = strWay)
+            Dim row As ListViewItem = frm.ListView1.Items.Cast(Of ListViewItem).FirstOrDefault(Function(x) x.Text = Today.AddDays(-1).ToString("yyyy-MM-dd"))
+            frm.Close()
+            Assert.True(intCol > 0 AndAlso row IsNot Nothing)
+            Assert.Equal("66", row.SubItems(intCol).Text)
+        Finally
+            main_ParamList.m_datNightCheckTime = datKeep
+        End Try
     End Sub
 
     ' ---- g3
