@@ -20,6 +20,15 @@ Public Class frmStockOrderOutPrint
         End If
     End Sub
 
+    Private Sub frmStockOrderOutPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim rptOld As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
+    End Sub
+
     Private Sub frmStockOrderOutPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Load errors are cleared silently. InitPrintData reports its own errors in a message box.
         On Error GoTo L0
@@ -27,21 +36,6 @@ Public Class frmStockOrderOutPrint
         Me.InitPrintData()
         Me.Text = "出库单打印   " & Trim(main_ParamList.m_strStockOutPrinterName)
 
-        Exit Sub
-L0:
-        Err.Clear()
-    End Sub
-
-    Private Sub frmStockOrderOutPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        On Error GoTo L0
-        Dim mobjOB As Object
-
-        mobjOB = Me.CrystalReportViewer1.ReportSource
-        If Not mobjOB Is Nothing Then
-            Me.CrystalReportViewer1.ReportSource = Nothing
-            mobjOB.Close()
-            mobjOB.Dispose()
-        End If
         Exit Sub
 L0:
         Err.Clear()
@@ -161,55 +155,71 @@ L0:
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strBillNo").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrSBillDate)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strBillDate").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrTradeTime)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrDepartName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strDepartName").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrStockName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strStockName").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrReciveMan)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strReciveMan").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrOrderNo)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrRemarks)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mFltCount
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("fltSumCount").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mFltValue
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("fltSumValue").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrTime)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrUserName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strPrintMan").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mstrChainNo
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainTelNo)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainAddres)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrTradeMan)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strTradeMan").ApplyCurrentValues(mdtmParamValues)
 
@@ -353,7 +363,7 @@ L0:
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo L0
 
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 L0:
@@ -378,8 +388,8 @@ L0:
             End If
 
             Me.Text = "出库单打印    " & mstrPrinterName
-            ' The chosen printer is stored in the shared parameter list and shown in the title
-            ' bar.
+            ' The chosen printer is stored in the shared parameter list, shown in the title bar
+            ' and applied to the report shown.
             main_ParamList.m_strStockOutPrinterName = mstrPrinterName
         End If
 
