@@ -314,6 +314,13 @@ err_:
 		Else
 			main_ParamList.m_blnReportCheckFlag(2) = False
 		End If
+
+		Dim rptOld As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
+		If rptOld IsNot Nothing Then
+			CrystalReportViewer1.ReportSource = Nothing
+			rptOld.Close()
+			rptOld.Dispose()
+		End If
 		Exit Sub
 err_:
 		Err.Clear()
@@ -911,36 +918,45 @@ err_:
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mpHotelName").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mpHotelTel").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = Trim(main_ParamList.m_strCurrentChainFaxNo)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mpHotelFax").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = Trim(main_ParamList.m_strCurrentChainAddres)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mpHotelAddress").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strOrderNo
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbOrderNo").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strOrderListNo
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbOrderListNo").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = Trim(m_intPrintTimes.ToString())
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbPrintTimes").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = Trim(m_strInvoiceText)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbInvoiceText").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strGuestName
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbGuestName").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strOrderRoomNos
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbRoomNos").ApplyCurrentValues(l_parValue)
 		' Only the printed price parameter is blanked; the data rows are unchanged.
@@ -949,53 +965,67 @@ err_:
 		Else
 			l_psvValue.Value = m_strRoomPrices
 		End If
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbRoomPrices").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strCheckInTime
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbCheckInTime").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strCheckOutTime
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbCheckOutTime").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_datServerTime.ToString("yyyy-MM-dd HH:mm")
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbPrintDate").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = Trim(main_ParamList.m_strUserName)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbUserName").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strReckonTemp
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbSettleText").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = Trim(m_fltScoreValue.ToString)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbSumValue").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = Trim(m_fltSumPayFor.ToString)
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbSumPayFor").ApplyCurrentValues(l_parValue)
 
 		l_psvValue.Value = m_strHangNo
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbCustomNo").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = m_strHangName
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbCustomName").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = m_strVIPSubNo
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbVIPNo").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = m_strVIPSubName
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbVIPName").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = m_fltVIPValue
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbVIPValue").ApplyCurrentValues(l_parValue)
 		l_psvValue.Value = m_fltVIPIntegral
+		l_parValue.Clear()
 		l_parValue.Add(l_psvValue)
 		m_oRpt结账单.DataDefinition.ParameterFields.Item("mbVIPIntegral").ApplyCurrentValues(l_parValue)
 
@@ -1081,9 +1111,8 @@ err_:
 	End Sub
 
 	''' <summary>
-	''' The dialog opens on the current report's printer. The chosen name goes to main_ParamList and
-	''' takes effect at the next InitPrintData; until then, the report already shown keeps its old
-	''' printer.
+	''' The dialog opens on the current report's printer. The chosen name goes to main_ParamList,
+	''' where the next InitPrintData reads it, and to the report already shown.
 	''' </summary>
 	Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
 		On Error GoTo err_
@@ -1096,6 +1125,7 @@ err_:
 			SetDefPrinterName(l_strPrinterName)
 			Me.Text = "结账凭证打印    " & l_strPrinterName
 			main_ParamList.m_strConsumePrinterName = l_strPrinterName
+			CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = l_strPrinterName
 		End If
 		Exit Sub
 err_:
