@@ -488,6 +488,29 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_F1OnAHeldRoomLeavesItsOldStateForTheRelease()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C311"))
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                CallMember(f, "Button2_Click", f.Button2, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal("锁房", BoardState(frm, "C311"))
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                CallMember(f, "frmRoomSetLock_KeyDown", f, New KeyEventArgs(Keys.F1))
+                CallMember(f, "Button3_Click", f.Button3, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal(0, RoomState("C311"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Board_SendsACheckOutRequestForAnOccupiedRoom()
         EnsureBoardRooms()
         EnsureInHouse("C306", "孙三")
