@@ -503,6 +503,9 @@ Public Class PartDTests
         ProgramSession.MessageAnswer = DialogResult.OK
         frmOut.Close()
         Dim frm As frmStockRepInOutTJ = DirectCast(ProgramSession.OpenFromMenu(GetType(frmStockRepInOutTJ)), frmStockRepInOutTJ)
+        ' The report opens on the business day that starts today at the night-audit time; bills made before that
+        ' time are on the day that started yesterday, which is asked for.
+        If Now < frm.DateTime1.Value Then frm.DateTime1.Value = frm.DateTime1.Value.AddDays(-1) : frm.DateTime2.Value = frm.DateTime2.Value.AddDays(-1)
         frm.TextBox1.Text = strItem
         frm.Button1.PerformClick()
         ProgramSession.Pump()
