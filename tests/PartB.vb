@@ -690,6 +690,8 @@ Public Class PartBTests
     <Fact>
     Public Sub Cash_report_shows_a_new_cash_deposit_in_the_days_cash_column()
         Dim frm As frmReportCashTJ = CType(ProgramSession.OpenFromMenu(GetType(frmReportCashTJ)), frmReportCashTJ)
+        ' The report's days start at the night-audit time; a deposit made before that time is on yesterday's, which is asked for.
+        If Now.TimeOfDay < main_ParamList.m_datNightCheckTime.TimeOfDay Then frm.DateTime1.Value = Today.AddDays(-1) : frm.DateTime2.Value = Today.AddDays(-1).AddHours(23.9999) : Handler(frm, "ButtonX1_Click")
         Dim fltBefore As Double = main_ParamList.StringToDouble(CStr(frm.ListView1.Columns(1).Tag))
         PayDeposit(NewOrder(0), 77)
         Handler(frm, "ButtonX1_Click")
