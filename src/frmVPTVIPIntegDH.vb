@@ -392,9 +392,10 @@ Error_Handle:
         If objResult = DialogResult.OK Then
             l_strOldPrinter = Me.PrintDialog1.PrinterSettings.PrinterName
             Call SetDefPrinterName(l_strOldPrinter)
+            Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = l_strOldPrinter
             Me.Text = "会员积分兑换   " & l_strOldPrinter
-            ' The chosen name goes back into main_ParamList, which InitPrintData reads for the
-            ' report's printer the next time this form loads.
+            ' The chosen name is set on the shown report and goes back into main_ParamList, which
+            ' InitPrintData reads for the report's printer the next time this form loads.
             main_ParamList.m_strChangeRoomPrinterName = l_strOldPrinter
         End If
         Exit Sub
