@@ -117,76 +117,93 @@ Err_Handle:
         oRpt.FileName = (main_ParamList.m_strAppPath & "Reports\RPT会员充值.rpt")
 
         ' This one value object and one collection are reused for every parameter. The collection
-        ' is never cleared, so each ApplyCurrentValues call receives every value added so far.
+        ' is cleared before each value, so each ApplyCurrentValues call receives that value alone.
         bplicValue = New ParameterDiscreteValue
         spvParameteValues = New ParameterValues
         '1
         bplicValue.Value = Trim(strHotelAddress)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strHotelName").ApplyCurrentValues(spvParameteValues)
         '2 strHotelTelNo
         bplicValue.Value = Trim(strLinkMan)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strHotelTelNo").ApplyCurrentValues(spvParameteValues)
 
         '3
         bplicValue.Value = Trim(strHotelTelNo)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strHotelAddress").ApplyCurrentValues(spvParameteValues)
         '4
         bplicValue.Value = Trim(strOperatorName)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(spvParameteValues)
         '5
         bplicValue.Value = Trim(m_strVIPNo)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strVIPNo").ApplyCurrentValues(spvParameteValues)
         '6
         bplicValue.Value = Trim(m_strVIPName)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strVIPName").ApplyCurrentValues(spvParameteValues)
         '7
         bplicValue.Value = Trim(m_strVIPSubNo)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strSubNo").ApplyCurrentValues(spvParameteValues)
         '8
         bplicValue.Value = Trim(m_strVIPSubName)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strSubName").ApplyCurrentValues(spvParameteValues)
         '9
         bplicValue.Value = Trim(m_strVIPType)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strVIPType").ApplyCurrentValues(spvParameteValues)
         '10
         bplicValue.Value = m_strPayType
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strPayForType").ApplyCurrentValues(spvParameteValues)
         '11
         bplicValue.Value = main_ParamList.StringToDouble(m_strPayFor)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("fltPayForValue").ApplyCurrentValues(spvParameteValues)
         '12
         bplicValue.Value = main_ParamList.StringToDouble(m_strPayFree)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("fltGiveValue").ApplyCurrentValues(spvParameteValues)
         '13
         bplicValue.Value = main_ParamList.StringToDouble(m_strVIPLeave)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("fltBalanceValue").ApplyCurrentValues(spvParameteValues)
         '21 打印时间
         bplicValue.Value = Now
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("datPrintTime").ApplyCurrentValues(spvParameteValues)
         '交易时间
         bplicValue.Value = m_datPayForDate
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("datTradeTime").ApplyCurrentValues(spvParameteValues)
         '会员卡发生门店
         bplicValue.Value = m_strVIPChainNo
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strVIPChainNo").ApplyCurrentValues(spvParameteValues)
 
         bplicValue.Value = m_strVIPChainName
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strVIPChainName").ApplyCurrentValues(spvParameteValues)
 
@@ -197,10 +214,12 @@ Err_Handle:
         Else
             bplicValue.Value = Trim(m_strListNo)
         End If
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         oRpt.DataDefinition.ParameterFields("strPayListNo").ApplyCurrentValues(spvParameteValues)
         '销售人员
         bplicValue.Value = Trim(m_strSalerName)
+        spvParameteValues.Clear()
         spvParameteValues.Add(bplicValue)
         ' This goes through AddNewReportParamet, which swallows errors, so a report file without
         ' strSaleMan still loads.
@@ -229,6 +248,20 @@ Err_Handle:
     Private Sub AddNewReportParamet(ByVal p_oRpt As RPT会员充值, ByVal p_spParam As ParameterValues, ByVal p_strParameteName As String)
         On Error GoTo Err_Handle
         p_oRpt.DataDefinition.ParameterFields(p_strParameteName).ApplyCurrentValues(p_spParam)
+        Exit Sub
+Err_Handle:
+        Err.Clear()
+    End Sub
+
+    Private Sub frmVIPPayForPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        On Error GoTo Err_Handle
+        Dim objReport As Object
+        objReport = CrystalReportViewer1.ReportSource
+        CrystalReportViewer1.ReportSource = Nothing
+        If objReport IsNot Nothing Then
+            objReport.Close()
+            objReport.Dispose()
+        End If
         Exit Sub
 Err_Handle:
         Err.Clear()
