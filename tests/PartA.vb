@@ -656,6 +656,51 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_MemberCheckInByAPhoneTwoMembersShareOffersBothToPick()
+        EnsureMoreStayRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "K804"))
+        Dim strTel As String = "139" & Now.ToString("HHmmssff")
+        For Each strNo As String In {"P1" & strTel, "P2" & strTel}
+            Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Name,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strNo & "','同号','普通卡',0,0,0,'" & Chain() & "')", False))
+            Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_TelNo,Sub_Pswd,Sub_State) VALUES('" & strNo & "','" & strNo & "','同号','" & strTel & "','123','0')", False))
+        Next
+        ' 会员入住 with the phone number typed into the reader: both members must be offered
+        Dim intListed As Integer = -1
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                For Each f As frmVIPReadSel In Application.OpenForms.OfType(Of frmVIPReadSel)().Where(Function(x) x.Visible).ToList()
+                    intListed = f.ListView2.Items.Count
+                    f.Close()
+                Next
+            End Sub
+        WhenShown(Of frmVIPReadCard)(
+            Sub(d)
+                d.TextBox3.Text = strTel
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                If d.Visible Then d.Close() Else WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+            End Sub)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K804"), 5000)
+                f.Close()
+            End Sub)
+        Dim blnOld As Boolean = main_ParamList.m_blnVIPCheckInNoCard
+        main_ParamList.m_blnVIPCheckInNoCard = True
+        tmr.Start()
+        Try
+            CallMember(frm, "会员入住MenuItem_Click", frm, EventArgs.Empty)
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+            main_ParamList.m_blnVIPCheckInNoCard = blnOld
+        End Try
+        frm.Close()
+        Assert.Equal(2, intListed)
+    End Sub
+
+    <Fact>
     Public Sub Board_DoubleClickOnAFreeRoomStartsItsCheckIn()
         EnsureBoardRooms()
         Dim frm As frmRoomStateView = Board()
