@@ -153,73 +153,89 @@ ErrorHandler:
         Dim CurrentParameterValues As New CrystalDecisions.Shared.ParameterValues
         ParameterFieldInfo.Value = Trim(strBillNo)
         CurrentParameterValues.Add(ParameterFieldInfo)
-        ' The same value object and collection are reused for every parameter, so each value must
-        ' be set before its ApplyCurrentValues call. Each name must exist in the report, or the
-        ' error handler shows a message and the viewer gets no report.
+        ' The same value object and collection are reused for every parameter, so the collection is
+        ' emptied and each value set before its ApplyCurrentValues call. Each name must exist in the
+        ' report, or the error handler shows a message and the viewer gets no report.
         MyReports.DataDefinition.ParameterFields("strBillNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strBillDate)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strBillDate").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strTradeTime)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strCompany)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strCompany").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strStockName)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strStockName").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strBuyer)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strBuyer").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strOrderNo)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strRemarks)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(CurrentParameterValues)
 
         ' The totals go in as numbers, not text, and are zero when the header column is null.
         ParameterFieldInfo.Value = dSumCount
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("fltSumCount").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = dSumValue
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("fltSumValue").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strSysTime)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strUser)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strPrintMan").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = strChainNo
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainName)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainTelNo)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainAddress)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strTradeMan)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strTradeMan").ApplyCurrentValues(CurrentParameterValues)
 
@@ -368,7 +384,7 @@ ErrorHandler:
     End Sub
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo ErrorHandler
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 ErrorHandler:
