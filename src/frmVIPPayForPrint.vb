@@ -396,7 +396,7 @@ Err_Handle:
     ''' </summary>
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo Err_Handle
-        CrystalReportViewer1.Zoom(100)
+        CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 Err_Handle:
