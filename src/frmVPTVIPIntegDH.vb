@@ -370,8 +370,8 @@ Error_Handle:
 
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo Error_Handle
-        ' This item applies the same 100% zoom as ButtonItem8.
-        Me.CrystalReportViewer1.Zoom(100)
+        ' This item (整页) fits the whole page.
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 
