@@ -18,6 +18,13 @@ Public Class frmRPTCustomPay
         Else
             main_ParamList.m_blnCustomPayAutoShowFlag = False
         End If
+
+        Dim rptOld As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
         Exit Sub
 ErrHand:
         Err.Clear()
@@ -106,14 +113,17 @@ ErrHand:
         crReportDocument.DataDefinition.ParameterFields("strHotelName").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strCurrentChainAddres)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strHotelAddress").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strCurrentChainTelNo)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strHotelTelNo").ApplyCurrentValues(crPValues)
 
         crPVariable.Value = Trim(main_ParamList.m_strUserName)
+        crPValues.Clear()
         crPValues.Add(crPVariable)
         crReportDocument.DataDefinition.ParameterFields("strUserName").ApplyCurrentValues(crPValues)
 
@@ -256,11 +266,11 @@ ErrHand:
     End Sub
 
     ''' <summary>
-    ''' The full-page item applies 100% zoom and shows "100%", which keeps the caption parseable.
+    ''' The full-page item fits the whole page and shows "100%", which keeps the caption parseable.
     ''' </summary>
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo ErrHand
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 ErrHand:
@@ -277,7 +287,7 @@ ErrHand:
         strDefPrint = GetDefPrintName()
         SetDefPrinterName(strDefPrint)
 
-        If PrintDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.None Then
+        If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             strPrintName = PrintDialog1.PrinterSettings.PrinterName
 
             SetDefPrinterName(strPrintName)
@@ -286,6 +296,7 @@ ErrHand:
             ' form loads.
             Me.Text = "协议客户回款凭证    " + strPrintName
             main_ParamList.m_strCustomPayPrinterName = strPrintName
+            If Me.CrystalReportViewer1.ReportSource IsNot Nothing Then Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrintName
         End If
 
         Exit Sub

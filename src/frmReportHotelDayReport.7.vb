@@ -16,8 +16,8 @@ Partial Public Class frmReportHotelDayReport
     ''' header and the grand total are filled in after their rows have been added.
     ''' </summary>
     Private Sub RefreshHotelAllItemTJ(ByVal p_intTypeID As Integer)
-        ' Any runtime error ends the method silently. Rows already added stay in ListView1, and
-        ' header rows may keep their blank placeholders.
+        ' Any runtime error ends the method with its description shown. Rows already added stay in
+        ' ListView1, and header rows may keep their blank placeholders.
         On Error GoTo err_Renamed
         Dim lvw As ListViewItem
         Dim i As Integer, max As Integer, tstr As String
@@ -184,7 +184,7 @@ Partial Public Class frmReportHotelDayReport
                                     ListView1.Items(curMainIndex).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                                     ListView1.Items(curMainIndex).SubItems(7).Text = Trim(tmpDoubleValD.ToString)
-                                    ListView1.Items(curMainIndex).SubItems(8).Text = Trim(tmpDoubleValE.ToString)
+                                    ListView1.Items(curMainIndex).SubItems(10).Text = Trim(tmpDoubleValE.ToString)
 
                                     If tmpDoubleValE = 0 Then
                                         tmpDoubleValConn = 100
@@ -479,7 +479,7 @@ Partial Public Class frmReportHotelDayReport
                             ListView1.Items(curMainIndex).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                             ListView1.Items(curMainIndex).SubItems(7).Text = Trim(tmpDoubleValD.ToString)
-                            ListView1.Items(curMainIndex).SubItems(8).Text = Trim(tmpDoubleValE.ToString)
+                            ListView1.Items(curMainIndex).SubItems(10).Text = Trim(tmpDoubleValE.ToString)
 
                             If tmpDoubleValE = 0 Then
                                 tmpDoubleValConn = 100
@@ -552,7 +552,7 @@ Partial Public Class frmReportHotelDayReport
                             ListView1.Items(curIndexMainItem).SubItems(6).Text = Trim(tmpDoubleValConn.ToString) & "%"
 
                             ListView1.Items(curIndexMainItem).SubItems(7).Text = Trim(MainItemSum4.ToString)
-                            ListView1.Items(curIndexMainItem).SubItems(8).Text = Trim(MainItemSum5.ToString)
+                            ListView1.Items(curIndexMainItem).SubItems(10).Text = Trim(MainItemSum5.ToString)
 
                             If MainItemSum5 = 0 Then
                                 tmpDoubleValConn = 100
@@ -617,6 +617,7 @@ Partial Public Class frmReportHotelDayReport
 
         Exit Sub
 err_Renamed:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 

@@ -17,8 +17,8 @@ Partial Public Class frmReportPayOther
     ''' already tied to settlement m_strDefListNo.
     ''' </summary>
     Private Sub RefreshVIPAndHang()
-        ' Any error jumps to the handler, which clears it and leaves silently. The list can then
-        ' stay partly filled and the old selection is not restored.
+        ' Any error jumps to the handler, which shows and clears it. The list can then stay partly
+        ' filled and the old selection is not restored.
         On Error GoTo ErrorHandle
         On Error GoTo ErrorHandle
         Dim intAllMin As Integer
@@ -256,14 +256,14 @@ Partial Public Class frmReportPayOther
                 If Len(strUserName) > 0 Then
                     ' Unlike the member query, the cashier-filtered form here orders by MRID
                     ' first. Every row has MRID 2, so that key does not change the order.
-                    sqlstr = sqlstr & " AND a.TradeMan='" & strUserName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY MRID,a.Sub_No ASC"
+                    sqlstr = sqlstr & " AND a.TradeMan='" & strUserName & "' GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY MRID,b.CustomNo ASC"
                 Else
-                    sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY a.Sub_No ASC"
+                    sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY b.CustomNo ASC"
                 End If
             Else
                 sqlstr = " SELECT 2 AS MRID,b.CustomNo AS Sub_No,b.CustomName AS Sub_Name,b.CustomType AS VIP_Type,b.Chain_No,SUM(a.PayForValue)AS SumPayFor,SUM(a.ScoreValue)AS SumScoreVal"
                 sqlstr = sqlstr & " FROM TR_Custom_Dubt_List a,TR_Custom_Inform b WHERE a.CustomListNo=b.ListNo AND b.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "' AND a.PayOtherListNo=" & strListNo
-                sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY a.Sub_No ASC"
+                sqlstr = sqlstr & " GROUP BY b.CustomNo,b.CustomName,b.CustomType,b.Chain_No ORDER BY b.CustomNo ASC"
             End If
             If Not mds Is Nothing Then mds.Clear()
             mds = GetDateSet(sqlstr, True, False)
@@ -339,6 +339,7 @@ Partial Public Class frmReportPayOther
 
         Exit Sub
 ErrorHandle:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "获取数据失败")
         Call Err.Clear()
     End Sub
 

@@ -8,8 +8,8 @@ Partial Public Class frmReportPayUpC
     ''' share the same six columns.
     ''' </summary>
     Private Sub RefreshVIPAndHang()
-        ' Any error jumps to Err1 and ends the refresh quietly. The list keeps whatever rows were
-        ' added before the failure, and the earlier selection is not restored.
+        ' Any error jumps to Err1, which shows it and ends the refresh. The list keeps whatever rows
+        ' were added before the failure, and the earlier selection is not restored.
         On Error GoTo Err1
         Dim dblCount As Double, lngRowCount As Integer, lngSubCount As Integer
         Dim m_MRId As Integer, SelIndex As Integer
@@ -18,6 +18,7 @@ Partial Public Class frmReportPayUpC
         Dim TempDate As String
         Dim newItem As ListViewItem
         Dim blnHadVipInfo As Boolean
+        Dim blnHadCustomInfo As Boolean
         SelIndex = 0
         ' The selected position is saved before Clear so the same index can be reselected after
         ' the rebuild. It is restored by index, not by content, so it can land on a different row
@@ -264,6 +265,7 @@ Partial Public Class frmReportPayUpC
                 If mds.Tables.Count > 0 Then
                     If mds.Tables(0).Rows.Count > 0 Then
                         lngRowCount = mds.Tables(0).Rows.Count
+                        blnHadCustomInfo = True
                         newItem = New ListViewItem()
                         newItem.Text = "协议客户账目信息"
                         newItem.Tag = "Not"
@@ -347,7 +349,7 @@ Partial Public Class frmReportPayUpC
             End If
         End If
 
-        If blnHadVipInfo = True Then
+        If blnHadCustomInfo = True Then
             a4 = 0
             If m_blnIsNewFlag = True Then
                 ' Only FreeFlag=0 entries are included, with the same filters as the customer
@@ -485,8 +487,9 @@ Partial Public Class frmReportPayUpC
         If ListView3.Items.Count > SelIndex Then ListView3.Items(SelIndex).Selected = True
         Exit Sub
 Err1:
-        ' Clearing the error hides the failure from the caller. The list stays partially filled
-        ' and the selection is not restored.
+        ' The error is shown before it is cleared, so the user knows the list may be missing
+        ' sections. The selection is not restored.
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 

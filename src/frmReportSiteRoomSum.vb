@@ -156,9 +156,8 @@ ErrorHandler:
         strDateType = ""
         Select Case Trim(Me.ComboBox2.Text)
             Case "日租房"
-                ' Day-rent stays are those with neither the hourly flag nor the free flag.
-                ' Sited_LongFlag is not tested, so long-stay rows can match here too.
-                strDateType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0)"
+                ' Day-rent stays are those with neither the hourly, the free nor the long-stay flag.
+                strDateType = "(Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND ISNULL(Sited_LongFlag,0)=0)"
             Case "钟点房"
                 strDateType = "Sited_TimeFlag=1"
             Case "免费房"
@@ -311,9 +310,9 @@ ErrorHandler:
                         End If
 
                         ' Other income is derived as total minus room fee minus bar. For example,
-                        ' 500 - 400 - 30 = 70. It is shown blank when the result is 0 and is not
-                        ' rounded here. The total row rounds the same difference to 2 decimals.
-                        dblSumCount = dblOtherCount - dblSumCount - dblSumBarCount
+                        ' 500 - 400 - 30 = 70. It is shown blank when the result is 0 and is
+                        ' rounded to 2 decimals, as the total row rounds the same difference.
+                        dblSumCount = Math.Round(dblOtherCount - dblSumCount - dblSumBarCount, 2)
 
                         If dblSumCount = 0 Then
                             itmX.SubItems.Add(" ")

@@ -141,6 +141,8 @@ ErrorHandler:
         ' If the item query fails, the header values are dropped and the viewer stays empty, with
         ' no message.
         If blnReadOK = False Then
+            MyReports.Close()
+            MyReports.Dispose()
             Exit Sub
         End If
 
@@ -151,73 +153,89 @@ ErrorHandler:
         Dim CurrentParameterValues As New CrystalDecisions.Shared.ParameterValues
         ParameterFieldInfo.Value = Trim(strBillNo)
         CurrentParameterValues.Add(ParameterFieldInfo)
-        ' The same value object and collection are reused for every parameter, so each value must
-        ' be set before its ApplyCurrentValues call. Each name must exist in the report, or the
-        ' error handler shows a message and the viewer gets no report.
+        ' The same value object and collection are reused for every parameter, so the collection is
+        ' emptied and each value set before its ApplyCurrentValues call. Each name must exist in the
+        ' report, or the error handler shows a message and the viewer gets no report.
         MyReports.DataDefinition.ParameterFields("strBillNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strBillDate)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strBillDate").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strTradeTime)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strCompany)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strCompany").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strStockName)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strStockName").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strBuyer)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strBuyer").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strOrderNo)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strRemarks)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(CurrentParameterValues)
 
         ' The totals go in as numbers, not text, and are zero when the header column is null.
         ParameterFieldInfo.Value = dSumCount
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("fltSumCount").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = dSumValue
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("fltSumValue").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strSysTime)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strUser)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strPrintMan").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = strChainNo
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainName)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainTelNo)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strChainAddress)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(CurrentParameterValues)
 
         ParameterFieldInfo.Value = Trim(strTradeMan)
+        CurrentParameterValues.Clear()
         CurrentParameterValues.Add(ParameterFieldInfo)
         MyReports.DataDefinition.ParameterFields("strTradeMan").ApplyCurrentValues(CurrentParameterValues)
 
@@ -231,7 +249,19 @@ ErrorHandler:
 ErrorHandler:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
+        If Not MyReports Is Nothing And Not MyReports Is CrystalReportViewer1.ReportSource Then
+            MyReports.Close()
+            MyReports.Dispose()
+        End If
         Exit Sub
+    End Sub
+    Private Sub frmStockOrderInPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim objReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        CrystalReportViewer1.ReportSource = Nothing
+        If Not objReport Is Nothing Then
+            objReport.Close()
+            objReport.Dispose()
+        End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
@@ -354,7 +384,7 @@ ErrorHandler:
     End Sub
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo ErrorHandler
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         ButtonX3.Text = "100%"
         Exit Sub
 ErrorHandler:
@@ -374,6 +404,9 @@ ErrorHandler:
             ' The chosen printer is stored in the shared settings, which Load and InitPrintData
             ' read for the title and the report's printer.
             main_ParamList.m_strStockInPrinterName = strPrint
+            If Not CrystalReportViewer1.ReportSource Is Nothing Then
+                CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = strPrint
+            End If
         End If
         Exit Sub
 ErrorHandler:

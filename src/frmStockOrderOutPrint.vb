@@ -20,6 +20,15 @@ Public Class frmStockOrderOutPrint
         End If
     End Sub
 
+    Private Sub frmStockOrderOutPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Dim rptOld As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If rptOld IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            rptOld.Close()
+            rptOld.Dispose()
+        End If
+    End Sub
+
     Private Sub frmStockOrderOutPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Load errors are cleared silently. InitPrintData reports its own errors in a message box.
         On Error GoTo L0
@@ -130,7 +139,11 @@ L0:
 
         ' If the detail query returns no table, the viewer gets no report source, and the print
         ' button then fails into its error message.
-        If Not mblnOK Then Exit Sub
+        If Not mblnOK Then
+            mrpt.Close()
+            mrpt.Dispose()
+            Exit Sub
+        End If
 
         ' Only the detail lines, ordered by Item_No, feed the report body. Header values travel as
         ' parameters instead.
@@ -142,55 +155,71 @@ L0:
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strBillNo").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrSBillDate)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strBillDate").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrTradeTime)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strTradeTime").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrDepartName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strDepartName").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrStockName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strStockName").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrReciveMan)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strReciveMan").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrOrderNo)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strOrderNo").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrRemarks)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strRemarks").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mFltCount
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("fltSumCount").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mFltValue
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("fltSumValue").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrTime)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strPrintTime").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = Trim(mstrUserName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strPrintMan").ApplyCurrentValues(mdtmParamValues)
         mdtmValue.Value = mstrChainNo
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainNo").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainName)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainName").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainTelNo)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainTelNo").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrChainAddres)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strChainAddress").ApplyCurrentValues(mdtmParamValues)
 
         mdtmValue.Value = Trim(mstrTradeMan)
+        mdtmParamValues.Clear()
         mdtmParamValues.Add(mdtmValue)
         mrpt.DataDefinition.ParameterFields("strTradeMan").ApplyCurrentValues(mdtmParamValues)
 
@@ -334,7 +363,7 @@ L0:
     Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
         On Error GoTo L0
 
-        Me.CrystalReportViewer1.Zoom(100)
+        Me.CrystalReportViewer1.Zoom(1)
         Me.ButtonX3.Text = "100%"
         Exit Sub
 L0:
@@ -354,10 +383,13 @@ L0:
         If Me.PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             mstrPrinterName = Me.PrintDialog1.PrinterSettings.PrinterName
             SetDefPrinterName(mstrPrinterName)
+            If Not Me.CrystalReportViewer1.ReportSource Is Nothing Then
+                Me.CrystalReportViewer1.ReportSource.PrintOptions.PrinterName = mstrPrinterName
+            End If
 
             Me.Text = "出库单打印    " & mstrPrinterName
-            ' The chosen printer is stored in the shared parameter list and shown in the title
-            ' bar.
+            ' The chosen printer is stored in the shared parameter list, shown in the title bar
+            ' and applied to the report shown.
             main_ParamList.m_strStockOutPrinterName = mstrPrinterName
         End If
 

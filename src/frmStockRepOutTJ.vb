@@ -356,8 +356,8 @@ EntryErr:
     End Sub
 
     Private Sub RefreshStockBill1()
-        ' Any runtime error jumps to EntryErr, which keeps only the message in ErrInfo. Rows added
-        ' before the error stay in the list, and no totals row is added.
+        ' Any runtime error jumps to EntryErr, which keeps the message in ErrInfo, empties the
+        ' list and shows the message to the user.
         On Error GoTo EntryErr
 
         Dim datTime1 As Date
@@ -392,9 +392,7 @@ EntryErr:
 
         sqlstr = "Select a.* From TR_Stock_Bill a " & _
                  "WHERE (a.TradeType=1 Or a.TradeType=3 Or a.TradeType Is Null) And a.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
-        ' This tab uses the full date and time of both pickers, to the second. Tabs two to five
-        ' use only the dates. With the default 04:00 start they cover day D 00:00:00 through D+1
-        ' 23:59:59, so they take in more than this tab shows.
+        ' All five tabs use the full date and time of both pickers, to the second.
         sqlstr += " And a.TradeTime>='" & Trim(DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         sqlstr += " And a.TradeTime<='" & Trim(DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss")) & "'"
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And a.StockName='" & SqlText(Trim(StrStockName)) & "'"
@@ -559,6 +557,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView1.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill2()
@@ -606,10 +606,8 @@ EntryErr:
         sqlstr += "a.Item_CountOut As SumCount,a.Item_ValueOut As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        ' Only the date part of each picker is used here. The range runs from midnight of
-        ' DateTime1's day to 23:59:59 of DateTime2's day, whatever times the pickers hold.
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -769,6 +767,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView2.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill3()
@@ -811,8 +811,8 @@ EntryErr:
         ' chain.
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -937,6 +937,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView3.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill4()
@@ -976,8 +978,8 @@ EntryErr:
         sqlstr = "Select b.OutDepartName,Sum(a.Item_CountOut)As SumCount,Sum(a.Item_ValueOut)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -1072,6 +1074,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView4.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub RefreshStockBill5()
@@ -1113,8 +1117,8 @@ EntryErr:
         sqlstr += "Sum(a.Item_CountOut)As SumCount,Sum(a.Item_ValueOut)As SumValue From TR_Stock_Bill_Item a,TR_Stock_Bill b"
         sqlstr += " WHERE a.Bill_No=b.Bill_No And (b.TradeType=1 Or b.TradeType=3) And b.Chain_No='" & SqlText(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
 
-        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
-        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd") & " 23:59:59'"
+        sqlstr += " And b.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
+        sqlstr += " And b.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
 
         If StrStockName <> "" And StrStockName <> "<所有>" Then sqlstr += " And b.StockName='" & SqlText(Trim(StrStockName)) & "'"
         If StrDepartName.Length > 0 Then sqlstr += " And a.Item_Type='" & SqlText(Trim(StrDepartName)) & "'"
@@ -1206,6 +1210,8 @@ EntryErr:
 EntryErr:
         ErrInfo = Err.Description
         Err.Clear()
+        ListView5.Items.Clear()
+        MsgBox("查询失败: " & ErrInfo)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -488,6 +488,29 @@ Public Class PartATests
     End Sub
 
     <Fact>
+    Public Sub Board_F1OnAHeldRoomLeavesItsOldStateForTheRelease()
+        EnsureBoardRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "C311"))
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                CallMember(f, "Button2_Click", f.Button2, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal("锁房", BoardState(frm, "C311"))
+        WhenShown(Of frmRoomSetLock)(
+            Sub(f)
+                CallMember(f, "frmRoomSetLock_KeyDown", f, New KeyEventArgs(Keys.F1))
+                CallMember(f, "Button3_Click", f.Button3, EventArgs.Empty)
+                If f.Visible Then f.Close()
+            End Sub)
+        CallMember(frm, "临时锁房MenuItem_Click", frm, EventArgs.Empty)
+        Assert.Equal(0, RoomState("C311"))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Board_SendsACheckOutRequestForAnOccupiedRoom()
         EnsureBoardRooms()
         EnsureInHouse("C306", "孙三")
@@ -630,6 +653,51 @@ Public Class PartATests
         frm.Close()
         Assert.Equal("普通卡", strType)
         Assert.Equal(strCard, strShown.Trim)
+    End Sub
+
+    <Fact>
+    Public Sub Board_MemberCheckInByAPhoneTwoMembersShareOffersBothToPick()
+        EnsureMoreStayRooms()
+        Dim frm As frmRoomStateView = Board()
+        Assert.Equal("空房", BoardState(frm, "K804"))
+        Dim strTel As String = "139" & Now.ToString("HHmmssff")
+        For Each strNo As String In {"P1" & strTel, "P2" & strTel}
+            Assert.True(RunCommSql("INSERT INTO VIP_Main(VIP_No,VIP_Name,VIP_Type,VIP_LiftSum,VIP_UsedSum,VIP_IntegVal,Chain_No) VALUES('" & strNo & "','同号','普通卡',0,0,0,'" & Chain() & "')", False))
+            Assert.True(RunCommSql("INSERT INTO VIP_Item(VIP_No,Sub_No,Sub_Name,Sub_TelNo,Sub_Pswd,Sub_State) VALUES('" & strNo & "','" & strNo & "','同号','" & strTel & "','123','0')", False))
+        Next
+        ' 会员入住 with the phone number typed into the reader: both members must be offered
+        Dim intListed As Integer = -1
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                For Each f As frmVIPReadSel In Application.OpenForms.OfType(Of frmVIPReadSel)().Where(Function(x) x.Visible).ToList()
+                    intListed = f.ListView2.Items.Count
+                    f.Close()
+                Next
+            End Sub
+        WhenShown(Of frmVIPReadCard)(
+            Sub(d)
+                d.TextBox3.Text = strTel
+                CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                If d.Visible Then d.Close() Else WhenShown(Of frmVIPReadInform)(Sub(v) v.Button1.PerformClick())
+            End Sub)
+        WhenShown(Of frmCheckInEdit)(
+            Sub(f)
+                Pump(Function() f.LabelR1.Text.Contains("K804"), 5000)
+                f.Close()
+            End Sub)
+        Dim blnOld As Boolean = main_ParamList.m_blnVIPCheckInNoCard
+        main_ParamList.m_blnVIPCheckInNoCard = True
+        tmr.Start()
+        Try
+            CallMember(frm, "会员入住MenuItem_Click", frm, EventArgs.Empty)
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+            main_ParamList.m_blnVIPCheckInNoCard = blnOld
+        End Try
+        frm.Close()
+        Assert.Equal(2, intListed)
     End Sub
 
     <Fact>
@@ -1300,6 +1368,29 @@ Public Class PartATests
         Assert.Equal("豪华间", r("Room_Type").ToString.Trim)
         Assert.Equal(280.0, CDbl(r("RoomPrice")))
         Assert.True(blnSlip)
+    End Sub
+
+    ' The new room typed and saved at once (no Enter, no leaving the box), the price dialog left
+    ' without confirming: the stay takes the new room's price, not 0.
+    <Fact>
+    Public Sub RoomChange_SavedRightAfterTypingTheRoomTakesItsPrice()
+        EnsureMoreStayRooms()
+        If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='M801'").Count = 0 Then
+            PartFTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
+        End If
+        InStay("M801", NewGuest("留"), Nothing,
+            Sub(f)
+                WhenShown(Of frmRoomChange)(
+                    Sub(d)
+                        d.TextBox1.Text = "L802"
+                        d.ComboBox1.Text = "客人要求"
+                        WhenShown(Of frmRoomChangeEdit)(Sub(e) e.Close())
+                        CallMember(d, "Button1_Click", d.Button1, EventArgs.Empty)
+                        If d.Visible Then d.Close()
+                    End Sub)
+                CallMember(f, "ButtonR4_Click", f.ButtonR4, EventArgs.Empty)
+            End Sub)
+        Assert.Equal(300.0, CDbl(StayRow("L802")("RoomPrice")))
     End Sub
 
     <Fact>

@@ -539,6 +539,33 @@ Public Class PartCTests
         End Try
     End Sub
 
+    ' 酒店平衡表(月) by calendar day opens on the whole of yesterday: a charge made in its last second is in it.
+    <Fact>
+    Public Sub HotelPHBMonth_CalendarDayTakesItsLastSecond()
+        ' a stay of its own: the shared walk-in's figures stay as the other reports expect them
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strRoom As String = "K" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType("末" & strTag, 100)
+        PartFTests.AddBuilding("末楼" & strTag)
+        PartFTests.AddRooms("末楼" & strTag, "末" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "末客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Dim strItem As String = "末秒" & strTag
+        G5Charge(CStr(Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0)), "", "", strItem, 17)
+        Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 23:59:59' WHERE Item_Name='" & strItem & "'", False))
+        Dim intKeep As Integer = main_ParamList.m_intReportOrderByID(7)
+        main_ParamList.m_intReportOrderByID(7) = 0
+        Dim frm As frmReportHotelPHBMonth = OpenReport(Of frmReportHotelPHBMonth)()
+        Try
+            Dim row As String() = RowWith(frm.ListView1, strItem)
+            Assert.True(row IsNot Nothing, G5Dump(frm.ListView1))
+            Assert.Contains("17", row)
+        Finally
+            frm.Close()
+            main_ParamList.m_intReportOrderByID(7) = intKeep
+        End Try
+    End Sub
+
     Private Shared Function G5Dump(ByVal p_lv As ListView) As String
         Return String.Join(" | ", p_lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()))))
     End Function
@@ -681,6 +708,34 @@ Public Class PartCTests
                 row = RowWith(lv, strKey)
                 Assert.True(row Is Nothing OrElse row(Array.IndexOf(Headers(lv), p_strColumn)) = "", p_strForm & ": " & Dump(lv))
             End If
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' The stay report (住房明细查询表) shows a stay's charges with their cents, as posted.
+    <Fact>
+    Public Sub StayReport_ShowsAChargeWithItsCents()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strRoom As String = "J" & Now.ToString("ssf") & "101"
+        PartFTests.AddRoomType("角" & strTag, 100)
+        PartFTests.AddBuilding("角楼" & strTag)
+        PartFTests.AddRooms("角楼" & strTag, "角" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        Assert.True(WalkIn(strRoom, "角客" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)
+        Dim dblBefore As Double = CDbl(Sql("SELECT ifnull(SUM(Item_Value),0) FROM TR_Consume_List WHERE BListNo=" & row("ListNo").ToString).Rows(0)(0))
+        G5Charge(row("Order_No").ToString, strRoom, row("ListNo").ToString, "角水" & strTag, 12.5)
+        Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmReportRoomSitedList))
+        Try
+            Ctl(frm, "DateTime1").Value = Now.Date
+            Ctl(frm, "DateTime2").Value = Now.Date.AddDays(1)
+            CallMember(frm, "Button1_Click", Nothing, EventArgs.Empty)
+            ProgramSession.Pump()
+            Dim lv As ListView = Ctl(frm, "ListView1")
+            Dim cells As String() = RowWith(lv, strRoom)
+            Assert.True(cells IsNot Nothing, Dump(lv))
+            Assert.Equal((dblBefore + 12.5).ToString, cells(Array.IndexOf(Headers(lv), "消费金额")))
         Finally
             frm.Close()
         End Try
