@@ -176,8 +176,8 @@ L0:
                         ' The row Tag holds the payment ListNo and SubItems(1).Tag holds the
                         ' agency AListNo. Button4_Click reads both to open the room detail, so
                         ' keep them in step with it.
-                        aItem.Tag = Trim$(CStr(mds.Tables(0).Rows(intL).Item("ListNo").ToString))
-                        aItem.SubItems(1).Tag = Trim$(CStr(mds.Tables(0).Rows(intL).Item("AListNo").ToString))
+                        aItem.Tag = Trim$(mds.Tables(0).Rows(intL).Item("ListNo").ToString)
+                        aItem.SubItems(1).Tag = Trim$(mds.Tables(0).Rows(intL).Item("AListNo").ToString)
                         ListView1.Items.Add(aItem)
                     Next
 

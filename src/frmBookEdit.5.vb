@@ -369,8 +369,8 @@ PROC_ERR:
 
         ' The window runs from just before midnight of the chosen day (23.99 h is 23:59 once
         ' formatted to minutes) to 12:30 of the next day (36.5 h).
-        dtmBeginTime = CDate(DateTimeMB1.Value.Date).AddHours(23.99)
-        dtmEndTime = CDate(DateTimeMB1.Value.Date).AddHours(36.5)
+        dtmBeginTime = DateTimeMB1.Value.Date.AddHours(23.99)
+        dtmEndTime = DateTimeMB1.Value.Date.AddHours(36.5)
         ' Zero nights becomes one, and more than 30 is capped at 30. A negative count makes the
         ' loop run zero times, so the free column is left unchanged.
         intDayCount = main_ParamList.StringToLong(TextBoxMB6.Text)

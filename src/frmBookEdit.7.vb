@@ -265,7 +265,7 @@ errProcess:
             ' Date from DateTimeMB1 plus hour and minute from DateTimeMB3, with seconds dropped.
             ' The end time uses DateTimeMB2's full value.
             datStartTime = CDate(DateTimeMB1.Value.ToString("yyyy-MM-dd") & " " & DateTimeMB3.Value.ToString("HH:mm"))
-            datEndTime = CDate(DateTimeMB2.Value)
+            datEndTime = DateTimeMB2.Value
             Dim intin, intRE As Integer
             intin = 0
             intRE = InStr(strSelRooms, ",")

@@ -369,7 +369,7 @@ err_Renamed:
                         If Not IsDBNull(mds.Tables(0).Rows(l_lngCount)("ListNo")) Then
                             ' The Tag holds ListNo, or "0" when it is null. Button4 passes it,
                             ' together with the order number in Text, to ShowCheckInEdit.
-                            l_itmX.Tag = Trim(CType(mds.Tables(0).Rows(l_lngCount)("ListNo").ToString, String))
+                            l_itmX.Tag = Trim(mds.Tables(0).Rows(l_lngCount)("ListNo").ToString)
                         Else
                             l_itmX.Tag = "0"
                         End If

@@ -84,7 +84,7 @@ Partial Public Class frmCheckInEdit
             l_datEndTime = CDate("2001-01-01 " & main_ParamList.m_datMorningEndTime.ToString("HH:mm:ss"))
             ' After the morning end time, departure is tomorrow at the default checkout time.
             ' Before it, departure is today at that time.
-            If CDate(l_datBeginTime) > CDate(l_datEndTime) Then		'现时是下午
+            If l_datBeginTime > l_datEndTime Then		'现时是下午
                 l_datSysDefBeginTime = CDate(m_datServerTime.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datCheckOutDefaultTime.ToString("HH:mm:ss"))
                 l_datBeginTime = l_datSysDefBeginTime.AddDays(1)
             Else	'早晨时间段
@@ -95,7 +95,7 @@ Partial Public Class frmCheckInEdit
             ' 23:59:24. For example, a 08:00 arrival with noon checkout is booked as last night,
             ' leaving at noon today. An afternoon arrival keeps today 23:59:24 and leaves tomorrow
             ' at noon.
-            If CDate(l_datSysDefEndTime) > CDate(l_datEndTime) Then
+            If l_datSysDefEndTime > l_datEndTime Then
                 l_datSysDefEndTime = l_datSysDefEndTime.AddDays(-1)
             End If
 

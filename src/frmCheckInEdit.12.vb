@@ -381,11 +381,11 @@ L0:
         End If
         If main_ParamList.StringToLong(m_strByYearFlag) > 30 Or (strManID.Length = 15 And (m_strByYearFlag = "19" Or m_strByYearFlag = "20")) Then
             m_strYear = Mid(strManID, 7, 2)
-            Dim m_strNewYear As Long = CLng(1900 + main_ParamList.StringToLong(m_strYear))
+            Dim m_strNewYear As Long = 1900 + main_ParamList.StringToLong(m_strYear)
             m_strYear = m_strNewYear.ToString("0000")
         Else
             m_strYear = Mid(strManID, 7, 2)
-            Dim m_strNewYear As Long = CLng(2000 + main_ParamList.StringToLong(m_strYear))
+            Dim m_strNewYear As Long = 2000 + main_ParamList.StringToLong(m_strYear)
             m_strYear = m_strNewYear.ToString("0000")
         End If
         sh = Mid(strManID, 9, 2)

@@ -104,7 +104,7 @@ Public Class frmConsumeList
                             objItem.Text = " "
                         End If
                         If IsDBNull(mds.Tables(0).Rows(i)("ListNo")) = False Then
-                            objItem.Tag = Trim(CStr(mds.Tables(0).Rows(i)("ListNo").ToString))
+                            objItem.Tag = Trim(mds.Tables(0).Rows(i)("ListNo").ToString)
                         Else
                             ' A type with a null ListNo also gets "0" and therefore behaves like
                             ' "<所有类型>".
@@ -230,7 +230,7 @@ err_Renamed:
                         ' code and spelling, and SubItems 3 and 4 hold the market-price and
                         ' minibar flags.
                         If IsDBNull(mds.Tables(0).Rows(i)("ListNo")) = False Then
-                            objItem.Tag = Trim(CStr(mds.Tables(0).Rows(i)("ListNo").ToString))
+                            objItem.Tag = Trim(mds.Tables(0).Rows(i)("ListNo").ToString)
                         Else
                             objItem.Tag = "0"
                         End If
@@ -346,13 +346,13 @@ err_Renamed:
                 If ListView1.SelectedItems.Count > 0 Then
                     m_strItemNo = Trim(CStr(ListView1.SelectedItems(0).SubItems(1).Tag))
 
-                    m_strItemName = Trim(CStr(ListView1.SelectedItems(0).Text))
+                    m_strItemName = Trim(ListView1.SelectedItems(0).Text)
                     m_strItemSpell = Trim(CStr(ListView1.SelectedItems(0).SubItems(2).Tag))
-                    m_strItemType = Trim(CStr(ListView1.SelectedItems(0).SubItems(5).Text))
-                    m_strItemUnite = Trim(CStr(ListView1.SelectedItems(0).SubItems(1).Text))
+                    m_strItemType = Trim(ListView1.SelectedItems(0).SubItems(5).Text)
+                    m_strItemUnite = Trim(ListView1.SelectedItems(0).SubItems(1).Text)
                     ' The price is read back from the displayed text written in RefreshItemList,
                     ' not from the data row.
-                    m_fltItemPrice = main_ParamList.StringToDouble(CStr(ListView1.SelectedItems(0).SubItems(2).Text))
+                    m_fltItemPrice = main_ParamList.StringToDouble(ListView1.SelectedItems(0).SubItems(2).Text)
 
                     If Trim(ListView1.SelectedItems(0).SubItems(3).Text) = "X" Then
                         m_blnStockFlag = False

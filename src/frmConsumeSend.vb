@@ -307,7 +307,7 @@ ErrHandle:
             End If
 
             '时间域
-            m_strDateStr = CStr(m_datServerTime.Month.ToString("00")) + "/" + CStr(m_datServerTime.Day.ToString("00")) + " " + m_datServerTime.ToString("HH:mm")
+            m_strDateStr = m_datServerTime.Month.ToString("00") + "/" + m_datServerTime.Day.ToString("00") + " " + m_datServerTime.ToString("HH:mm")
 
             '保存
             sqlstr = "UPDATE TR_Consume_List SET Order_No='" & Replace(Trim(m_strBListNoN), "'", "''")

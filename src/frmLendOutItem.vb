@@ -58,7 +58,7 @@ err_Renamed:
         If lngCount <= 0 Then GoTo err_Renamed
 
 
-        For lngIndex = 0 To CType(lngCount - 1, Long)
+        For lngIndex = 0 To lngCount - 1
             itmX = New ListViewItem()
             '增加物品名称
             If Not IsDBNull(mds.Tables(0).Rows(lngIndex)("ItemName")) Then

@@ -414,7 +414,7 @@ ItemApp_SelectedIndexChanged_Err:
                         objButton.Text = strAppName
                         objButton.OptionGroup = "APT"
                         If IsDBNull(mds.Tables(0).Rows(i)("App_TypeID")) = False Then
-                            objButton.Tag = Trim$(CStr(mds.Tables(0).Rows(i)("App_TypeID").ToString))
+                            objButton.Tag = Trim$(mds.Tables(0).Rows(i)("App_TypeID").ToString)
                         Else
                             objButton.Tag = "0"
                         End If

@@ -230,7 +230,7 @@ InitBasicItem_Err:
                         If IsDBNull(mds.Tables(0).Rows(j).Item("ListNo")) = False Then
                             ' The Tag holds ListNo as text. A null ListNo becomes "0", which edit
                             ' and delete treat as no record.
-                            itmX.Tag = CStr(Trim(mds.Tables(0).Rows(j).Item("ListNo").ToString))
+                            itmX.Tag = Trim(mds.Tables(0).Rows(j).Item("ListNo").ToString)
                         Else
                             itmX.Tag = "0"
                         End If

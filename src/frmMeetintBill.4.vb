@@ -198,7 +198,7 @@ L0:
         Dim l_Str2 As String
         Dim l_Str3 As String
         Dim i As Integer
-        l_datStartDay = CType(Me.DateTime1.Value, Date).Date
+        l_datStartDay = Me.DateTime1.Value.Date
         Call RefreshItemSuitDay(l_datStartDay, p_strRoomNo)
         l_intWeek = l_datStartDay.DayOfWeek
         ' The end day is the last tile's day, start + 34 - DayOfWeek; a Monday start (1) ends 33

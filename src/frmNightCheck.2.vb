@@ -191,7 +191,7 @@ err_Renamed:
                                     m_datHotelDate = mds.Tables(0).Rows(i).Item("SystemDate")
                                     ' The time part is dropped, so the business date is always at
                                     ' midnight.
-                                    m_datHotelDate = CDate(m_datHotelDate).Date
+                                    m_datHotelDate = m_datHotelDate.Date
                                 End If
                                 If Not IsDBNull(mds.Tables(0).Rows(i).Item("SerTime")) Then
                                     ' The database clock (GETDATE) replaces the local Now()

@@ -32,8 +32,8 @@ Partial Public Class frmNightCheck
 
         ' Both bounds take the date from DateTimeB1 and only the time of day from the stored
         ' times. The SQL uses strict > and <, so a check-in exactly at either bound is not listed.
-        strTime = CDate(DateTimeB1.Value).ToString("yyyy-MM-dd") & " " & m_datNightTimeB.ToString("HH:mm:ss")
-        strSettleTime = CDate(DateTimeB1.Value).ToString("yyyy-MM-dd") & " " & m_datSettleTimeB.ToString("HH:mm:ss")
+        strTime = DateTimeB1.Value.ToString("yyyy-MM-dd") & " " & m_datNightTimeB.ToString("HH:mm:ss")
+        strSettleTime = DateTimeB1.Value.ToString("yyyy-MM-dd") & " " & m_datSettleTimeB.ToString("HH:mm:ss")
 
         sqlstr = "SELECT a.ListNo,a.Order_No,a.Room_No,a.Man_Name,a.Room_Type,b.Custom_Type,a.Sited_LongFlag,a.Sited_TimeFlag,a.Sited_FreeFlag,a.RoomPrice,"
         sqlstr = sqlstr & "a.SelectRoomTime,a.Cancel_Date,a.Sited_Days,b.Vip_SubNo,b.Custom_No,a.Remarks,a.HadNightCheck FRom TR_Order_Room_List a,TR_Order_Inform b"
@@ -195,7 +195,7 @@ ErrorHandler:
         Dim objFormPrintSet As New frmListViewPrintSet
         objFormPrintSet.m_objListView = ListView1
         objFormPrintSet.m_strReportTitle = "凌晨房住房列表"
-        objFormPrintSet.m_strReportSubTitle = "酒店日期:" & Me.DateTimeB1.Value.ToString("yyyy-MM-dd") & ", 系统时间:" & CDate(DateTimeB2.Value).ToString("yyyy-MM-dd HH:mm") & ", 操作员:" & Trim(main_ParamList.m_strUserName)
+        objFormPrintSet.m_strReportSubTitle = "酒店日期:" & Me.DateTimeB1.Value.ToString("yyyy-MM-dd") & ", 系统时间:" & DateTimeB2.Value.ToString("yyyy-MM-dd HH:mm") & ", 操作员:" & Trim(main_ParamList.m_strUserName)
         objFormPrintSet.ShowDialog()
 
         ' Header clicks are enabled only when a saved report configuration can be read back for
@@ -372,11 +372,11 @@ ErrorHandler:
         If p_blnIsNightCheck Then
             ' The start bound uses only the date of DateTimeE1, so it covers that whole day. The
             ' end bound keeps the time of DateTimeE2 to the second.
-            sqlstr = "SELECT * FROM TR_Night_Check_List WHERE Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'" & " AND TradeTime>='" & CDate(DateTimeE1.Value).ToString("yyyy-MM-dd") & "'"
-            sqlstr = sqlstr & " AND TradeTime<='" & CDate(DateTimeE2.Value).ToString("yyyy-MM-dd HH:mm:ss") & "'"
+            sqlstr = "SELECT * FROM TR_Night_Check_List WHERE Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'" & " AND TradeTime>='" & DateTimeE1.Value.ToString("yyyy-MM-dd") & "'"
+            sqlstr = sqlstr & " AND TradeTime<='" & DateTimeE2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         Else
-            sqlstr = "SELECT * FROM TR_Night_Rent_List WHERE Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'" & " AND TradeTime>='" & CDate(DateTimeE1.Value).ToString("yyyy-MM-dd") & "'"
-            sqlstr = sqlstr & " AND TradeTime<='" & CDate(DateTimeE2.Value).ToString("yyyy-MM-dd HH:mm:ss") & "'"
+            sqlstr = "SELECT * FROM TR_Night_Rent_List WHERE Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo).Replace("'", "''") & "'" & " AND TradeTime>='" & DateTimeE1.Value.ToString("yyyy-MM-dd") & "'"
+            sqlstr = sqlstr & " AND TradeTime<='" & DateTimeE2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
         End If
 
         ' Only these two combo texts add a filter. Any other text lists both kinds of record.

@@ -39,7 +39,7 @@ Public Class frmNightCheckReReport
         Dim datHotelDate As Date
         ' DateDiff gives whole days between the two dates, so 1st to 3rd yields 2; a negative
         ' value means the range is reversed.
-        intREDay = DateDiff(DateInterval.Day, CDate(Me.DateTimeA1.Value), CDate(Me.DateTimeA2.Value))
+        intREDay = DateDiff(DateInterval.Day, Me.DateTimeA1.Value, Me.DateTimeA2.Value)
         If intREDay < 0 Then
             MsgBox("清正确设置要重新生成报表的酒店日期范围！", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")
             Me.ButtonA1.Enabled = True
@@ -47,7 +47,7 @@ Public Class frmNightCheckReReport
         End If
         ' Only past hotel dates may be rebuilt, so the end date must fall before the current hotel
         ' date.
-        If Date.Compare(CDate(Me.DateTimeA2.Value), Me.m_datHotelDate) >= 0 Then
+        If Date.Compare(Me.DateTimeA2.Value, Me.m_datHotelDate) >= 0 Then
             MsgBox("重新生成报表的日期必须小于当前酒店日期！", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")
             Me.ButtonA1.Enabled = True
             Exit Sub
@@ -57,7 +57,7 @@ Public Class frmNightCheckReReport
         intNODay = 0
         ' Makes the range inclusive, so 1st to 3rd runs 3 days.
         intREDay = intREDay + 1
-        datHotelDate = CDate(Me.DateTimeA1.Value)
+        datHotelDate = Me.DateTimeA1.Value
         Me.ProgressBar1.Minimum = 0
         ' The maximum is one above the day count, so the loop alone leaves the bar one step short;
         ' it is filled after the loop.

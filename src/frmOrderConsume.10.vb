@@ -619,16 +619,16 @@ JSA0:
                 Dim l_intCount2 As Integer = ListView1.Items.Count - 2
                 For i As Integer = 0 To l_intCount2
                     If p_blnIsAllRoom = True Or (p_blnIsAllRoom = False And ListView1.Items(i).Checked = True) Then
-                        If Trim(CType(ListView1.Items(i).SubItems(5).Text, String)) = "入住" And Trim(CType(ListView1.Items(i).SubItems(9).Text, String)).Length > 0 Then '提醒不为出空
-                            l_strTX = l_strTX & "客房 " & Trim(CType(ListView1.Items(i).Text, String)) & " 提醒:" & Trim(CType(ListView1.Items(i).SubItems(9).Text, String)) & vbNewLine
+                        If Trim(ListView1.Items(i).SubItems(5).Text) = "入住" And Trim(ListView1.Items(i).SubItems(9).Text).Length > 0 Then '提醒不为出空
+                            l_strTX = l_strTX & "客房 " & Trim(ListView1.Items(i).Text) & " 提醒:" & Trim(ListView1.Items(i).SubItems(9).Text) & vbNewLine
                             l_intCount += 1
                         End If
                     End If
                 Next
             End If
         Else
-            If Trim(ListView1.Items(p_intRowIndex).SubItems(5).Text) = "入住" And Trim(CType(ListView1.Items(p_intRowIndex).SubItems(9).Text, String)).Length > 0 Then
-                l_strTX = "客房 " & Trim(CType(ListView1.Items(p_intRowIndex).Text, String)) & " 提醒:" & Trim(CType(ListView1.Items(p_intRowIndex).SubItems(9).Text, String)) & vbNewLine
+            If Trim(ListView1.Items(p_intRowIndex).SubItems(5).Text) = "入住" And Trim(ListView1.Items(p_intRowIndex).SubItems(9).Text).Length > 0 Then
+                l_strTX = "客房 " & Trim(ListView1.Items(p_intRowIndex).Text) & " 提醒:" & Trim(ListView1.Items(p_intRowIndex).SubItems(9).Text) & vbNewLine
                 l_intCount = 1
             End If
         End If
@@ -659,7 +659,7 @@ JSA0:
         If ListView1.Items.Count > 1 Then '表示不是单房单
             Dim l_blnHaveLeaveRoom As Boolean = False
             For i As Integer = 0 To ListView1.Items.Count - 1
-                If Trim(ListView1.Items(i).Text) <> "主单" AndAlso Trim(CType(ListView1.Items(i).SubItems(5).Text, String)) <> "退房" Then '有未退房的客房
+                If Trim(ListView1.Items(i).Text) <> "主单" AndAlso Trim(ListView1.Items(i).SubItems(5).Text) <> "退房" Then '有未退房的客房
                     l_blnHaveLeaveRoom = True
                     Exit For
                 End If

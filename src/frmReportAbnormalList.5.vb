@@ -214,7 +214,7 @@ err:
             If Me.DateTime1.Value < main_ParamList.m_datReportServerDay Then
                 ' Keeps the server day's date but the chosen time of day. Assigning Value raises
                 ' this handler again.
-                Me.DateTime1.Value = CStr(main_ParamList.m_datReportServerDay.ToString("yyyy-MM-dd")) & " " & CStr(DateTime1.Value.ToString("HH:mm:ss"))
+                Me.DateTime1.Value = main_ParamList.m_datReportServerDay.ToString("yyyy-MM-dd") & " " & DateTime1.Value.ToString("HH:mm:ss")
             End If
 
         End If

@@ -57,12 +57,12 @@ err_head:
         On Error GoTo err_head
         Dim strDate As String
         ' The default range runs from the first of the current month to the end of today.
-        strDate = CDate(Today).ToString("yyyy-MM-dd")
+        strDate = Today.ToString("yyyy-MM-dd")
         strDate = Mid(strDate, 1, 7) & "-01"
         DateTime1.Value = main_ParamList.StringToDate(strDate)
         ' Adding 23.9999 hours gives about 23:59:59, so the inclusive HotelDate<= bound covers the
         ' whole of today.
-        DateTime2.Value = CDate(Today).Date.AddHours(23.9999)
+        DateTime2.Value = Today.Date.AddHours(23.9999)
         ' Order matters: the room count must be loaded before RefreshReport, and InitChartType
         ' must fill ComboBox1 first, because an empty chart selection makes GetRandomDataPoints
         ' return without drawing.

@@ -40,7 +40,7 @@ Public Class frmReportHotelPHB
         m_datServerTime = GetServerDate()
         DateTime1.Value = m_datServerTime.Date
         ' The time picker is disabled, so the night-audit time always comes from the parameter.
-        DateTime2.Value = CDate(main_ParamList.m_datNightCheckTime)
+        DateTime2.Value = main_ParamList.m_datNightCheckTime
         If main_ParamList.m_intReportOrderByID(3) > 0 Then
             CheckBox1.Checked = False
             CheckBox2.Checked = True

@@ -15,7 +15,7 @@ Partial Public Class frmReportPayOther
         ' 记录上次选择的项目
         Dim m_intLastSelect As Integer = 0
         If Me.ListView2.SelectedItems.Count > 0 Then
-            m_intLastSelect = CInt(Me.ListView2.SelectedItems(0).Index)
+            m_intLastSelect = Me.ListView2.SelectedItems(0).Index
 
         End If
         ' 清空原有列表
@@ -452,11 +452,11 @@ l_err0:
         ' 记录副窗体 付款行序
         If Me.ListView0.Items.Count > 0 Then
             If Me.ListView0.SelectedItems.Count > 0 Then
-                index1 = CInt(Me.ListView0.SelectedItems(0).Index)
+                index1 = Me.ListView0.SelectedItems(0).Index
                 ' 显示编辑框 设置其位置
                 Me.TextX1.Text = Trim(Me.ListView0.Items.Item(index1).SubItems(1).Text)
                 Me.TextX1.Tag = Trim(index1.ToString)
-                Me.TextX1.Top = CInt(Me.ListView0.Items.Item(index1).Position.Y + 11)
+                Me.TextX1.Top = Me.ListView0.Items.Item(index1).Position.Y + 11
                 Me.TextX1.Visible = True
                 Me.TextX1.Focus()
             End If

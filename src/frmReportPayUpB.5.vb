@@ -173,12 +173,12 @@ Partial Public Class frmReportPayUpB
                         ' The item Tag holds ListNo and SubItems(1).Tag holds BListNo. Both fall
                         ' back to "0" when null.
                         If IsDBNull(mds.Tables(0).Rows(i).Item("ListNo")) = False Then
-                            objTempItem.Tag = Trim(CStr(mds.Tables(0).Rows(i).Item("ListNo").ToString))
+                            objTempItem.Tag = Trim(mds.Tables(0).Rows(i).Item("ListNo").ToString)
                         Else
                             objTempItem.Tag = "0"
                         End If
                         If IsDBNull(mds.Tables(0).Rows(i).item("BListNo")) = False Then
-                            objTempItem.SubItems.Item(1).Tag = Trim(CStr(mds.Tables(0).Rows(i).item("BListNo").ToString))
+                            objTempItem.SubItems.Item(1).Tag = Trim(mds.Tables(0).Rows(i).item("BListNo").ToString)
                         Else
                             objTempItem.SubItems.Item(1).Tag = "0"
                         End If
@@ -247,7 +247,7 @@ ErrorHandler:
 
         frm1 = New frmListViewPrintSet
         With frm1
-            .m_strReportSubTitle = "营业截止日期:" & CDate(DateTime1.Value).ToString("yyyy-MM-dd HH:mm") _
+            .m_strReportSubTitle = "营业截止日期:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") _
                 & ", 操作员:" & Trim(main_ParamList.m_strUserName) _
                 & ",打印:" & Trim(main_ParamList.m_strUserName) & ",时间:" & Now
             .m_objListView = ListView1 '明细
@@ -346,7 +346,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim frm1 As New frmListViewPrintSet
         With frm1
-            .m_strReportSubTitle = "营业截止日期:" & CDate(DateTime1.Value).ToString("yyyy-MM-dd HH:mm") _
+            .m_strReportSubTitle = "营业截止日期:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") _
                 & ", 操作员:" & Trim(main_ParamList.m_strUserName) _
                 & ",打印:" & Trim(main_ParamList.m_strUserName) & ",时间:" & Now
             ' Prints the unsettled detail list on its own.
@@ -377,7 +377,7 @@ ErrorHandler:
 
         Dim dblvalue As Double, dblSalesPayValuee As Double, dblCreditPayValue As Double
         ListViewP.Items.Clear()
-        ListViewP.Items.Add("截止日期：" & CDate(DateTime1.Value).ToString("yyyy-MM-dd HH:mm:ss"))
+        ListViewP.Items.Add("截止日期：" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss"))
         ListViewP.Items.Add("打印时间：" & Now.ToString("yyyy-MM-dd HH:mm:ss"))
         ListViewP.Items.Add("打 印 人：" & Trim(main_ParamList.m_strUserName))
         ListViewP.Items.Add("--")

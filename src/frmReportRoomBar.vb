@@ -16,7 +16,7 @@ Public Class frmReportRoomBar
             ' End time is start plus 23.9999 hours, just under one day. For a 12:00:00 start it
             ' gives 11:59:59.64 the next day, which the query writes as 11:59:59, so the range
             ' covers one day with both ends inclusive.
-            DateTime2.Value = CDate(DateTime1.Value).AddHours(23.9999)
+            DateTime2.Value = DateTime1.Value.AddHours(23.9999)
         End With
 
         TextBox1.Text = ""

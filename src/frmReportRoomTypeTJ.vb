@@ -51,7 +51,7 @@ line_error:
         str = Mid(str, 1, 7) + "-01"
         DateTime1.Value = main_ParamList.StringToDate(str)
         ' 23.9999 hours is about 23:59:59, so the day-count query includes the whole end day.
-        DateTime2.Value = CDate(Today.Date).AddHours(23.9999)
+        DateTime2.Value = Today.Date.AddHours(23.9999)
 
         '刷新固定房间数
         RefreshHotelFixRoomCount()

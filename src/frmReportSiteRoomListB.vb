@@ -9,7 +9,7 @@ Public Class frmReportSiteRoomListB
         DateTime1.Value = m_datServerTime.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datNightCheckTime.ToString("HH:mm:ss")
         ' 23.9999 h is 23 h 59 min 59.64 s, so the range ends just before the same time next day.
         ' Example: 2013-09-02 06:00:00 gives 2013-09-03 05:59:59.
-        DateTime2.Value = CDate(DateTime1.Value).AddHours(23.9999)
+        DateTime2.Value = DateTime1.Value.AddHours(23.9999)
         ' Headers are clickable, and so the list sortable, only when a saved column layout could
         ' be read for this list.
         If (ReadReportConfigSub(Me.ListView1) = True) Then
@@ -185,11 +185,11 @@ err:
         ' The variable is reused as the fourth function argument: the end date's day with the
         ' m_datHalfDayNoAddTime2 time. Example: end 2013-09-03 05:59:59 and a setting of 14:00:00
         ' give "2013-09-03 14:00:00".
-        strSelectStayWay = CDate(Me.DateTime2.Value).ToString("yyyy-MM-dd") & " " & main_ParamList.m_datHalfDayNoAddTime2.ToString("HH:mm:ss")
+        strSelectStayWay = Me.DateTime2.Value.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datHalfDayNoAddTime2.ToString("HH:mm:ss")
         ' Every non-summed column is also in the GROUP BY, so the three SUMs total per distinct
         ' stay row.
         sqlstr = "SELECT Room_No,Room_Type,SelectRoomTime,Cancel_Date,Sited_Days,Custom_No,Vip_SubNo,RoomPrice,Sited_LongFlag,Sited_TimeFlag,Sited_FreeFlag,SUM(RoomScoreSum)AS SumRoomVal,SUM(RoomBarSum)AS SumBarVal,SUM(AllScoreSum)AS SumAllVal"
-        sqlstr = sqlstr & ",Custom_Type,Custom_Source,Man_Name,Man_TelNo,Remarks FROM dbo.TR_RoomCountSumB('" & Trim(main_ParamList.m_strCurrentChainNo) & "','" & CDate(Me.DateTime1.Value).ToString("yyyy-MM-dd HH:mm:ss") & "','" & CDate(Me.DateTime2.Value).ToString("yyyy-MM-dd HH:mm:ss") & "','" & strSelectStayWay & "')"
+        sqlstr = sqlstr & ",Custom_Type,Custom_Source,Man_Name,Man_TelNo,Remarks FROM dbo.TR_RoomCountSumB('" & Trim(main_ParamList.m_strCurrentChainNo) & "','" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & strSelectStayWay & "')"
         If (strSelectCustomSource.Length > 0) Then
             sqlstr = sqlstr & " WHERE " & strSelectCustomSource
         End If
@@ -419,7 +419,7 @@ err:
         m_objForm = New frmListViewPrintSet
         m_objForm.m_objListView = Me.ListView1
         m_objForm.m_strReportTitle = Me.Text
-        m_objForm.m_strReportSubTitle = "日期:" & CDate(Me.DateTime1.Value).ToString("yyyy-MM-dd HH:mm") & "至" & CDate(Me.DateTime2.Value).ToString("yyyy-MM-dd HH:mm") & ", 客源类型:" & Trim(Me.ComboBox1.Text) & ", 方式:" & Trim(Me.ComboBox2.Text) & ", 打印:" & Now.ToString("yyyy-MM-dd HH:mm") & ", 打印人:" & Trim(main_ParamList.m_strUserName)
+        m_objForm.m_strReportSubTitle = "日期:" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 客源类型:" & Trim(Me.ComboBox1.Text) & ", 方式:" & Trim(Me.ComboBox2.Text) & ", 打印:" & Now.ToString("yyyy-MM-dd HH:mm") & ", 打印人:" & Trim(main_ParamList.m_strUserName)
         m_objForm.ShowDialog()
         ' Reload the layout only when the print dialog saved one, so header clickability follows
         ' the new setting.

@@ -159,10 +159,10 @@ errHand:
         End If
         ' strFilter is reused here as the fourth argument of TR_RoomCountSum. It is the end date's
         ' day joined with the time of day of m_datHalfDayNoAddTime2.
-        strFilter = CDate(DateTime2.Value).ToString("yyyy-MM-dd") & " " & main_ParamList.m_datHalfDayNoAddTime2.ToString("HH:mm:ss")
+        strFilter = DateTime2.Value.ToString("yyyy-MM-dd") & " " & main_ParamList.m_datHalfDayNoAddTime2.ToString("HH:mm:ss")
 
         sqlstr = "SELECT Room_No,Room_Type,SUM(SitedCount)AS SAllCount,SUM(RoomScoreSum)AS SumRVal,SUM(RoomBarSum)AS SumRBarVal,SUM(AllScoreSum)AS SumAllVal"
-        sqlstr = sqlstr & " FROM dbo.TR_RoomCountSum('" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & CDate(DateTime1.Value).ToString("yyyy-MM-dd HH:mm:ss") & "','" & CDate(DateTime2.Value).ToString("yyyy-MM-dd HH:mm:ss") & "','" & strFilter & "')"
+        sqlstr = sqlstr & " FROM dbo.TR_RoomCountSum('" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & strFilter & "')"
         If strRoomNo.Length > 0 Then
             sqlstr = sqlstr & " WHERE " & strRoomNo & " GROUP BY Room_No,Room_Type ORDER BY SAllCount DESC,Room_Type DESC,Room_No DESC"
         Else

@@ -51,7 +51,7 @@ errProc:
                 ' The subtitle records the date label, range, receptionist, source type, printing
                 ' user and print time, so a printed list shows which filters produced it.
                 .m_strReportSubTitle = Me.Label1.Text & " " & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & ", 接待员:" & Trim(Me.ComboBox1.Text) & ",客源类型:" & Trim(Me.ComboBox2.Text) & ", 打印:" & Trim(main_ParamList.m_strUserName) & ",时间:" & Now
-            objfrmListViewPrintSet.m_strReportTitle = CStr(Me.Text) & "——" & Me.TabControl1.SelectedTab.Text
+            objfrmListViewPrintSet.m_strReportTitle = Me.Text & "——" & Me.TabControl1.SelectedTab.Text
         End With
 
         Select Case TabControl1.SelectedTabIndex

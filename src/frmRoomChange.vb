@@ -131,37 +131,37 @@ Public Class frmRoomChange
         ' without a setting check.
         Select Case intRoomState
             Case 1
-                If CType(main_ParamList.m_blnSelRoomBookFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomBookFlag = False Then
                     MsgBox("该房间是 预订房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 2
-                If CType(main_ParamList.m_blnSelRoomSitedFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomSitedFlag = False Then
                     MsgBox("该房间是 在住房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 3
-                If CType(main_ParamList.m_blnSelRoomTimeFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomTimeFlag = False Then
                     MsgBox("该房间是 钟点房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 4
-                If CType(main_ParamList.m_blnSelRoomSelfFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomSelfFlag = False Then
                     MsgBox("该房间是 自用房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 5
-                If CType(main_ParamList.m_blnSelRoomDirtyFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomDirtyFlag = False Then
                     MsgBox("该房间是 退客房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 6
-                If CType(main_ParamList.m_blnSelRoomRepareFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomRepareFlag = False Then
                     MsgBox("该房间是 维修房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
             Case 7
-                If CType(main_ParamList.m_blnSelRoomLockFlag, Boolean) = False Then
+                If main_ParamList.m_blnSelRoomLockFlag = False Then
                     MsgBox("该房间是 锁房 不能换房到此房间！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "换房——提示")
                     blnIsOk = False
                 End If
@@ -245,13 +245,13 @@ Public Class frmRoomChange
 
             ' The slip prints automatically only when a change row was found and the auto-print
             ' setting is on.
-            If strListNo <> "0" AndAlso CType(main_ParamList.m_blnChangeRoomAutoShowFlag, Boolean) = True Then
+            If strListNo <> "0" AndAlso main_ParamList.m_blnChangeRoomAutoShowFlag = True Then
                 Call PrintChangeRoomList(strListNo) '自动打印客房交接单
             End If
 
             ' A key card for the new room is encoded only when the lock setting is on. This
             ' happens after the save has succeeded.
-            If CType(main_ParamList.m_blnLockHaveUsed, Boolean) = True Then
+            If main_ParamList.m_blnLockHaveUsed = True Then
                 Dim frmLock As New frmLockReader
                 frmLock.m_strOrderNo = Trim(m_strOrderNo) '预订单号
                 frmLock.m_strRoomNo = Trim(strNewRoomNo) '房号

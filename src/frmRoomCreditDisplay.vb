@@ -72,7 +72,7 @@ Public Class frmRoomCreditDisplay
                 ' time, 1 operator, 2 bill no, 3 room, 4 authorization no, 5 amount, 6 status, 7
                 ' finished amount, 8 remarks, 9 type, 10 ListNo. The other handlers read
                 ' SubItems(2) to (9) by these numbers, so the add order must not change.
-                intx = CInt(mds.Tables(0).Rows.Count)
+                intx = mds.Tables(0).Rows.Count
                 If intx > 0 Then
                     intx = intx - 1
                     For inti = 0 To intx

@@ -70,7 +70,7 @@ Partial Public Class frmSitedManage
 
             ' The search box combo picks which column the text is matched against. "<所有>" ORs
             ' exact matches on the numbers with substring matches on the text columns.
-            Select Case Trim(CStr(ComboBox2.Text))
+            Select Case Trim(ComboBox2.Text)
                 Case "<所有>"
 
                     sqlstr = sqlstr & " AND(b.Order_No='" & TextValue & "' OR  b.Custom_Name LIKE '%" & TextValue & "%' OR "
@@ -154,7 +154,7 @@ Partial Public Class frmSitedManage
         TextValue = Replace(TextValue, "'", "''")
         If Len(TextValue) > 0 Then
 
-            Select Case Trim(CStr(ComboBox2.Text))
+            Select Case Trim(ComboBox2.Text)
 
                 Case "<所有>"
 

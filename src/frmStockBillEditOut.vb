@@ -258,7 +258,7 @@ Err_Handle:
             sqlstr = sqlstr & "InCompNo,InCompName,InBuyer,OutDepartName,OutReciveMan,OutTypeID) VALUES('" & GetSqlString(strNewBillNo) & "','" & GetSqlString(Trim(TextBox2.Text)) & "','" & GetSqlString(Trim(main_ParamList.m_strCurrentChainNo)) & "'"
             sqlstr = sqlstr & ",GETDATE(),'" & GetSqlString(Trim(main_ParamList.m_strUserName)) & "',1,'" & DateTimePicker1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "','" & GetSqlString(strStock) & "','" & GetSqlString(Trim(TextBox1.Text)) & "'"
             sqlstr = sqlstr & "," & Val(TextBox4.Text).ToString & "," & Val(TextBox5.Text).ToString & ",0,'',GETDATE(),'','',''"
-            sqlstr = sqlstr & ",'" & GetSqlString(strDept) & "','" & GetSqlString(strRecv) & "'," & CInt(m_intNewBillType).ToString & ")"
+            sqlstr = sqlstr & ",'" & GetSqlString(strDept) & "','" & GetSqlString(strRecv) & "'," & m_intNewBillType.ToString & ")"
             If RunCommSql(sqlstr, True, False, False) = False Then
                 MsgBox("保存数据失败！", MsgBoxStyle.Exclamation, "失败")
                 Exit Function

@@ -252,7 +252,7 @@ L0:
                 ' Column 3 shows the price to 2 decimals, but its Tag keeps the full value.
                 ' Editing reads the Tag back, so the exact price is never lost. For example, 2.456
                 ' shows as "2.46" and keeps "2.456" in the Tag.
-                prelistviewitem.SubItems(3).Tag = CStr(l_ItemPrice.ToString)
+                prelistviewitem.SubItems(3).Tag = l_ItemPrice.ToString
                 prelistviewitem.SubItems.Add(Trim(l_ItemCount.ToString))
                 prelistviewitem.SubItems.Add(Trim(l_ItemTotle.ToString("F2")))
                 ' The last two columns copy the hidden type and pinyin columns, so a ListView2 row

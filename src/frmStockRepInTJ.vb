@@ -1216,7 +1216,7 @@ errProc:
         Dim objPrintDialog As New frmListViewPrintSet
 
         ' The subtitle records the date range, warehouse, type, search text, user and print time.
-        objPrintDialog.m_strReportSubTitle = "日期:" & CDate(DateTime1.Value).ToString("yyyy-MM-dd HH:mm") & "至" & CDate(DateTime2.Value).ToString("yyyy-MM-dd HH:mm") & _
+        objPrintDialog.m_strReportSubTitle = "日期:" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "至" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & _
             ", 仓库:" & Trim(ComboBox1.Text) & ",类型:" & Trim(ComboBox2.Text) & _
             ", 查找:" & Trim(TextBox1.Text) & ",打印:" & Trim(main_ParamList.m_strUserName) & ",时间:" & Now
 

@@ -348,7 +348,7 @@ L0:
             End If
 
             If blnTure = False Then
-                MsgBox(CStr(sqlstr), MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "入住提示")
+                MsgBox(sqlstr, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "入住提示")
                 Return 0
             End If
 
@@ -599,7 +599,7 @@ L0:
         ' Months count up as iSpil counts down. With sun = 11, iSpil = 11 is month 1 and iSpil = 0
         ' is month 12.
         iM = sun - iSpil + 1
-        iD = CInt(iSunD)
+        iD = iSunD
 
         If sun = 12 Then
             ' For a 13-month year with leap position L, month L+1 is the leap month and becomes 1

@@ -298,7 +298,7 @@ Err_:
         If intJ > 0 Then
 
             For intI = 1 To intJ Step 2
-                strHex = CStr("&H" & Mid(strSource, intI, 2))
+                strHex = "&H" & Mid(strSource, intI, 2)
                 ' Val stops at the first character that is not hex. A pair such as "ZZ" gives 0
                 ' and so Chr(0), which ReadCardNoFromCard strips out.
                 intTemp = CInt(Val(strHex))
@@ -337,7 +337,7 @@ Err_:
 
         dblT = p_fltValue * 10
 
-        strTemp = CStr(Hex(CObj(dblT)))
+        strTemp = Hex(CObj(dblT))
 
         intI = Len(strTemp)
 
@@ -521,7 +521,7 @@ Err_:
         WriteDataToCard = nRet
         cardmode = 0 '模式对于接触式卡不起作用
         address = p_intAddr
-        sector = CShort(main_intModeID) '扇区地址
+        sector = main_intModeID '扇区地址
         ' Must come before authentication, because it selects the card. It also fills snr, which
         ' dc_check_writehex uses later.
         st = dc_card(icdev, cardmode, snr)
@@ -593,7 +593,7 @@ Err_:
 
         cardmode = 0 '模式对于接触式卡不起作用
         address = p_intAddr
-        sector = CShort(main_intModeID) '扇区地址
+        sector = main_intModeID '扇区地址
 
         ' Same order as in WriteDataToCard: select the card, then authenticate sector 4, then
         ' read.
