@@ -307,7 +307,7 @@ Error_Handle:
         On Error GoTo Error_Handle
         ' Key code 13 is Enter. It runs the search only while ButtonX1 is enabled, so a disabled
         ' search cannot be triggered from the keyboard.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If ButtonX1.Enabled = True Then Call ButtonX1_Click(sender, e)
         End If
         Exit Sub

@@ -158,10 +158,10 @@ ErrorHandler:
         strRemarks = Trim(TextBox4.Text)
         ' Storage number and remarks are required. Guest name and room may be left empty.
         If (strGoodNo.Length = 0) Then
-            MsgBox("请输入物品寄存编号！", 48, "提示")
+            MsgBox("请输入物品寄存编号！", MsgBoxStyle.Exclamation, "提示")
             Exit Function
         ElseIf (strRemarks.Length = 0) Then
-            MsgBox("请输入寄存说明信息！", 48, "提示")
+            MsgBox("请输入寄存说明信息！", MsgBoxStyle.Exclamation, "提示")
             Exit Function
         End If
 
@@ -235,7 +235,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim i As Integer
         '--------------------------------------------------------------
-        i = MsgBox("确实要设置寄存物品已取回吗？", 36, "寄存物品——提示")
+        i = MsgBox("确实要设置寄存物品已取回吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "寄存物品——提示")
         If (i = MsgBoxResult.Yes) Then
             ' The collection time comes from the database's GETDATE(), so it uses the server clock
             ' like TradeTime.

@@ -27,21 +27,21 @@ Partial Public Class frmHisCustomEdit
 
     Private Sub ComboBox4_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox4.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxX2.Focus()
         End If
     End Sub
 
     Private Sub TextBoxX2_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX2.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxX3.Focus()
         End If
     End Sub
 
     Private Sub TextBoxX3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX3.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' Enter moves ComboBox4, TextBoxX2, TextBoxX3, TextBoxX5, TextBoxX4, TextBoxX6,
             ' TextBoxX7 in that order. TextBoxX5 comes before TextBoxX4.
             TextBoxX5.Focus()
@@ -50,21 +50,21 @@ Partial Public Class frmHisCustomEdit
 
     Private Sub TextBoxX4_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX4.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxX6.Focus()
         End If
     End Sub
 
     Private Sub TextBoxX5_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX5.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxX4.Focus()
         End If
     End Sub
 
     Private Sub TextBoxX6_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX6.KeyDown
         'Enter键
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBoxX7.Focus()
         End If
     End Sub

@@ -481,7 +481,7 @@ Err_:
     '出租数量
     Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
         '回车
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TextBox5.Focus()
         End If
     End Sub

@@ -5,7 +5,7 @@ Public Class frmLendOutItem
     End Sub
 
     Private Sub frmLendOutItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = 27 Then Buttonx5_Click(sender, e)
+        If e.KeyCode = Keys.Escape Then Buttonx5_Click(sender, e)
     End Sub
 
     Private Sub frmLendOutItem_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -15,7 +15,7 @@ errHandle:
         On Error GoTo errHandle
 
         ' 27 is the Esc key code. KeyPreview lets the form see it before the focused control.
-        If e.KeyCode = 27 Then        '判断按下的是（ESC）
+        If e.KeyCode = Keys.Escape Then        '判断按下的是（ESC）
             If Me.ButtonX3.Enabled Then
                 ' Esc follows the close button's Enabled state.
                 ButtonX3_Click(sender, e)

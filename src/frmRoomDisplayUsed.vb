@@ -8,12 +8,12 @@ Public Class frmRoomDisplayUsed
     Private Sub frmRoomDisplayUsed_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
 
         ' 27 is Esc and 112 is F1; KeyPreview lets the form see these before the focused control.
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             Button1_Click(sender, e)
             Exit Sub
         End If
 
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             If Button2.Enabled Then Button2_Click(sender, e)
             Exit Sub
         End If

@@ -851,7 +851,7 @@ Err_Handle:  '出错处理
         Err.Clear()
     End Function
     Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If TextBox1.Enabled = True Then
                 TextBox1.Focus()
             End If
@@ -859,14 +859,14 @@ Err_Handle:  '出错处理
     End Sub
 
     Private Sub ComboBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox2.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If ComboBox3.Enabled = True Then
                 ComboBox3.Focus()
             End If
         End If
     End Sub
     Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If ComboBox1.Enabled = True Then
                 ComboBox1.Focus()
             End If
@@ -874,7 +874,7 @@ Err_Handle:  '出错处理
     End Sub
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         On Error GoTo Err_Handle
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ListView1.Focus()
         End If
         Exit Sub
@@ -883,7 +883,7 @@ Err_Handle:  '出错处理
     End Sub
 
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If GetOrderNoTempHaveDB(Trim(TextBox2.Text), 1, True) = True Then
                 '已入库单有
                 Call ShowNextBill(Trim(TextBox2.Text))
@@ -895,7 +895,7 @@ Err_Handle:  '出错处理
         End If
     End Sub
     Private Sub DateTimePicker1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DateTimePicker1.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If ComboBox2.Enabled = True Then
                 ComboBox2.Focus()
             End If
@@ -1010,7 +1010,7 @@ Err_Handle:  '出错处理
     End Function
 
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Call Button2_Click(sender, e)
         End If
     End Sub

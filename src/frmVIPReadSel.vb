@@ -177,13 +177,13 @@ catchnow:
     Private Sub TextBoxX1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX1.KeyDown
         ' Key code 13 is Enter; the search moves focus to the list, so a second Enter picks the
         ' row.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Call ButtonX1_Click(sender, e)
         End If
     End Sub
 
     Private Sub ListView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView2.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If Me.ButtonX2.Enabled = True Then
                 Call ButtonX2_Click(sender, e)
             End If

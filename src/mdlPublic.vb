@@ -148,7 +148,7 @@ PROC_ERR:
                 End If
             End If
         Else
-            MsgBox("请重新登录系统,权限资源加载失败！", 48, "提示")
+            MsgBox("请重新登录系统,权限资源加载失败！", MsgBoxStyle.Exclamation, "提示")
         End If
 
         Return GetUserLimits
