@@ -1,4 +1,0 @@
-Partial Class frmReportPayUpC
-    Inherits DevComponents.DotNetBar.OfficeForm
-
-End Class
