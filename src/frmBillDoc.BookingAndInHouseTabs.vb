@@ -5,7 +5,7 @@ Partial Public Class frmBillDoc
     Friend WithEvents TextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
 
     ''' <summary>
-    ''' Rebuilds ListView1 with open orders (Order_State=0) for the current chain. It applies the
+    ''' Rebuilds ListView1 with the bookings (Order_State=0) for the current chain. It applies the
     ''' customer-type filter from ComboBox1 and the search text from TextBox1 under the field chosen
     ''' in ComboBox2.
     ''' </summary>
@@ -275,8 +275,8 @@ L1:
 
 
     ''' <summary>
-    ''' Rebuilds ListView2 with settled orders (Order_State=1) for the current chain. It uses the
-    ''' same filter and search rules as the open-order list, but with a different column set and
+    ''' Rebuilds ListView2 with the in-house orders (Order_State=1) for the current chain. It uses the
+    ''' same filter and search rules as the booking list, but with a different column set and
     ''' colouring.
     ''' </summary>
     Private Sub RefreshOrderInformB()
@@ -304,7 +304,7 @@ L1:
         strData = Trim(ComboBox1.Text)
         If strData = "<所有>" Then strData = ""
         sqlstr = "SELECT Order_No,MadeTime,Custom_Name,Custom_Type,CheckInTime,CheckOutTime,Book_LinkMan,Book_LinkTel,TempFlag,Vip_SubNo,Custom_No,Custom_Company,Remarks"
-        ' Order_State=1 is what separates this list from the open-order list. Both are limited to
+        ' Order_State=1 is what separates this list from the booking list. Both are limited to
         ' the current chain.
         sqlstr = sqlstr & " FROM TR_Order_Inform WHERE Order_State=1 AND Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
         If strData.Length > 0 Then
