@@ -1,9 +1,9 @@
-' Part E — customers and marketing: meeting rooms and bookings, SMS, a customer's bills, agency
+' Customers and marketing: meeting rooms and bookings, SMS, a customer's bills, agency
 ' prices, flash-sale items. Each test starts behind the licence check (ProgramSession) and opens
 ' the job's form as frmMain's menu does.
 Imports System.Reflection
 
-Public Class PartETests
+Public Class CustomerTests
 
     ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T))
@@ -514,9 +514,9 @@ Public Class PartETests
     <Fact>
     Public Sub Agency_NewAgencyGetsRoomTypesAndItsPriceIsSaved()
         ProgramSession.Start()
-        ' The room type through the setup form (Part F's own path).
+        ' The room type through the setup form (SetupTests' own path).
         If Rows("SELECT ListNo FROM TR_Room_Type WHERE Room_Type='E5大床房' AND Chain_No='" & Chain() & "'").Count = 0 Then
-            PartFTests.AddRoomType("E5大床房", 400)
+            SetupTests.AddRoomType("E5大床房", 400)
         End If
         ' 中介公司信息 → 新增 (frmAgencyEdit): saving a new agency lists the chain's room types at
         ' their rack rate; 修改 (frmAgencyItemEdit) on one of them sets its agreed price and commission.
@@ -619,9 +619,9 @@ Public Class PartETests
             End Sub)
         CallMember(frmB, "ButtonX5_Click", frmB.ButtonX5, EventArgs.Empty)
         frmB.Close()
-        PartFTests.AddRoomType("E6黑名单房", 200)
-        PartFTests.AddBuilding("E6楼")
-        PartFTests.AddRooms("E6楼", "E6黑名单房", "E6", 1, 1, 1)
+        SetupTests.AddRoomType("E6黑名单房", 200)
+        SetupTests.AddBuilding("E6楼")
+        SetupTests.AddRooms("E6楼", "E6黑名单房", "E6", 1, 1, 1)
         Dim strShown As String = Nothing
         WhenShown(Of frmCheckInEdit)(
             Sub(f)
@@ -863,10 +863,10 @@ Public Class PartETests
     Private Shared Function G8Stay(ByVal p_prefix As String, ByVal p_guest As String) As String
         ProgramSession.Start()
         Dim strType As String = p_prefix & "型"
-        PartFTests.AddRoomType(strType, 300)
-        PartFTests.AddBuilding(p_prefix & "楼")
-        PartFTests.AddRooms(p_prefix & "楼", strType, p_prefix, 1, 1, 1)
-        Assert.True(PartFTests.WalkIn(p_prefix & "101", p_guest, 300), String.Join(" | ", Messages))
+        SetupTests.AddRoomType(strType, 300)
+        SetupTests.AddBuilding(p_prefix & "楼")
+        SetupTests.AddRooms(p_prefix & "楼", strType, p_prefix, 1, 1, 1)
+        Assert.True(SetupTests.WalkIn(p_prefix & "101", p_guest, 300), String.Join(" | ", Messages))
         Return Rows("SELECT ListNo FROM TR_Order_Room_List WHERE Room_No='" & p_prefix & "101'")(0)(0).ToString
     End Function
 
@@ -1012,7 +1012,7 @@ End Class
 ' ---- g4: reports
 ' The customer, agency, member-statement and WeChat-mall reports, each opened as the program opens
 ' it and showing the figures of accounts, stays and bills written just before.
-Partial Public Class PartETests
+Partial Public Class CustomerTests
 
     Private Shared Function G4No(ByVal p_head As String) As String
         Return p_head & Now.ToString("HHmmssfff")
@@ -1193,7 +1193,7 @@ Partial Public Class PartETests
         ProgramSession.Start()
         Dim strTag As String = Now.ToString("mmssfff")
         Dim strType As String = "G11型" & strTag
-        PartFTests.AddRoomType(strType, 320)
+        SetupTests.AddRoomType(strType, 320)
         Dim strC As String = G11Custom("P" & strTag, "", "0")
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
         frmC.TextBoxX1.Text = "P" & strTag
@@ -1325,9 +1325,9 @@ Partial Public Class PartETests
         Dim strTag As String = Now.ToString("mmssfff")
         Dim strPre As String = "K" & Now.ToString("mmss")
         G11Custom("K" & strTag, "6688", "5000")
-        PartFTests.AddRoomType(strPre & "型", 260)
-        PartFTests.AddBuilding(strPre & "楼")
-        PartFTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
+        SetupTests.AddRoomType(strPre & "型", 260)
+        SetupTests.AddBuilding(strPre & "楼")
+        SetupTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
         Dim blnOld As Boolean = main_ParamList.m_blnCustomCheckInPswd
         main_ParamList.m_blnCustomCheckInPswd = True     ' 协议客户入住需密码验证
         Dim strShown As String = ""
@@ -1466,13 +1466,13 @@ Partial Public Class PartETests
         Assert.Equal("1", strCount)
         Assert.Equal(strOrder & "|R" & strTag & "|标准间|228", strSited)
     End Sub
-    ''' <summary>A room of its own (Part F's setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
+    ''' <summary>A room of its own (SetupTests' setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
     Private Shared Sub G11CheckIn(ByVal p_act As Action(Of frmCheckInEdit))
         ProgramSession.Start()
         Dim strPre As String = "J" & Now.ToString("mmssf")
-        PartFTests.AddRoomType(strPre & "型", 260)
-        PartFTests.AddBuilding(strPre & "楼")
-        PartFTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
+        SetupTests.AddRoomType(strPre & "型", 260)
+        SetupTests.AddBuilding(strPre & "楼")
+        SetupTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
         WhenShown(Of frmCheckInEdit)(
             Sub(f)
                 Pump(Function() f.LabelR1.Text.Contains(strPre & "101"))
@@ -1728,7 +1728,7 @@ Partial Public Class PartETests
     Public Sub RoomTypePhotos_TwoAddedOneEditedOneDeletedAndANamelessOneRefused()
         Dim strTag As String = Now.ToString("mmssfff")
         ProgramSession.Start()
-        Dim intType As Integer = PartFTests.AddRoomType("照" & strTag, 200)
+        Dim intType As Integer = SetupTests.AddRoomType("照" & strTag, 200)
         ' 系统设置 › 手机端信息设置, its room-type tab, 修改房型图片 on the new type (frmChainAppSetC)
         Dim frm As frmAppConfig = CType(OpenFromMenu(GetType(frmAppConfig)), frmAppConfig)
         frm.TabControl1.SelectedTabIndex = 2

@@ -1,6 +1,6 @@
-' Part C: management reports. The outlets' bill tables are written here with SQL, as the outlets'
+' Management reports. The outlets' bill tables are written here with SQL, as the outlets'
 ' own systems write them; the reports are opened from frmMain's menu.
-Public Class PartCTests
+Public Class ReportTests
 
     Private Shared Function Sql(ByVal p_strSql As String) As DataTable
         Dim ds As DataSet = GetDateSet(p_strSql, False, False)
@@ -288,9 +288,9 @@ Public Class PartCTests
         Dim strType As String = "统" & strTag
         Dim strBuild As String = "楼" & strTag
         Dim strPrefix As String = "C" & Now.ToString("ssf")
-        PartFTests.AddRoomType(strType, 200)
-        PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
+        SetupTests.AddRoomType(strType, 200)
+        SetupTests.AddBuilding(strBuild)
+        SetupTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
         Assert.True(RunCommSql("UPDATE TR_Room_Inform SET Room_State=6 WHERE Room_No='" & strPrefix & "102'", False))
         Dim frm As frmReportRoomStateTJ = OpenReport(Of frmReportRoomStateTJ)()
         Try
@@ -336,9 +336,9 @@ Public Class PartCTests
         Dim strType As String = "到" & strTag
         Dim strBuild As String = "到楼" & strTag
         Dim strPrefix As String = "D" & Now.ToString("ssf")
-        PartFTests.AddRoomType(strType, 180)
-        PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
+        SetupTests.AddRoomType(strType, 180)
+        SetupTests.AddBuilding(strBuild)
+        SetupTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 2)
         Dim strGuest As String = "到客" & strTag
         Assert.True(WalkIn(strPrefix & "101", strGuest), String.Join(" | ", ProgramSession.Messages))
         Dim frm As frmReportDayComeIn = OpenReport(Of frmReportDayComeIn)()
@@ -374,9 +374,9 @@ Public Class PartCTests
         Dim strTag As String = Now.ToString("mmssf")
         Dim strType As String = "六" & strTag
         Dim strPrefix As String = "G" & Now.ToString("ssf")
-        PartFTests.AddRoomType(strType, 188)
-        PartFTests.AddBuilding("六楼" & strTag)
-        PartFTests.AddRooms("六楼" & strTag, strType, strPrefix, 1, 1, 2)
+        SetupTests.AddRoomType(strType, 188)
+        SetupTests.AddBuilding("六楼" & strTag)
+        SetupTests.AddRooms("六楼" & strTag, strType, strPrefix, 1, 1, 2)
         Dim strGuest As String = "六客" & strTag
         Assert.True(WalkIn(strPrefix & "101", strGuest), String.Join(" | ", ProgramSession.Messages))
         Dim t As DataTable = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strPrefix & "101' AND Room_BillState=2")
@@ -393,7 +393,7 @@ Public Class PartCTests
         dlg.Close()
         dlg.Dispose()
         Assert.Equal(strPrefix & "102", CStr(Sql("SELECT Room_No FROM TR_Order_Room_List WHERE ListNo=" & strLine).Rows(0)(0)))
-        ' The guest came in yesterday, and the night audit closes that day (as Part F's audit test has it).
+        ' The guest came in yesterday, and the night audit closes that day (as SetupTests' audit test has it).
         Dim datDay As Date = Now.Date.AddDays(-1)
         Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE ListNo=" & strLine, False))
         Assert.True(RunCommSql("EXECUTE TR_ReSetHotelDate '" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "','" & datDay.ToString("yyyy-MM-dd") & "'", True, False, False))
@@ -423,9 +423,9 @@ Public Class PartCTests
         Dim strType As String = "报" & strTag
         Dim strBuild As String = "报楼" & strTag
         Dim strPrefix As String = "G" & Now.ToString("ssf")
-        PartFTests.AddRoomType(strType, 233)
-        PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
+        SetupTests.AddRoomType(strType, 233)
+        SetupTests.AddBuilding(strBuild)
+        SetupTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
         m_strG5Room = strPrefix & "101"
         m_strG5Guest = "报客" & strTag
         m_strG5Item = "报水" & strTag
@@ -546,9 +546,9 @@ Public Class PartCTests
         ProgramSession.Start()
         Dim strTag As String = Now.ToString("mmssf")
         Dim strRoom As String = "K" & Now.ToString("ssf") & "101"
-        PartFTests.AddRoomType("末" & strTag, 100)
-        PartFTests.AddBuilding("末楼" & strTag)
-        PartFTests.AddRooms("末楼" & strTag, "末" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        SetupTests.AddRoomType("末" & strTag, 100)
+        SetupTests.AddBuilding("末楼" & strTag)
+        SetupTests.AddRooms("末楼" & strTag, "末" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "末客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Dim strItem As String = "末秒" & strTag
         G5Charge(CStr(Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0)), "", "", strItem, 17)
@@ -580,9 +580,9 @@ Public Class PartCTests
         Dim strType As String = "源" & strTag
         Dim strBuild As String = "源楼" & strTag
         Dim strRoom As String = "S" & Now.ToString("ssf") & "101"
-        PartFTests.AddRoomType(strType, 244)
-        PartFTests.AddBuilding(strBuild)
-        PartFTests.AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        SetupTests.AddRoomType(strType, 244)
+        SetupTests.AddBuilding(strBuild)
+        SetupTests.AddRooms(strBuild, strType, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "源客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & datDay.ToString("yyyy-MM-dd") & " 14:00:00' WHERE Room_No='" & strRoom & "'", False))
         ' and a charge on the order's own account, made on that day too
@@ -719,9 +719,9 @@ Public Class PartCTests
         ProgramSession.Start()
         Dim strTag As String = Now.ToString("mmssf")
         Dim strRoom As String = "J" & Now.ToString("ssf") & "101"
-        PartFTests.AddRoomType("角" & strTag, 100)
-        PartFTests.AddBuilding("角楼" & strTag)
-        PartFTests.AddRooms("角楼" & strTag, "角" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
+        SetupTests.AddRoomType("角" & strTag, 100)
+        SetupTests.AddBuilding("角楼" & strTag)
+        SetupTests.AddRooms("角楼" & strTag, "角" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "角客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)
         Dim dblBefore As Double = CDbl(Sql("SELECT ifnull(SUM(Item_Value),0) FROM TR_Consume_List WHERE BListNo=" & row("ListNo").ToString).Rows(0)(0))
@@ -923,9 +923,9 @@ Public Class PartCTests
     Private Shared Function G20Stays(ByVal p_strType As String, ByVal p_intRooms As Integer, ByVal p_dblPrice As Double, ByVal p_datDay As Date) As String()
         ProgramSession.Start()
         Dim strPrefix As String = "W" & Now.ToString("ssf")
-        PartFTests.AddRoomType(p_strType, p_dblPrice)
-        PartFTests.AddBuilding(p_strType & "楼")
-        PartFTests.AddRooms(p_strType & "楼", p_strType, strPrefix, 1, 1, p_intRooms)
+        SetupTests.AddRoomType(p_strType, p_dblPrice)
+        SetupTests.AddBuilding(p_strType & "楼")
+        SetupTests.AddRooms(p_strType & "楼", p_strType, strPrefix, 1, 1, p_intRooms)
         Dim strRooms As String() = Enumerable.Range(1, p_intRooms).Select(Function(i) strPrefix & (100 + i).ToString).ToArray()
         For Each strRoom As String In strRooms
             Assert.True(WalkIn(strRoom, p_strType & "客"), String.Join(" | ", ProgramSession.Messages))

@@ -1,11 +1,11 @@
-' Part F — system and setup: the setup that the other parts' jobs need (room types, buildings,
+' System and setup: the setup that the other test classes' jobs need (room types, buildings,
 ' rooms, rates, consumption items), users and login, the system parameters and their round trip
 ' through the data host, and the kiosk and card dialogs. Root forms open as frmMain's menu opens
 ' them; their modal dialogs are answered as a person does, by filling the dialog that the root
 ' form's button opened and pressing its buttons; the result is read back from the data host.
 Imports System.Linq
 
-Public Class PartFTests
+Public Class SetupTests
 
     Private Shared m_intSeq As Integer = 0
 
@@ -1111,11 +1111,11 @@ Public Class PartFTests
 End Class
 
 ' ---- g10
-' The windows that Part F's jobs open on the way: the night audit's report scan, the hotel date,
+' The windows that SetupTests' jobs open on the way: the night audit's report scan, the hotel date,
 ' the system version, the clear-data code, the operation log, the lock-card log, the SQL window,
 ' the chain app settings, the branch picker, the second user's password check and the guest ID
 ' photo and police-room dialogs; each opened from the button that opens it in the program.
-Partial Public Class PartFTests
+Partial Public Class SetupTests
 
     <Fact>
     Public Sub NightCheckScanReport_flags_the_day_whose_year_total_is_not_the_running_sum()
@@ -1541,7 +1541,7 @@ End Class
 ' a room type's hourly schemes (frmRoomTimeEdit), the room board's display settings
 ' (frmRoomStateViewSet) and the item type picker (frmItemTypeSel), each opened where the program
 ' opens it.
-Partial Public Class PartFTests
+Partial Public Class SetupTests
 
     ''' <summary>A room type whose name sorts first, a building and rooms prefix101.. of floor 1; returns the type.</summary>
     Private Shared Function KioskRooms(ByVal strPrefix As String, ByVal intRooms As Integer) As String

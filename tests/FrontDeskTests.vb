@@ -1,9 +1,9 @@
-' Part A — front desk: room-status board, walk-in check-in, bookings, in-house orders, guest search.
+' Front desk: room-status board, walk-in check-in, bookings, in-house orders, guest search.
 ' Each test starts behind the licence check (ProgramSession) and opens the job's form as the program
 ' does: root forms from frmMain's menu, the check-in through mdlPublic.ShowCheckInEdit.
 Imports System.Reflection
 
-Public Class PartATests
+Public Class FrontDeskTests
 
     ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T), Optional ByVal p_except As Form = Nothing)
@@ -1016,11 +1016,11 @@ Public Class PartATests
     ' ---- g2: stays
 #Region "Stay jobs in the check-in: rooms, rates, nights, slip, continued stay, room change, in-house orders"
 
-    ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through frmRoomInfromAdd (and frmRoomTypeEdit through Part F's helper).</summary>
+    ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through frmRoomInfromAdd (and frmRoomTypeEdit through SetupTests' helper).</summary>
     Private Shared Sub EnsureStayRooms()
         EnsureRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='G501'").Count > 0 Then Exit Sub
-        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Chain_No='" & Chain() & "' AND Room_Type='豪华间'").Count = 0 Then PartFTests.AddRoomType("豪华间", 300)
+        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Chain_No='" & Chain() & "' AND Room_Type='豪华间'").Count = 0 Then SetupTests.AddRoomType("豪华间", 300)
         For Each t As Tuple(Of String, String, Integer) In {Tuple.Create("G", "标准间", 14), Tuple.Create("H", "豪华间", 4)}
             Dim frmR As New frmRoomInfromAdd
             frmR.Show()
@@ -1042,13 +1042,13 @@ Public Class PartATests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='H504'").Count)
     End Sub
 
-    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (Part F's helper).</summary>
+    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (SetupTests' helper).</summary>
     Private Shared Sub EnsureMoreStayRooms()
         EnsureStayRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='K801'").Count > 0 Then Exit Sub
         Dim strBuild As String = Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim
-        PartFTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
-        PartFTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
+        SetupTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
+        SetupTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
     End Sub
 
     ''' <summary>
@@ -1376,7 +1376,7 @@ Public Class PartATests
     Public Sub RoomChange_SavedRightAfterTypingTheRoomTakesItsPrice()
         EnsureMoreStayRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='M801'").Count = 0 Then
-            PartFTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
+            SetupTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
         End If
         InStay("M801", NewGuest("留"), Nothing,
             Sub(f)

@@ -1,11 +1,11 @@
-' Part B — billing and cashier: the guest account's deposit, checkout and its undo, rentals not
+' Billing and cashier: the guest account's deposit, checkout and its undo, rentals not
 ' returned, pre-authorisation against the payment stand-in (answers unpaid), paying with a member
 ' card, and the cashier hand-in and shift hand-over figures. Each dialog is opened with the fields
 ' its caller in the program sets, driven through its buttons, and checked in the data it wrote.
 Imports System.Linq
 Imports System.Collections.Generic
 
-Public Class PartBTests
+Public Class BillingTests
 
     Private Shared m_intSeq As Integer = 0
 
@@ -955,7 +955,7 @@ End Class
 ' ---- g4: reports
 ' The payment, checkout and receipt reports and the hand-in reports B and C, each opened as the
 ' program opens it and showing the figures of an account that the jobs above settled.
-Partial Public Class PartBTests
+Partial Public Class BillingTests
 
     Private Shared Function Cell(ByVal lv As ListView, ByVal strFirst As String, ByVal intCol As Integer) As Double
         Return main_ParamList.StringToDouble(lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text.Trim() = strFirst).SubItems(intCol).Text)
@@ -1125,7 +1125,7 @@ End Class
 ' The account's further windows: moving charges to another account and the list of what was moved,
 ' settling or splitting off single items, the temporary account, the room charge asked at a room's
 ' checkout, the charge flags, the invoice display, the receipt and slip prints and the receipt printers.
-Partial Public Class PartBTests
+Partial Public Class BillingTests
 
     ''' <summary>A charge (or, with fltPaid, a payment) on the order's room line; returns its ListNo.</summary>
     Private Shared Function AddCharge(ByVal strNo As String, ByVal strItem As String, ByVal fltValue As Double, Optional ByVal fltPaid As Double = 0) As String
@@ -1436,7 +1436,7 @@ Partial Public Class PartBTests
         ' the stand-in as it starts (refuses), then started approving
         For Each strSwitch As String In {"", " approve"}
             Dim prc As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "WXPayServer.exe 8755" & strSwitch) With {
-                .WorkingDirectory = IO.Path.GetDirectoryName(GetType(PartBTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True})
+                .WorkingDirectory = IO.Path.GetDirectoryName(GetType(BillingTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True})
             prc.StandardOutput.ReadLine()
             ProgramSession.Messages.Clear()
             Dim lstSteps As New List(Of Func(Of Boolean)) From {

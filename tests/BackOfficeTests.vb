@@ -1,4 +1,4 @@
-' Part D — back office: goods-out bills and their approval against the stock on hand, the
+' Back office: goods-out bills and their approval against the stock on hand, the
 ' carry-over of guests' stock consumption into a goods-out bill, rentals returned free or paid to
 ' the room bill, the electronic breakfast voucher, the supplier picker and a supply request line.
 ' Root forms open as frmMain's menu opens them; each dialog is opened with the fields its caller
@@ -7,7 +7,7 @@
 Imports System.Linq
 Imports System.Collections.Generic
 
-Public Class PartDTests
+Public Class BackOfficeTests
 
     Private Shared m_intSeq As Integer = 0
 
@@ -677,20 +677,20 @@ Public Class PartDTests
 End Class
 
 ' ---- g7
-' Part D (g7): maintenance jobs, room repairs and the room-state change log, the car-park fee
+' Back office (g7): maintenance jobs, room repairs and the room-state change log, the car-park fee
 ' waiver and the parking-ticket list, the in and out stock reports, the supplier ledger, the bill
 ' prints, central supply, rental items and the breakfast report.
-Partial Public Class PartDTests
+Partial Public Class BackOfficeTests
 
     Private Shared m_blnG7Rooms As Boolean
 
-    ''' <summary>Room G710k of a room type and building entered through Part F's setup forms (made once).</summary>
+    ''' <summary>Room G710k of a room type and building entered through SetupTests' setup forms (made once).</summary>
     Private Shared Function G7Room(ByVal k As Integer) As String
         If Not m_blnG7Rooms Then
             ProgramSession.Start()
-            PartFTests.AddRoomType("G7标准间", 200)
-            PartFTests.AddBuilding("G7楼")
-            PartFTests.AddRooms("G7楼", "G7标准间", "G7", 1, 1, 4)
+            SetupTests.AddRoomType("G7标准间", 200)
+            SetupTests.AddBuilding("G7楼")
+            SetupTests.AddRooms("G7楼", "G7标准间", "G7", 1, 1, 4)
             m_blnG7Rooms = True
         End If
         Return "G710" & k
