@@ -676,22 +676,22 @@ Public Class BackOfficeTests
     End Sub
 End Class
 
-' ---- g7
-' Back office (g7): maintenance jobs, room repairs and the room-state change log, the car-park fee
+' ---- maintenance, stock reports, supply and rentals
+' Back office: maintenance jobs, room repairs and the room-state change log, the car-park fee
 ' waiver and the parking-ticket list, the in and out stock reports, the supplier ledger, the bill
 ' prints, central supply, rental items and the breakfast report.
 Partial Public Class BackOfficeTests
 
-    Private Shared m_blnG7Rooms As Boolean
+    Private Shared m_blnRepairRooms As Boolean
 
     ''' <summary>Room G710k of a room type and building entered through SetupTests' setup forms (made once).</summary>
-    Private Shared Function G7Room(ByVal k As Integer) As String
-        If Not m_blnG7Rooms Then
+    Private Shared Function RepairRoom(ByVal k As Integer) As String
+        If Not m_blnRepairRooms Then
             ProgramSession.Start()
             SetupTests.AddRoomType("G7标准间", 200)
             SetupTests.AddBuilding("G7楼")
             SetupTests.AddRooms("G7楼", "G7标准间", "G7", 1, 1, 4)
-            m_blnG7Rooms = True
+            m_blnRepairRooms = True
         End If
         Return "G710" & k
     End Function
@@ -740,7 +740,7 @@ Partial Public Class BackOfficeTests
 
     <Fact>
     Public Sub RoomRepairPutsTheRoomUnderRepairUntilItIsDone()
-        Dim strRoom As String = G7Room(1)
+        Dim strRoom As String = RepairRoom(1)
         ' as the room-status board's menu opens it: a room and no record
         Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
         frmNew.TextBox2.Text = "卫生间漏水"
@@ -770,7 +770,7 @@ Partial Public Class BackOfficeTests
 
     <Fact>
     Public Sub RoomStateLogShowsTheChangesAndReassignsACleaning()
-        Dim strRoom As String = G7Room(2)
+        Dim strRoom As String = RepairRoom(2)
         Dim frmFault As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})
         frmFault.Button2.PerformClick()
         ProgramSession.Pump()
@@ -1352,7 +1352,7 @@ Partial Public Class BackOfficeTests
 
     <Fact>
     Public Sub CancelledRepairGivesTheRoomBackItsStateBefore()
-        Dim strRoom As String = G7Room(3)
+        Dim strRoom As String = RepairRoom(3)
         ' the room was locked when it was put under repair
         Assert.True(RunCommSql("EXECUTE TR_SetRoomState '" & strRoom & "',7,2,'admin','','" & Chain & "','锁房',0,0", False))
         Dim frmNew As frmRoomFaultEdit = Shown(New frmRoomFaultEdit With {.m_strRoomNo = strRoom, .m_strListNo = ""})

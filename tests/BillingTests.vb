@@ -730,7 +730,7 @@ Public Class BillingTests
         End Try
     End Sub
 
-    ' ---- g3
+    ' ---- the account's postings, splits, refunds and member top-ups
     ''' <summary>An item of a new type, entered through frmItemList as a person sets one up.</summary>
     Private Shared Sub AddItem(ByVal strType As String, ByVal strItem As String, ByVal fltPrice As Double)
         Dim frm As frmItemList = CType(ProgramSession.OpenFromMenu(GetType(frmItemList)), frmItemList)
@@ -952,7 +952,7 @@ Public Class BillingTests
     End Sub
 End Class
 
-' ---- g4: reports
+' ---- reports
 ' The payment, checkout and receipt reports and the hand-in reports B and C, each opened as the
 ' program opens it and showing the figures of an account that the jobs above settled.
 Partial Public Class BillingTests
@@ -1121,7 +1121,7 @@ Partial Public Class BillingTests
     End Sub
 End Class
 
-' ---- g12
+' ---- the account's further windows
 ' The account's further windows: moving charges to another account and the list of what was moved,
 ' settling or splitting off single items, the temporary account, the room charge asked at a room's
 ' checkout, the charge flags, the invoice display, the receipt and slip prints and the receipt printers.

@@ -444,8 +444,8 @@ Public Class CustomerTests
     <Fact>
     Public Sub CustomAccount_StatementListsItsLineAndTransfersThatOneLine()
         ProgramSession.Start()
-        Dim strFrom As String = G4No("G19F")
-        Dim strTo As String = G4No("G19T")
+        Dim strFrom As String = NewNo("G19F")
+        Dim strTo As String = NewNo("G19T")
         For Each strC As String In {strFrom, strTo}
             Assert.True(RunCommSql("INSERT INTO TR_Custom_Inform(CustomNo,CustomName,CustomType,CustomState,HangFlag,HangLimit,HangSumAll,ScoreSumAll,Chain_No) VALUES('" & strC & "','公司" & strC & "','协议单位','正常',1,5000,0,0,'" & Chain() & "')", True, False, False))
         Next
@@ -730,7 +730,7 @@ Public Class CustomerTests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "' AND His_IDNo='110101199001011234'").Count)
     End Sub
 
-    ' ---- g8
+    ' ---- vouchers, agency commission, app requests and flash sales
 
     <Fact>
     Public Sub Voucher_SentToAMemberIsActivatedItsSMSQueuedAndTheViewAcceptsIt()
@@ -860,7 +860,7 @@ Public Class CustomerTests
     End Sub
 
     ''' <summary>A room of a new type in a new building, and a walk-in guest in it; gives the stay's room line.</summary>
-    Private Shared Function G8Stay(ByVal p_prefix As String, ByVal p_guest As String) As String
+    Private Shared Function NewRoomStay(ByVal p_prefix As String, ByVal p_guest As String) As String
         ProgramSession.Start()
         Dim strType As String = p_prefix & "型"
         SetupTests.AddRoomType(strType, 300)
@@ -873,7 +873,7 @@ Public Class CustomerTests
     <Fact>
     Public Sub AgencyCommission_OfAStayIsPaidInFrmAgencyPayForAndListedInThePayments()
         Dim strPre As String = "GA" & Now.ToString("mmss")
-        Dim strBList As String = G8Stay(strPre, "孙十")
+        Dim strBList As String = NewRoomStay(strPre, "孙十")
         Dim strAg As String = "G8A" & Now.ToString("mmss")
         ' 中介公司信息 → 新增 (frmAgencyEdit) with a commission of 35 a night on the stay's room type
         Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
@@ -936,7 +936,7 @@ Public Class CustomerTests
     <Fact>
     Public Sub CheckoutRequest_FromTheAppIsListedAndMarkedSeenOnce()
         Dim strPre As String = "GC" & Now.ToString("mmss")
-        Dim strBList As String = G8Stay(strPre, "周一")
+        Dim strBList As String = NewRoomStay(strPre, "周一")
         Dim strDay As String = GetServerDate().ToString("yyyy-MM-dd")
         ' the member app's checkout request (the app writes TR_RoomCancelList; nothing in the program does)
         Assert.True(RunCommSql("INSERT INTO TR_RoomCancelList(RoomNo,BListNo,ViewFlag,SubNo,TradeTime,SendTime,SendCount,ViewTime,ViewUser,SendID) VALUES('" & strPre & "101'," & strBList & ",0,'V" & strPre & "','" & strDay & " 23:00:00','" & strDay & " 23:00:00',2,'1900-01-01','','0')", True, False, False))
@@ -1009,12 +1009,12 @@ Public Class CustomerTests
 
 End Class
 
-' ---- g4: reports
+' ---- reports
 ' The customer, agency, member-statement and WeChat-mall reports, each opened as the program opens
 ' it and showing the figures of accounts, stays and bills written just before.
 Partial Public Class CustomerTests
 
-    Private Shared Function G4No(ByVal p_head As String) As String
+    Private Shared Function NewNo(ByVal p_head As String) As String
         Return p_head & Now.ToString("HHmmssfff")
     End Function
 
@@ -1024,7 +1024,7 @@ Partial Public Class CustomerTests
 
     ''' <summary>A stay of one night in room 8101 with a room charge of p_value, as check-in leaves it
     ''' (its fields written here; a customer number when it is on an agreement); its room-line number.</summary>
-    Private Shared Function G4Stay(ByVal p_orderNo As String, ByVal p_value As Double, ByVal p_customNo As String) As String
+    Private Shared Function OneNightStay(ByVal p_orderNo As String, ByVal p_value As Double, ByVal p_customNo As String) As String
         ProgramSession.Start()
         Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
         Assert.True(RunCommSql("INSERT INTO TR_Order_Inform(Order_No,Order_State,SelRoomState,Chain_No,Custom_Name,Custom_No,MadeTime,CheckInTime,TempFlag) VALUES('" &
@@ -1040,12 +1040,12 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub CustomerReports_ShowTheAccountChargePaymentAndTheSettledStay()
         ProgramSession.Start()
-        Dim strC As String = G4No("G4C")
+        Dim strC As String = NewNo("G4C")
         Assert.True(RunCommSql("INSERT INTO TR_Custom_Inform(CustomNo,CustomName,CustomType,CustomState,HangFlag,HangLimit,HangSumAll,ScoreSumAll,Chain_No) VALUES('" & strC & "','西湖公司','协议单位','正常',1,5000,0,0,'" & Chain() & "')", True, False, False))
         Dim strCListNo As String = Rows("SELECT ListNo FROM TR_Custom_Inform WHERE CustomNo='" & strC & "'")(0)(0).ToString
         ' A stay on the agreement, settled in cash (frmOrderReckon).
-        Dim strNo As String = G4No("G4O")
-        Dim frmOut As New frmOrderReckon With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = G4Stay(strNo, 260, strC), .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
+        Dim strNo As String = NewNo("G4O")
+        Dim frmOut As New frmOrderReckon With {.m_strOrderNo = strNo, .m_strRoomNo = "8101", .m_strBListNo = OneNightStay(strNo, 260, strC), .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
         frmOut.Show()
         Pump()
         frmOut.ComboBox1.Text = "现金"
@@ -1107,13 +1107,13 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub AgencyReport_ShowsTheNightAndCommissionOfAStayPutOnTheAgency()
         ProgramSession.Start()
-        Dim strAg As String = G4No("G4A")
+        Dim strAg As String = NewNo("G4A")
         ' The agency and its price for the room type, as frmAgencyEdit and frmAgencyItemEdit save them.
         Assert.True(RunCommSql("INSERT INTO TR_Agency_Inform(Comp_No,Comp_Name,Comp_LinkMan,Comp_TelNo,Chain_No) VALUES('" & strAg & "','假日旅行社','张','138','" & Chain() & "')", False))
         Dim strAL As String = Rows("SELECT ListNo FROM TR_Agency_Inform WHERE Comp_No='" & strAg & "'")(0)(0).ToString
         Assert.True(RunCommSql("INSERT INTO TR_Agency_RoomType(AListNo,RoomType,RoomPrice,AgencyVal) VALUES(" & strAL & ",'标准间',200,30)", False))
         ' A one-night stay put on the agency, with the statement frmCheckInEdit sends.
-        Dim strBList As String = G4Stay(G4No("G4O"), 260, "")
+        Dim strBList As String = OneNightStay(NewNo("G4O"), 260, "")
         Assert.True(RunCommSql("EXECUTE TR_AgencySetRoomBill '" & Chain() & "'," & strBList & ",'" & strAg & "','admin',0", False))
         Dim frmA As frmAgencyInform = CType(OpenFromMenu(GetType(frmAgencyInform)), frmAgencyInform)
         CallMember(frmA, "ButtonX9_Click", Nothing, EventArgs.Empty)
@@ -1128,7 +1128,7 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub WXMallReport_ShowsAPaidBillByItemTypeBillAndPayment()
         ProgramSession.Start()
-        Dim strBill As String = G4No("G4W")
+        Dim strBill As String = NewNo("G4W")
         Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
         ' A paid mall bill (state 1) with its item and payment, as the WeChat mall writes them.
         Assert.True(RunCommSql("INSERT INTO WX_Bill_Inform(Bill_No,Sub_No,BillState,ItemCount,ItemValue,DListNo,TradeTime,PayForTime,PayForType,ReceiveMan) VALUES('" & strBill & "','S1',1,3,66,0,'" & strT & "','" & strT & "','微信支付','李')", False))
@@ -1157,7 +1157,7 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub WXMallReport_OpensOnTodayWithTodaysBillsListed()
         ProgramSession.Start()
-        Dim strBill As String = G4No("G23W")
+        Dim strBill As String = NewNo("G23W")
         Dim strT As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
         Assert.True(RunCommSql("INSERT INTO WX_Bill_Inform(Bill_No,Sub_No,BillState,ItemCount,ItemValue,DListNo,TradeTime,PayForTime,PayForType,ReceiveMan) VALUES('" & strBill & "','S3',1,1,18,0,'" & strT & "','" & strT & "','微信支付','赵')", False))
         Assert.True(RunCommSql("INSERT INTO WX_Bill_Item(Item_No,Item_Name,wxitemtype,Item_Unite,Item_Price,Item_Count,Bill_No) VALUES('W03','咖啡','饮品','杯',18,1,'" & strBill & "')", False))
@@ -1168,10 +1168,10 @@ Partial Public Class CustomerTests
         frm.Close()
         Assert.True(blnListed)
     End Sub
-' ---- g11
+' ---- customer prices, guest history and member cards at check-in
 
     ''' <summary>An account customer through 协议客户管理 → 新增 (frmCustomInformEdit); gives its ListNo.</summary>
-    Private Shared Function G11Custom(ByVal p_no As String, ByVal p_pswd As String, ByVal p_limit As String) As String
+    Private Shared Function NewAccountCustomer(ByVal p_no As String, ByVal p_pswd As String, ByVal p_limit As String) As String
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
         WhenShown(Of frmCustomInformEdit)(
             Sub(d)
@@ -1194,7 +1194,7 @@ Partial Public Class CustomerTests
         Dim strTag As String = Now.ToString("mmssfff")
         Dim strType As String = "G11型" & strTag
         SetupTests.AddRoomType(strType, 320)
-        Dim strC As String = G11Custom("P" & strTag, "", "0")
+        Dim strC As String = NewAccountCustomer("P" & strTag, "", "0")
         Dim frmC As frmCustomInform = CType(OpenFromMenu(GetType(frmCustomInform)), frmCustomInform)
         frmC.TextBoxX1.Text = "P" & strTag
         CallMember(frmC, "ButtonX1_Click", frmC.ButtonX1, EventArgs.Empty)
@@ -1324,7 +1324,7 @@ Partial Public Class CustomerTests
         ProgramSession.Start()
         Dim strTag As String = Now.ToString("mmssfff")
         Dim strPre As String = "K" & Now.ToString("mmss")
-        G11Custom("K" & strTag, "6688", "5000")
+        NewAccountCustomer("K" & strTag, "6688", "5000")
         SetupTests.AddRoomType(strPre & "型", 260)
         SetupTests.AddBuilding(strPre & "楼")
         SetupTests.AddRooms(strPre & "楼", strPre & "型", strPre, 1, 1, 1)
@@ -1467,7 +1467,7 @@ Partial Public Class CustomerTests
         Assert.Equal(strOrder & "|R" & strTag & "|标准间|228", strSited)
     End Sub
     ''' <summary>A room of its own (SetupTests' setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
-    Private Shared Sub G11CheckIn(ByVal p_act As Action(Of frmCheckInEdit))
+    Private Shared Sub CheckInOnNewRoom(ByVal p_act As Action(Of frmCheckInEdit))
         ProgramSession.Start()
         Dim strPre As String = "J" & Now.ToString("mmssf")
         SetupTests.AddRoomType(strPre & "型", 260)
@@ -1486,7 +1486,7 @@ Partial Public Class CustomerTests
     End Sub
 
     ''' <summary>A member card through frmVIPNewEdit (as 会员登记 opens it), with an ID number.</summary>
-    Private Shared Sub G11Card(ByVal p_no As String, ByVal p_name As String, ByVal p_idNo As String)
+    Private Shared Sub NewMemberCardWithID(ByVal p_no As String, ByVal p_name As String, ByVal p_idNo As String)
         NewMemberCard(p_no, p_name)
         Assert.True(RunCommSql("UPDATE VIP_Item SET Sub_IDNo='" & p_idNo & "' WHERE Sub_No='" & p_no & "'", True, False, False))
     End Sub
@@ -1510,7 +1510,7 @@ Partial Public Class CustomerTests
         frm.Close()
         Dim strShown As String = ""
         ' the check-in form's 客史 button: the picker (frmHisCustomSelList), then the record (frmHisCustomSelOne)
-        G11CheckIn(
+        CheckInOnNewRoom(
             Sub(f)
                 f.TextBoxM1.Text = strName
                 WhenShown(Of frmHisCustomSelList)(
@@ -1535,7 +1535,7 @@ Partial Public Class CustomerTests
         main_ParamList.m_blnVIPCheckInNoCard = True     ' 会员无卡入住: the reader's manual entry is open
         ' 读会员卡 (frmVIPReadCard) → 其它查找 (frmVIPOtherFind) by name → the member (frmVIPReadInform)
         Try
-            G11CheckIn(
+            CheckInOnNewRoom(
                 Sub(f)
                     WhenShown(Of frmVIPReadCard)(
                         Sub(r)
@@ -1571,7 +1571,7 @@ Partial Public Class CustomerTests
         main_ParamList.m_intVIPCardType = 4
         Dim strShown As String = ""
         Try
-            G11CheckIn(
+            CheckInOnNewRoom(
                 Sub(f)
                     WhenShown(Of frmVIPReadCard)(
                         Sub(r)
@@ -1597,11 +1597,11 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub MemberCard_OfTwoOnOneIDNumberIsChosenAtCheckIn()
         Dim strTag As String = Now.ToString("mmssfff")
-        G11Card("A" & strTag, "甲" & strTag, "5101" & strTag)
-        G11Card("B" & strTag, "乙" & strTag, "5101" & strTag)
+        NewMemberCardWithID("A" & strTag, "甲" & strTag, "5101" & strTag)
+        NewMemberCardWithID("B" & strTag, "乙" & strTag, "5101" & strTag)
         Dim strShown As String = ""
         ' the ID number typed at check-in (Enter) finds two cards: frmVIPSelManIDList
-        G11CheckIn(
+        CheckInOnNewRoom(
             Sub(f)
                 WhenShown(Of frmVIPSelManIDList)(
                     Sub(s)
@@ -1620,12 +1620,12 @@ Partial Public Class CustomerTests
     <Fact>
     Public Sub MemberPoints_RedeemedForNightsInTheCardDialogAtCheckInMakeTheStayFree()
         Dim strTag As String = Now.ToString("mmssfff")
-        G11Card("D" & strTag, "兑" & strTag, "6101" & strTag)
+        NewMemberCardWithID("D" & strTag, "兑" & strTag, "6101" & strTag)
         Assert.True(RunCommSql("EXECUTE VIP_IntegralAdjust '" & Chain() & "','D" & strTag & "','D" & strTag & "','admin',300,0,'入住积分','','',1", True, False, False))
         Dim strShown As String = ""
         ' the ID number typed at check-in (Enter) opens the member dialog; its 积分兑换 opens
         ' frmVIPIntegralDH for the room's type, whose redemption the check-in takes back
-        G11CheckIn(
+        CheckInOnNewRoom(
             Sub(f)
                 Assert.True(RunCommSql("INSERT INTO VIP_Ingegral_Item(InteItemName,InteItemValue,RoomType,CheckDays,Chain_No) VALUES('两晚" & strTag & "',200,'" & Trim(f.LabelR3.Text) & "',2,'" & Chain() & "')", True, False, False))
                 WhenShown(Of frmVIPReadInform)(

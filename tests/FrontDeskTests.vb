@@ -134,12 +134,12 @@ Public Class FrontDeskTests
 
 #Region "Bookings, room change, in-house orders"
 
-    Private Shared m_intSeqA5 As Integer
+    Private Shared m_intGuestSeq As Integer
 
     ''' <summary>A guest name no other test uses.</summary>
     Private Shared Function NewGuest(ByVal p_prefix As String) As String
-        m_intSeqA5 += 1
-        Return p_prefix & Now.ToString("HHmmss") & m_intSeqA5.ToString
+        m_intGuestSeq += 1
+        Return p_prefix & Now.ToString("HHmmss") & m_intGuestSeq.ToString
     End Function
 
     ''' <summary>The rooms B101-B106 of 标准间 (frmRoomInfromAdd), once, for the bookings and room changes.</summary>
@@ -726,8 +726,8 @@ Public Class FrontDeskTests
 
 #End Region
 
-    ' ---- g1: bookings
-#Region "g1: bookings"
+    ' ---- bookings
+#Region "Bookings"
 
     ''' <summary>From the booking list (新建): p_act runs on the new booking's editor, which is then closed.</summary>
     Private Shared Sub InNewBookingEditor(ByVal p_act As Action(Of frmBookEdit))
@@ -769,7 +769,7 @@ Public Class FrontDeskTests
     End Sub
 
     ''' <summary>The rooms C101-C106 of 标准间 (frmRoomInfromAdd), once, for these bookings alone.</summary>
-    Private Shared Sub EnsureRoomsC()
+    Private Shared Sub EnsureBookingRooms()
         EnsureRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='C101'").Count > 0 Then Exit Sub
         Dim frmR As New frmRoomInfromAdd
@@ -789,7 +789,7 @@ Public Class FrontDeskTests
 
     <Fact>
     Public Sub Booking_TentativeRoomsGuestIsEnteredInItsRoomEditor()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("排")
         Dim strOrderNo As String = ""
         Dim blnEditorShown As Boolean = False
@@ -942,7 +942,7 @@ Public Class FrontDeskTests
 
     <Fact>
     Public Sub Booking_AGuestWhoLeftWithoutSettlingIsShownWhenBookedAgain()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("欠")
         Assert.True(WalkIn("C102", strName, 1))
         Dim strStay As String = Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Man_Name='" & strName & "'")(0)(0).ToString
@@ -966,7 +966,7 @@ Public Class FrontDeskTests
 
     <Fact>
     Public Sub Booking_TheListsOtherTabsShowTheirBookings()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strComing As String = NewBooking(NewGuest("到"), "C103"), strLate As String = "", strCancelled As String = ""
         InNewBookingEditor(
             Sub(f)
@@ -1013,7 +1013,7 @@ Public Class FrontDeskTests
 
 #End Region
 
-    ' ---- g2: stays
+    ' ---- stays
 #Region "Stay jobs in the check-in: rooms, rates, nights, slip, continued stay, room change, in-house orders"
 
     ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through frmRoomInfromAdd (and frmRoomTypeEdit through SetupTests' helper).</summary>
@@ -1536,10 +1536,10 @@ Public Class FrontDeskTests
 
 #End Region
 
-    ' ---- g32a: guest history
+    ' ---- guest history
     <Fact>
     Public Sub GuestHistory_EachCheckOutGoesIntoTheGuestsRecord()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("史"), strID As String = "11010119850101" & Now.ToString("mmss")
         Dim lstStays As New List(Of String)
         For Each strRoom As String In {"C105", "C106"}

@@ -361,15 +361,15 @@ Public Class ReportTests
             frm.Close()
         End Try
     End Sub
-    ' ---- g6
-    ' One stay of g6's own, as the front desk leaves it: a room type, building and rooms entered
+    ' ---- a stay moved to the next room and audited
+    ' One stay of these tests' own, as the front desk leaves it: a room type, building and rooms entered
     ' through the setup forms, a walk-in through frmCheckInEdit (which logs its price), a move to the
     ' next room through frmRoomChange, and the night rows of the day before the hotel date saved by
     ' frmNightCheckReReport for a guest who came in on that day. {type, first room, room now, guest, order, day}
-    Private Shared m_strG6Stay As String()
+    Private Shared m_strMovedStay As String()
 
-    Private Shared Function G6Stay() As String()
-        If m_strG6Stay IsNot Nothing Then Return m_strG6Stay
+    Private Shared Function MovedStay() As String()
+        If m_strMovedStay IsNot Nothing Then Return m_strMovedStay
         ProgramSession.Start()
         Dim strTag As String = Now.ToString("mmssf")
         Dim strType As String = "六" & strTag
@@ -406,19 +406,19 @@ Public Class ReportTests
             ProgramSession.MessageAnswer = DialogResult.OK
             audit.Close()
         End Try
-        m_strG6Stay = {strType, strPrefix & "101", strPrefix & "102", strGuest, CStr(t.Rows(0)("Order_No")), datDay.ToString("yyyy-MM-dd")}
-        Return m_strG6Stay
+        m_strMovedStay = {strType, strPrefix & "101", strPrefix & "102", strGuest, CStr(t.Rows(0)("Order_No")), datDay.ToString("yyyy-MM-dd")}
+        Return m_strMovedStay
     End Function
 
     ''' <summary>The cells of the first row that has a cell p_strCell.</summary>
 
-    ' ---- g5
+    ' ---- stays shared by the report tests
     ' One walk-in with a deposit, entered through the front desk's check-in and deposit dialogs, shared by the report tests below.
-    Private Shared m_strG5Room As String, m_strG5OutRoom As String, m_strG5FreeRoom As String, m_strG5Guest As String, m_strG5Item As String, m_strG5Order As String
+    Private Shared m_strReportRoom As String, m_strReportOutRoom As String, m_strReportFreeRoom As String, m_strReportGuest As String, m_strReportItem As String, m_strReportOrder As String
 
-    Private Shared Sub G5Stay()
+    Private Shared Sub EnsureReportStays()
         ProgramSession.Start()
-        If m_strG5Order IsNot Nothing Then Exit Sub
+        If m_strReportOrder IsNot Nothing Then Exit Sub
         Dim strTag As String = Now.ToString("mmssf")
         Dim strType As String = "报" & strTag
         Dim strBuild As String = "报楼" & strTag
@@ -426,12 +426,12 @@ Public Class ReportTests
         SetupTests.AddRoomType(strType, 233)
         SetupTests.AddBuilding(strBuild)
         SetupTests.AddRooms(strBuild, strType, strPrefix, 1, 1, 3)
-        m_strG5Room = strPrefix & "101"
-        m_strG5Guest = "报客" & strTag
-        m_strG5Item = "报水" & strTag
-        Assert.True(WalkIn(m_strG5Room, m_strG5Guest), String.Join(" | ", ProgramSession.Messages))
-        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5Room & "'").Rows(0)
-        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strG5Room, .m_strBListNo = row("ListNo").ToString,
+        m_strReportRoom = strPrefix & "101"
+        m_strReportGuest = "报客" & strTag
+        m_strReportItem = "报水" & strTag
+        Assert.True(WalkIn(m_strReportRoom, m_strReportGuest), String.Join(" | ", ProgramSession.Messages))
+        Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strReportRoom & "'").Rows(0)
+        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strReportRoom, .m_strBListNo = row("ListNo").ToString,
             .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
         dlg.Show()
         ProgramSession.Pump()
@@ -441,15 +441,15 @@ Public Class ReportTests
         ProgramSession.Pump()
         Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         ' A charge on the stay.
-        G5Charge(row("Order_No").ToString, m_strG5Room, row("ListNo").ToString, m_strG5Item, 20)
-        m_strG5Order = row("Order_No").ToString
+        PostCharge(row("Order_No").ToString, m_strReportRoom, row("ListNo").ToString, m_strReportItem, 20)
+        m_strReportOrder = row("Order_No").ToString
         ' A third guest, in room 103 for two hours with no charge, checked out and settled: a stay "settled with no charge".
-        m_strG5FreeRoom = strPrefix & "103"
-        Assert.True(WalkIn(m_strG5FreeRoom, m_strG5Guest & "零"), String.Join(" | ", ProgramSession.Messages))
-        Dim rowF As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5FreeRoom & "'").Rows(0)
+        m_strReportFreeRoom = strPrefix & "103"
+        Assert.True(WalkIn(m_strReportFreeRoom, m_strReportGuest & "零"), String.Join(" | ", ProgramSession.Messages))
+        Dim rowF As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strReportFreeRoom & "'").Rows(0)
         Assert.True(RunCommSql("UPDATE TR_Order_Room_List SET SelectRoomTime='" & GetServerDate().AddHours(-2).ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE ListNo=" & rowF("ListNo").ToString, False))
         Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowF("Order_No").ToString & "'," & rowF("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
-        Dim dlgR As New frmOrderReckon With {.m_strOrderNo = rowF("Order_No").ToString, .m_strRoomNo = m_strG5FreeRoom, .m_strBListNo = rowF("ListNo").ToString, .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
+        Dim dlgR As New frmOrderReckon With {.m_strOrderNo = rowF("Order_No").ToString, .m_strRoomNo = m_strReportFreeRoom, .m_strBListNo = rowF("ListNo").ToString, .m_strDefCustomNo = "", .m_strDefVipSubNo = ""}
         dlgR.Show()
         ProgramSession.Pump()
         dlgR.ComboBox1.Text = "现金"
@@ -457,16 +457,16 @@ Public Class ReportTests
         ProgramSession.Pump()
         Assert.True(dlgR.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
         ' A second guest of the same search name, checked out of room 102 at once (the procedure the guest account's room checkout runs).
-        m_strG5OutRoom = strPrefix & "102"
-        Assert.True(WalkIn(m_strG5OutRoom, m_strG5Guest & "退"), String.Join(" | ", ProgramSession.Messages))
-        Dim rowO As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strG5OutRoom & "'").Rows(0)
+        m_strReportOutRoom = strPrefix & "102"
+        Assert.True(WalkIn(m_strReportOutRoom, m_strReportGuest & "退"), String.Join(" | ", ProgramSession.Messages))
+        Dim rowO As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strReportOutRoom & "'").Rows(0)
         Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowO("Order_No").ToString & "'," & rowO("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
     End Sub
 
 
     ''' <summary>Posts a charge of an item (4 at a quarter of p_dblValue) as the guest account's "post a charge" opens the charge dialog;
     ''' an empty room and line post it on the order's own account.</summary>
-    Private Shared Sub G5Charge(ByVal p_strOrder As String, ByVal p_strRoom As String, ByVal p_strLine As String, ByVal p_strItem As String, ByVal p_dblValue As Double)
+    Private Shared Sub PostCharge(ByVal p_strOrder As String, ByVal p_strRoom As String, ByVal p_strLine As String, ByVal p_strItem As String, ByVal p_dblValue As Double)
         Dim dlgC As New frmConsumeEdit With {.m_blnIsNewFlag = True, .m_blnShowPayFor = False, .m_blnShowSocre = True, .m_strOrderNo = p_strOrder,
             .m_strRoomNo = p_strRoom, .m_strBListNo = p_strLine, .m_strListNo = "", .m_strItemName = ""}
         ' the item picker opens with it; the item is typed in instead, so the picker is closed
@@ -512,7 +512,7 @@ Public Class ReportTests
     <InlineData(GetType(frmReportHotelPHB), "Button1_Click", 4, "20")>
     <InlineData(GetType(frmReportHotelPHBMonth), "Button1_Click", 4, "20")>
     Public Sub ListReports_ShowTheStayWithItsFigure(ByVal p_type As Type, ByVal p_strRefresh As String, ByVal p_intRow As Integer, ByVal p_strFigure As String)
-        G5Stay()
+        EnsureReportStays()
         Dim frm As Form = ProgramSession.OpenFromMenu(p_type)
         Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
         Try
@@ -524,12 +524,12 @@ Public Class ReportTests
                 CType(CallMember(frm, "get_" & strFrom), DateTimePicker).Value = Now.Date
                 CType(CallMember(frm, If(strFrom = "DateTime0", "get_DateTime1", "get_DateTime2")), DateTimePicker).Value = Now.Date.AddDays(1)
             End If
-            If Has(p_type, "TextBox1") Then CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strG5Guest
+            If Has(p_type, "TextBox1") Then CType(CallMember(frm, "get_TextBox1"), TextBox).Text = m_strReportGuest
             CallMember(frm, p_strRefresh, Nothing, EventArgs.Empty)
             Dim lv As ListView = CType(CallMember(frm, "get_ListView1"), ListView)
-            Dim strKey As String = {m_strG5Room, m_strG5OutRoom, m_strG5FreeRoom, m_strG5Guest, m_strG5Item}(p_intRow)
+            Dim strKey As String = {m_strReportRoom, m_strReportOutRoom, m_strReportFreeRoom, m_strReportGuest, m_strReportItem}(p_intRow)
             Dim row As String() = RowWith(lv, strKey)
-            Assert.True(row IsNot Nothing, G5Dump(lv))
+            Assert.True(row IsNot Nothing, ListText(lv))
             Assert.True(row.Contains(p_strFigure), String.Join(",", row))
             CallMember(frm, "ListView1_ColumnClick", lv, New ColumnClickEventArgs(1))
             Assert.NotNull(RowWith(lv, strKey))
@@ -551,14 +551,14 @@ Public Class ReportTests
         SetupTests.AddRooms("末楼" & strTag, "末" & strTag, strRoom.Substring(0, strRoom.Length - 3), 1, 1, 1)
         Assert.True(WalkIn(strRoom, "末客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Dim strItem As String = "末秒" & strTag
-        G5Charge(CStr(Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0)), "", "", strItem, 17)
+        PostCharge(CStr(Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0)), "", "", strItem, 17)
         Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 23:59:59' WHERE Item_Name='" & strItem & "'", False))
         Dim intKeep As Integer = main_ParamList.m_intReportOrderByID(7)
         main_ParamList.m_intReportOrderByID(7) = 0
         Dim frm As frmReportHotelPHBMonth = OpenReport(Of frmReportHotelPHBMonth)()
         Try
             Dim row As String() = RowWith(frm.ListView1, strItem)
-            Assert.True(row IsNot Nothing, G5Dump(frm.ListView1))
+            Assert.True(row IsNot Nothing, ListText(frm.ListView1))
             Assert.Contains("17", row)
         Finally
             frm.Close()
@@ -566,7 +566,7 @@ Public Class ReportTests
         End Try
     End Sub
 
-    Private Shared Function G5Dump(ByVal p_lv As ListView) As String
+    Private Shared Function ListText(ByVal p_lv As ListView) As String
         Return String.Join(" | ", p_lv.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text.Trim()))))
     End Function
 
@@ -588,7 +588,7 @@ Public Class ReportTests
         ' and a charge on the order's own account, made on that day too
         Dim strOrder As String = Sql("SELECT Order_No FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)(0).ToString
         Dim strItem As String = "主账" & strTag
-        G5Charge(strOrder, "", "", strItem, 36)
+        PostCharge(strOrder, "", "", strItem, 36)
         Assert.True(RunCommSql("UPDATE TR_Consume_List SET TradeTime='" & datDay.ToString("yyyy-MM-dd") & " 15:00:00' WHERE Order_No='" & strOrder & "' AND Item_Name='" & strItem & "'", False))
         Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
         dlg.Show()
@@ -609,13 +609,13 @@ Public Class ReportTests
             ProgramSession.Pump(Function() RowWith(frmList.ListView1, strRoom) IsNot Nothing, 5000)
             Assert.Equal(datDay, frmList.DateTime1.Value.Date)
             Dim row As String() = RowWith(frmList.ListView1, strRoom)
-            Assert.True(row IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
+            Assert.True(row IsNot Nothing, "stays: " & ListText(frmList.ListView1))
             Assert.True(row.Contains("244"), String.Join(",", row))
             CallMember(frmList, "ListView1_ColumnClick", frmList.ListView1, New ColumnClickEventArgs(2))
             Assert.NotNull(RowWith(frmList.ListView1, strRoom))
             ' The order-account line opens the day's order-account charges.
             Dim itmTemp As ListViewItem = frmList.ListView1.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems.Count > 1 AndAlso i.SubItems(1).Text = "临时帐")
-            Assert.True(itmTemp IsNot Nothing, "stays: " & G5Dump(frmList.ListView1))
+            Assert.True(itmTemp IsNot Nothing, "stays: " & ListText(frmList.ListView1))
             itmTemp.Selected = True
             Dim rowBill As String() = Nothing
             Dim tmr As New Timer With {.Interval = 50}
@@ -624,7 +624,7 @@ Public Class ReportTests
                                      If f Is Nothing Then Exit Sub
                                      tmr.Stop()
                                      rowBill = RowWith(f.ListViewT1, strItem)
-                                     If rowBill Is Nothing Then rowBill = {G5Dump(f.ListViewT1)}
+                                     If rowBill Is Nothing Then rowBill = {ListText(f.ListViewT1)}
                                      f.Close()
                                  End Sub
             tmr.Start()
@@ -639,7 +639,7 @@ Public Class ReportTests
         Try
             Assert.Equal(datDay, frmSrc.DateTime1.Value.Date)
             Dim row As String() = RowWith(frmSrc.ListView1, strType)
-            Assert.True(row IsNot Nothing, "source: " & G5Dump(frmSrc.ListView1))
+            Assert.True(row IsNot Nothing, "source: " & ListText(frmSrc.ListView1))
             ' the type's one room, let on the day at 244
             Assert.True(row.Skip(2).Take(3).SequenceEqual({"244", "1", "1"}), String.Join(",", row))
             Assert.Empty(ProgramSession.Messages)
@@ -679,7 +679,7 @@ Public Class ReportTests
     <InlineData("frmReportSiteRoomTJ", 2, "房费收入", "188")>
     <InlineData("frmReportSiteRoomSum", 0, "散客次数", "1")>
     Public Sub StayReports_ShowTheStayWithItsFigure(ByVal p_strForm As String, ByVal p_intKey As Integer, ByVal p_strColumn As String, ByVal p_strFigure As String)
-        Dim stay As String() = G6Stay()
+        Dim stay As String() = MovedStay()
         ProgramSession.Messages.Clear()
         Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
         Assert.True(frm IsNot Nothing, String.Join(" | ", ProgramSession.Messages))
@@ -725,7 +725,7 @@ Public Class ReportTests
         Assert.True(WalkIn(strRoom, "角客" & strTag), String.Join(" | ", ProgramSession.Messages))
         Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "'").Rows(0)
         Dim dblBefore As Double = CDbl(Sql("SELECT ifnull(SUM(Item_Value),0) FROM TR_Consume_List WHERE BListNo=" & row("ListNo").ToString).Rows(0)(0))
-        G5Charge(row("Order_No").ToString, strRoom, row("ListNo").ToString, "角水" & strTag, 12.5)
+        PostCharge(row("Order_No").ToString, strRoom, row("ListNo").ToString, "角水" & strTag, 12.5)
         Dim frm As Object = ProgramSession.OpenFromMenu(GetType(frmReportRoomSitedList))
         Try
             Ctl(frm, "DateTime1").Value = Now.Date
@@ -826,7 +826,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub StayReport_SortsOnAColumnClick()
-        Dim stay As String() = G6Stay()
+        Dim stay As String() = MovedStay()
         Dim frm As frmReportSiteRoomTJ = OpenReport(Of frmReportSiteRoomTJ)()
         Try
             frm.DateTime1.Value = CDate(stay(5))
@@ -846,7 +846,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub StayReport_PrintsItsListThroughThePrintSetup()
-        Dim stay As String() = G6Stay()
+        Dim stay As String() = MovedStay()
         Dim frm As frmReportRoomChangeList = OpenReport(Of frmReportRoomChangeList)()
         Try
             frm.TextBox1.Text = stay(4)
@@ -884,7 +884,7 @@ Public Class ReportTests
     <InlineData("frmReportNightSitedList", "ListView1_DoubleClick", 2, "frmOrderConsume")>
     <InlineData("frmReportRoomChangeList", "Button4_Click", 1, "frmOrderConsume")>
     Public Sub StayReports_DrillDownToTheStay(ByVal p_strForm As String, ByVal p_strHandler As String, ByVal p_intKey As Integer, ByVal p_strDialog As String)
-        Dim stay As String() = G6Stay()
+        Dim stay As String() = MovedStay()
         Dim strLine As String = CStr(Sql("SELECT ListNo FROM TR_Order_Room_List WHERE Order_No='" & stay(4) & "'").Rows(0)(0))
         Dim frm As Form = ProgramSession.OpenFromMenu(GetType(frmMain).Assembly.GetType("HotelRoomT6." & p_strForm))
         Try
@@ -917,10 +917,10 @@ Public Class ReportTests
         End Try
     End Sub
 
-    ' ---- g20a
+    ' ---- stays in new rooms and the night audit's reports
     ' Rooms of a new type (p_intRooms of them) entered through the setup forms, each with a walk-in guest who came in on
     ' p_datDay at 14:00; the rooms are returned.
-    Private Shared Function G20Stays(ByVal p_strType As String, ByVal p_intRooms As Integer, ByVal p_dblPrice As Double, ByVal p_datDay As Date) As String()
+    Private Shared Function StaysInNewRooms(ByVal p_strType As String, ByVal p_intRooms As Integer, ByVal p_dblPrice As Double, ByVal p_datDay As Date) As String()
         ProgramSession.Start()
         Dim strPrefix As String = "W" & Now.ToString("ssf")
         SetupTests.AddRoomType(p_strType, p_dblPrice)
@@ -935,7 +935,7 @@ Public Class ReportTests
     End Function
 
     ' The night audit's "make the reports again" saves the day before the hotel date.
-    Private Shared Sub G20ReReport()
+    Private Shared Sub ReReportDayBefore()
         Dim dlg As New frmNightCheckReReport With {.m_datHotelDate = GetHotelSystemDate()}
         dlg.Show()
         ProgramSession.Pump()
@@ -954,8 +954,8 @@ Public Class ReportTests
     Public Sub MonthReport_ShowsTheDaySavedByTheNightAudit()
         ProgramSession.Start()
         Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
-        G20Stays("月" & Now.ToString("mmssf"), 1, 166, datDay.AddHours(14))
-        G20ReReport()
+        StaysInNewRooms("月" & Now.ToString("mmssf"), 1, 166, datDay.AddHours(14))
+        ReReportDayBefore()
         Dim strDay As String = datDay.ToString("yyyy-MM-dd")
         Dim intLet As Integer = Sql("SELECT COUNT(ListNo) AS n FROM TR_RepHotelDayList WHERE HotelDate='" & strDay & "' AND Sited_TimeFlag=0 AND Sited_FreeFlag=0 AND BListNo>0").Rows(0)(0)
         Dim frm As frmReportHotelMonthReport = OpenReport(Of frmReportHotelMonthReport)()
@@ -978,8 +978,8 @@ Public Class ReportTests
         ProgramSession.Start()
         Dim datDay As Date = GetHotelSystemDate().Date.AddDays(-1)
         Dim strType As String = "型" & Now.ToString("mmssf")
-        G20Stays(strType, 2, 150, datDay.AddHours(14))
-        G20ReReport()
+        StaysInNewRooms(strType, 2, 150, datDay.AddHours(14))
+        ReReportDayBefore()
         Dim intRooms As Integer = Sql("SELECT COUNT(a.ListNo) AS n FROM TR_Room_Inform a,TR_Room_Type b WHERE a.TypeListNo=b.ListNo AND b.Chain_No='" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'").Rows(0)(0)
         Dim frm As frmReportRoomTypeTJ = OpenReport(Of frmReportRoomTypeTJ)()
         Try
@@ -1001,7 +1001,7 @@ Public Class ReportTests
     <Fact>
     Public Sub AbnormalList_ListsAPriceChangedLongAfterCheckIn()
         ProgramSession.Start()
-        Dim strRoom As String = G20Stays("价" & Now.ToString("mmssf"), 1, 190, GetServerDate().AddHours(-2))(0)
+        Dim strRoom As String = StaysInNewRooms("价" & Now.ToString("mmssf"), 1, 190, GetServerDate().AddHours(-2))(0)
         Dim r As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strRoom & "' AND Room_BillState=2").Rows(0)
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick,

@@ -1007,7 +1007,7 @@ Public Class SetupTests
         Assert.Equal("room_it's.png", CStr(Scalar("SELECT Room_Img FROM TR_Room_Type WHERE ListNo=" & intType)))
     End Sub
 
-    ' ---------------------------------------------------------------- g8: member rates, photos, rights copy, app, about
+    ' ---------------------------------------------------------------- member rates, photos, rights copy, app, about
 
     <Fact>
     Public Sub VipRoomTypePrice_gives_a_member_type_one_rate_code_whose_prices_it_lists()
@@ -1110,7 +1110,7 @@ Public Class SetupTests
 
 End Class
 
-' ---- g10
+' ---- windows opened on the way
 ' The windows that SetupTests' jobs open on the way: the night audit's report scan, the hotel date,
 ' the system version, the clear-data code, the operation log, the lock-card log, the SQL window,
 ' the chain app settings, the branch picker, the second user's password check and the guest ID
@@ -1535,7 +1535,7 @@ Partial Public Class SetupTests
 
 End Class
 
-' ---- g9
+' ---- kiosk, rate prices, hourly schemes and pickers
 ' The kiosk (frmSelfRoomView with its big picture frmSelfRoomViewBig, the guest screen
 ' frmSelfRoomPhoto), a rate line's day prices (frmRoomRatePriceSet), a rate code for every room type (frmRateRoomTypeAuto, frmRateNameList),
 ' a room type's hourly schemes (frmRoomTimeEdit), the room board's display settings
