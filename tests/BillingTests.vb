@@ -21,6 +21,13 @@ Public Class BillingTests
         Return lds.Tables(0).Rows(0)(0)
     End Function
 
+    ''' <summary>frmReportPayUpEdit refuses a hand-in within ten minutes of the branch's last one: the
+    ''' earlier tests' hand-ins are moved back out of that window, so that each test that saves one
+    ''' stands alone, in whatever order the tests run.</summary>
+    Private Shared Sub MoveEarlierHandInsBack()
+        Assert.True(RunCommSql("UPDATE TR_PayUp_List SET TradeTime=DATEADD(minute,-11,TradeTime) WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "' AND TradeTime>DATEADD(minute,-11,GETDATE())", False))
+    End Sub
+
     ''' <summary>An in-house order with one room charge, as check-in and the night audit leave it.</summary>
     Private Shared Function NewOrder(ByVal fltRoomCharge As Double, Optional ByVal intState As Integer = 1) As String
         ProgramSession.Start()
@@ -622,6 +629,7 @@ Public Class BillingTests
     Public Sub Hand_in_saved_marks_the_takings_and_shows_in_the_hand_in_list()
         Dim strNo As String = NewOrder(45)
         PayDeposit(strNo, 45)
+        MoveEarlierHandInsBack()
         ' 收银账务 → 总台交款: a new hand-in (report kind 0, frmReportPayUpA) saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
             OnTop(Of frmReportPayUpA)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView1.Items.Count > 0),
@@ -1050,6 +1058,7 @@ Partial Public Class BillingTests
     <Fact>
     Public Sub Hand_in_reports_B_and_C_opened_from_the_list_show_the_takings_handed_in()
         Dim strNo As String = SettledOrder()
+        MoveEarlierHandInsBack()
         Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
         ShowDialogOf(frmA)
         RunWhileModal(New List(Of Func(Of Boolean)) From {
@@ -1094,6 +1103,7 @@ Partial Public Class BillingTests
         Dim strOpen As String = NewOrder(60)
         PayDeposit(strOpen, 66)
         Dim strDone As String = SettledOrder()
+        MoveEarlierHandInsBack()
         main_ParamList.m_intReportPayUpTypeID = 2
         Try
             RunWhileModal(New List(Of Func(Of Boolean)) From {
@@ -1408,6 +1418,8 @@ Partial Public Class BillingTests
         RunWhileModal(New List(Of Func(Of Boolean)) From {
             OnTop(Of frmPOSPrinter)(objCheck, Function(f) f.LabelReport1.Text.StartsWith("["))}, Sub() Handler(frmA, "Button2_Click"), 30)
         Assert.True(frmA.ListViewP.Items.Count > 0)
+        ' the window keeps the receipt choice for the next hand-in when it closes: put it back
+        frmA.CheckBox2.Checked = False
         frmA.Close()
         Dim frmV As frmReportVIPPayForList = CType(ProgramSession.OpenFromMenu(GetType(frmReportVIPPayForList)), frmReportVIPPayForList)
         Dim frmP As New frmPOSPrinter2 With {.m_objListView = frmV.ListViewT, .m_strReportTitle = frmV.Text}
