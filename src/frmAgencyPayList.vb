@@ -300,7 +300,7 @@ L0:
 
 
     Private Sub TextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
-        ' 13 is the Enter key. It runs the query the same way the query button does.
+        ' Enter runs the query the same way the query button does.
         If e.KeyCode = Keys.Enter Then
             If Me.Button0.Enabled = True Then
                 Call Button0_Click(sender, e)

@@ -305,7 +305,7 @@ Error_Handle:
 
     Private Sub TextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         On Error GoTo Error_Handle
-        ' Key code 13 is Enter. It runs the search only while ButtonX1 is enabled, so a disabled
+        ' Enter runs the search only while ButtonX1 is enabled, so a disabled
         ' search cannot be triggered from the keyboard.
         If e.KeyCode = Keys.Enter Then
             If ButtonX1.Enabled = True Then Call ButtonX1_Click(sender, e)

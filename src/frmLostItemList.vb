@@ -14,7 +14,7 @@ errHandle:
     Private Sub frmLostItemList_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         On Error GoTo errHandle
 
-        ' 27 is the Esc key code. KeyPreview lets the form see it before the focused control.
+        ' KeyPreview lets the form see Esc before the focused control.
         If e.KeyCode = Keys.Escape Then        '判断按下的是（ESC）
             If Me.ButtonX3.Enabled Then
                 ' Esc follows the close button's Enabled state.

@@ -7,7 +7,7 @@ Public Class frmRoomDisplayUsed
 
     Private Sub frmRoomDisplayUsed_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
 
-        ' 27 is Esc and 112 is F1; KeyPreview lets the form see these before the focused control.
+        ' KeyPreview lets the form see Esc and F1 before the focused control.
         If e.KeyCode = Keys.Escape Then
             Button1_Click(sender, e)
             Exit Sub

@@ -175,7 +175,7 @@ catchnow:
 
 
     Private Sub TextBoxX1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX1.KeyDown
-        ' Key code 13 is Enter; the search moves focus to the list, so a second Enter picks the
+        ' The search moves focus to the list, so a second Enter picks the
         ' row.
         If e.KeyCode = Keys.Enter Then
             Call ButtonX1_Click(sender, e)
