@@ -176,8 +176,8 @@ L0:
                         ' The row Tag holds the payment ListNo and SubItems(1).Tag holds the
                         ' agency AListNo. Button4_Click reads both to open the room detail, so
                         ' keep them in step with it.
-                        aItem.Tag = Trim$(CStr(mds.Tables(0).Rows(intL).Item("ListNo").ToString))
-                        aItem.SubItems(1).Tag = Trim$(CStr(mds.Tables(0).Rows(intL).Item("AListNo").ToString))
+                        aItem.Tag = Trim$(mds.Tables(0).Rows(intL).Item("ListNo").ToString)
+                        aItem.SubItems(1).Tag = Trim$(mds.Tables(0).Rows(intL).Item("AListNo").ToString)
                         ListView1.Items.Add(aItem)
                     Next
 
@@ -300,8 +300,8 @@ L0:
 
 
     Private Sub TextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
-        ' 13 is the Enter key. It runs the query the same way the query button does.
-        If e.KeyCode = 13 Then
+        ' Enter runs the query the same way the query button does.
+        If e.KeyCode = Keys.Enter Then
             If Me.Button0.Enabled = True Then
                 Call Button0_Click(sender, e)
             End If

@@ -5,7 +5,7 @@ Public Class frmLendOutItem
     End Sub
 
     Private Sub frmLendOutItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = 27 Then Buttonx5_Click(sender, e)
+        If e.KeyCode = Keys.Escape Then Buttonx5_Click(sender, e)
     End Sub
 
     Private Sub frmLendOutItem_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -58,7 +58,7 @@ err_Renamed:
         If lngCount <= 0 Then GoTo err_Renamed
 
 
-        For lngIndex = 0 To CType(lngCount - 1, Long)
+        For lngIndex = 0 To lngCount - 1
             itmX = New ListViewItem()
             '增加物品名称
             If Not IsDBNull(mds.Tables(0).Rows(lngIndex)("ItemName")) Then

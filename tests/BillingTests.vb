@@ -1,11 +1,11 @@
-' Part B — billing and cashier: the guest account's deposit, checkout and its undo, rentals not
+' Billing and cashier: the guest account's deposit, checkout and its undo, rentals not
 ' returned, pre-authorisation against the payment stand-in (answers unpaid), paying with a member
 ' card, and the cashier hand-in and shift hand-over figures. Each dialog is opened with the fields
 ' its caller in the program sets, driven through its buttons, and checked in the data it wrote.
 Imports System.Linq
 Imports System.Collections.Generic
 
-Public Class PartBTests
+Public Class BillingTests
 
     Private Shared m_intSeq As Integer = 0
 
@@ -20,6 +20,13 @@ Public Class PartBTests
         If lds.Tables(0).Rows.Count = 0 Then Return Nothing
         Return lds.Tables(0).Rows(0)(0)
     End Function
+
+    ''' <summary>frmReportPayUpEdit refuses a hand-in within ten minutes of the branch's last one: the
+    ''' earlier tests' hand-ins are moved back out of that window, so that each test that saves one
+    ''' stands alone, in whatever order the tests run.</summary>
+    Private Shared Sub MoveEarlierHandInsBack()
+        Assert.True(RunCommSql("UPDATE TR_PayUp_List SET TradeTime=DATEADD(minute,-11,TradeTime) WHERE Chain_No='" & main_ParamList.m_strCurrentChainNo & "' AND TradeTime>DATEADD(minute,-11,GETDATE())", False))
+    End Sub
 
     ''' <summary>An in-house order with one room charge, as check-in and the night audit leave it.</summary>
     Private Shared Function NewOrder(ByVal fltRoomCharge As Double, Optional ByVal intState As Integer = 1) As String
@@ -622,6 +629,7 @@ Public Class PartBTests
     Public Sub Hand_in_saved_marks_the_takings_and_shows_in_the_hand_in_list()
         Dim strNo As String = NewOrder(45)
         PayDeposit(strNo, 45)
+        MoveEarlierHandInsBack()
         ' 收银账务 → 总台交款: a new hand-in (report kind 0, frmReportPayUpA) saved, then its printout closed
         RunWhileModal(New List(Of Func(Of Boolean)) From {
             OnTop(Of frmReportPayUpA)(Sub(f) f.Button0.PerformClick(), Function(f) f.ListView1.Items.Count > 0),
@@ -730,7 +738,7 @@ Public Class PartBTests
         End Try
     End Sub
 
-    ' ---- g3
+    ' ---- the account's postings, splits, refunds and member top-ups
     ''' <summary>An item of a new type, entered through frmItemList as a person sets one up.</summary>
     Private Shared Sub AddItem(ByVal strType As String, ByVal strItem As String, ByVal fltPrice As Double)
         Dim frm As frmItemList = CType(ProgramSession.OpenFromMenu(GetType(frmItemList)), frmItemList)
@@ -952,10 +960,10 @@ Public Class PartBTests
     End Sub
 End Class
 
-' ---- g4: reports
+' ---- reports
 ' The payment, checkout and receipt reports and the hand-in reports B and C, each opened as the
 ' program opens it and showing the figures of an account that the jobs above settled.
-Partial Public Class PartBTests
+Partial Public Class BillingTests
 
     Private Shared Function Cell(ByVal lv As ListView, ByVal strFirst As String, ByVal intCol As Integer) As Double
         Return main_ParamList.StringToDouble(lv.Items.Cast(Of ListViewItem).First(Function(x) x.Text.Trim() = strFirst).SubItems(intCol).Text)
@@ -1050,6 +1058,7 @@ Partial Public Class PartBTests
     <Fact>
     Public Sub Hand_in_reports_B_and_C_opened_from_the_list_show_the_takings_handed_in()
         Dim strNo As String = SettledOrder()
+        MoveEarlierHandInsBack()
         Dim frmA As New frmReportPayUpA With {.m_blnIsNewFlag = True}
         ShowDialogOf(frmA)
         RunWhileModal(New List(Of Func(Of Boolean)) From {
@@ -1094,6 +1103,7 @@ Partial Public Class PartBTests
         Dim strOpen As String = NewOrder(60)
         PayDeposit(strOpen, 66)
         Dim strDone As String = SettledOrder()
+        MoveEarlierHandInsBack()
         main_ParamList.m_intReportPayUpTypeID = 2
         Try
             RunWhileModal(New List(Of Func(Of Boolean)) From {
@@ -1121,11 +1131,11 @@ Partial Public Class PartBTests
     End Sub
 End Class
 
-' ---- g12
+' ---- the account's further windows
 ' The account's further windows: moving charges to another account and the list of what was moved,
 ' settling or splitting off single items, the temporary account, the room charge asked at a room's
 ' checkout, the charge flags, the invoice display, the receipt and slip prints and the receipt printers.
-Partial Public Class PartBTests
+Partial Public Class BillingTests
 
     ''' <summary>A charge (or, with fltPaid, a payment) on the order's room line; returns its ListNo.</summary>
     Private Shared Function AddCharge(ByVal strNo As String, ByVal strItem As String, ByVal fltValue As Double, Optional ByVal fltPaid As Double = 0) As String
@@ -1408,6 +1418,8 @@ Partial Public Class PartBTests
         RunWhileModal(New List(Of Func(Of Boolean)) From {
             OnTop(Of frmPOSPrinter)(objCheck, Function(f) f.LabelReport1.Text.StartsWith("["))}, Sub() Handler(frmA, "Button2_Click"), 30)
         Assert.True(frmA.ListViewP.Items.Count > 0)
+        ' the window keeps the receipt choice for the next hand-in when it closes: put it back
+        frmA.CheckBox2.Checked = False
         frmA.Close()
         Dim frmV As frmReportVIPPayForList = CType(ProgramSession.OpenFromMenu(GetType(frmReportVIPPayForList)), frmReportVIPPayForList)
         Dim frmP As New frmPOSPrinter2 With {.m_objListView = frmV.ListViewT, .m_strReportTitle = frmV.Text}
@@ -1436,7 +1448,7 @@ Partial Public Class PartBTests
         ' the stand-in as it starts (refuses), then started approving
         For Each strSwitch As String In {"", " approve"}
             Dim prc As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "WXPayServer.exe 8755" & strSwitch) With {
-                .WorkingDirectory = IO.Path.GetDirectoryName(GetType(PartBTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True})
+                .WorkingDirectory = IO.Path.GetDirectoryName(GetType(BillingTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True})
             prc.StandardOutput.ReadLine()
             ProgramSession.Messages.Clear()
             Dim lstSteps As New List(Of Func(Of Boolean)) From {

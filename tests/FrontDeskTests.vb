@@ -1,9 +1,9 @@
-' Part A — front desk: room-status board, walk-in check-in, bookings, in-house orders, guest search.
+' Front desk: room-status board, walk-in check-in, bookings, in-house orders, guest search.
 ' Each test starts behind the licence check (ProgramSession) and opens the job's form as the program
 ' does: root forms from frmMain's menu, the check-in through mdlPublic.ShowCheckInEdit.
 Imports System.Reflection
 
-Public Class PartATests
+Public Class FrontDeskTests
 
     ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T), Optional ByVal p_except As Form = Nothing)
@@ -134,12 +134,12 @@ Public Class PartATests
 
 #Region "Bookings, room change, in-house orders"
 
-    Private Shared m_intSeqA5 As Integer
+    Private Shared m_intGuestSeq As Integer
 
     ''' <summary>A guest name no other test uses.</summary>
     Private Shared Function NewGuest(ByVal p_prefix As String) As String
-        m_intSeqA5 += 1
-        Return p_prefix & Now.ToString("HHmmss") & m_intSeqA5.ToString
+        m_intGuestSeq += 1
+        Return p_prefix & Now.ToString("HHmmss") & m_intGuestSeq.ToString
     End Function
 
     ''' <summary>The rooms B101-B106 of 标准间 (frmRoomInfromAdd), once, for the bookings and room changes.</summary>
@@ -726,8 +726,8 @@ Public Class PartATests
 
 #End Region
 
-    ' ---- g1: bookings
-#Region "g1: bookings"
+    ' ---- bookings
+#Region "Bookings"
 
     ''' <summary>From the booking list (新建): p_act runs on the new booking's editor, which is then closed.</summary>
     Private Shared Sub InNewBookingEditor(ByVal p_act As Action(Of frmBookEdit))
@@ -769,7 +769,7 @@ Public Class PartATests
     End Sub
 
     ''' <summary>The rooms C101-C106 of 标准间 (frmRoomInfromAdd), once, for these bookings alone.</summary>
-    Private Shared Sub EnsureRoomsC()
+    Private Shared Sub EnsureBookingRooms()
         EnsureRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='C101'").Count > 0 Then Exit Sub
         Dim frmR As New frmRoomInfromAdd
@@ -789,7 +789,7 @@ Public Class PartATests
 
     <Fact>
     Public Sub Booking_TentativeRoomsGuestIsEnteredInItsRoomEditor()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("排")
         Dim strOrderNo As String = ""
         Dim blnEditorShown As Boolean = False
@@ -942,7 +942,7 @@ Public Class PartATests
 
     <Fact>
     Public Sub Booking_AGuestWhoLeftWithoutSettlingIsShownWhenBookedAgain()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("欠")
         Assert.True(WalkIn("C102", strName, 1))
         Dim strStay As String = Rows("SELECT Order_No FROM TR_Order_Room_List WHERE Man_Name='" & strName & "'")(0)(0).ToString
@@ -966,7 +966,7 @@ Public Class PartATests
 
     <Fact>
     Public Sub Booking_TheListsOtherTabsShowTheirBookings()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strComing As String = NewBooking(NewGuest("到"), "C103"), strLate As String = "", strCancelled As String = ""
         InNewBookingEditor(
             Sub(f)
@@ -1013,14 +1013,14 @@ Public Class PartATests
 
 #End Region
 
-    ' ---- g2: stays
+    ' ---- stays
 #Region "Stay jobs in the check-in: rooms, rates, nights, slip, continued stay, room change, in-house orders"
 
-    ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through frmRoomInfromAdd (and frmRoomTypeEdit through Part F's helper).</summary>
+    ''' <summary>The rooms G501-G514 (标准间) and H501-H504 (豪华间, 300), entered once through frmRoomInfromAdd (and frmRoomTypeEdit through SetupTests' helper).</summary>
     Private Shared Sub EnsureStayRooms()
         EnsureRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='G501'").Count > 0 Then Exit Sub
-        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Chain_No='" & Chain() & "' AND Room_Type='豪华间'").Count = 0 Then PartFTests.AddRoomType("豪华间", 300)
+        If Rows("SELECT ListNo FROM TR_Room_Type WHERE Chain_No='" & Chain() & "' AND Room_Type='豪华间'").Count = 0 Then SetupTests.AddRoomType("豪华间", 300)
         For Each t As Tuple(Of String, String, Integer) In {Tuple.Create("G", "标准间", 14), Tuple.Create("H", "豪华间", 4)}
             Dim frmR As New frmRoomInfromAdd
             frmR.Show()
@@ -1042,13 +1042,13 @@ Public Class PartATests
         Assert.Equal(1, Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='H504'").Count)
     End Sub
 
-    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (Part F's helper).</summary>
+    ''' <summary>The rooms K801-K804 (标准间) and L801-L802 (豪华间), entered once through frmRoomInfromAdd (SetupTests' helper).</summary>
     Private Shared Sub EnsureMoreStayRooms()
         EnsureStayRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='K801'").Count > 0 Then Exit Sub
         Dim strBuild As String = Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim
-        PartFTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
-        PartFTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
+        SetupTests.AddRooms(strBuild, "标准间", "K", 8, 8, 4)
+        SetupTests.AddRooms(strBuild, "豪华间", "L", 8, 8, 2)
     End Sub
 
     ''' <summary>
@@ -1376,7 +1376,7 @@ Public Class PartATests
     Public Sub RoomChange_SavedRightAfterTypingTheRoomTakesItsPrice()
         EnsureMoreStayRooms()
         If Rows("SELECT ListNo FROM TR_Room_Inform WHERE Room_No='M801'").Count = 0 Then
-            PartFTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
+            SetupTests.AddRooms(Rows("SELECT BuildName FROM TR_Build WHERE Chain_No='" & Chain() & "' ORDER BY ListNo")(0)(0).ToString.Trim, "标准间", "M", 8, 8, 1)
         End If
         InStay("M801", NewGuest("留"), Nothing,
             Sub(f)
@@ -1536,10 +1536,10 @@ Public Class PartATests
 
 #End Region
 
-    ' ---- g32a: guest history
+    ' ---- guest history
     <Fact>
     Public Sub GuestHistory_EachCheckOutGoesIntoTheGuestsRecord()
-        EnsureRoomsC()
+        EnsureBookingRooms()
         Dim strName As String = NewGuest("史"), strID As String = "11010119850101" & Now.ToString("mmss")
         Dim lstStays As New List(Of String)
         For Each strRoom As String In {"C105", "C106"}

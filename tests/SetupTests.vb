@@ -1,11 +1,11 @@
-' Part F — system and setup: the setup that the other parts' jobs need (room types, buildings,
+' System and setup: the setup that the other test classes' jobs need (room types, buildings,
 ' rooms, rates, consumption items), users and login, the system parameters and their round trip
 ' through the data host, and the kiosk and card dialogs. Root forms open as frmMain's menu opens
 ' them; their modal dialogs are answered as a person does, by filling the dialog that the root
 ' form's button opened and pressing its buttons; the result is read back from the data host.
 Imports System.Linq
 
-Public Class PartFTests
+Public Class SetupTests
 
     Private Shared m_intSeq As Integer = 0
 
@@ -1007,7 +1007,7 @@ Public Class PartFTests
         Assert.Equal("room_it's.png", CStr(Scalar("SELECT Room_Img FROM TR_Room_Type WHERE ListNo=" & intType)))
     End Sub
 
-    ' ---------------------------------------------------------------- g8: member rates, photos, rights copy, app, about
+    ' ---------------------------------------------------------------- member rates, photos, rights copy, app, about
 
     <Fact>
     Public Sub VipRoomTypePrice_gives_a_member_type_one_rate_code_whose_prices_it_lists()
@@ -1110,12 +1110,12 @@ Public Class PartFTests
 
 End Class
 
-' ---- g10
-' The windows that Part F's jobs open on the way: the night audit's report scan, the hotel date,
+' ---- windows opened on the way
+' The windows that SetupTests' jobs open on the way: the night audit's report scan, the hotel date,
 ' the system version, the clear-data code, the operation log, the lock-card log, the SQL window,
 ' the chain app settings, the branch picker, the second user's password check and the guest ID
 ' photo and police-room dialogs; each opened from the button that opens it in the program.
-Partial Public Class PartFTests
+Partial Public Class SetupTests
 
     <Fact>
     Public Sub NightCheckScanReport_flags_the_day_whose_year_total_is_not_the_running_sum()
@@ -1535,13 +1535,13 @@ Partial Public Class PartFTests
 
 End Class
 
-' ---- g9
+' ---- kiosk, rate prices, hourly schemes and pickers
 ' The kiosk (frmSelfRoomView with its big picture frmSelfRoomViewBig, the guest screen
 ' frmSelfRoomPhoto), a rate line's day prices (frmRoomRatePriceSet), a rate code for every room type (frmRateRoomTypeAuto, frmRateNameList),
 ' a room type's hourly schemes (frmRoomTimeEdit), the room board's display settings
 ' (frmRoomStateViewSet) and the item type picker (frmItemTypeSel), each opened where the program
 ' opens it.
-Partial Public Class PartFTests
+Partial Public Class SetupTests
 
     ''' <summary>A room type whose name sorts first, a building and rooms prefix101.. of floor 1; returns the type.</summary>
     Private Shared Function KioskRooms(ByVal strPrefix As String, ByVal intRooms As Integer) As String
