@@ -9,7 +9,7 @@ Public Class frmAgencyPayFor
     Public m_strBListNos As String  '传入--选择的入账单号组
     Private m_datServerTime As Date '服务器时间
 
-    Private Sub frmCustomDubtEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmAgencyPayFor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then '退出
             Me.Button2_Click(sender, e)
         ElseIf e.KeyCode = Keys.F1 Then '确定
@@ -18,7 +18,7 @@ Public Class frmAgencyPayFor
             End If
         End If
     End Sub
-    Private Sub frmCustomDubtEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAgencyPayFor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If Trim(Me.m_strCListNo) = "" Then Me.m_strCListNo = "0"
         Call InitBasicItem() '初始化数据字典

@@ -1,7 +1,7 @@
 Public Class frmAgencyPayList
     Public m_strBListNo, m_strCustomNo, m_strCustomName As String
 
-    Private Sub frmAgencyRoomList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmAgencyPayList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' KeyPreview is set on the form, so Escape closes it even while a child control has
             ' focus.
@@ -9,7 +9,7 @@ Public Class frmAgencyPayList
         End If
     End Sub
 
-    Private Sub frmAgencyRoomList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAgencyPayList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
 
         ' A blank batch number becomes "0".
@@ -67,7 +67,7 @@ L0:
 
     End Sub
 
-    Private Sub frmAgencyRoomList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmAgencyPayList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
     End Sub
 

@@ -27,7 +27,7 @@ Partial Public Class frmBookEdit
     End Sub
 
 
-    Private Sub frmOrderTemp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmBookEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape, F1 and F2 act only while their button is enabled. Errors from the button
         ' handlers are swallowed.
         On Error GoTo errHand
@@ -53,7 +53,7 @@ errHand:
         Exit Sub
     End Sub
 
-    Private Sub frmOrderTemp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBookEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error GoTo errHand
         ' Every default date below is based on this server time, not the local clock.

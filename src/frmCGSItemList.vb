@@ -21,7 +21,7 @@ Public Class frmCGSItemList
     ''' <summary>
     ''' Esc goes through the close button's handler, so both ways of closing behave the same.
     ''' </summary>
-    Private Sub frmItemList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmCGSItemList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Buttonx5_Click(sender, e)
         End If
@@ -31,7 +31,7 @@ Public Class frmCGSItemList
     ''' The list areas stretch to the client size, and GroupBox3 and ListView2 follow GroupBox2's
     ''' height. Any error raised while sizing is cleared and ignored.
     ''' </summary>
-    Private Sub frmItemList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmCGSItemList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error GoTo Err
 
         GroupBox1.Width = Me.ClientSize.Width - GroupBox1.Left
@@ -47,7 +47,7 @@ Err:
         Err.Clear()
     End Sub
 
-    Private Sub frmItemList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCGSItemList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mdlPublic.SetFormIcon(Me)
         ' Loading waits for the timer's first tick (30 ms), so the form can appear before the
         ' remote query runs.

@@ -59,7 +59,7 @@ Err_:
     End Sub
 
     '调整大小时
-    Private Sub frmReportReckonList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmCashOutList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error GoTo Err_
 
         '调整控件大小

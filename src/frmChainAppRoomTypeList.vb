@@ -8,7 +8,7 @@ Public Class frmChainAppRoomTypeList
     ''' <summary>
     ''' This fires for keys pressed in child controls only because KeyPreview is True.
     ''' </summary>
-    Private Sub frmChainAppSetB1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmChainAppRoomTypeList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Call Button3_Click(sender, e) '取消
         ElseIf e.KeyCode = Keys.F1 Then

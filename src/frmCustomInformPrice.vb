@@ -3,7 +3,7 @@ Public Class frmCustomInformPrice
     Public m_blnUpdateFlag As Boolean
     Public m_strListNo As String
 
-    Private Sub frmCustomInformEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmCustomInformPrice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' KeyPreview is on, so F1 and Esc work whichever control has focus.
             If Button1.Enabled Then Button1_Click(sender, e)

@@ -1,13 +1,13 @@
 Public Class frmCustomRepReceiveYLB
     Private m_datServerTime As Date
 
-    Private Sub frmCustomRepReceiveTJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmCustomRepReceiveYLB_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then                                 '判断当输入为ESC时
             Call Button3_Click(sender, e)
         End If
     End Sub
 
-    Private Sub frmCustomRepReceiveTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCustomRepReceiveYLB_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo PROC_ERR
 
         ' This server time sets the default day and is reused as the print time.
@@ -59,7 +59,7 @@ PROC_ERR:
         Err.Clear()
     End Sub
 
-    Private Sub frmCustomRepReceiveTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmCustomRepReceiveYLB_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Call ReSizeForm()
     End Sub
 

@@ -26,7 +26,7 @@ DealError:
         Err.Clear()
     End Sub
 
-    Private Sub frmCustomSelList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHisCustomSelList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo DealError
 
         Me.TextBox1.Text = Trim(m_strDefText)

@@ -57,7 +57,7 @@ err_Renamed:
     '==========================================================================================
     '模块名: 初始化(子过程)
     '==========================================================================================
-    Private Sub frmUserLoad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLoginUser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call SetFormIcon(Me)
         '-------初始化变量--------

@@ -30,7 +30,7 @@ Public Class frmLoginUserAdd
         Me.Close()
     End Sub
 
-    Private Sub frmLoadAddUser_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLoginUserAdd_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case eventArgs.KeyCode
             Case System.Windows.Forms.Keys.F1
                 ' These keys arrive here because the designer sets KeyPreview, which lets the form
@@ -41,7 +41,7 @@ Public Class frmLoginUserAdd
         End Select
     End Sub
 
-    Private Sub frmLoadAddUser_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
+    Private Sub frmLoginUserAdd_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         Call SetFormIcon(Me)
         Call RefreshGoupName()
 

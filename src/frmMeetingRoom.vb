@@ -6,13 +6,13 @@ Public Class frmMeetingRoom
         Me.Close()
     End Sub
 
-    Private Sub frmRoomInform_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMeetingRoom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
             Buttonx5_Click(sender, e)
         End If
     End Sub
 
-    Private Sub frmRoomInform_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMeetingRoom_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo err_err
         ' GroupBox2 follows GroupBox1's width. ListView1 keeps a 2-pixel right margin and a
         ' 3-pixel bottom margin. Errors during sizing are dropped.
@@ -29,7 +29,7 @@ err_err:
     End Sub
 
 
-    Private Sub frmRoomInform_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMeetingRoom_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '载入数据
         SetFormIcon(Me)
         TextBox1.Text = ""

@@ -86,7 +86,7 @@ Public Class frmOTAOrderInput
 errProc:
         Err.Clear()
     End Sub
-    Private Sub frmPayForBookOK_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmOTAOrderInput_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F1 and Escape reach the form before any focused control. They act
         ' only while the matching button is enabled.
         If (e.KeyCode = Keys.F1) Then

@@ -12,7 +12,7 @@ Public Class frmPOSPrinter2
     '新字体
     Private m_lvNewFont As Font
     Private m_blnStartPrint As Boolean = True
-    Private Sub frmPOSPrinter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmPOSPrinter2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             ButtonX3_Click(sender, e)
         ElseIf e.KeyCode = Keys.F1 Then
@@ -28,7 +28,7 @@ Public Class frmPOSPrinter2
     ''' appended, the saved printer must be read before it is applied, and margins are set on the
     ''' printer that is finally selected.
     ''' </summary>
-    Private Sub frmPOSPrinter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPOSPrinter2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GetListViewConfigName()
         '添加LIST名称
         m_strReprotFormName = m_strReprotFormName & m_objListView.Name

@@ -6,7 +6,7 @@ Public Class frmParkReadCard
     Public m_blnIsWriteCard As Boolean = False
     Private m_blnIsFristRef As Boolean = True
     Private m_datServerTime As Date
-    Private Sub frmVIPReadCard_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmParkReadCard_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo ErrHand
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -17,7 +17,7 @@ ErrHand:
         Err.Clear()
     End Sub
 
-    Private Sub frmVIPReadCard_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmParkReadCard_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo ErrHand
         TextBox0.Text = ""
         If main_ParamList.m_intVIPCardType = 3 Or main_ParamList.m_intVIPCardType = 4 Or main_ParamList.m_intVIPCardType = 5 Then

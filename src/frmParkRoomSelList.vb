@@ -39,7 +39,7 @@ Public Class frmParkRoomSelList
     Private Sub Button3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button3.Click
         RefreshOrderRoomList()
     End Sub
-    Private Sub frmOrderRoomSelList_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmParkRoomSelList_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         Dim KeyCode As Short = eventArgs.KeyCode
 
@@ -58,7 +58,7 @@ errHandle:
         Err.Clear()
     End Sub
 
-    Private Sub frmOrderRoomSelList_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmParkRoomSelList_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         On Error GoTo errHandle
 

@@ -28,7 +28,7 @@ Public Class frmRPTGoods
     End Sub
 
     '加载窗体
-    Private Sub frmPrepayPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRPTGoods_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Errors during load are dropped here. InitPrintData reports its own errors.
         On Error GoTo Err
         '初始化数据

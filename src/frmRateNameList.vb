@@ -37,7 +37,7 @@ err_Renamed:
     ''' <summary>
     ''' Reached from any control because the form has KeyPreview set.
     ''' </summary>
-    Private Sub frmBlackListEdit_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmRateNameList_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Button2.Enabled = True Then
                 Button2_Click(sender, e)
@@ -50,7 +50,7 @@ err_Renamed:
         End If
     End Sub
 
-    Private Sub frmRoomRateSelList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRateNameList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' m_strSelRateName is kept so the refresh can preselect the caller's current code.
         m_strSelRemarks = ""
         RefreshRoomRateList()

@@ -82,7 +82,7 @@ err_handle:
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
-    Private Sub frmRoomRateEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRateRoomTypeAuto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '出错处理
         On Error GoTo err_handle
 
@@ -102,7 +102,7 @@ err_handle:
         Err.Clear()
     End Sub
 
-    Private Sub frmRoomRateEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRateRoomTypeAuto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TextBox1.Text = ""
         TextBox2.Text = ""
         CheckBoxX1.Checked = False

@@ -20,7 +20,7 @@ Public Class frmReportCustomTypeTJ
     '输入参数：
     '返 回 值：
     '***********************************************************************
-    Private Sub frmReportHotelMonthReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReportCustomTypeTJ_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo err_head
         Exit Sub
 err_head:
@@ -29,12 +29,12 @@ err_head:
 
 
     '***********************************************************************
-    '函 数 名：frmReportHotelMonthReport_KeyDown
+    '函 数 名：frmReportCustomTypeTJ_KeyDown
     '功能描述：按键处理
     '输入参数：
     '返 回 值：
     '***********************************************************************
-    Private Sub frmReportHotelMonthReport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReportCustomTypeTJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo err_head
         ' Escape behaves like the close button, but only while that button is enabled.
         If e.KeyCode = Keys.Escape Then
@@ -48,12 +48,12 @@ err_head:
     End Sub
 
     '***********************************************************************
-    '函 数 名：frmReportHotelMonthReport_Load
+    '函 数 名：frmReportCustomTypeTJ_Load
     '功能描述：
     '输入参数：
     '返 回 值：
     '***********************************************************************
-    Private Sub frmReportHotelMonthReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmReportCustomTypeTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error GoTo err_head
         Dim strDate As String
         ' The default range runs from the first of the current month to the end of today.
@@ -162,12 +162,12 @@ err_head:
     End Sub
 
     '***********************************************************************
-    '函 数 名：frmReportHotelMonthReport_Resize
+    '函 数 名：frmReportCustomTypeTJ_Resize
     '功能描述：
     '输入参数：
     '返 回 值：
     '***********************************************************************
-    Private Sub frmReportHotelMonthReport_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportCustomTypeTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
     End Sub
     '***********************************************************************

@@ -11,7 +11,7 @@ Public Class frmReportHotelGroupTJ
     Private m_points As New List(Of Double)
     Private m_pointsT As New List(Of String)
 
-    Private Sub frmReportHotelYearReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReportHotelGroupTJ_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo Err_
         Exit Sub
 Err_:
@@ -21,7 +21,7 @@ Err_:
     ''' <summary>
     ''' Escape closes the form only while the close button is enabled.
     ''' </summary>
-    Private Sub frmReportHotelYearReport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmReportHotelGroupTJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo Err_
         If e.KeyCode = Keys.Escape Then
             If ButtonX3.Enabled Then
@@ -36,7 +36,7 @@ Err_:
     ''' <summary>
     ''' The default range is all of the day before the hotel system date.
     ''' </summary>
-    Private Sub frmReportHotelYearReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmReportHotelGroupTJ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error GoTo Err_
         Dim dtmValue As Date
 
@@ -199,7 +199,7 @@ Err_:
         Err.Clear()
     End Sub
 
-    Private Sub frmReportHotelYearReport_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportHotelGroupTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ReSizeForm()
     End Sub
     ''' <summary>

@@ -143,7 +143,7 @@ Err_ch:
 Err_size:
         Err.Clear()
     End Sub
-    Private Sub frmReportRoomStateList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportPayUpList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
 
     End Sub

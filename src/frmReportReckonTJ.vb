@@ -92,7 +92,7 @@ err_err:
         Err.Clear()
     End Sub
     '-------------------------------------------------------------------------------
-    Private Sub frmReportReckonList_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportReckonTJ_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo err_err
         '-------------------------------------------------------------------------------
         TabControl1.Width = Me.ClientSize.Width - TabControl1.Left

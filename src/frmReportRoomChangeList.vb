@@ -2,7 +2,7 @@ Public Class frmReportRoomChangeList
 
 	Dim m_datServerTime As Date
 
-	Private Sub frmReportRoomPriceList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frmReportRoomChangeList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		On Error GoTo LoadOfficeForm_Error
 
 		TextBox1.Text = ""
@@ -53,7 +53,7 @@ ReSizeForm_Error:
 		Err.Clear()
 	End Sub
 
-	Private Sub frmReportRoomPriceList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+	Private Sub frmReportRoomChangeList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 		ReSizeForm()
 	End Sub
 

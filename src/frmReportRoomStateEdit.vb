@@ -15,7 +15,7 @@ Public Class frmReportRoomStateEdit
     ''' </summary>
     Public m_blnUpdateFlag As Boolean
 
-    Private Sub frmRoomSetOk_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmReportRoomStateEdit_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' KeyPreview lets the form see F1 and Esc before the focused control.
             If Button1.Enabled Then
@@ -28,7 +28,7 @@ Public Class frmReportRoomStateEdit
         End If
     End Sub
 
-    Private Sub frmRoomSetOk_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportRoomStateEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '初始化信息
         InitBasicItem()

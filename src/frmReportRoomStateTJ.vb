@@ -86,7 +86,7 @@ e1:
     ''' Stretches the tab control to the window's lower-right corner and keeps the filter bar the
     ''' same width.
     ''' </summary>
-    Private Sub frmReportReckonList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportRoomStateTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo e1
         TabControl1.Width = Me.ClientSize.Width - TabControl1.Left
         TabControl1.Height = Me.ClientSize.Height - TabControl1.Top

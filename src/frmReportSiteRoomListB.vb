@@ -1,7 +1,7 @@
 Public Class frmReportSiteRoomListB
     Private m_datServerTime As Date
 
-    Private Sub frmReportSiteRoomList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportSiteRoomListB_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo err
         m_datServerTime = GetServerDate()
         ' Start the range on the server's date, not the local clock, at the configured night-check
@@ -46,7 +46,7 @@ err:
         Err.Clear()
     End Sub
 
-    Private Sub frmReportSiteRoomList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmReportSiteRoomListB_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ReSizeForm()
     End Sub
 

@@ -39,7 +39,7 @@ errProc:
         Err.Clear()
     End Sub
 
-    Private Sub frmReportReckonList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReportUserJobTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo errProc
         ' The tab control fills the form to the right and bottom edges, and keeps its own left and
         ' top.

@@ -45,7 +45,7 @@ err_Handle:
         Err.Clear()
     End Sub
 
-    Private Sub frmRoomRateEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmRoomRatePriceSet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         On Error GoTo err_Handle
         If e.KeyCode = Keys.Escape Then
             If Me.Button2.Enabled = True Then

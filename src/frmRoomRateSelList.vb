@@ -57,7 +57,7 @@ Public Class frmRoomRateSelList
         Me.Close()
     End Sub
 
-    Private Sub frmBlackListEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRoomRateSelList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Button2.Enabled Then Button2_Click(sender, e)
         Else

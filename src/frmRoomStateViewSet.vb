@@ -19,7 +19,7 @@ Public Class frmRoomStateViewSet
     ''' KeyPreview lets F1 and ESC reach the form from any control. A disabled button blocks its
     ''' shortcut.
     ''' </summary>
-    Private Sub frmConfig_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRoomStateViewSet_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F1 Then
             If ButtonX1.Enabled Then

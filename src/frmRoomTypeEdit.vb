@@ -56,7 +56,7 @@ Public Class frmRoomTypeEdit
     ''' KeyPreview is on, so F1/Esc reach the form from any field. F1 respects Button1.Enabled; Esc
     ''' always closes.
     ''' </summary>
-    Private Sub frmBuildEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRoomTypeEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             If Button1.Enabled Then Call Button1_Click(sender, e)
         ElseIf e.KeyCode = Keys.Escape Then
@@ -64,7 +64,7 @@ Public Class frmRoomTypeEdit
         End If
     End Sub
 
-    Private Sub frmBuildEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRoomTypeEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SetFormIcon(Me)
 
         ' New mode: every field and snapshot starts empty or zero. The hourly-plan buttons stay

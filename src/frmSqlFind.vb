@@ -21,7 +21,7 @@ Public Class frmSqlFind
     ''' Releases the shared query result when the window closes, including when it is closed through
     ''' the ESC item.
     ''' </summary>
-    Private Sub frmReportBillValue_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmSqlFind_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         On Error GoTo DefaultErr
 
         If m_Rst IsNot Nothing Then

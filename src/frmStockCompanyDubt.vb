@@ -133,7 +133,7 @@ L0:
 L0:
         Err.Clear()
     End Sub
-    Private Sub frmStockRepInTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmStockCompanyDubt_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         '改变窗体大小
         On Error GoTo L0
         ' The tab control fills the client area to the right of and below its own position, and

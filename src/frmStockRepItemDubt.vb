@@ -27,7 +27,7 @@ Public Class frmStockRepItemDubt
     ''' Order matters here. The combo box is filled, setting it to "&lt;所有&gt;", and the search box
     ''' is set before the first query runs.
     ''' </summary>
-    Private Sub frmStockRepSumAll_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmStockRepItemDubt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
 
         m_blnIsFristRef = True
@@ -93,7 +93,7 @@ L0:
 L0:
         Err.Clear()
     End Sub
-    Private Sub frmStockRepSumAll_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmStockRepItemDubt_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ReSizeForm()
     End Sub
     Private Sub InitBasicItem()

@@ -57,7 +57,7 @@ ErrHandler: Err.Clear()
         Exit Sub
 ErrHandler: Err.Clear()
     End Sub
-    Private Sub frmStockRepOutTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmStockRoomBarCheck_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         On Error GoTo ErrHandler
         ' The tab control fills the client area below and to the right of its own position; the
         ' filter group box follows its width.

@@ -22,7 +22,7 @@ Public Class frmVIPTypeRateSet
         Me.Close()
     End Sub
 
-    Private Sub frmVipRoomTypePriceEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmVIPTypeRateSet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             If Button1.Enabled = True Then
                 Button1_Click(sender, e)
@@ -36,7 +36,7 @@ Public Class frmVIPTypeRateSet
         End If
     End Sub
 
-    Private Sub frmVipRoomTypePriceEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVIPTypeRateSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Trim(m_strListNo) = "" Then
             m_strListNo = "0"
         End If

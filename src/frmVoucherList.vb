@@ -5,7 +5,7 @@
 Public Class frmVoucherList
     Private m_datServerTime As Date
 
-    Private Sub frmVouchersList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVoucherList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormIcon(Me)
         m_datServerTime = GetServerDate()
         DateTime1.Value = m_datServerTime.Date.AddDays(-10)
@@ -46,7 +46,7 @@ err_:
 err_:
         Err.Clear()
     End Sub
-    Private Sub frmInvoiceList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmVoucherList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.ReSizeForm()
     End Sub
     Private Sub InitBasic()

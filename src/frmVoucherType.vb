@@ -37,7 +37,7 @@ Public Class frmVoucherType
         End With
     End Sub
 
-    Private Sub frmVoucherList_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmVoucherType_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
     End Sub
 

@@ -30,7 +30,7 @@ Public Class frmVoucherTypeEdit
         End If
     End Sub
 
-    Private Sub frmVocuherTypeEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVoucherTypeEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormIcon(Me)       '设置窗体显示图标
         ' The "所有" selection means no branch, so it is stored as an empty chain number.
         If Trim(m_strSelChainNo) = "所有" Then

@@ -29,7 +29,7 @@ ErrH:
     ''' <summary>
     ''' This fires for Esc even when a child control has focus, because the form has KeyPreview set.
     ''' </summary>
-    Private Sub frmCGSItemEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmWXBillEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Button2_Click(sender, e)
         End If
