@@ -1,3 +1,4 @@
+Imports System.Configuration
 Public Class frmChainClearPswd
     ''' <summary>
     ''' Set True only after a correct entry; cancel, Escape or closing leave it False.
@@ -38,9 +39,9 @@ ErrHandle:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo ErrHandle
 
-        ' Surrounding spaces are trimmed and the entry is uppercased, so case and padding never
-        ' matter.
-        If Trim(TextBox1.Text).ToUpper = "YOUR_CLEAR_PASSWORD" Then
+        ' The entry and the strChainClearPswd setting are both trimmed and uppercased, so case and
+        ' padding never matter. An empty entry never passes, even when the setting is missing or blank.
+        If Len(Trim(TextBox1.Text)) > 0 AndAlso Trim(TextBox1.Text).ToUpper = Trim(ConfigurationManager.AppSettings("strChainClearPswd")).ToUpper Then
             m_blnUpdateFlag = True
             Me.Close()
             Exit Sub

@@ -1296,6 +1296,40 @@ Partial Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub ChainClearPswd_takes_its_code_from_the_setting()
+        ' Mono builds each ConfigurationManager.AppSettings read afresh from the loaded config, so the
+        ' setting is changed there (found by name: the tests reference no System.Configuration), for
+        ' this run only, and put back after it
+        Dim objSystem As Object = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim objSetting As Object = objSystem.GetType().GetProperty("Configuration", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(objSystem).AppSettings.Settings("strChainClearPswd")
+        Dim strOld As String = objSetting.Value
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim blnBlank As Boolean = True, blnOldCode As Boolean = True, blnNewCode As Boolean = False
+        Try
+            WhenShown(Of frmChainClearPswd)(Sub(dlg)
+                                                objSetting.Value = ""
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnBlank = dlg.m_blnUpdateFlag
+                                                objSetting.Value = "NewCode41"
+                                                dlg.TextBox1.Text = strOld
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnOldCode = dlg.m_blnUpdateFlag
+                                                dlg.TextBox1.Text = " newcode41 "
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnNewCode = dlg.m_blnUpdateFlag
+                                            End Sub)
+            ' the clear's question that follows gets the default answer (OK, not Yes): nothing is cleared
+            CallMember(frm, "ButtonX10_Click", frm.ButtonX10, EventArgs.Empty)
+        Finally
+            objSetting.Value = strOld
+            frm.Close()
+        End Try
+        Assert.False(blnBlank)
+        Assert.False(blnOldCode)
+        Assert.True(blnNewCode)
+    End Sub
+
+    <Fact>
     Public Sub UsedList_opened_from_the_board_finds_the_logged_entry_and_shows_it_whole()
         ProgramSession.Start()
         Dim strText As String = NewName("g10日志")
