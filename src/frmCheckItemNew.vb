@@ -198,10 +198,10 @@ subLoadError:
             WriteUsedInform("审核申请提交:" & Trim(LabelT1.Text) & ",房号:" & Trim(LabelT2.Text) & "," & m_strTempText)
 
             ' The insert returns no key, so the new number is found by chain, user, type, state 0
-            ' and a TradeTime in the last 50 seconds. Row 0 is taken unordered, so two such
-            ' requests in that window cannot be told apart.
+            ' and a TradeTime in the last 50 seconds. The newest (highest ListNo) comes first, so a
+            ' second such request in that window gets its own number.
             sqlstr = "SELECT ListNo FROM TR_CheckItem_List Where Chain_No='" & Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''") & "' And TradeTime>DateAdd(second,-50,GetDate()) And TradeMan='"
-            sqlstr = sqlstr & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "' And ItemID=" & Trim(m_intTempNo.ToString) & " And ItemState=0"
+            sqlstr = sqlstr & Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "' And ItemID=" & Trim(m_intTempNo.ToString) & " And ItemState=0 Order By ListNo Desc"
             If mds IsNot Nothing Then mds.Clear()
             mds = GetDateSet(sqlstr, True, False)
             If mds IsNot Nothing Then

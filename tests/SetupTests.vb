@@ -700,8 +700,21 @@ Public Class SetupTests
         WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
         dlgPrice.ButtonX1.PerformClick()
         ProgramSession.Pump()
+        ' a second request at once, by the same user: the desk waits on its own (the newer) number
+        Dim strSecond As String = ""
+        WhenShown(Of frmCheckItemNew)(Sub(dlg)
+                                          dlg.TextBox1.Text = "再议"
+                                          dlg.ButtonX2.PerformClick()
+                                      End Sub)
+        WhenShown(Of frmCheckItemSend)(Sub(dlg)
+                                           strSecond = dlg.m_strCListNo
+                                           dlg.Close()
+                                       End Sub, 8000)
+        dlgPrice.ButtonX1.PerformClick()
+        ProgramSession.Pump()
         dlgPrice.Close()
-        Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%'"))
+        Assert.Equal(CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%再议'")), strSecond)
+        Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%熟客'"))
         ' made in the last minute of the day, which the list's default end bound takes in
         Assert.True(RunCommSql("UPDATE TR_CheckItem_List SET TradeTime='" & Today.ToString("yyyy-MM-dd") & " 23:59:30' WHERE ListNo=" & strCheck, True, False, False))
         ' the supervisor finds it in the approvals list under its type, and approves it
