@@ -2,6 +2,7 @@ Imports DevComponents.DotNetBar
 Partial Public Class frmHisCustomEdit
     Inherits DevComponents.DotNetBar.OfficeForm
     Private m_blnLoadFailed As Boolean = False
+    Private m_blnNoBorth As Boolean = False   '记录无出生日期且未在选择框中改动
     ''-------------------------------------------------------------------------------------------------
     ''加载客史档案信息
     ''-------------------------------------------------------------------------------------------------
@@ -94,10 +95,12 @@ Partial Public Class frmHisCustomEdit
                         ComboBox4.Text = ""
                     End If
 
-                    ' With no stored birth date the picker keeps its current value, and that value
-                    ' is written on the next save.
+                    ' With no stored birth date the picker keeps its current value, but the save
+                    ' writes NULL for it unless the user changes the picker.
                     If Not IsDBNull(mds.Tables(0).Rows(0).Item("His_Borth")) Then
                         DateTime1.Value = mds.Tables(0).Rows(0).Item("His_Borth") '出生日期
+                    Else
+                        m_blnNoBorth = True
                     End If
 
                     If Not IsDBNull(mds.Tables(0).Rows(0).Item("TradeTime")) Then
@@ -262,7 +265,7 @@ L0:
             sqlstr = "UPDATE TR_His_Custom_Inform SET His_Name='" & SqlEscape(strName) & "',His_Sex='" & SqlEscape(Trim(ComboBox1.Text)) & "'"
             sqlstr &= ",His_IDType='" & SqlEscape(Trim(ComboBox4.Text)) & "',His_IDNo='" & SqlEscape(strIDNo) & "'"
             sqlstr &= ",His_Nation='" & SqlEscape(Trim(ComboBox2.Text)) & "',His_National='" & SqlEscape(Trim(ComboBox3.Text)) & "'"
-            sqlstr &= ",His_Borth='" & DateTime1.Value.ToString("yyyy-MM-dd") & "',His_Company='" & SqlEscape(Trim(TextBoxX6.Text)) & "'"
+            sqlstr &= ",His_Borth=" & IIf(m_blnNoBorth, "NULL", "'" & DateTime1.Value.ToString("yyyy-MM-dd") & "'") & ",His_Company='" & SqlEscape(Trim(TextBoxX6.Text)) & "'"
             sqlstr &= ",His_Area='" & SqlEscape(Trim(TextBoxX3.Text)) & "',His_Address='" & SqlEscape(Trim(TextBoxX5.Text)) & "',His_TelNo='" & SqlEscape(Trim(TextBoxX4.Text)) & "'"
             sqlstr &= ",Remarks='" & SqlEscape(Trim(TextBoxX7.Text)) & "'"
             sqlstr &= ",His_Job='" & SqlEscape(Trim(TextBoxX8.Text)) & "',His_PostAdr='" & SqlEscape(Trim(TextBoxX9.Text)) & "',His_Custom='" & SqlEscape(Trim(TextBoxB1.Text)) & "',His_Like='" & SqlEscape(Trim(TextBoxB2.Text)) & "'"
@@ -324,6 +327,9 @@ L0:
         If e.KeyCode = Keys.Enter Then
             ComboBox4.Focus()
         End If
+    End Sub
+    Private Sub DateTime1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTime1.ValueChanged
+        m_blnNoBorth = False
     End Sub
     Private Sub frmHisCustomEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         m_blnUpdateFlag = False

@@ -1466,6 +1466,27 @@ Partial Public Class CustomerTests
         Assert.Equal("1", strCount)
         Assert.Equal(strOrder & "|R" & strTag & "|标准间|228", strSited)
     End Sub
+    <Fact>
+    Public Sub GuestHistory_RecordWithNoBirthDateKeepsItEmptyWhenEditedAndSaved()
+        ProgramSession.Start()
+        Dim strName As String = "生" & Now.ToString("HHmmssfff")
+        ' a record stored without a birth date
+        Assert.True(RunCommSql("INSERT INTO TR_His_Custom_Inform(TradeTime,Chain_No,His_Name,His_IDNo) VALUES(GETDATE(),'','" & strName & "','110101197001010011')", True, False, False))
+        Dim strH As String = Rows("SELECT ListNo FROM TR_His_Custom_Inform WHERE His_Name='" & strName & "'")(0)(0).ToString
+        ' 客史档案管理 → 编辑查看: only the phone changed, then 保存
+        Dim frm As frmHisCustom = CType(ProgramSession.OpenFromMenu(GetType(frmHisCustom)), frmHisCustom)
+        frm.ListView1.Items.Cast(Of ListViewItem)().First(Function(x) Trim(CStr(x.Tag)) = strH).Selected = True
+        WhenShown(Of frmHisCustomEdit)(Sub(f)
+                                           f.TextBoxX4.Text = "13800000000"
+                                           f.Button1.PerformClick()
+                                           If f.Visible Then f.Close()
+                                       End Sub)
+        frm.ButtonX4.PerformClick()
+        frm.Close()
+        Dim r As DataRow = Rows("SELECT His_TelNo,His_Borth FROM TR_His_Custom_Inform WHERE ListNo=" & strH)(0)
+        Assert.Equal("13800000000", r("His_TelNo").ToString)
+        Assert.True(IsDBNull(r("His_Borth")), r("His_Borth").ToString)
+    End Sub
     ''' <summary>A room of its own (SetupTests' setup forms), and the walk-in check-in form on it, where p_act runs.</summary>
     Private Shared Sub CheckInOnNewRoom(ByVal p_act As Action(Of frmCheckInEdit))
         ProgramSession.Start()
