@@ -360,6 +360,10 @@ err_:
                 Me.Close()
                 Exit Sub
             End If
+            '已扫码收款但未入账：扫码支付按钮保持禁用，防止重复收款；保存按钮仍可按扫码支付入账
+            MsgBox("请注意，扫码支付成功(商户单号:" & strBillNo & ")，但是酒店软件里的账目未能入账，请核实后手动入账！", MsgBoxStyle.Exclamation, "提示")
+            Button1.Enabled = True
+            Exit Sub
         End If
         Button1.Enabled = True
         Button8.Enabled = True

@@ -672,8 +672,8 @@ NextProcess:
         Dim l_blnSuccess As Boolean
         Dim l_dblPayForVal As Double
         If Not ButtonX1.Enabled Then Exit Sub
-        ' The button is disabled to stop a second payment while one is running. Every path that
-        ' does not close the form enables it again.
+        ' The button is disabled to stop a second payment while one is running. It is enabled
+        ' again when no payment was taken, and on a runtime error.
         ButtonX1.Enabled = False
         l_blnSuccess = False
         l_dblPayForVal = main_ParamList.StringToDouble(TextBox1.Text)
@@ -715,8 +715,11 @@ NextProcess:
                 Me.Close()
                 Exit Sub
             End If
+            ' The guest has paid but the top-up is not booked. ButtonX1 stays disabled so no second
+            ' payment is taken; Button1 still books the top-up with the pay type set above.
+            MsgBox("请注意，扫码支付成功(支付单号:" & l_strPayForBillNo & ")，但是酒店软件里的会员充值未能入账，请核实后手动入账！", vbExclamation, "提示")
+            Exit Sub
         End If
-        ' This line is also reached when the booking fails after the scan payment succeeded.
         ButtonX1.Enabled = True
         Exit Sub
 NextProcess:
