@@ -70,7 +70,7 @@ ErrHand:
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error GoTo ErrHand
         Dim strCardRomNo As String, strMessage As String
-        '嘉年华读卡器
+        '嘉年华读卡器(3)；门锁读卡器(4)、MT读卡器(5)只读出卡号
         Timer1.Enabled = False
         strCardRomNo = ""
         ' A failed write leaves only spaces, which trim to empty, so polling continues.
@@ -94,6 +94,10 @@ ErrHand:
             Else
                 strCardRomNo = ReadCardNoFromCard(True)
             End If
+        ElseIf main_ParamList.m_intVIPCardType = 5 Then
+            strCardRomNo = ReadVipNoFromCardMTM1()
+        ElseIf main_ParamList.m_intVIPCardType = 4 Then
+            strCardRomNo = ReadVipNoFromCardLock()
         End If
         strCardRomNo = Trim(strCardRomNo)
         If strCardRomNo.Length > 0 Then

@@ -916,6 +916,42 @@ Partial Public Class BackOfficeTests
         Assert.Equal({"999", "0", "临时", "", "admin", "经理签免", "0"}, r.ItemArray.Select(Function(o) o.ToString()).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub CarParkCardOnTheLockReaderFindsItsOpenBill()
+        ProgramSession.Start()
+        Dim strCard As String = NewNo("K")
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Card_List(Chain_No,CardNo) VALUES('" & Chain & "','" & strCard & "')", False))
+        Assert.True(RunCommSql("INSERT INTO TR_Car_Order_List(Chain_No,CardNo,CardType,CarNo,StartTime,BillState,BillValue,Sub_Hours) VALUES('" & Chain & "','" & strCard & "','2','粤B66666','" & Now.AddHours(-1).ToString("yyyy-MM-dd HH:mm:ss") & "',0,0,0)", False))
+        ' the card on the door-lock reader (VipCardLib's stand-in reads VipCard.txt in the program's folder); card type 门锁卡
+        Dim strFile As String = IO.Path.Combine(main_ParamList.m_strAppPath, "VipCard.txt")
+        IO.File.WriteAllText(strFile, strCard, Text.Encoding.UTF8)
+        Dim intOld As Integer = main_ParamList.m_intVIPCardType
+        main_ParamList.m_intVIPCardType = 4
+        Dim strCarNo As String = ""
+        Try
+            OnDialog(Of frmParkSubHour)(Sub(frm)
+                                             ' a card the reader never finds leaves the read window polling: closed after a while
+                                             Dim tmr As New Timer With {.Interval = 5000}
+                                             AddHandler tmr.Tick, Sub()
+                                                                      tmr.Stop()
+                                                                      For Each d As frmParkReadCard In Application.OpenForms.OfType(Of frmParkReadCard)().ToArray()
+                                                                          d.Close()
+                                                                      Next
+                                                                  End Sub
+                                             tmr.Start()
+                                             frm.ButtonX2.PerformClick()
+                                             tmr.Dispose()
+                                             strCarNo = frm.LabelT3.Text
+                                             frm.Close()
+                                         End Sub)
+            ProgramSession.OpenFromMenu(GetType(frmParkSubHour), True)
+        Finally
+            main_ParamList.m_intVIPCardType = intOld
+            IO.File.Delete(strFile)
+        End Try
+        Assert.Equal("粤B66666", strCarNo)
+    End Sub
+
     ''' <summary>A goods-in bill of one line (approved or not), from a supplier, at a given time.</summary>
     Private Shared Function InBill(ByVal strStock As String, ByVal strItem As String, ByVal fltCount As Double, ByVal fltPrice As Double, ByVal intCheck As Integer, ByVal strComp As String, ByVal datTime As Date) As String
         Dim strBill As String = GetNewStockBillNo(0)
