@@ -78,8 +78,9 @@ Partial Public Class frmGPDepartReport
                         '------The Sum Count------
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("SumCount")) Then
                             dblSumCount = CDbl(mds.Tables(0).Rows(CInt(i)).Item("SumCount"))
-                            ' Each running total is rounded to one decimal at every step, so float
-                            ' drift such as 0.1 + 0.2 = 0.30000000000000004 shows as 0.3.
+                            ' Each running total is rounded at every step (counts to one decimal, money
+                            ' to the cent), so float drift such as 0.1 + 0.2 = 0.30000000000000004
+                            ' shows as 0.3.
                             dblRegValue(0) = Math.Round(dblRegValue(0) + dblSumCount, 1)
                             objItem.SubItems.Add(dblSumCount.ToString)
                         Else
@@ -88,7 +89,7 @@ Partial Public Class frmGPDepartReport
                         '-----The Sum Value-----
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("SumValue")) Then
                             dblSumCount = CDbl(mds.Tables(0).Rows(CInt(i)).Item("SumValue"))
-                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblSumCount, 1)
+                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblSumCount, 2)
                             objItem.SubItems.Add(dblSumCount.ToString)
                         Else
                             objItem.SubItems.Add(" ")
@@ -96,15 +97,15 @@ Partial Public Class frmGPDepartReport
                         '------The Rate value------
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("SumRateVal")) Then
                             dblRateValue = CDbl(mds.Tables(0).Rows(CInt(i)).Item("SumRateVal"))
-                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 1)
+                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 2)
                         Else
                             ' A missing discount counts as zero, so net equals gross and the
                             ' discount total is unchanged.
                             dblRateValue = 0
                         End If
                         '------ResultValue----------
-                        dblResultVal = Math.Round(dblSumCount - dblRateValue, 1)
-                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 1)
+                        dblResultVal = Math.Round(dblSumCount - dblRateValue, 2)
+                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 2)
                         ' The row shows net before discount, while the totals array keeps net in
                         ' slot 2 and discount in slot 3; the totals row below writes them in the
                         ' same column order.
@@ -228,7 +229,7 @@ err_RefreshReportD:
                         '-----The Sum Value-----
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("SumValue")) Then
                             dblSumCount = CDbl(mds.Tables(0).Rows(CInt(i)).Item("SumValue"))
-                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblSumCount, 1)
+                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblSumCount, 2)
                             objItem.SubItems.Add(dblSumCount.ToString)
                         Else
                             objItem.SubItems.Add(" ")
@@ -236,13 +237,13 @@ err_RefreshReportD:
                         '------The Rate value------
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("SumRateVal")) Then
                             dblRateValue = CDbl(mds.Tables(0).Rows(CInt(i)).Item("SumRateVal"))
-                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 1)
+                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 2)
                         Else
                             dblRateValue = 0
                         End If
                         '------ResultValue----------
-                        dblResultVal = Math.Round(dblSumCount - dblRateValue, 1)
-                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 1)
+                        dblResultVal = Math.Round(dblSumCount - dblRateValue, 2)
+                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 2)
                         objItem.SubItems.Add(dblResultVal.ToString)
                         objItem.SubItems.Add(dblRateValue.ToString)
                         Me.ListView5.Items.Add(objItem)
@@ -365,7 +366,7 @@ err_RefreshReportE:
                         End If
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("ScoreValue")) Then
                             dblItemValue = CDbl(mds.Tables(0).Rows(CInt(i)).Item("ScoreValue"))
-                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblItemValue, 1)
+                            dblRegValue(1) = Math.Round(dblRegValue(1) + dblItemValue, 2)
                             objItem.SubItems.Add(dblItemValue.ToString)
                         Else
                             objItem.SubItems.Add(" ")
@@ -373,13 +374,13 @@ err_RefreshReportE:
                         '------The Rate value------
                         If Not IsDBNull(mds.Tables(0).Rows(CInt(i)).Item("ItemValue")) Then
                             dblRateValue = CDbl(mds.Tables(0).Rows(CInt(i)).Item("ItemValue"))
-                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 1)
+                            dblRegValue(3) = Math.Round(dblRegValue(3) + dblRateValue, 2)
                         Else
                             dblRateValue = 0
                         End If
                         '------ResultValue----------
-                        dblResultVal = Math.Round(dblItemValue - dblRateValue, 1)
-                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 1)
+                        dblResultVal = Math.Round(dblItemValue - dblRateValue, 2)
+                        dblRegValue(2) = Math.Round(dblRegValue(2) + dblResultVal, 2)
                         objItem.SubItems.Add(dblResultVal.ToString)
                         objItem.SubItems.Add(dblRateValue.ToString)
 

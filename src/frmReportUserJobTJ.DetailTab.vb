@@ -82,9 +82,8 @@ Partial Public Class frmReportUserJobTJ
         Else
             Me.ListView1.Columns(3).Text = "登记时间"
             If Me.CheckBoxX2.Checked = True Then
-                ' Consume rows join on the order number only, so every room row of an order gets
-                ' the sum of all that order's items, and the grand total adds that sum once per
-                ' room row.
+                ' Consume rows join on the order number and their room row (BListNo), so each
+                ' room row gets only its own room's items.
                 sqlstr = "SELECT a.Order_No,b.ListNo AS BListNo,b.Man_Name,a.MadeTime,b.SelectRoomTime AS CheckInTime,b.Cancel_Date AS CheckOutTime,b.TradeMan AS MadeMan,a.Custom_Type,b.Room_No,b.Sited_Days,b.Sited_LongFlag,"
                 sqlstr = sqlstr & " b.Sited_TimeFlag,b.Sited_FreeFlag,SUM(c.Item_Value)AS SumScore,b.Room_BillState FROM TR_Order_Inform a,TR_Order_Room_List b,TR_Consume_List c"
 
@@ -92,11 +91,11 @@ Partial Public Class frmReportUserJobTJ
                 ' selected by ReckonTime. Otherwise state 2 is excluded and orders are selected by
                 ' room check-in time.
                 If Me.CheckBoxX1.Checked = True Then
-                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No And c.Order_No=a.Order_No AND a.Order_State=3 AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
+                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No And c.Order_No=a.Order_No And c.BListNo=b.ListNo AND a.Order_State=3 AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
                     sqlstr = sqlstr & " AND a.ReckonTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
                     sqlstr = sqlstr & " AND a.ReckonTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
                 Else
-                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No And c.Order_No=a.Order_No AND a.Order_State<>2 AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
+                    sqlstr = sqlstr & " WHERE a.Order_No=b.Order_No And c.Order_No=a.Order_No And c.BListNo=b.ListNo AND a.Order_State<>2 AND a.Chain_No='" & Trim(main_ParamList.m_strCurrentChainNo) & "'"
                     sqlstr = sqlstr & " AND b.SelectRoomTime>='" & Me.DateTime1.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
                     sqlstr = sqlstr & " AND b.SelectRoomTime<='" & Me.DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") & "'"
                 End If

@@ -824,6 +824,34 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ' 商品销售明细 (tab 5) of a till's bill of three lines at 3.33: each line's takings and the totals row keep the cents.
+    <Fact>
+    Public Sub DepartReport_ItemLinesTotalToTheCent()
+        ProgramSession.Start()
+        Dim strBill As String = "Q" & Now.ToString("HHmmssfff")
+        Dim strDay As String = GetServerDate().Date.AddDays(-1).ToString("yyyy-MM-dd") & " 12:30:00"
+        Dim strChain As String = Replace(Trim(main_ParamList.m_strSelChainNo), "'", "''")
+        Assert.True(RunCommSql("INSERT INTO TCP_Depart_Inform (DepartName,Chain_No) VALUES ('部" & strBill & "','" & strChain & "')", False))
+        Dim strDept As String = Sql("SELECT ListNo FROM TCP_Depart_Inform WHERE DepartName='部" & strBill & "'").Rows(0)(0).ToString
+        Assert.True(RunCommSql("INSERT INTO TCP_Bill_Inform (Bill_No,BillState,ReckonTime,TradeTime,ReckonMan,Chain_No,DListNo,ItemValue,ShouldValue,FactValue,AllBillRate) VALUES ('" &
+            strBill & "',2,'" & strDay & "','" & strDay & "','收" & strBill & "','" & strChain & "'," & strDept & ",9.99,9.99,9.99,0)", False))
+        For i As Integer = 1 To 3
+            Assert.True(RunCommSql("INSERT INTO TCP_Bill_Item (TradeTime,Bill_No,TradeMan,ItemName,ItemCount,ItemPrice,ItemValue,ItemNo,ItemType,FreePrice,ItemUnite) VALUES ('" &
+                strDay & "','" & strBill & "','收" & strBill & "','茶" & i & "',1,3.33,0,'T" & i & "','饮品',0,'杯')", False))
+        Next
+        Dim frm As frmGPDepartReport = OpenReport(Of frmGPDepartReport)()
+        Try
+            frm.ComboBox1.Text = "收" & strBill
+            frm.SuperTabControl1.SelectedTabIndex = 5
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Assert.Equal({"T1", "茶1", "饮品", "杯", "3.33", "1", "3.33", "3.33", "0"}, RowWith(frm.ListView6, "T1").Take(9).ToArray())
+            Assert.Equal({"合计:", "3 条", "", "", "", "3", "9.99", "9.99", "0"}, RowWith(frm.ListView6, "合计:").Take(9).ToArray())
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub StayReport_SortsOnAColumnClick()
         Dim stay As String() = MovedStay()
@@ -1049,6 +1077,48 @@ Public Class ReportTests
         ProgramSession.Pump()
         frm.Close()
         Assert.DoesNotContain(ProgramSession.Messages, Function(m) m.Contains("错误"))
+    End Sub
+
+    ' 接待员工作量, one row a room: of an order of two linked rooms, one with a charge of 20 and one with a deposit only,
+    ' each room's row shows its own charges and the total their sum.
+    <Fact>
+    Public Sub UserJobTJ_PerRoomRowsShowTheirOwnRoomsCharges()
+        ProgramSession.Start()
+        Dim strTag As String = Now.ToString("mmssf")
+        Dim strPrefix As String = "J" & Now.ToString("ssf")
+        SetupTests.AddRoomType("工" & strTag, 200)
+        SetupTests.AddBuilding("工楼" & strTag)
+        SetupTests.AddRooms("工楼" & strTag, "工" & strTag, strPrefix, 1, 1, 2)
+        Dim datFrom As Date = GetServerDate().AddMinutes(-1)
+        Assert.True(WalkIn(strPrefix & "101", "工客" & strTag) AndAlso WalkIn(strPrefix & "102", "工客二" & strTag), String.Join(" | ", ProgramSession.Messages))
+        Dim r1 As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strPrefix & "101'").Rows(0)
+        Dim r2 As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & strPrefix & "102'").Rows(0)
+        ' room 102 linked into 101's order, as the board's 宾客联房 links it
+        Assert.True(RunCommSql("EXECUTE TR_RoomLinkToRoom '" & r2("Order_No").ToString & "','" & r1("Order_No").ToString & "','" & strPrefix & "102'," & r2("ListNo").ToString & ",'admin'", True, False, False))
+        PostCharge(r1("Order_No").ToString, strPrefix & "101", r1("ListNo").ToString, "工水" & strTag, 20)
+        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = r1("Order_No").ToString, .m_strRoomNo = strPrefix & "102", .m_strBListNo = r2("ListNo").ToString,
+            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = "100"
+        dlg.ComboBox1.Text = "现金"
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        Dim frm As frmReportUserJobTJ = OpenReport(Of frmReportUserJobTJ)()
+        Try
+            frm.CheckBoxX3.Checked = False : frm.CheckBoxX1.Checked = False : frm.CheckBoxX2.Checked = True
+            frm.DateTime1.Value = datFrom : frm.DateTime2.Value = GetServerDate().AddMinutes(1)
+            CallMember(frm, "Button1_Click", frm.Button1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Assert.True(RowWith(frm.ListView1, strPrefix & "101") IsNot Nothing, ListText(frm.ListView1))
+            Assert.Equal("20", RowWith(frm.ListView1, strPrefix & "101")(6))
+            Assert.Equal("0", RowWith(frm.ListView1, strPrefix & "102")(6))
+            Assert.Equal("20", RowWith(frm.ListView1, "合计:")(6))
+        Finally
+            frm.CheckBoxX2.Checked = False
+            frm.Close()
+        End Try
     End Sub
 
     ' A card through frmVIPNewEdit and two top-ups through frmVIPInputCash (receipts closed); 客户营销 › 会员往来账目明细表
