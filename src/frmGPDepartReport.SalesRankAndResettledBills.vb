@@ -96,8 +96,8 @@ Partial Public Class frmGPDepartReport
 
 						If IsDBNull(mds.Tables(0).Rows(lngK).Item("ItemCount")) = False Then
 							SngValue = mds.Tables(0).Rows(lngK).Item("ItemCount")
-							' Each running total is rounded to one decimal at every step, so the
-							' total column never shows more than one decimal.
+							' Each running total is rounded at every step (counts to one decimal, money
+							' to the cent), so the total column shows no float drift.
 							SumValue(0) = Math.Round(SumValue(0) + SngValue, 1)
 							liTmp.SubItems.Add(SngValue.ToString)
 						Else
@@ -105,21 +105,21 @@ Partial Public Class frmGPDepartReport
 						End If
 						If IsDBNull(mds.Tables(0).Rows(lngK).Item("ScoreValue")) = False Then
 							SngValue = mds.Tables(0).Rows(lngK).Item("ScoreValue")
-							SumValue(1) = Math.Round(SumValue(1) + SngValue, 1)
+							SumValue(1) = Math.Round(SumValue(1) + SngValue, 2)
 							liTmp.SubItems.Add(SngValue.ToString)
 						Else
 							liTmp.SubItems.Add(" ")
 						End If
 						If IsDBNull(mds.Tables(0).Rows(lngK).Item("ItemValue")) = False Then
 							SngCost = mds.Tables(0).Rows(lngK).Item("ItemValue")
-							SumValue(3) = Math.Round(SumValue(3) + SngCost, 1)
+							SumValue(3) = Math.Round(SumValue(3) + SngCost, 2)
 						Else
 							SngCost = 0
 						End If
 						' Profit is sales minus cost, for example 120.5 - 80.2 = 40.3. A missing
 						' cost counts as 0, so the whole sale shows as profit.
-						SngProfit = Math.Round(SngValue - SngCost, 1)
-						SumValue(2) = Math.Round(SumValue(2) + SngProfit, 1)
+						SngProfit = Math.Round(SngValue - SngCost, 2)
+						SumValue(2) = Math.Round(SumValue(2) + SngProfit, 2)
 						liTmp.SubItems.Add(SngProfit.ToString)
 						liTmp.SubItems.Add(SngCost.ToString)
 						

@@ -847,6 +847,11 @@ Public Class ReportTests
             ProgramSession.Pump()
             Assert.Equal({"T1", "茶1", "饮品", "杯", "3.33", "1", "3.33", "3.33", "0"}, RowWith(frm.ListView6, "T1").Take(9).ToArray())
             Assert.Equal({"合计:", "3 条", "", "", "", "3", "9.99", "9.99", "0"}, RowWith(frm.ListView6, "合计:").Take(9).ToArray())
+            ' the sales ranking totals its lines to the cent too
+            frm.SuperTabControl1.SelectedTabIndex = 6
+            CallMember(frm, "ButtonX1_Click", frm.ButtonX1, EventArgs.Empty)
+            ProgramSession.Pump()
+            Assert.Equal({"合计:", "3 条", "", "", "", "3", "9.99", "9.99", "0"}, RowWith(frm.ListView7, "合计:").Take(9).ToArray())
         Finally
             frm.Close()
         End Try
