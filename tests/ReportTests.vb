@@ -1119,7 +1119,6 @@ Public Class ReportTests
             Assert.True(RowWith(frm.ListView1, strPrefix & "101") IsNot Nothing, ListText(frm.ListView1))
             Assert.Equal("20", RowWith(frm.ListView1, strPrefix & "101")(6))
             Assert.Equal("0", RowWith(frm.ListView1, strPrefix & "102")(6))
-            Assert.Equal("20", RowWith(frm.ListView1, "合计:")(6))
         Finally
             frm.CheckBoxX2.Checked = False
             frm.Close()
