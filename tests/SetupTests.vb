@@ -700,8 +700,21 @@ Public Class SetupTests
         WhenShown(Of frmCheckItemSend)(Sub(dlg) dlg.Close(), 8000)
         dlgPrice.ButtonX1.PerformClick()
         ProgramSession.Pump()
+        ' a second request at once, by the same user: the desk waits on its own (the newer) number
+        Dim strSecond As String = ""
+        WhenShown(Of frmCheckItemNew)(Sub(dlg)
+                                          dlg.TextBox1.Text = "再议"
+                                          dlg.ButtonX2.PerformClick()
+                                      End Sub)
+        WhenShown(Of frmCheckItemSend)(Sub(dlg)
+                                           strSecond = dlg.m_strCListNo
+                                           dlg.Close()
+                                       End Sub, 8000)
+        dlgPrice.ButtonX1.PerformClick()
+        ProgramSession.Pump()
         dlgPrice.Close()
-        Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%'"))
+        Assert.Equal(CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%再议'")), strSecond)
+        Dim strCheck As String = CStr(Scalar("SELECT ListNo FROM TR_CheckItem_List WHERE ItemText LIKE '%房号:" & strRoom & "%熟客'"))
         ' made in the last minute of the day, which the list's default end bound takes in
         Assert.True(RunCommSql("UPDATE TR_CheckItem_List SET TradeTime='" & Today.ToString("yyyy-MM-dd") & " 23:59:30' WHERE ListNo=" & strCheck, True, False, False))
         ' the supervisor finds it in the approvals list under its type, and approves it
@@ -1293,6 +1306,40 @@ Partial Public Class SetupTests
         frm.Close()
         Assert.False(blnFlag)
         Assert.True(blnOpen)
+    End Sub
+
+    <Fact>
+    Public Sub ChainClearPswd_takes_its_code_from_the_setting()
+        ' Mono builds each ConfigurationManager.AppSettings read afresh from the loaded config, so the
+        ' setting is changed there (found by name: the tests reference no System.Configuration), for
+        ' this run only, and put back after it
+        Dim objSystem As Object = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim objSetting As Object = objSystem.GetType().GetProperty("Configuration", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(objSystem).AppSettings.Settings("strChainClearPswd")
+        Dim strOld As String = objSetting.Value
+        Dim frm As frmConfig = Open(Of frmConfig)()
+        Dim blnBlank As Boolean = True, blnOldCode As Boolean = True, blnNewCode As Boolean = False
+        Try
+            WhenShown(Of frmChainClearPswd)(Sub(dlg)
+                                                objSetting.Value = ""
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnBlank = dlg.m_blnUpdateFlag
+                                                objSetting.Value = "NewCode41"
+                                                dlg.TextBox1.Text = strOld
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnOldCode = dlg.m_blnUpdateFlag
+                                                dlg.TextBox1.Text = " newcode41 "
+                                                CallMember(dlg, "Button1_Click", dlg.Button1, EventArgs.Empty)
+                                                blnNewCode = dlg.m_blnUpdateFlag
+                                            End Sub)
+            ' the clear's question that follows gets the default answer (OK, not Yes): nothing is cleared
+            CallMember(frm, "ButtonX10_Click", frm.ButtonX10, EventArgs.Empty)
+        Finally
+            objSetting.Value = strOld
+            frm.Close()
+        End Try
+        Assert.False(blnBlank)
+        Assert.False(blnOldCode)
+        Assert.True(blnNewCode)
     End Sub
 
     <Fact>
