@@ -431,15 +431,7 @@ Public Class ReportTests
         m_strReportItem = "报水" & strTag
         Assert.True(WalkIn(m_strReportRoom, m_strReportGuest), String.Join(" | ", ProgramSession.Messages))
         Dim row As DataRow = Sql("SELECT Order_No,ListNo FROM TR_Order_Room_List WHERE Room_No='" & m_strReportRoom & "'").Rows(0)
-        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = row("Order_No").ToString, .m_strRoomNo = m_strReportRoom, .m_strBListNo = row("ListNo").ToString,
-            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
-        dlg.Show()
-        ProgramSession.Pump()
-        dlg.TextBox1.Text = "150"
-        dlg.ComboBox1.Text = "现金"
-        dlg.Button1.PerformClick()
-        ProgramSession.Pump()
-        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        PostDeposit(row("Order_No").ToString, m_strReportRoom, row("ListNo").ToString, 150)
         ' A charge on the stay.
         PostCharge(row("Order_No").ToString, m_strReportRoom, row("ListNo").ToString, m_strReportItem, 20)
         m_strReportOrder = row("Order_No").ToString
@@ -463,6 +455,19 @@ Public Class ReportTests
         Assert.True(RunCommSql("EXECUTE TR_CancelOrderRoom '" & rowO("Order_No").ToString & "'," & rowO("ListNo").ToString & ",'admin','" & Replace(Trim(main_ParamList.m_strCurrentChainNo), "'", "''") & "'", True, False, False))
     End Sub
 
+
+    ''' <summary>Takes a cash deposit on a room's account as the guest account's deposit dialog takes it.</summary>
+    Private Shared Sub PostDeposit(ByVal p_strOrder As String, ByVal p_strRoom As String, ByVal p_strLine As String, ByVal p_dblValue As Double)
+        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = p_strOrder, .m_strRoomNo = p_strRoom, .m_strBListNo = p_strLine,
+            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
+        dlg.Show()
+        ProgramSession.Pump()
+        dlg.TextBox1.Text = p_dblValue.ToString
+        dlg.ComboBox1.Text = "现金"
+        dlg.Button1.PerformClick()
+        ProgramSession.Pump()
+        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+    End Sub
 
     ''' <summary>Posts a charge of an item (4 at a quarter of p_dblValue) as the guest account's "post a charge" opens the charge dialog;
     ''' an empty room and line post it on the order's own account.</summary>
@@ -1085,7 +1090,7 @@ Public Class ReportTests
     End Sub
 
     ' 接待员工作量, one row a room: of an order of two linked rooms, one with a charge of 20 and one with a deposit only,
-    ' each room's row shows its own charges and the total their sum.
+    ' each room's row shows its own charges.
     <Fact>
     Public Sub UserJobTJ_PerRoomRowsShowTheirOwnRoomsCharges()
         ProgramSession.Start()
@@ -1101,15 +1106,7 @@ Public Class ReportTests
         ' room 102 linked into 101's order, as the board's 宾客联房 links it
         Assert.True(RunCommSql("EXECUTE TR_RoomLinkToRoom '" & r2("Order_No").ToString & "','" & r1("Order_No").ToString & "','" & strPrefix & "102'," & r2("ListNo").ToString & ",'admin'", True, False, False))
         PostCharge(r1("Order_No").ToString, strPrefix & "101", r1("ListNo").ToString, "工水" & strTag, 20)
-        Dim dlg As New frmConsumeEditB With {.m_strOrderNo = r1("Order_No").ToString, .m_strRoomNo = strPrefix & "102", .m_strBListNo = r2("ListNo").ToString,
-            .m_strListNo = "0", .m_strListNo2 = "0", .m_strItemName = "预付款"}
-        dlg.Show()
-        ProgramSession.Pump()
-        dlg.TextBox1.Text = "100"
-        dlg.ComboBox1.Text = "现金"
-        dlg.Button1.PerformClick()
-        ProgramSession.Pump()
-        Assert.True(dlg.m_blnUpdateFlag, String.Join(" | ", ProgramSession.Messages))
+        PostDeposit(r1("Order_No").ToString, strPrefix & "102", r2("ListNo").ToString, 100)
         Dim frm As frmReportUserJobTJ = OpenReport(Of frmReportUserJobTJ)()
         Try
             frm.CheckBoxX3.Checked = False : frm.CheckBoxX1.Checked = False : frm.CheckBoxX2.Checked = True
