@@ -9,6 +9,11 @@ Imports System.Collections.Generic
 
 Public Class BackOfficeTests
 
+    ''' <summary>Each test begins behind the program's start and login, whichever test ran first.</summary>
+    Public Sub New()
+        ProgramSession.Start()
+    End Sub
+
     Private Shared m_intSeq As Integer = 0
 
     Private Shared Function NewNo(ByVal strHead As String) As String

@@ -7,6 +7,11 @@ Imports System.Collections.Generic
 
 Public Class BillingTests
 
+    ''' <summary>Each test begins behind the program's start and login, whichever test ran first.</summary>
+    Public Sub New()
+        ProgramSession.Start()
+    End Sub
+
     Private Shared m_intSeq As Integer = 0
 
     Private Shared Function NewNo(ByVal strHead As String) As String

@@ -5,6 +5,11 @@ Imports System.Reflection
 
 Public Class FrontDeskTests
 
+    ''' <summary>Each test begins behind the program's start and login, whichever test ran first.</summary>
+    Public Sub New()
+        ProgramSession.Start()
+    End Sub
+
     ''' <summary>Runs p_act on the first shown form of type T (a dialog the program opens modally).</summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal p_act As Action(Of T), Optional ByVal p_except As Form = Nothing)
         Dim tmr As New Timer With {.Interval = 50}

@@ -2,6 +2,11 @@
 ' own systems write them; the reports are opened from frmMain's menu.
 Public Class ReportTests
 
+    ''' <summary>Each test begins behind the program's start and login, whichever test ran first.</summary>
+    Public Sub New()
+        ProgramSession.Start()
+    End Sub
+
     Private Shared Function Sql(ByVal p_strSql As String) As DataTable
         Dim ds As DataSet = GetDateSet(p_strSql, False, False)
         Assert.NotNull(ds)
